@@ -1,0 +1,54 @@
+Partial Class frmCassa
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cSerialPortBarcode As System.IO.Ports.SerialPort
+    Friend WithEvents mnuMenuGiorno As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMenuGiornoStampa As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMenuGiornoNewsletter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnFidelityCard As System.Windows.Forms.Button
+    Friend WithEvents lblTotaleIncassato As System.Windows.Forms.Label
+    Friend WithEvents btnChiudiUp As System.Windows.Forms.Button
+    Friend WithEvents pnlTop As System.Windows.Forms.Panel
+    Friend WithEvents lblUltimoScontrino As System.Windows.Forms.Label
+    Friend WithEvents btnAttivaPagamento As System.Windows.Forms.Button
+    Friend WithEvents btnMezzaPorzione As System.Windows.Forms.Button
+    Friend WithEvents pnlTastiera As System.Windows.Forms.Panel
+    Friend WithEvents btnTastieraShow As System.Windows.Forms.Button
+    Friend WithEvents txtDisplay As System.Windows.Forms.TextBox
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btn09 As System.Windows.Forms.Button
+    Friend WithEvents btn08 As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents btn07 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents btnRowUp As System.Windows.Forms.Button
+    Friend WithEvents btnRowDown As System.Windows.Forms.Button
+    Friend WithEvents btn06 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents btn05 As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents btn04 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents btnPercentuale As System.Windows.Forms.Button
+    Friend WithEvents btnPer As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents btnPunto As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents btn03 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btn02 As System.Windows.Forms.Button
+    Friend WithEvents btn01 As System.Windows.Forms.Button
+    Friend WithEvents btn0 As System.Windows.Forms.Button
+    Friend WithEvents dgArticoliOrdinati As System.Windows.Forms.DataGridView
+    Friend WithEvents btnTurno1 As System.Windows.Forms.Button
+    Friend WithEvents btnTurno2 As System.Windows.Forms.Button
+    Friend WithEvents btnTurno3 As System.Windows.Forms.Button
+    Friend WithEvents btnTurno4 As System.Windows.Forms.Button
+    Friend WithEvents btnTurno5 As System.Windows.Forms.Button
+    Friend WithEvents lblTotale As System.Windows.Forms.Label
+    Friend WithEvents btnAnnullaComanda As System.Windows.Forms.Button
+    Friend WithEvents btnUltimaScontrino As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,75 @@
+Namespace com.glory.fcc.service
+
+    ''' <summary>
+    ''' Reply to LanguageChangeRequestType. It carries the four qualified header elements plus the
+    ''' result attribute on the reply element.
+    ''' </summary>
+    <System.SerializableAttribute(),
+     System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9221.0"),
+     System.Diagnostics.DebuggerStepThroughAttribute(),
+     System.ComponentModel.DesignerCategoryAttribute("code"),
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://www.glory.co.jp/bruebox.xsd")>
+    Public Class LanguageChangeResponseType
+
+        Private idField As String
+
+        Private seqNoField As String
+
+        Private userField As String
+
+        Private customIdField As String
+
+        Private resultField As String
+
+        Public Property Id() As String
+            Get
+                Return idField
+            End Get
+            Set(ByVal value As String)
+                idField = value
+            End Set
+        End Property
+
+        Public Property SeqNo() As String
+            Get
+                Return seqNoField
+            End Get
+            Set(ByVal value As String)
+                seqNoField = value
+            End Set
+        End Property
+
+        Public Property User() As String
+            Get
+                Return userField
+            End Get
+            Set(ByVal value As String)
+                userField = value
+            End Set
+        End Property
+
+        Public Property CustomId() As String
+            Get
+                Return customIdField
+            End Get
+            Set(ByVal value As String)
+                customIdField = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' This stays lower-case "result" to match the attribute. It is integer text by schema but
+        ''' is held as a String.
+        ''' </summary>
+        <System.Xml.Serialization.XmlAttributeAttribute(Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="integer")>
+        Public Property result() As String
+            Get
+                Return resultField
+            End Get
+            Set(ByVal value As String)
+                resultField = value
+            End Set
+        End Property
+    End Class
+
+End Namespace

@@ -1,0 +1,60 @@
+Partial Class frmArticoliCaricoScarico
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtDestinatario As System.Windows.Forms.TextBox
+    Friend WithEvents lblDestinatario As System.Windows.Forms.Label
+    Friend WithEvents tsbNuovo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbApri As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbSalva As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbStampa As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtNumero As System.Windows.Forms.TextBox
+    Friend WithEvents btnRicercaDestinatario As System.Windows.Forms.Button
+    Friend WithEvents dtData As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblData As System.Windows.Forms.Label
+    Friend WithEvents lblNumeroRegistrazione As System.Windows.Forms.Label
+    Friend WithEvents txtRiferimento As System.Windows.Forms.TextBox
+    Friend WithEvents lblRiferimentoFattura As System.Windows.Forms.Label
+    Friend WithEvents lblDataRiferimento As System.Windows.Forms.Label
+    Friend WithEvents gbDati As System.Windows.Forms.GroupBox
+    Friend WithEvents lblNote As System.Windows.Forms.Label
+    Friend WithEvents txtNote As System.Windows.Forms.TextBox
+    Friend WithEvents gbRiferimenti As System.Windows.Forms.GroupBox
+    Friend WithEvents tInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents txtID_SYS As System.Windows.Forms.TextBox
+    Friend WithEvents pnlTop As System.Windows.Forms.Panel
+    Friend WithEvents lblFattura As System.Windows.Forms.Label
+    Friend WithEvents cmbFattura As System.Windows.Forms.ComboBox
+    Friend WithEvents gbDatiContabili As System.Windows.Forms.GroupBox
+    Friend WithEvents txtPezzi As System.Windows.Forms.TextBox
+    Friend WithEvents lblIva As System.Windows.Forms.Label
+    Friend WithEvents txtTotale As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotale As System.Windows.Forms.Label
+    Friend WithEvents txtRiferimentoData As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents btnChiudi As System.Windows.Forms.Button
+    Friend WithEvents btnUltimoDocumento As System.Windows.Forms.Button
+    Friend WithEvents btnElimina As System.Windows.Forms.Button
+    Friend WithEvents btnTotaliReso As System.Windows.Forms.Button
+    Friend WithEvents btnSalva As System.Windows.Forms.Button
+    Friend WithEvents btnRicerca As System.Windows.Forms.Button
+    Friend WithEvents btnTotali As System.Windows.Forms.Button
+    Friend WithEvents btnStampa As System.Windows.Forms.Button
+    Friend WithEvents btnNuovo As System.Windows.Forms.Button
+    Friend WithEvents btnScadenze As System.Windows.Forms.Button
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents dgReso As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents btnRicercaScadenza2 As System.Windows.Forms.Button
+    Friend WithEvents btnRicercaScadenza As System.Windows.Forms.Button
+    Friend WithEvents dgArticoli As System.Windows.Forms.DataGridView
+    Friend WithEvents tabDati As System.Windows.Forms.TabControl
+    Friend WithEvents cSerialPortBarcode As System.IO.Ports.SerialPort
+    Friend WithEvents lblTitolo As System.Windows.Forms.Label
+    Friend WithEvents picLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents btnArticoli As System.Windows.Forms.Button
+    Friend WithEvents btnNuovoDestinatario As System.Windows.Forms.Button
+    Friend WithEvents txtImponibile As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmCassa
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbArticoli As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents btnArticolo As System.Windows.Forms.Button
+    Friend WithEvents btnPageDietro As System.Windows.Forms.Button
+    Friend WithEvents btnPageAvanti As System.Windows.Forms.Button
+    Friend WithEvents btnStampaPreconto As System.Windows.Forms.Button
+    Friend WithEvents btnStampaScontrino As System.Windows.Forms.Button
+    Friend WithEvents btnRicercaArticoli As System.Windows.Forms.Button
+    Friend WithEvents lblPage As System.Windows.Forms.Label
+    Friend WithEvents btnInviaComanda As System.Windows.Forms.Button
+    Friend WithEvents btnApriCassetto As System.Windows.Forms.Button
+    Friend WithEvents btnListino As System.Windows.Forms.Button
+    Friend WithEvents btnPagamenti As System.Windows.Forms.Button
+    Friend WithEvents cSerialPort As System.IO.Ports.SerialPort
+    Friend WithEvents btnSconto As System.Windows.Forms.Button
+    Friend WithEvents mnuGrid As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuImpostaImmagine As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGestioneArticolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuAnnullaImmagine As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuChiudiMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbTipoPagamento As System.Windows.Forms.ComboBox
+    Friend WithEvents btnMaggiorazione As System.Windows.Forms.Button
+    Friend WithEvents btnVariantiNote As System.Windows.Forms.Button
+    Friend WithEvents btnStampaFattura As System.Windows.Forms.Button
+    Friend WithEvents btnVariantiMeno As System.Windows.Forms.Button
+    Friend WithEvents btnVariantiPiu As System.Windows.Forms.Button
+    Friend WithEvents txtBarcode As System.Windows.Forms.TextBox
+    Friend WithEvents btnStampaTraining As System.Windows.Forms.Button
+    Friend WithEvents btnRistampaReparti As System.Windows.Forms.Button
+    Friend WithEvents dgCategorie As System.Windows.Forms.DataGridView
+    Friend WithEvents btnDivisioneConti As System.Windows.Forms.Button
+    Friend WithEvents btnMovimenti As System.Windows.Forms.Button
+    Friend WithEvents mnuNuovoArticolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImpostaSfondo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnNotaLibera As System.Windows.Forms.Button
+    Friend WithEvents mnuPreconto As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuPrecontoAnnulla As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrecontoChiudi As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAbilitaArticolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDisabilitaArticolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSep3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuModificaArticolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents mnuPosizionaPreferiti As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmCassa
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTavolo As System.Windows.Forms.Label
+    Friend WithEvents mnuAbilitaOrdineCliente As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDisabilitaOrdineCliente As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSincronizza As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInfoArticolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnVoucherDigitale As System.Windows.Forms.Button
+    Friend WithEvents btnQuantitàPiù As System.Windows.Forms.Button
+    Friend WithEvents btnQuatitaMeno As System.Windows.Forms.Button
+    Friend WithEvents lblCodiceLotteria As System.Windows.Forms.Label
+    Friend WithEvents tTimerFirstOpen As System.Windows.Forms.Timer
+    Friend WithEvents btnNuovaCassa As System.Windows.Forms.Button
+    Friend WithEvents btnCatUp As System.Windows.Forms.Button
+    Friend WithEvents btnCatDown As System.Windows.Forms.Button
+    Friend WithEvents pnlCategorie As PanelButton
+    Friend WithEvents pnlConto As PanelButton
+    Friend WithEvents pnlBottom As PanelButton
+    Friend WithEvents pnlSottoconti As PanelButton
+    Friend WithEvents btnPostazione5 As System.Windows.Forms.Button
+    Friend WithEvents btnPostazione4 As System.Windows.Forms.Button
+    Friend WithEvents btnPostazione3 As System.Windows.Forms.Button
+    Friend WithEvents btnPostazione2 As System.Windows.Forms.Button
+    Friend WithEvents btnPostazione1 As System.Windows.Forms.Button
+    Friend WithEvents btnTurno6 As System.Windows.Forms.Button
+    Friend WithEvents mnuGridOrder As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuCambiaTurno As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuChiusiMenu2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSpostaArticoli As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEliminaArticoli As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPostazione6 As System.Windows.Forms.Button
+    Friend WithEvents mnuPosizionaArticoli As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents flpVarianti As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents btnInviraTurnoSingolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnOk As System.Windows.Forms.Button
+    Friend WithEvents btnViewOrder As System.Windows.Forms.Button
+    Friend WithEvents id_cat As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents id_sca As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Descrizione As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents id_sca2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Descrizione2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lblUtente As System.Windows.Forms.Label
+    Friend WithEvents btnTavoli As System.Windows.Forms.Button
+    Friend WithEvents pnlInfo As System.Windows.Forms.Panel
+    Friend WithEvents lblInfoText As System.Windows.Forms.Label
+    Friend WithEvents lblInfoOra As System.Windows.Forms.Label
+    Friend WithEvents lblInfoData As System.Windows.Forms.Label
+    Friend WithEvents dgArticoli As System.Windows.Forms.DataGridView
+    Friend WithEvents picInfoLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents lblPezzi As System.Windows.Forms.Label
+End Class

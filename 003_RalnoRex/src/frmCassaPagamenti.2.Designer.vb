@@ -1,0 +1,54 @@
+Partial Class frmCassaPagamenti
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtTotale As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotale As System.Windows.Forms.Label
+    Friend WithEvents txtIncassato As System.Windows.Forms.TextBox
+    Friend WithEvents lblResto As System.Windows.Forms.Label
+    Friend WithEvents txtResto As System.Windows.Forms.TextBox
+    Friend WithEvents btnAzzera As System.Windows.Forms.Button
+    Friend WithEvents btnPagamento1 As System.Windows.Forms.Button
+    Friend WithEvents btnPagamento3 As System.Windows.Forms.Button
+    Friend WithEvents btnPagamento2 As System.Windows.Forms.Button
+    Friend WithEvents btnPagamentoTicket As System.Windows.Forms.Button
+    Friend WithEvents pnlTitolo As System.Windows.Forms.Panel
+    Friend WithEvents btnChiudi As System.Windows.Forms.Button
+    Friend WithEvents btnConferma As System.Windows.Forms.Button
+    Friend WithEvents pnlTotali As System.Windows.Forms.Panel
+    Friend WithEvents lblFidelityCardInfo As System.Windows.Forms.Label
+    Friend WithEvents dgPagamenti As System.Windows.Forms.DataGridView
+    Friend WithEvents btnFidelityCard As System.Windows.Forms.Button
+    Friend WithEvents pnlBottom As System.Windows.Forms.Panel
+    Friend WithEvents btnPagamento4 As System.Windows.Forms.Button
+    Friend WithEvents txtFidelityCard As System.Windows.Forms.TextBox
+    Friend WithEvents btnEuro1C As System.Windows.Forms.Button
+    Friend WithEvents btnEuro2C As System.Windows.Forms.Button
+    Friend WithEvents btnEuro5C As System.Windows.Forms.Button
+    Friend WithEvents btnEuro10C As System.Windows.Forms.Button
+    Friend WithEvents btnEuro20C As System.Windows.Forms.Button
+    Friend WithEvents btnEuro50C As System.Windows.Forms.Button
+    Friend WithEvents btnEuro1E As System.Windows.Forms.Button
+    Friend WithEvents btnEuro2E As System.Windows.Forms.Button
+    Friend WithEvents btnEuro5E As System.Windows.Forms.Button
+    Friend WithEvents btnEuro10E As System.Windows.Forms.Button
+    Friend WithEvents btnEuro20E As System.Windows.Forms.Button
+    Friend WithEvents btnEuro50E As System.Windows.Forms.Button
+    Friend WithEvents btnEuro100E As System.Windows.Forms.Button
+    Friend WithEvents btnEuro200E As System.Windows.Forms.Button
+    Friend WithEvents btnEuro500E As System.Windows.Forms.Button
+    Friend WithEvents btnTicket01 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket07 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket13 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket02 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket08 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket14 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket03 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket09 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket15 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket04 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket10 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket16 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket05 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket11 As System.Windows.Forms.Button
+    Friend WithEvents btnTicket06 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,62 @@
+Partial Class frmClientiPreventivi
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtCliente As System.Windows.Forms.TextBox
+    Friend WithEvents lblDestinatario As System.Windows.Forms.Label
+    Friend WithEvents tsbNuovo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbApri As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbSalva As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbStampa As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtNumero As System.Windows.Forms.TextBox
+    Friend WithEvents dtData As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblData As System.Windows.Forms.Label
+    Friend WithEvents lblNumeroRegistrazione As System.Windows.Forms.Label
+    Friend WithEvents gbDati As System.Windows.Forms.GroupBox
+    Friend WithEvents gbRiferimenti As System.Windows.Forms.GroupBox
+    Friend WithEvents tInfo As System.Windows.Forms.ToolTip
+    Friend WithEvents gbDatiContabili As System.Windows.Forms.GroupBox
+    Friend WithEvents txtImponibile As System.Windows.Forms.TextBox
+    Friend WithEvents lblIva As System.Windows.Forms.Label
+    Friend WithEvents txtTotale As System.Windows.Forms.TextBox
+    Friend WithEvents lblTotale As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents btnElimina As System.Windows.Forms.Button
+    Friend WithEvents btnStampa As System.Windows.Forms.Button
+    Friend WithEvents cSerialPortBarcode As System.IO.Ports.SerialPort
+    Friend WithEvents btnRicercaDestinatario As System.Windows.Forms.Button
+    Friend WithEvents dgPreventivo As System.Windows.Forms.DataGridView
+    Friend WithEvents btnCercaArticolo As System.Windows.Forms.Button
+    Friend WithEvents btnCercaPagamento As System.Windows.Forms.Button
+    Friend WithEvents txtTipoPagamento As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtIva As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btnLibero As System.Windows.Forms.Button
+    Friend WithEvents txtNote As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtOggetto As System.Windows.Forms.TextBox
+    Friend WithEvents btnAnagraficaClienti As System.Windows.Forms.Button
+    Friend WithEvents pnlTop As System.Windows.Forms.Panel
+    Friend WithEvents txtID As System.Windows.Forms.TextBox
+    Friend WithEvents btnChiudi As System.Windows.Forms.Button
+    Friend WithEvents btnNuovo As System.Windows.Forms.Button
+    Friend WithEvents btnRicerca As System.Windows.Forms.Button
+    Friend WithEvents btnSalva As System.Windows.Forms.Button
+    Friend WithEvents picLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents lblTitolo As System.Windows.Forms.Label
+    Friend WithEvents cmbIvaArticoli As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents cmbStato As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents btnDuplica As System.Windows.Forms.Button
+    Friend WithEvents tabPreventivo As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents txtAcconto As System.Windows.Forms.TextBox
+    Friend WithEvents lblAcconto As System.Windows.Forms.Label
+    Friend WithEvents btnSconto As System.Windows.Forms.Button
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+
+End Class

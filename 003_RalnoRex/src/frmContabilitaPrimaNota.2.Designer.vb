@@ -1,0 +1,53 @@
+Partial Class frmContabilitaPrimaNota
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlTop As System.Windows.Forms.Panel
+    Friend WithEvents btnChiudi As System.Windows.Forms.Button
+    Friend WithEvents btnSalva As System.Windows.Forms.Button
+    Friend WithEvents lblCausaleCodice As System.Windows.Forms.Label
+    Friend WithEvents txtCausaleCodice As System.Windows.Forms.TextBox
+    Friend WithEvents lblTitolo As System.Windows.Forms.Label
+    Friend WithEvents lblDataRegistrazione As System.Windows.Forms.Label
+    Friend WithEvents btnRicercaCausale As System.Windows.Forms.Button
+    Friend WithEvents dtDataRegistrazione As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtCausaleDescrizione As System.Windows.Forms.TextBox
+    Friend WithEvents lblCausaleDescrizione As System.Windows.Forms.Label
+    Friend WithEvents txtTipoMovimento As System.Windows.Forms.TextBox
+    Friend WithEvents lblTipoMovimento As System.Windows.Forms.Label
+    Friend WithEvents txtNumRegistro As System.Windows.Forms.TextBox
+    Friend WithEvents lblNumRegistro As System.Windows.Forms.Label
+    Friend WithEvents txtDescrizioneMC As System.Windows.Forms.TextBox
+    Friend WithEvents lblDescrizioneMC As System.Windows.Forms.Label
+    Friend WithEvents lblCodiceCliente As System.Windows.Forms.Label
+    Friend WithEvents txtRagioneSociale As System.Windows.Forms.TextBox
+    Friend WithEvents txtCodiceDestinatario As System.Windows.Forms.TextBox
+    Friend WithEvents lblRagioneSociale As System.Windows.Forms.Label
+    Friend WithEvents btnRicercaDestinatario As System.Windows.Forms.Button
+    Friend WithEvents txtPartitaIva As System.Windows.Forms.TextBox
+    Friend WithEvents lblPartitaIva As System.Windows.Forms.Label
+    Friend WithEvents txtProtocollo As System.Windows.Forms.TextBox
+    Friend WithEvents txtNumero As System.Windows.Forms.TextBox
+    Friend WithEvents lblProtocollo As System.Windows.Forms.Label
+    Friend WithEvents lblNumero As System.Windows.Forms.Label
+    Friend WithEvents dtDataDocumento As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblDataDocumento As System.Windows.Forms.Label
+    Friend WithEvents lblPagamentoCodice As System.Windows.Forms.Label
+    Friend WithEvents txtPagamentoDescrizione As System.Windows.Forms.TextBox
+    Friend WithEvents txtPagamentoCodice As System.Windows.Forms.TextBox
+    Friend WithEvents lblPagamentoDescrizione As System.Windows.Forms.Label
+    Friend WithEvents btnRicercaPagamento As System.Windows.Forms.Button
+    Friend WithEvents gbScritturaContabile As System.Windows.Forms.GroupBox
+    Friend WithEvents dgMC As System.Windows.Forms.DataGridView
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents gbIva As System.Windows.Forms.GroupBox
+    Friend WithEvents dgIVA As System.Windows.Forms.DataGridView
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents gbDati As System.Windows.Forms.GroupBox
+    Friend WithEvents pnlDatiFattura As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblCodiceCentro As System.Windows.Forms.Label
+    Friend WithEvents txtCentroDescrizione As System.Windows.Forms.TextBox
+    Friend WithEvents txtCodiceCentro As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnRicercaCentro As System.Windows.Forms.Button
+End Class

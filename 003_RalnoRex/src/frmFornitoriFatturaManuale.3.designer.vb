@@ -1,0 +1,4 @@
+Partial Class frmFornitoriFatturaManuale
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmGestioneTavoli
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tTimer As System.Windows.Forms.Timer
+    Friend WithEvents btnSala1 As System.Windows.Forms.Button
+    Friend WithEvents btnSala2 As System.Windows.Forms.Button
+    Friend WithEvents btnSala3 As System.Windows.Forms.Button
+    Friend WithEvents btnSala4 As System.Windows.Forms.Button
+    Friend WithEvents btnSala5 As System.Windows.Forms.Button
+    Friend WithEvents btnSala6 As System.Windows.Forms.Button
+    Friend WithEvents pnlTop As System.Windows.Forms.Panel
+    Friend WithEvents btnChiudi As System.Windows.Forms.Button
+    Friend WithEvents mnuGrid As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuLiberaTavolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrenotaTavolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOccupaTavolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSpostaTavolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuPushUtente As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuChiudiMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuVisualizzaConti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApriCassa As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImpostazioniTavolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSepHotel5Stelle As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuInfoTavolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPosizioneTavolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuInviaHotel5Stelle As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblCmdInfo As System.Windows.Forms.Label
+    Friend WithEvents pnlBottom As System.Windows.Forms.Panel
+    Friend WithEvents btnApriCassetto As System.Windows.Forms.Button
+    Friend WithEvents btnContiAperti As System.Windows.Forms.Button
+    Friend WithEvents btnInfoTavolo As System.Windows.Forms.Button
+    Friend WithEvents btnLiberaTavolo As System.Windows.Forms.Button
+    Friend WithEvents btnUnisciTavolo As System.Windows.Forms.Button
+    Friend WithEvents btnPrenotaTavolo As System.Windows.Forms.Button
+    Friend WithEvents lblCountMobile As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents tlpTavoli As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents btnMenu As System.Windows.Forms.Button
+    Friend WithEvents mnuUnisciTavolo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStampaQrCode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRichiediPreconto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents niCall As System.Windows.Forms.NotifyIcon
+    Friend WithEvents btnSala7 As System.Windows.Forms.Button
+    Friend WithEvents btnSala8 As System.Windows.Forms.Button
+    Friend WithEvents mnuUltimoDocumento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSala9 As System.Windows.Forms.Button
+    Friend WithEvents lblTime As System.Windows.Forms.Label
+    Friend WithEvents mnuWhatup As System.Windows.Forms.ToolStripMenuItem
+End Class

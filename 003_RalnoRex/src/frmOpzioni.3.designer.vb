@@ -1,0 +1,4 @@
+Partial Class frmOpzioni
+    Inherits System.Windows.Forms.Form
+
+End Class

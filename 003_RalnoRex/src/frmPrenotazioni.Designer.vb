@@ -1,0 +1,56 @@
+Partial Class frmPrenotazioni
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlTop As System.Windows.Forms.Panel
+    Friend WithEvents btnChiudi As System.Windows.Forms.Button
+    Friend WithEvents btnNuovo As System.Windows.Forms.Button
+    Friend WithEvents btnStampaCena As System.Windows.Forms.Button
+    Friend WithEvents dgDatiPranzo As System.Windows.Forms.DataGridView
+    Friend WithEvents dtFiltroData As System.Windows.Forms.DateTimePicker
+    Friend WithEvents picConferma As System.Windows.Forms.PictureBox
+    Friend WithEvents cmbFiltroStato As System.Windows.Forms.ComboBox
+    Friend WithEvents lblPranzo As System.Windows.Forms.Label
+    Friend WithEvents dgDatiCena As System.Windows.Forms.DataGridView
+    Friend WithEvents picAnnullata As System.Windows.Forms.PictureBox
+    Friend WithEvents picVerifica As System.Windows.Forms.PictureBox
+    Friend WithEvents btnStampaPranzo As System.Windows.Forms.Button
+    Friend WithEvents picNoShow As System.Windows.Forms.PictureBox
+    Friend WithEvents txtNotePranzo As System.Windows.Forms.TextBox
+    Friend WithEvents lblNotePranzo As System.Windows.Forms.Label
+    Friend WithEvents txtNoteCena As System.Windows.Forms.TextBox
+    Friend WithEvents lblNoteCena As System.Windows.Forms.Label
+    Friend WithEvents btnStatistichePrenotazioni As System.Windows.Forms.Button
+    Friend WithEvents btnDateUp As System.Windows.Forms.Button
+    Friend WithEvents btnDateDown As System.Windows.Forms.Button
+    Friend WithEvents PicInLista As System.Windows.Forms.PictureBox
+    Friend WithEvents lblPranzoRistoranteEsclusiva As System.Windows.Forms.Label
+    Friend WithEvents lblCenaRistoranteEsclusiva As System.Windows.Forms.Label
+    Friend WithEvents lblLogImport As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents btnPrenotazioniPlanning As System.Windows.Forms.Button
+    Friend WithEvents btnPranzoLock As System.Windows.Forms.Button
+    Friend WithEvents btnCenaLock As System.Windows.Forms.Button
+    Friend WithEvents picEmail As System.Windows.Forms.PictureBox
+    Friend WithEvents picCreditCard As System.Windows.Forms.PictureBox
+    Friend WithEvents btnCalendario As System.Windows.Forms.Button
+    Friend WithEvents btnEsportaPranzo As System.Windows.Forms.PictureBox
+    Friend WithEvents btnEsportaCena As System.Windows.Forms.PictureBox
+    Friend WithEvents btnVoucher As System.Windows.Forms.Button
+    Friend WithEvents btnGroup As System.Windows.Forms.Button
+    Friend WithEvents picInfo As System.Windows.Forms.PictureBox
+    Friend WithEvents lblZona As System.Windows.Forms.Label
+    Friend WithEvents cmbFiltroZona As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTitolo As System.Windows.Forms.Label
+    Friend WithEvents tTimer As System.Windows.Forms.Timer
+    Friend WithEvents btnStampa2 As System.Windows.Forms.Button
+    Friend WithEvents btnStampa1 As System.Windows.Forms.Button
+    Friend WithEvents lblConnection As System.Windows.Forms.Label
+    Friend WithEvents btnWeb As System.Windows.Forms.Button
+    Friend WithEvents lblCena As System.Windows.Forms.Label
+    Friend WithEvents UcDay1 As RalnoRex.ucDay
+    Friend WithEvents UcDay2 As RalnoRex.ucDay
+    Friend WithEvents UcDay3 As RalnoRex.ucDay
+    Friend WithEvents UcDay4 As RalnoRex.ucDay
+    Friend WithEvents UcDay5 As RalnoRex.ucDay
+End Class

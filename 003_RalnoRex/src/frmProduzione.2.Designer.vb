@@ -1,0 +1,54 @@
+Partial Class frmProduzione
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lbalDataDal As Label
+    Friend WithEvents dtData1 As DateTimePicker
+    Friend WithEvents dtData2 As DateTimePicker
+    Friend WithEvents lblDataAl As Label
+    Friend WithEvents pnlTop As Panel
+    Friend WithEvents dgDati As DataGridView
+    Friend WithEvents btnChiudi As Button
+    Friend WithEvents tTimer As Timer
+    Friend WithEvents picProgress As PictureBox
+    Friend WithEvents btnAggiorna As Button
+    Friend WithEvents lblElenco As Label
+    Friend WithEvents mnuForm As MenuStrip
+    Friend WithEvents mnuClienti As ToolStripMenuItem
+    Friend WithEvents mnuFornitori As ToolStripMenuItem
+    Friend WithEvents mnuContabilità As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents mnuAnaClienti As ToolStripMenuItem
+    Friend WithEvents mnuAnaFornitori As ToolStripMenuItem
+    Friend WithEvents mnuFatturazioneElettronica As ToolStripMenuItem
+    Friend WithEvents mnuFattureVendita As ToolStripMenuItem
+    Friend WithEvents mnuFattureAcquisti As ToolStripMenuItem
+    Friend WithEvents mnuPianoDeiConti As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As ToolStripMenuItem
+    Friend WithEvents mnuNotaDiCredito As ToolStripMenuItem
+    Friend WithEvents mnuNotaDiDebito As ToolStripMenuItem
+    Friend WithEvents mnuDocumentiContabili As ToolStripMenuItem
+    Friend WithEvents mnuBilancioAziendale As ToolStripMenuItem
+    Friend WithEvents mnuScadenziarioClienti As ToolStripMenuItem
+    Friend WithEvents mnuScadenziarioFornitori As ToolStripMenuItem
+    Friend WithEvents lblTitolo As Label
+    Friend WithEvents mnuRegistroCorrispettivi As ToolStripMenuItem
+    Friend WithEvents mnuRegistroIva As ToolStripMenuItem
+    Friend WithEvents mnuPreventivi As ToolStripMenuItem
+    Friend WithEvents mnuOrdineAcquisti As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As ToolStripSeparator
+    Friend WithEvents mnuAnalisiConti As ToolStripMenuItem
+    Friend WithEvents mnuCausaliContabili As ToolStripMenuItem
+    Friend WithEvents mnuCentriDiCosto As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As ToolStripSeparator
+    Friend WithEvents mnuChiusuraContabile As ToolStripMenuItem
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents lblAnno As Label
+    Friend WithEvents lblAzienda As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents txtFiltroCliente As TextBox
+    Friend WithEvents btnCliente As Button
+    Friend WithEvents mnuDocPrimaNota As ToolStripMenuItem
+    Friend WithEvents mnuDocFatturaVendita As ToolStripMenuItem
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmProduzione
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuDocFatturaAcquisti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblConnection As System.Windows.Forms.Label
+    Friend WithEvents btnExport As System.Windows.Forms.Button
+    Friend WithEvents mnuStampaRegistroIva As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStampaLiquidazioneIva As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTabellaRegistriIva As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTabellaAliquotaIva As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCliOrdini As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCliDDT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PreventiviToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuProduzione As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbPiattaforma As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtNumeroOrdine As System.Windows.Forms.TextBox
+    Friend WithEvents mnuProCategorie As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProProdotti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuProMagazzino As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProGestioneOrdini As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProSpedizione As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProFatturazione As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReportClienti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRepDDT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRepProduzioneDaOrdini As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRepProdotti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProGestioneProduzione As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblOrdiniCorso As System.Windows.Forms.Label
+    Friend WithEvents mnuRalveRix As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblCount As System.Windows.Forms.Label
+    Friend WithEvents mnuProInventario As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuProInizioProduzione As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblLicenza As System.Windows.Forms.Label
+    Friend WithEvents mnuListinoClienti As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLottiProduzione As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tTimerImport As System.Windows.Forms.Timer
+    Friend WithEvents btnStampaOrdine As System.Windows.Forms.Button
+    Friend WithEvents btnProduzione As System.Windows.Forms.Button
+    Friend WithEvents mnuImportEcommerce As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPrecedente As System.Windows.Forms.Button
+    Friend WithEvents btnSuccessivo As System.Windows.Forms.Button
+End Class

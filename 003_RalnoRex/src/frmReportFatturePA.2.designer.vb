@@ -1,0 +1,65 @@
+Partial Class frmReportFatturePA
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlTop As System.Windows.Forms.Panel
+    Friend WithEvents dgDati As System.Windows.Forms.DataGridView
+    Friend WithEvents btnStampa As System.Windows.Forms.Button
+    Friend WithEvents btnChiudi As System.Windows.Forms.Button
+    Friend WithEvents btnStampa80 As System.Windows.Forms.Button
+    Friend WithEvents btnFileXML As System.Windows.Forms.Button
+    Friend WithEvents tTimer As System.Windows.Forms.Timer
+    Friend WithEvents lblTitolo As System.Windows.Forms.Label
+    Friend WithEvents lblLog As System.Windows.Forms.Label
+    Friend WithEvents btnFattureAcquisto As System.Windows.Forms.Button
+    Friend WithEvents btnFattureVendita As System.Windows.Forms.Button
+    Friend WithEvents btnSincronizza As System.Windows.Forms.Button
+    Friend WithEvents pBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents btnExport As System.Windows.Forms.Button
+    Friend WithEvents cmbStato As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbAnno As System.Windows.Forms.ComboBox
+    Friend WithEvents DataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents DataGridViewImageColumn2 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents picLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents btnImportaXML As System.Windows.Forms.Button
+    Friend WithEvents lblLicenza As System.Windows.Forms.Label
+    Friend WithEvents btnStmpaGrid As System.Windows.Forms.Button
+    Friend WithEvents lblFattureScartate As System.Windows.Forms.Label
+    Friend WithEvents btnXmlToPdf As System.Windows.Forms.Button
+    Friend WithEvents btnExportExcel As System.Windows.Forms.Button
+    Friend WithEvents btnFilter As System.Windows.Forms.Button
+    Friend WithEvents btnExportInit As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitoloFilter As System.Windows.Forms.Label
+    Friend WithEvents btnChiudiPopup As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtDataDal As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtDataAl As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblRiferimentoAmministrazione As System.Windows.Forms.Label
+    Friend WithEvents txtRiferimentoAmministrazione As System.Windows.Forms.TextBox
+    Friend WithEvents lblGestioneMagazzino As System.Windows.Forms.Label
+    Friend WithEvents cmbPagato As System.Windows.Forms.ComboBox
+    Friend WithEvents pnlFilter As System.Windows.Forms.Panel
+    Friend WithEvents picProgress As System.Windows.Forms.PictureBox
+    Friend WithEvents txtRagioneSociale As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents imgSelect As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents imgEmail As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents imgPdf As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents id_doc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents uuid As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TipoDocumento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Data As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Numero As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents id_des As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Destinatario As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Codice As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Totale As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SplitPayment As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents Pagato As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents Stato As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents StatoIcon As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents cmbPagate As System.Windows.Forms.ComboBox
+
+End Class
