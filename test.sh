@@ -1,0 +1,25 @@
+#!/usr/bin/env bash
+# Builds the whole suite (Enterprise.sln and the native stand-ins) and runs every test project
+# under Mono with xunit's console runner inside xvfb-run. Prints "N passed, N failed" at the end.
+set -u
+cd "$(dirname "$0")"
+export LANG=it_IT.UTF-8 MONO_IOMAP=all
+for mk in stubs/*/Makefile; do [ -f "$mk" ] && { make -s -C "$(dirname "$mk")" || exit 1; }; done
+dotnet build Enterprise.sln -nologo -v q -c Debug || exit 1
+runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+passed=0; failed=0; rc=0
+for proj in tests/*.Tests/*.??proj; do
+  name=$(basename "${proj%.*}")
+  dll=$(dirname "$proj")/bin/Debug/$name.dll
+  [ -f "$dll" ] || { echo "missing $dll"; failed=$((failed+1)); rc=1; continue; }
+  out=$(xvfb-run -a mono "$runner" "$dll" -noshadow -parallel none 2>&1); code=$?
+  echo "$out" | tail -n 40
+  line=$(echo "$out" | grep -E "^ *=== TEST EXECUTION SUMMARY" -A 20 | grep -Eo "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" | tail -1)
+  if [ -z "$line" ]; then failed=$((failed+1)); rc=1; continue; fi
+  t=$(echo "$line" | sed -E 's/Total: ([0-9]+).*/\1/'); e=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
+  f=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/'); s=$(echo "$line" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
+  passed=$((passed + t - f - s)); failed=$((failed + f + e))
+  [ $code -ne 0 ] && rc=1
+done
+echo "$passed passed, $failed failed"
+exit $rc
