@@ -72,6 +72,11 @@ Partial Module mdlGenerale
         CoficeFiscale = 6
         PartitaIva = 7
         PasswordNumerica = 8
+        ' Other names that callers use for the same kinds
+        Prezzo = Valuta
+        Valute = Valuta
+        adCurrency = Valuta
+        tipo_numero = Numerico
     End Enum
 
     ''' <summary>

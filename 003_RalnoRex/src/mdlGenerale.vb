@@ -47,16 +47,6 @@ Partial Module mdlGenerale
     Public m_Grassetto As Boolean
     Public oFormPoint As Point
 
-    ' Icone tavoli
-    Public icon_table_occupato As Bitmap
-    Public icon_table_prenotato As Bitmap
-    Public icon_table_in_corso As Bitmap
-    Public icon_table_richiesta_conto As Bitmap
-    Public icon_table_stampato_preconto As Bitmap
-    Public icon_table_turno_in_corso As Bitmap
-    Public icon_table_unione As Bitmap
-    Public icon_table_timer As Bitmap
-    Public icon_table_fine_pasto As Bitmap
 
     ' Setting of application not changable under form
     Public m_SecondiLogout As Long = My.Settings.LogoutUtenteSecondi
@@ -74,10 +64,6 @@ Partial Module mdlGenerale
     Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" _
        (ByVal hwnd As Long, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Long) As Long
 
-    Public Structure inputInfo
-        Dim cbSize As Long
-        Dim dwTime As Long
-    End Structure
     Public Declare Function GetLastInputInfo Lib "user32.dll" (ByRef inputStructure As inputInfo) As Boolean
     Public lastInputInfo As inputInfo
 
@@ -255,10 +241,6 @@ Partial Module mdlGenerale
     Public m_Cassa_Messaggio_Conferma As Boolean = True
     Public m_ChiusuraForzata As Boolean = False
     Public m_id_sala_prenotazioni As Long = 100
-    Public icon_table_style As Integer = 1
-    Public icon_table_text_align As Integer = 0
-    Public icon_font_table_size As Integer = 12
-    Public icon_font_coperti_size As Integer = 9
     Public m_prenotazioni_treading_time As Integer = 60000
     Public m_delivery_treading_time As Integer = 60000
     Public m_prenotazioni_remind_ore As Integer = 30
