@@ -59,7 +59,7 @@ Partial Class ucTextBoxLanguage
         '
         'imgList
         '
-        Me.imgList.ImageStream = CType(resources.GetObject("imgList.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.imgList.Images.AddStrip(CType(resources.GetObject("imgList.Strip"), System.Drawing.Image))
         Me.imgList.TransparentColor = System.Drawing.Color.Transparent
         Me.imgList.Images.SetKeyName(0, "Gosquared-Flag-Italy-flat.ico")
         Me.imgList.Images.SetKeyName(1, "Gosquared-Flag-United-Kingdom-flat.ico")
