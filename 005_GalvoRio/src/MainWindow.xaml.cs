@@ -70,7 +70,7 @@ namespace GalvoRio
 
             try
             {
-                xmlString = m_client.DownloadString(Definitions.BUSINESS_UPDATES_PATH);
+                xmlString = FensaVan.Network.DownloadXML();
             }
             catch (Exception xe)
             {
@@ -94,8 +94,8 @@ namespace GalvoRio
                     {
                         if (verbose) MessageBox.Show("05: zalmero_business_installer3");
 
-                        newFile.FileName = xelem.Attributes().First(o => o.Name == "name").Value;
-                        newFile.FileMD5 = xelem.Attributes().First(o => o.Name == "md5").Value;
+                        newFile.FileName = xelem.Attributes().FirstOrDefault(o => o.Name == "name")?.Value;
+                        newFile.FileMD5 = xelem.Attributes().FirstOrDefault(o => o.Name == "md5")?.Value;
                         newFile.FileURL = xelem.Value;
                         if (verbose) MessageBox.Show("05: zalmero_business_installer: " + newFile.FileURL);
 
@@ -104,7 +104,14 @@ namespace GalvoRio
                 }
             }
 
-            destinationFile = ZalmeroAppFolder + @"\SatispayBusinessInstaller3.exe";
+            if (string.IsNullOrEmpty(newFile.FileURL))
+            {
+                MessageBox.Show(xmlString, "NETWORK ERROR - ERRORE DI RETE");
+                this.Close();
+                return;
+            }
+
+            destinationFile = ZalmeroAppFolder + @"\" + (newFile.FileName ?? "SatispayBusinessInstaller3.exe");
 
             if (verbose) MessageBox.Show("06: " + destinationFile);
 
@@ -153,26 +160,8 @@ namespace GalvoRio
         {
             if (verbose) MessageBox.Show("11: StartApp");
 
-            Process proc = new Process
-            {
-                StartInfo = new ProcessStartInfo
-                {
-                    FileName = destinationFile ?? "",
-                    WorkingDirectory = Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData) + @"\" + Definitions.ZALMERO_FOLDER,
-                    RedirectStandardOutput = true,
-                    RedirectStandardError = true,
-                    UseShellExecute = false,
-                    CreateNoWindow = true
-                }
-            };
-            if (verbose) MessageBox.Show("12: ProcessStartInfo");
-
-            try
-            {
-                if (verbose) MessageBox.Show("13: res = proc.Start();");
-                proc.Start();
-            }
-            catch (Exception)
+            if (verbose) MessageBox.Show("13: res = proc.Start();");
+            if (!FensaVan.Environment.StartApp(destinationFile, ZalmeroAppFolder))
             {
                 if (verbose) MessageBox.Show("14: res = proc.Start();");
                 return false;

@@ -57,8 +57,8 @@ if(!defaultXMLPath) {release.WriteToFile();}
 // Read
 release.LoadFromFile();
 // override if env has changed
-if( (release.url.Contains("staging") && !IsStagingInstallEnv()) ||
-(!release.url.Contains("staging") && IsStagingInstallEnv())){
+if( (release.url == BUSINESS_UPDATES_PATH_STAGING && !IsStagingInstallEnv()) ||
+(release.url == BUSINESS_UPDATES_PATH_PROD && IsStagingInstallEnv())){
 SWRelease.DeleteFile();
 release.url = IsStagingInstallEnv()? BUSINESS_UPDATES_PATH_STAGING : BUSINESS_UPDATES_PATH_PROD;
 if(!defaultXMLPath) {release.WriteToFile();}
@@ -93,7 +93,11 @@ private static extern bool InternetGetConnectedState(out int Description, int Re
 /* -------------------------------------------------------------------------- */
 public static bool CheckForInternetConnection(){
 int description;
-// This reports Windows' connection state and does not contact the update server.
+// This reports the system's connection state and does not contact the update server. wininet is
+// Windows only; elsewhere a network interface that is up counts.
+if (System.Environment.OSVersion.Platform != System.PlatformID.Win32NT){
+return System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable();
+}
 return InternetGetConnectedState(out description, 0);
 }
 /* -------------------------------------------------------------------------- */
@@ -106,7 +110,7 @@ string XMLRemote = "";
 bool download;
 download = fromDefaultPath;
 // A failed attempt retries with the install-env default address and leaves the JSON file alone.
-// The loop exits only after a download succeeds.
+// When that fails too, its error is thrown to the caller.
 do{
 try{
 /* -- Downloads staging xml if env var is staging -- */
@@ -114,7 +118,8 @@ XMLRemote = Environment.GetBusinessUpdatesXMLPath(download);
 XMLRemote = xmlClient.DownloadString(XMLRemote);
 download = false;
 }catch (System.Exception){
-if (!download){download = true;}
+if (download){xmlClient.Dispose(); throw;}
+download = true;
 }
 }while (download);
 xmlClient.Dispose();
@@ -153,8 +158,8 @@ if(string.IsNullOrEmpty(url)) { url = Environment.IsStagingInstallEnv()?
 Environment.BUSINESS_UPDATES_PATH_STAGING : Environment.BUSINESS_UPDATES_PATH_PROD;
 }
 string json = Newtonsoft.Json.JsonConvert.SerializeObject(this, Newtonsoft.Json.Formatting.Indented);
-string fullPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData)
-+ "\\" + Environment.BUSINESS_ZALMERO_FOLDER + "\\" + Environment.BUSINESS_FILE_BUSINESSUPDATEXMLPATH;
+string fullPath = Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData),
+Environment.BUSINESS_ZALMERO_FOLDER, Environment.BUSINESS_FILE_BUSINESSUPDATEXMLPATH);
 // The ZalmeroBusiness3 folder must already exist, or this throws.
 File.WriteAllText(fullPath, json);
 }
@@ -162,8 +167,8 @@ File.WriteAllText(fullPath, json);
 /// Copies the saved fields into this instance and returns it, so callers can chain it.
 /// </summary>
 public SWRelease LoadFromFile(){
-string fullPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData)
-+ "\\" + Environment.BUSINESS_ZALMERO_FOLDER + "\\" + Environment.BUSINESS_FILE_BUSINESSUPDATEXMLPATH;
+string fullPath = Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData),
+Environment.BUSINESS_ZALMERO_FOLDER, Environment.BUSINESS_FILE_BUSINESSUPDATEXMLPATH);
 SWRelease release = Newtonsoft.Json.JsonConvert.DeserializeObject<SWRelease>(File.ReadAllText(fullPath));
 id = release.id;
 url = release.url;
@@ -174,13 +179,13 @@ insertDate = release.insertDate;
 return this;
 }
 public static bool FileExists(){
-string fullPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData)
-+ "\\" + Environment.BUSINESS_ZALMERO_FOLDER + "\\" + Environment.BUSINESS_FILE_BUSINESSUPDATEXMLPATH;
+string fullPath = Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData),
+Environment.BUSINESS_ZALMERO_FOLDER, Environment.BUSINESS_FILE_BUSINESSUPDATEXMLPATH);
 return File.Exists(fullPath);
 }
 public static void DeleteFile(){
-string fullPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData)
-+ "\\" + Environment.BUSINESS_ZALMERO_FOLDER + "\\" + Environment.BUSINESS_FILE_BUSINESSUPDATEXMLPATH;
+string fullPath = Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.LocalApplicationData),
+Environment.BUSINESS_ZALMERO_FOLDER, Environment.BUSINESS_FILE_BUSINESSUPDATEXMLPATH);
 File.Delete(fullPath);
 }
 }
