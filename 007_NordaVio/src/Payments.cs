@@ -10,7 +10,7 @@ namespace NordaVio
     /// <summary>
     /// Payments services
     /// </summary>
-    class Payments : RequestBase
+    public class Payments : RequestBase
     {
         /// <summary>
         /// By default set to the filename of the json file to produce as response for a test
@@ -36,7 +36,7 @@ namespace NordaVio
         /// <param name="starting_after_timestamp"></param>
         /// <param name="merchant_UID"></param>
         /// <returns></returns>
-        public static WallyMessageResponse All(string status, int limit, string starting_after, string starting_after_timestamp, string merchant_UID)
+        public static WallyMessageResponse All(string status, int limit = 0, string starting_after = "", string starting_after_timestamp = "", string merchant_UID = "")
         {
             log.DebugFormat("status={0}, limit={1}, starting_after={2}, starting_after_timestamp={3}", status, limit, starting_after, starting_after_timestamp);
 
@@ -136,11 +136,12 @@ namespace NordaVio
         }
 
         /// <summary>
-        /// Performs substitution to retrieve list of payments
+        /// Performs substitution to retrieve list of payments. Private, so that All("ACCEPTED")
+        /// is the status filter above.
         /// </summary>
         /// <param name="queryString"></param>
         /// <returns></returns>
-        public static WallyMessageResponse All(string queryString = "")
+        private static WallyMessageResponse All(string queryString = "")
         {
             // For the type NordaVio.Payments this gives "Payments", and methodName is "All".
             var cmd = MethodBase.GetCurrentMethod().DeclaringType.ToString().Split('.');
@@ -168,11 +169,10 @@ namespace NordaVio
             string objectName = cmd[cmd.Length - 1];
             string methodName = MethodBase.GetCurrentMethod().Name;
 
-            // paymentID is concatenated unescaped, so it must already be valid as a single path
-            // segment.
+            // paymentID is escaped, so it stays a single path segment.
             var parameters = new JObject(new JObject(
                 new JProperty("sign", true),
-                new JProperty("path", Api.GetAuthservicesUrl() + "/g_business/v1/payments/" + paymentID),
+                new JProperty("path", Api.GetAuthservicesUrl() + "/g_business/v1/payments/" + Uri.EscapeDataString(paymentID)),
                 new JProperty("method", "GET")
             ));
             return GenericMethod(objectName, methodName, parameters);
@@ -277,8 +277,8 @@ namespace NordaVio
                 bodyParameters.Add(new JProperty("consumer_id", consumer_id));
 
 
-            // paymentID is appended unescaped, as in GetDetails.
-            parameters.Add(new JProperty("path", Api.GetAuthservicesUrl() + "/g_business/v1/payments/" + paymentID));
+            // paymentID is escaped, as in GetDetails.
+            parameters.Add(new JProperty("path", Api.GetAuthservicesUrl() + "/g_business/v1/payments/" + Uri.EscapeDataString(paymentID)));
             parameters.Add(new JProperty("method", "PUT"));
             return GenericMethod(objectName, methodName, parameters);
         }

@@ -9,7 +9,7 @@ namespace NordaVio
     /// <summary>
     /// Profile services
     /// </summary>
-    class Profile : RequestBase
+    public class Profile : RequestBase
     {
         /// <summary>
         /// Properties
