@@ -265,6 +265,7 @@ namespace FiscalPrinter
         /// </summary>
         public enum COMSpeedEnum : long
         {
+            Undefined = 0,
             bps9600 = 9600,
             bps19200 = 19200,
             bps38400 = 38400,
@@ -288,6 +289,16 @@ namespace FiscalPrinter
             public string ErrorNumber;
             public string ErrorDescription;
             public string ErrorPostAction;
+        }
+
+        /// <summary>
+        /// What InviaRichiesta* read: 1 the printer's identity, firmware and VAT rates; 2 also the
+        /// VAT code of the 20 departments.
+        /// </summary>
+        private static class RequestTipo
+        {
+            public const int Info_Stampante = 1;
+            public const int Info_IvaReparti = 2;
         }
 
         public enum TimeoutActionType : int

@@ -358,7 +358,7 @@ namespace FiscalPrinter
                                         TimeOutBlockingSend = true;
 
                                         // ripeto istruzione se TimeoutAction = Repeat
-                                        if (TimeoutAction == TimeoutActionType.TimeoutAction_Repeat)
+                                        if (TimeoutAction == TimeoutActionType.RepeatCommand)
                                             i--;
 
                                         System.Threading.Thread.Sleep(50);
@@ -802,7 +802,7 @@ namespace FiscalPrinter
                                             RetryFirstSend--;
 
                                             // ripeto istruzione se TimeoutAction = Repeat
-                                            if (TimeoutAction == TimeoutActionType.TimeoutAction_Repeat)
+                                            if (TimeoutAction == TimeoutActionType.RepeatCommand)
                                                 i--;
 
                                             System.Threading.Thread.Sleep(50);

@@ -169,11 +169,11 @@ namespace FiscalPrinter
         }
 
 // PROC: ScriviLog ----------------------------------------------------------------------------------
-        private void ScriviLog(int nTipo, string cDato, int nTitolo, int nSepa)
+        private void ScriviLog(int nTipo, string cDato, int nTitolo = 0, int nSepa = 0)
         {
 
             // Server Raw Debug
-            if (RawDebugActive == RawDebugActiveType.NoRawDebug) { return; }
+            if (RawDebugActive == RawDebugActiveType.RawDebug_Off) { return; }
 
             // Gestione Compact
             if (RawDebugActive == RawDebugActiveType.RawDebugCompact && (nTipo == 2)) { return; }

@@ -48,7 +48,7 @@ namespace FiscalPrinter
                 MemoComandoReso = string.Empty;
                 StoInRESOopen = false;
 
-                if (Dest == PortTypeEnum.Undefined)
+                if (Dest == PortTypeEnum.VoidPort)
                 {
                     Dest = PortTypeEnum.SerialPort;
                 }
@@ -600,8 +600,6 @@ namespace FiscalPrinter
                 // Each blocking read or write on the port gives up after 500 ms.
                 MSCOMM1.ReadTimeout = 500;
                 MSCOMM1.WriteTimeout = 500;
-                // DataReceived is raised for every byte that arrives.
-                MSCOMM1.ReceivedBytesThreshold = 1;
                 ScriviLog(1, "Connessione RS232: tentativo di apertura della Porta seriale", spaziPrima, spaziDopo);
 
                 MSCOMM1.Open();
@@ -991,13 +989,6 @@ namespace FiscalPrinter
         #endregion
 
         #region PROPRIETA PUBLICHE
-        public enum PortTypeEnum
-        {
-            Undefined,
-            SerialPort,
-            UDP,
-            TCP
-        }
         public PortTypeEnum Dest
         {
             get;
@@ -1404,18 +1395,6 @@ namespace FiscalPrinter
             get;
             set;
         }
-        /// <summary>
-        /// Each named value equals its speed in bps, so ToString() gives the text that InitRS232
-        /// parses once "bps" is removed. Undefined is 0, and its name has no "bps" prefix to strip.
-        /// </summary>
-        public enum COMSpeedEnum : long
-        {
-            Undefined,
-            bps9600 = 9600,
-            bps38400 = 38400,
-            bps57600 = 57600,
-            bps115200 = 115200
-        }
         public COMSpeedEnum COMSpeed
         {
             get;
@@ -1451,11 +1430,6 @@ namespace FiscalPrinter
             get;
             set;
         }
-        public enum RawDebugActiveType
-        {
-            RawDebug_On,
-            RawDebug_Off
-        }
         public RawDebugActiveType RawDebugActive
         {
             get;
@@ -1474,20 +1448,10 @@ namespace FiscalPrinter
             get;
             set;
         }
-        public enum TimeoutActionType
-        {
-            RepeatCommand,
-            DontRepeatCommand
-        }
         public TimeoutActionType TimeoutAction
         {
             get;
             set;
-        }
-        public enum CancelOnPaperEndType
-        {
-            CancelOnPaperEnd_On,
-            CancelOnPaperEnd_Off
         }
         public CancelOnPaperEndType CancelOnPaperEnd
         {
