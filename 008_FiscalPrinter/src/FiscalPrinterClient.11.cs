@@ -566,7 +566,7 @@ namespace FiscalPrinter
                                                     }
                                                     else
                                                     {
-                                                        tXMLConcat += Encoding.Default.GetString(readbuffer);
+                                                        tXMLConcat += Encoding.Default.GetString(readbuffer, 0, val);
                                                         tXML = tXMLConcat;
                                                         tDatiRicevuti = true;
                                                     }

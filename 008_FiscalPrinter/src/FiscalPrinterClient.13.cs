@@ -657,7 +657,7 @@ namespace FiscalPrinter
         private bool salvaUltimiXScontrini(int numeroDocumento, string PathNome)
         {
             //Primo comando X
-            if (!InviaSinglecommand("X/") || !(Pstatus.reply.ErrorNumber == "00"))
+            if (!InviaSinglecommand("X/") || !(Pstatus.reply.ErrorNumber == "0"))
             {
                 this.ScriviLog(1, "    Errore in acquisizione ultimo Numero Scontrino fiscale - Comando: X/, Risposta: " + RispostaSingleCMD, 0, 0);
                 return false;
@@ -729,7 +729,7 @@ namespace FiscalPrinter
         private bool salvaUltimaFattura(string PathNome)
         {
             //Primo comando X
-            if (!InviaSinglecommand("X/") || !(Pstatus.reply.ErrorNumber == "00"))
+            if (!InviaSinglecommand("X/") || !(Pstatus.reply.ErrorNumber == "0"))
             {
                 this.ScriviLog(1, "    Errore in acquisizione ultimo Numero Fattura - Comando: X/, Risposta: " + RispostaSingleCMD, 0, 0);
                 return false;

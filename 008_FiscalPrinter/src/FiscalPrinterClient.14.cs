@@ -299,15 +299,15 @@ namespace FiscalPrinter
                         stCmdAnsw = RispostaSingleCMD.Trim().Substring(9).Split('/');
                         if (stCmdAnsw.Length > 1)
                         {
-                            // For state "0", the first six characters of the 8-character value are
-                            // split into pairs. Example: "01022024" becomes "01/02/20".
+                            // For state "0", the 8-character value becomes dd/MM/yyyy. Example:
+                            // "01022024" becomes "01/02/2024".
                             switch (stCmdAnsw[0])
                             {
                                 //attivato
                                 case "0":
                                     //data attivazione
                                     if (stCmdAnsw[1].Length == 8)
-                                        aStInfo[2] = stCmdAnsw[1].Substring(0, 2) + "/" + stCmdAnsw[1].Substring(2, 2) + "/" + stCmdAnsw[1].Substring(4, 2);
+                                        aStInfo[2] = stCmdAnsw[1].Substring(0, 2) + "/" + stCmdAnsw[1].Substring(2, 2) + "/" + stCmdAnsw[1].Substring(4, 4);
                                     break;
                                 case "2":
                                     //ceduto
@@ -519,10 +519,10 @@ namespace FiscalPrinter
                 return false;
             }
 
-            // The path must hold a backslash, name a folder that exists, have a file name of at
+            // The path must hold a directory separator, name a folder that exists, have a file name of at
             // least 5 characters after trimming, and end in ".txt" or ".xml". The extension check
             // is case-sensitive, so ".XML" is refused.
-            if (!path.Contains(@"\"))
+            if (!path.Contains(System.IO.Path.DirectorySeparatorChar.ToString()))
             {
                 ScriviLog(1, "    Cartella e Nome File NON CORRETTI: " + path + "!", 0, 0);
                 return false;
@@ -651,10 +651,9 @@ namespace FiscalPrinter
 
         private bool ristampaDocumentiTraDate(string dataInizio, string dataFine)
         {
-            // Characters 0 to 3 and 6 to 7 are kept, so an 8-character date loses characters 4 and
-            // 5. Example: "01022024" becomes "010224". Inputs shorter than 8 characters throw.
-            string dataInizioFatta = dataInizio.Substring(0, 4) + dataInizio.Substring(6, 2);
-            string dataFineFatta = dataFine.Substring(0, 4) + dataFine.Substring(6, 2);
+            // Reprint passes ddMMyy (6 characters), which is sent as it is.
+            string dataInizioFatta = dataInizio.Substring(0, 4) + dataInizio.Substring(4, 2);
+            string dataFineFatta = dataFine.Substring(0, 4) + dataFine.Substring(4, 2);
 
             if (InviaSinglecommand("@/3/0////" + dataInizioFatta + "/" + dataFineFatta + "/1/"))
             {
@@ -686,8 +685,8 @@ namespace FiscalPrinter
 
         private bool ristampaFattureTraDate(string dataInizio, string dataFine)
         {
-            string dataInizioFatta = dataInizio.Substring(0, 4) + dataInizio.Substring(6, 2);
-            string dataFineFatta = dataFine.Substring(0, 4) + dataFine.Substring(6, 2);
+            string dataInizioFatta = dataInizio.Substring(0, 4) + dataInizio.Substring(4, 2);
+            string dataFineFatta = dataFine.Substring(0, 4) + dataFine.Substring(4, 2);
             if (InviaSinglecommand("@/5/0////" + dataInizioFatta + "/" + dataFineFatta + "/1/"))
             {
                 ScriviLog(1, "Funzione Reprint - Ristampa di tutte le Fatture dalla Data " + dataInizioFatta + " alla Data " + dataFineFatta + " ESEGUITA CON SUCCESSO!", 0, 2);
@@ -720,9 +719,9 @@ namespace FiscalPrinter
 
         private bool ristampaResoInData(int numeroDocumento, string dataInizio)
         {
-            // The dd/MM/yyyy form is used only in the log text. The command itself gets dataInizio
+            // The dd/MM/yy form is used only in the log text. The command itself gets dataInizio
             // unchanged, as both the start and the end date.
-            string stDataInizioDoc = dataInizio.Substring(0, 2) + "/" + dataInizio.Substring(2, 2) + "/" + dataInizio.Substring(4, 4);
+            string stDataInizioDoc = dataInizio.Substring(0, 2) + "/" + dataInizio.Substring(2, 2) + "/" + dataInizio.Substring(4, 2);
             if (InviaSinglecommand("@/7/0//" + numeroDocumento.ToString() + "/" + numeroDocumento.ToString() + "/" + dataInizio + "/" + dataInizio + "/1/") && Pstatus.reply.ErrorNumber.Equals("0"))
             {
                 ScriviLog(1, "Funzione Reprint - Ristampa Nota di credito numero " + numeroDocumento.ToString() + " del " + stDataInizioDoc + " ESEGUITA CON SUCCESSO!", 0, 2);
@@ -753,7 +752,7 @@ namespace FiscalPrinter
 
         private bool ristampaFatturaInData(int numeroDocumento, string dataInizio)
         {
-            string stDataInizioDoc = dataInizio.Substring(0, 2) + "/" + dataInizio.Substring(2, 2) + "/" + dataInizio.Substring(4, 4);
+            string stDataInizioDoc = dataInizio.Substring(0, 2) + "/" + dataInizio.Substring(2, 2) + "/" + dataInizio.Substring(4, 2);
             if (InviaSinglecommand("@/5/0//" + numeroDocumento.ToString() + "/" + numeroDocumento.ToString() + "/" + dataInizio + "/" + dataInizio + "/1/") && Pstatus.reply.ErrorNumber.Equals("0"))
             {
                 ScriviLog(1, "Funzione Reprint - Ristampa Fattura numero " + numeroDocumento.ToString() + " del " + stDataInizioDoc + " ESEGUITA CON SUCCESSO!", 0, 2);

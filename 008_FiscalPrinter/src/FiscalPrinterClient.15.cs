@@ -10,15 +10,14 @@ namespace FiscalPrinter
     {
 
         /// <summary>
-        /// Expects dataInizio as eight digits in ddmmyyyy form; a shorter string makes the
-        /// Substring calls throw. The reformatted date is used only in the log, the command gets
-        /// the raw digits.
+        /// Expects dataInizio as six digits in ddMMyy form, as Reprint checks. The reformatted date
+        /// is used only in the log, the command gets the raw digits.
         /// </summary>
         bool ristampaScontrinoInData(int numeroDocumento, string dataInizio)
         {
             string WorkingData;
-            //conversione della data in input nel formato dd/mm/yyyy
-            WorkingData = dataInizio.Substring(0, 2) + "/" + dataInizio.Substring(2, 2) + "/" + dataInizio.Substring(4, 4);
+            //conversione della data in input nel formato dd/mm/yy
+            WorkingData = dataInizio.Substring(0, 2) + "/" + dataInizio.Substring(2, 2) + "/" + dataInizio.Substring(4, 2);
             // The same number and date are sent as both start and end of the range, so exactly one
             // receipt is selected. Success needs both the send to succeed and the printer to
             // report error number "0".

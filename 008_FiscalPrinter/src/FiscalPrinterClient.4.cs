@@ -755,7 +755,8 @@ namespace FiscalPrinter
                                             // A read of 0 bytes means the peer closed the
                                             // connection. The run stops, and ServizioTCPattivo is
                                             // cleared so the next call reconnects through InitTCP.
-                                            if (sr.Read(bytes, 0, bytes.Length) == 0)
+                                            int nLetti = sr.Read(bytes, 0, bytes.Length);
+                                            if (nLetti == 0)
                                             {
                                                 TimeOutBlockingSend = true;
                                                 // Count + 1 also ends the loop after its increment.
@@ -774,7 +775,7 @@ namespace FiscalPrinter
                                             }
                                             else
                                             {
-                                                strReceived += Encoding.Default.GetString(bytes);
+                                                strReceived += Encoding.Default.GetString(bytes, 0, nLetti);
                                                 strAll = strReceived;
                                                 Ricevuto = true;
                                             }

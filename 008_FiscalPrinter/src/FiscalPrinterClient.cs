@@ -953,7 +953,7 @@ namespace FiscalPrinter
         /// Reply to the last single command; InitCommunication reads its first two characters as
         /// the status code.
         /// </summary>
-        private string RispostaSingleCMD;
+        private string RispostaSingleCMD = "";
         private string cRTinatt;
         private string cRispok;
         private string cRispoAst;
