@@ -531,9 +531,8 @@ namespace FiscalPrinter
                                 string tXML = string.Empty;
                                 string tXMLConcat = string.Empty;
 
-                                // Only one read of up to 512 bytes is taken. The whole buffer is
-                                // decoded, including bytes left from earlier reads, but only the
-                                // first two characters are used.
+                                // Only one read of up to 512 bytes is taken, and only the first
+                                // two characters are used.
                                 Byte[] readbuffer = new Byte[512];
                                 TempoTrasc = 0;
                                 bool tWriteNOK = false;
