@@ -26,6 +26,7 @@ static class Program
 
         bool ok = fp.InitCommunication(out string reply);
         Console.WriteLine("connect: " + ok + " " + reply);
+        if (!ok) return 1;
         Console.WriteLine("printer: " + fp.Model_Info + " serial " + fp.Serial_Number_Info + " firmware " + fp.FW_Version_Info);
         ok &= fp.RefreshIVA();
         Console.WriteLine("VAT: department 1 " + fp.IVA_Reparto1_Info + "%, department 2 " + fp.IVA_Reparto2_Info + "% (" + fp.Reparto2.Descrizione + ")");

@@ -92,7 +92,7 @@ namespace FiscalPrinterStub
                 case "i": return Head("00") + serial + "/F6.01/" + zCount + "/";
                 case ",":
                     if (f[1] == "10") return Head("00") + "0/" + activation + "/";
-                    if (f[1] == "7") return Head("00") + "1/" + journal.Sum(d => d.Lines.Count) + "/0/0/0/" + activation.Substring(0, 4) + (int.Parse(activation.Substring(6)) + 10) + "/";
+                    if (f[1] == "7") return Head("00") + "1/100000/0/" + (100000 - journal.Sum(d => d.Lines.Count)) + "/0/" + activation.Substring(0, 4) + (int.Parse(activation.Substring(6)) + 10) + "/";
                     if (f[1] == "13") return Head("00") + f[2] + "/0/";
                     return Head("06");
                 case "3":

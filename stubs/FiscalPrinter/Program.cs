@@ -116,7 +116,10 @@ namespace FiscalPrinterStub
 
         static void ServeSerial(string path)
         {
-            using (var port = new FileStream(path, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1))
+            // Separate streams for the two directions: Mono's FileStream writes back what it had
+            // buffered from reading when one stream does both.
+            using (var port = new FileStream(path, FileMode.Open, FileAccess.Read, FileShare.ReadWrite, 1))
+            using (var output = new FileStream(path, FileMode.Open, FileAccess.Write, FileShare.ReadWrite, 1))
             {
                 Log("READY serial " + path);
                 StringBuilder frame = null;
@@ -134,7 +137,7 @@ namespace FiscalPrinterStub
                         answer = cmd.Length > 0 && CK(cmd) == text.Substring(cmd.Length) ? Frame(printer.Answer(cmd)) : new byte[] { 0x15 };
                     }
                     else if (frame != null) frame.Append((char)b);
-                    if (answer != null) { port.Write(answer, 0, answer.Length); port.Flush(); }
+                    if (answer != null) { output.Write(answer, 0, answer.Length); output.Flush(); }
                 }
             }
         }

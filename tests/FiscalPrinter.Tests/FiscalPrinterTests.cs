@@ -1,0 +1,179 @@
+using System;
+using System.Collections.Generic;
+using System.Diagnostics;
+using System.IO;
+using System.Linq;
+using System.Net;
+using System.Net.Sockets;
+using System.Threading;
+using FiscalPrinter;
+using Xunit;
+
+namespace FiscalPrinter.Tests
+{
+    /// <summary>Starts the printer stand-in (stubs/FiscalPrinter) and collects what it prints.</summary>
+    sealed class StandIn : IDisposable
+    {
+        public static readonly string Root = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(typeof(StandIn).Assembly.Location), "..", "..", "..", ".."));
+        readonly List<Process> processes = new List<Process>();
+        readonly List<string> lines = new List<string>();
+
+        public static Process Start(string exe, string args, string dir, Action<string> onLine)
+        {
+            var info = new ProcessStartInfo(exe, args) { UseShellExecute = false, RedirectStandardOutput = true, RedirectStandardError = true, WorkingDirectory = dir };
+            var p = Process.Start(info);
+            p.OutputDataReceived += (s, e) => { if (e.Data != null) onLine(e.Data); };
+            p.ErrorDataReceived += (s, e) => { if (e.Data != null) onLine(e.Data); };
+            p.BeginOutputReadLine();
+            p.BeginErrorReadLine();
+            return p;
+        }
+
+        public StandIn(string args, string dir = null)
+        {
+            processes.Add(Start("mono", Path.Combine(Root, "stubs/FiscalPrinter/bin/Debug/FiscalPrinterStub.exe") + " " + args, dir ?? Root, Add));
+            Assert.True(SpinWait.SpinUntil(() => Output.Any(l => l.StartsWith("READY")), 20000), string.Join("\n", Output));
+        }
+
+        public StandIn Also(Process p) { processes.Add(p); return this; }
+
+        void Add(string line) { lock (lines) lines.Add(line); }
+
+        public string[] Output { get { lock (lines) return lines.ToArray(); } }
+
+        public static int FreePort()
+        {
+            var l = new TcpListener(IPAddress.Loopback, 0);
+            l.Start();
+            int port = ((IPEndPoint)l.LocalEndpoint).Port;
+            l.Stop();
+            return port;
+        }
+
+        public void Dispose()
+        {
+            foreach (var p in processes)
+                try { if (!p.HasExited) p.Kill(); p.WaitForExit(5000); } catch (InvalidOperationException) { }
+        }
+    }
+
+    public class FiscalPrinterTests
+    {
+        static FiscalPrinterClient TcpClient(int port) =>
+            new FiscalPrinterClient { Dest = FiscalPrinterClient.PortTypeEnum.TCP, TCPAddress = "127.0.0.1", TCPPort = port, TimeoutReply = 5000 };
+
+        [Fact]
+        public void InitCommunicationAndRefreshIvaDecodeThePrinterIdentity()
+        {
+            int port = StandIn.FreePort();
+            using (new StandIn("--tcp " + port))
+            {
+                var fp = TcpClient(port);
+                Assert.True(fp.InitCommunication(out string reply), reply);
+                Assert.Equal("Hydra RT", fp.Model_Info);
+                Assert.Equal("8AMTN123456", fp.Serial_Number_Info);
+                Assert.Equal("F6.01", fp.FW_Version_Info);
+                Assert.Equal("22", fp.AliquotaIVA1_Info);
+                Assert.Equal("5", fp.AliquotaIVA3_Info);
+                Assert.True(fp.RefreshIVA());
+                Assert.Equal("10", fp.IVA_Reparto2_Info);
+                Assert.Equal("REPARTO 5", fp.Reparto5.Descrizione);
+                Assert.Equal("N2", fp.Reparto5.CodiceNatura);
+                Assert.True(fp.Reparto5.IsRepartoAttivo);
+                fp.CloseCommunication();
+            }
+        }
+
+        [Fact]
+        public void PrintFullTicketPrintsAReceiptOverTcp()
+        {
+            int port = StandIn.FreePort();
+            using (var printer = new StandIn("--tcp " + port))
+            {
+                var fp = TcpClient(port);
+                Assert.True(fp.InitCommunication(out string reply), reply);
+                fp.LoadSingleTicketCommand("3/S/ACQUA/ACQUA/2/1.50/2/0/");
+                fp.LoadSingleTicketCommand("3/S/PIZZA/MARGHERITA/1/7.00/1/0");
+                fp.LoadSingleTicketCommand("5/1/10.00/CONTANTI//0/");
+                Assert.True(fp.PrintFullTicket());
+                Assert.Contains("DOC R 1 CHIUSO 10.00", printer.Output);
+                Assert.Contains("RX 3/S/PIZZA/MARGHERITA/1/7.00/1/0/", printer.Output);
+                Assert.True(fp.PrintSingleCMD("?/", out reply));
+                Assert.Equal("False", fp.ReadPstatus(FiscalPrinterClient.PSAttributeEnum.PS_Fiscal_TROpen));
+                Assert.Equal("True", fp.ReadPstatus(FiscalPrinterClient.PSAttributeEnum.PS_Fiscal_DayOpen));
+                fp.CloseCommunication();
+            }
+        }
+
+        [Fact]
+        public void ExamplePrintsAReceiptOverSerial()
+        {
+            // Mono's SerialPort needs the modem-line ioctls that a pty lacks: the example runs in a
+            // child process with stubs/FiscalPrinter/libptyshim.so preloaded, on "COM7" in a
+            // temporary folder, which socat links to one end of a pty pair.
+            string dir = Path.Combine(Path.GetTempPath(), "fp-serial-" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(dir);
+            var socatOutput = new List<string>();
+            var socat = StandIn.Start("socat", "pty,raw,echo=0,link=COM7 pty,raw,echo=0,link=printer", dir, l => socatOutput.Add(l));
+            try
+            {
+                Assert.True(SpinWait.SpinUntil(() => File.Exists(Path.Combine(dir, "COM7")) && File.Exists(Path.Combine(dir, "printer")), 10000));
+                using (var printer = new StandIn("--serial printer", dir).Also(socat))
+                {
+                    var run = new ProcessStartInfo("mono", Path.Combine(StandIn.Root, "examples/FiscalPrinter/bin/Debug/FiscalPrinterExample.exe") + " serial 7")
+                    { UseShellExecute = false, RedirectStandardOutput = true, WorkingDirectory = dir };
+                    run.EnvironmentVariables["LD_PRELOAD"] = Path.Combine(StandIn.Root, "stubs/FiscalPrinter/libptyshim.so");
+                    var example = Process.Start(run);
+                    string output = example.StandardOutput.ReadToEnd();
+                    Assert.True(example.WaitForExit(120000));
+                    Assert.True(example.ExitCode == 0, output + string.Join("\n", printer.Output));
+                    Assert.Contains("receipt printed: True", output);
+                    Assert.Contains("DOC R 1 CHIUSO 10.00", printer.Output);
+                    Assert.Contains("PRINT RISTAMPA DOCUMENTO 1 DEL " + DateTime.Today.ToString("ddMMyy"), printer.Output);
+                }
+            }
+            finally
+            {
+                if (!socat.HasExited) socat.Kill();
+                Directory.Delete(dir, true);
+            }
+        }
+
+        [Fact]
+        public void PaperEndInAnOpenReceiptCancelsItAndPrintsItAgain()
+        {
+            int port = StandIn.FreePort();
+            using (var printer = new StandIn("--tcp " + port + " --paper 2"))
+            {
+                var fp = TcpClient(port);
+                fp.CancelOnPaperEnd = FiscalPrinterClient.CancelOnPaperEndType.CancelOnPaperEnd_On;
+                Assert.True(fp.InitCommunication(out string reply), reply);
+                Assert.True(fp.PrintAllCMD("3/S/ACQUA/ACQUA/1/1.50/2/0/\r\n3/S/PIZZA/MARGHERITA/1/7.00/1/0/\r\n5/1/8.50/CONTANTI//0/\r\n", false));
+                var rx = printer.Output.Where(l => l.StartsWith("RX ") || l.StartsWith("DOC ") || l == "PAPER END").SkipWhile(l => !l.StartsWith("RX 3/")).ToArray();
+                Assert.Equal(new[] {
+                    "RX 3/S/ACQUA/ACQUA/1/1.50/2/0/", "RX 3/S/PIZZA/MARGHERITA/1/7.00/1/0/", "PAPER END", "RX ?/", "RX +/", "DOC R 0 ANNULLATO 1.50",
+                    "RX 3/S/ACQUA/ACQUA/1/1.50/2/0/", "RX 3/S/PIZZA/MARGHERITA/1/7.00/1/0/", "RX 5/1/8.50/CONTANTI//0/", "DOC R 1 CHIUSO 8.50" }, rx);
+                fp.CloseCommunication();
+            }
+        }
+
+        [Fact]
+        public void ReprintByDateFindsTheReceiptOfThatDayOnly()
+        {
+            int port = StandIn.FreePort();
+            using (var printer = new StandIn("--tcp " + port))
+            {
+                var fp = TcpClient(port);
+                Assert.True(fp.InitCommunication(out string reply), reply);
+                Assert.True(fp.PrintAllCMD("3/S/CAFFE/CAFFE/1/1.20/1/0/\r\n5/1/1.20/CONTANTI//0/\r\n", false));
+                string today = DateTime.Today.ToString("ddMMyy");
+                Assert.True(fp.Reprint(4, 1, 0, today, ""));
+                Assert.Contains("RX @/3/0//1/1/" + today + "/" + today + "/1/", printer.Output);
+                Assert.Contains("PRINT RISTAMPA CAFFE 1.20", printer.Output);
+                Assert.False(fp.Reprint(4, 1, 0, DateTime.Today.AddDays(-1).ToString("ddMMyy"), ""));
+                Assert.False(fp.Reprint(4, 1, 0, DateTime.Today.ToString("ddMMyyyy"), ""));
+                fp.CloseCommunication();
+            }
+        }
+    }
+}
