@@ -747,8 +747,8 @@ namespace FiscalPrinter
                     {
                         if (NumeroDocumento <= 0) { ScriviLog(1, "    Campo NumeroDocumento Reprint ERRATO: " + NumeroDocumento.ToString() + " - Valori OK: maggiori di ZERO", 0, 0); ScriviLog(1, "Funzione Reprint NON ESEGUITA!", 0, 2); return false; }
                         // The length check needs six characters, read as DDMMYY by the range cases
-                        // below, even though the log text says eight digits.
-                        if (DataInizio.Length != 6) { ScriviLog(1, "    Campo DataInizio Reprint ERRATO (Data Documento): " + DataInizio + " - Valori OK: GGMMAAAA (8 cifre)", 0, 0); ScriviLog(1, "Funzione Reprint NON ESEGUITA!", 0, 2); return false; }
+                        // below.
+                        if (DataInizio.Length != 6) { ScriviLog(1, "    Campo DataInizio Reprint ERRATO (Data Documento): " + DataInizio + " - Valori OK: GGMMAA (6 cifre)", 0, 0); ScriviLog(1, "Funzione Reprint NON ESEGUITA!", 0, 2); return false; }
                         return ristampaScontrinoInData(NumeroDocumento, DataInizio);
                     }
                 case 5: //'Scontrino fiscale (una copia) (NumeroZ)
@@ -759,7 +759,7 @@ namespace FiscalPrinter
                 case 6: //'Fattura fiscale in DataInizio
                     {
                         if (NumeroDocumento <= 0) { ScriviLog(1, "    Campo NumeroDocumento Reprint ERRATO: " + NumeroDocumento.ToString() + " - Valori OK: maggiori di ZERO", 0, 0); ScriviLog(1, "Funzione Reprint NON ESEGUITA!", 0, 2); return false; }
-                        if (DataInizio.Length != 6) { ScriviLog(1, "    Campo DataInizio Reprint ERRATO (Data Documento): " + DataInizio + " - Valori OK: GGMMAAAA (8 cifre)", 0, 0); ScriviLog(1, "Funzione Reprint NON ESEGUITA!", 0, 2); return false; }
+                        if (DataInizio.Length != 6) { ScriviLog(1, "    Campo DataInizio Reprint ERRATO (Data Documento): " + DataInizio + " - Valori OK: GGMMAA (6 cifre)", 0, 0); ScriviLog(1, "Funzione Reprint NON ESEGUITA!", 0, 2); return false; }
                         return ristampaFatturaInData(NumeroDocumento, DataInizio);
                     }
                 case 7: //'Fattura fiscale in Z (NumeroZ)
@@ -770,7 +770,7 @@ namespace FiscalPrinter
                 case 8: //'Reso in DataInizio
                     {
                         if (NumeroDocumento <= 0) { ScriviLog(1, "    Campo NumeroDocumento Reprint ERRATO: " + NumeroDocumento.ToString() + " - Valori OK: maggiori di ZERO", 0, 0); ScriviLog(1, "Funzione Reprint NON ESEGUITA!", 0, 2); return false; }
-                        if (DataInizio.Length != 6) { ScriviLog(1, "    Campo DataInizio Reprint ERRATO (Data Documento): " + DataInizio + " - Valori OK: GGMMAAAA (8 cifre)", 0, 0); ScriviLog(1, "Funzione Reprint NON ESEGUITA!", 0, 2); return false; }
+                        if (DataInizio.Length != 6) { ScriviLog(1, "    Campo DataInizio Reprint ERRATO (Data Documento): " + DataInizio + " - Valori OK: GGMMAA (6 cifre)", 0, 0); ScriviLog(1, "Funzione Reprint NON ESEGUITA!", 0, 2); return false; }
                         return ristampaResoInData(NumeroDocumento, DataInizio);
                     }
                 case 9: //'Reso in Z (NumeroZ)
@@ -781,7 +781,7 @@ namespace FiscalPrinter
 
                 case 10: //'Tutte le fatture stampate da DataInizio a DataFine
                     {
-                        if (DataInizio.Length != 6 || DataFine.Length != 6) { ScriviLog(1, "    Campo DataInizio o DataFine Reprint ERRATO (Data Documento): " + DataInizio + ", " + DataFine + " - Valori OK: GGMMAAAA (8 cifre)", 0, 0); ScriviLog(1, "Funzione Reprint NON ESEGUITA!", 0, 2); return false; }
+                        if (DataInizio.Length != 6 || DataFine.Length != 6) { ScriviLog(1, "    Campo DataInizio o DataFine Reprint ERRATO (Data Documento): " + DataInizio + ", " + DataFine + " - Valori OK: GGMMAA (6 cifre)", 0, 0); ScriviLog(1, "Funzione Reprint NON ESEGUITA!", 0, 2); return false; }
                         int tDataInizio, tDataFine;
                         // The date is rebuilt as YYMMDD so it can be compared as a number.
                         // Example: "150324" becomes 240315. Because of this, dates in different
@@ -811,7 +811,7 @@ namespace FiscalPrinter
 
                 case 12: //'Tutte i documenti stampati da DataInizio a DataFine
                     {
-                        if (DataInizio.Length != 6 || DataFine.Length != 6) { ScriviLog(1, "    Campo DataInizio o DataFine Reprint ERRATO (Data Documento): " + DataInizio + ", " + DataFine + " - Valori OK: GGMMAAAA (8 cifre)", 0, 0); ScriviLog(1, "Funzione Reprint NON ESEGUITA!", 0, 2); return false; }
+                        if (DataInizio.Length != 6 || DataFine.Length != 6) { ScriviLog(1, "    Campo DataInizio o DataFine Reprint ERRATO (Data Documento): " + DataInizio + ", " + DataFine + " - Valori OK: GGMMAA (6 cifre)", 0, 0); ScriviLog(1, "Funzione Reprint NON ESEGUITA!", 0, 2); return false; }
                         int tDataInizio, tDataFine;
                         if (int.TryParse(DataInizio.Substring(4, 2) + DataInizio.Substring(2, 2) + DataInizio.Substring(0, 2), out tDataInizio))
                         {

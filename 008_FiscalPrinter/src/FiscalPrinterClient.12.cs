@@ -94,7 +94,7 @@ namespace FiscalPrinter
                     // not the content.
                     if (DataInizio.Length != 6)
                     {
-                        ScriviLog(1, "    Campo DataInizio SaveDoc ERRATO (Data Documento): " + DataInizio + " - Valori OK: GGMMAAAA (8 cifre)", 0, 0);
+                        ScriviLog(1, "    Campo DataInizio SaveDoc ERRATO (Data Documento): " + DataInizio + " - Valori OK: GGMMAA (6 cifre)", 0, 0);
                         ScriviLog(1, "Funzione SaveDoc NON ESEGUITA!", 0, 2);
                         return (false);
                     }
@@ -138,7 +138,7 @@ namespace FiscalPrinter
                     }
                     if (DataInizio.Length != 6)
                     {
-                        ScriviLog(1, "    Campo DataInizio SaveDoc ERRATO (Data Documento): " + DataInizio + " - Valori OK: GGMMAAAA (8 cifre)", 0, 0);
+                        ScriviLog(1, "    Campo DataInizio SaveDoc ERRATO (Data Documento): " + DataInizio + " - Valori OK: GGMMAA (6 cifre)", 0, 0);
                         ScriviLog(1, "Funzione SaveDoc NON ESEGUITA!", 0, 2);
                         return (false);
                     }
@@ -182,7 +182,7 @@ namespace FiscalPrinter
                     }
                     if (DataInizio.Length != 6)
                     {
-                        ScriviLog(1, "    Campo DataInizio SaveDoc ERRATO (Data Documento): " + DataInizio + " - Valori OK: GGMMAAAA (8 cifre)", 0, 0);
+                        ScriviLog(1, "    Campo DataInizio SaveDoc ERRATO (Data Documento): " + DataInizio + " - Valori OK: GGMMAA (6 cifre)", 0, 0);
                         ScriviLog(1, "Funzione SaveDoc NON ESEGUITA!", 0, 2);
                         return (false);
                     }
@@ -222,7 +222,7 @@ namespace FiscalPrinter
                     // attempted.
                     if (DataInizio.Length != 6 || DataFine.Length != 6)
                     {
-                        ScriviLog(1, "    Campo DataInizio o DataFine SaveDoc ERRATO, Data Inizio: " + DataInizio + ", DataFine:" + DataFine + " - Valori OK: GGMMAAAA (8 cifre)", 0, 0);
+                        ScriviLog(1, "    Campo DataInizio o DataFine SaveDoc ERRATO, Data Inizio: " + DataInizio + ", DataFine:" + DataFine + " - Valori OK: GGMMAA (6 cifre)", 0, 0);
                         ScriviLog(1, "Funzione SaveDoc NON ESEGUITA!", 0, 2);
                         return (false);
                     }
@@ -254,7 +254,7 @@ namespace FiscalPrinter
                 case 12:
                     if (DataInizio.Length != 6 || DataFine.Length != 6)
                     {
-                        ScriviLog(1, "    Campo DataInizio o DataFine SaveDoc ERRATO, Data Inizio: " + DataInizio + ", DataFine:" + DataFine + " - Valori OK: GGMMAAAA (8 cifre)", 0, 0);
+                        ScriviLog(1, "    Campo DataInizio o DataFine SaveDoc ERRATO, Data Inizio: " + DataInizio + ", DataFine:" + DataFine + " - Valori OK: GGMMAA (6 cifre)", 0, 0);
                         ScriviLog(1, "Funzione SaveDoc NON ESEGUITA!", 0, 2);
                         return (false);
                     }
