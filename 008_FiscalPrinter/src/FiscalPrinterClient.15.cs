@@ -10,15 +10,14 @@ namespace FiscalPrinter
     {
 
         /// <summary>
-        /// Expects dataInizio as eight digits in ddmmyyyy form; a shorter string makes the
-        /// Substring calls throw. The reformatted date is used only in the log, the command gets
-        /// the raw digits.
+        /// Expects dataInizio as six digits in ddMMyy form, as Reprint checks. The reformatted date
+        /// is used only in the log, the command gets the raw digits.
         /// </summary>
         bool ristampaScontrinoInData(int numeroDocumento, string dataInizio)
         {
             string WorkingData;
-            //conversione della data in input nel formato dd/mm/yyyy
-            WorkingData = dataInizio.Substring(0, 2) + "/" + dataInizio.Substring(2, 2) + "/" + dataInizio.Substring(4, 4);
+            //conversione della data in input nel formato dd/mm/yy
+            WorkingData = dataInizio.Substring(0, 2) + "/" + dataInizio.Substring(2, 2) + "/" + dataInizio.Substring(4, 2);
             // The same number and date are sent as both start and end of the range, so exactly one
             // receipt is selected. Success needs both the send to succeed and the printer to
             // report error number "0".
@@ -265,6 +264,7 @@ namespace FiscalPrinter
         /// </summary>
         public enum COMSpeedEnum : long
         {
+            Undefined = 0,
             bps9600 = 9600,
             bps19200 = 19200,
             bps38400 = 38400,
@@ -288,6 +288,16 @@ namespace FiscalPrinter
             public string ErrorNumber;
             public string ErrorDescription;
             public string ErrorPostAction;
+        }
+
+        /// <summary>
+        /// What InviaRichiesta* read: 1 the printer's identity, firmware and VAT rates; 2 also the
+        /// VAT code of the 20 departments.
+        /// </summary>
+        private static class RequestTipo
+        {
+            public const int Info_Stampante = 1;
+            public const int Info_IvaReparti = 2;
         }
 
         public enum TimeoutActionType : int
