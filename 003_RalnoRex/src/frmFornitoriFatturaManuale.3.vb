@@ -202,7 +202,7 @@ Partial Public Class frmFornitoriFatturaManuale
             m_protocollo_fattura = 0
         ElseIf m_protocollo_fattura = 0 Then
             'Nr Protocollo
-            nProtocollo = getNumeroProtocollo(connDB, "Documenti", "protocollo", "data", dtData.Value.Year, "FAC", "")
+            nProtocollo = getNumeroDocumento(connDB, "Documenti", "protocollo", "data", dtData.Value.Year, "FAC", "")
         Else
             nProtocollo = m_protocollo_fattura
         End If
@@ -267,37 +267,6 @@ Partial Public Class frmFornitoriFatturaManuale
 
         oDB = Nothing
     End Sub
-
-    ''' <summary>
-    ''' Returns the highest value of sFieldNumero in the year plus one. For example, a maximum of 41
-    ''' gives 42, and a year with no rows gives 1. The connection must already be open for
-    ''' ExecuteReader.
-    ''' </summary>
-    Function getNumeroProtocollo(ByRef sConn As SqlClient.SqlConnection, ByVal sTable As String, ByVal sFieldNumero As String, ByVal sFieldData As String, ByVal nAnno As Integer, Optional ByVal sTipo As String = "", Optional ByVal sRegistro As String = "") As Long
-        Dim cmdSelectCausale As New SqlClient.SqlCommand
-        Dim resCausale As SqlClient.SqlDataReader
-        Dim nRecord As Long = 0
-
-        cmdSelectCausale.Connection = sConn
-        cmdSelectCausale.CommandText = "SELECT max(" & sFieldNumero & ") AS nRecord FROM " & sTable & " WHERE year(" & sFieldData & ")=@anno"
-        cmdSelectCausale.Parameters.AddWithValue("@anno", nAnno)
-        If sTipo <> String.Empty Then
-            cmdSelectCausale.CommandText &= " AND tipoDocumento=@tipo"
-            cmdSelectCausale.Parameters.AddWithValue("@tipo", sTipo)
-        End If
-        resCausale = cmdSelectCausale.ExecuteReader
-        resCausale.Read()
-        ' MAX returns NULL when no row matches the year, which is read as DBNull.
-        If resCausale("nRecord") Is DBNull.Value Then
-            nRecord = 1
-        Else
-            nRecord = CLng(Val(resCausale("nRecord")) + 1)
-        End If
-        resCausale.Close()
-        cmdSelectCausale.Dispose()
-
-        Return nRecord
-    End Function
 
     ''' <summary>
     ''' Writes a single instalment, "Rata 1/1", for the whole total, due on dtDataScadenza.

@@ -508,37 +508,6 @@ Public Class frmImportCeiSystems
 
     End Function
     ''' <summary>
-    ''' Builds a DataTable whose columns COL1..COLn are created from the field count of the first
-    ''' row only. A later row with more fields raises an error, and one with fewer leaves the rest
-    ''' DBNull. A trailing separator adds an empty last row.
-    ''' </summary>
-    Private Function getDataTableByCsv(sFileCsv, sSepRiga, sSepColonna) As DataTable
-        Dim sCsvString As String = My.Computer.FileSystem.ReadAllText(sFileCsv)
-
-        Dim rs As New DataTable
-
-        Dim aRows(), aCols() As String
-        aRows = Split(sCsvString, sSepRiga)
-        For nR = 0 To aRows.Length - 1
-            aCols = Split(aRows(nR).ToString, sSepColonna)
-
-            Dim dr As DataRow
-            If nR = 0 Then
-                For nC = 0 To aCols.Length - 1
-                    rs.Columns.Add("COL" & nC + 1)
-                Next
-            End If
-
-            dr = rs.Rows.Add()
-            For nC = 0 To aCols.Length - 1
-                dr(nC) = aCols(nC).ToString
-            Next
-
-        Next
-
-        Return rs
-    End Function
-    ''' <summary>
     ''' Fills the company row from key;value lines in Settings.dat. Missing values become fixed
     ''' fillers such as "XXXXXXXXXX" and "00000".
     ''' </summary>

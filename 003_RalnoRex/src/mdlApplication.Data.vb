@@ -1,0 +1,6 @@
+Partial Module mdlApplication
+
+    ' Tipi di pagamento (tabella Tipo_Pagamenti), caricati da OpenConnection.
+    Public dtTipoPagamenti As DataTable
+
+End Module
