@@ -100,6 +100,13 @@ CREATE TABLE Articoli_Menu_Giorno (
     Id_rif int NULL
 );
 
+CREATE TABLE Articoli_Traduzioni (
+    id_sys   int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    id_art   int NULL,
+    Lingua   nvarchar(255) NULL,
+    Articolo nvarchar(255) NULL
+);
+
 CREATE TABLE [Attività] (
     id_sys                     int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Banca                      nvarchar(255) NULL,
@@ -118,6 +125,8 @@ CREATE TABLE [Attività] (
     Indirizzo                  nvarchar(255) NULL,
     intestatario               nvarchar(255) NULL,
     IntestazioneStampa         nvarchar(max) NULL,
+    KeyCodiceAttivita          nvarchar(255) NULL,
+    KeyWaiterless              nvarchar(255) NULL,
     KeyWS                      nvarchar(255) NULL,
     Logo                       varbinary(max) NULL,
     nazione                    nvarchar(255) NULL,
@@ -134,6 +143,7 @@ CREATE TABLE [Attività] (
     SmtpServer                 nvarchar(255) NULL,
     SmtpSSL                    int NULL,
     SmtpUserName               nvarchar(255) NULL,
+    Tabacchi_Update            int NULL,
     Telefono                   nvarchar(255) NULL,
     Web                        nvarchar(255) NULL
 );
@@ -634,10 +644,18 @@ CREATE TABLE tavoli_pagamenti (
 );
 
 CREATE TABLE Tipo_Pagamenti (
-    id_sys      int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    Codice      nvarchar(255) NULL,
-    Descrizione nvarchar(max) NULL,
-    Tipo        nvarchar(255) NULL
+    id_sys           int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Codice           nvarchar(255) NULL,
+    Descrizione      nvarchar(max) NULL,
+    Driver           nvarchar(255) NULL,
+    DriverMerchantId nvarchar(255) NULL,
+    DriverPassword   nvarchar(255) NULL,
+    DriverPosIp      nvarchar(255) NULL,
+    DriverPosPort    nvarchar(255) NULL,
+    DriverTerminalId nvarchar(255) NULL,
+    DriverUser       nvarchar(255) NULL,
+    Stato            nvarchar(255) NULL,
+    Tipo             nvarchar(255) NULL
 );
 
 CREATE TABLE Utenti (
