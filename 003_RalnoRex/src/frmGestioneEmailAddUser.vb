@@ -171,11 +171,6 @@ Public Class frmGestioneEmailAddUser
     End Sub
 #End Region
 
-#Region "FUNCTION"
-    Public Function IsValidEmailFormat(ByVal sEmail As String) As Boolean
-        Return System.Text.RegularExpressions.Regex.IsMatch(sEmail, "^([0-9a-zA-Z]([-\.\w]*[0-9a-zA-Z])*@([0-9a-zA-Z][-\w]*[0-9a-zA-Z]\.)+[a-zA-Z]{2,9})$")
-    End Function
-#End Region
 
 #Region "CHIUSURA"
 
