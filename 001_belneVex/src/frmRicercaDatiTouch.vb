@@ -57,7 +57,7 @@ Public Class frmRicercaDatiTouch
 
     Private Sub frmRicercaDati_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
-            SelezionaRecord()
+            btnSeleziona_Click(sender, e)
         End If
 
         If e.KeyCode = Keys.Escape Then
@@ -372,9 +372,8 @@ Public Class frmRicercaDatiTouch
         ' setting, saving X/F gives ";;X,F;".
         sSelectField = Split(My.Settings.SelectField.ToString, ";")
         For nContr = 0 To sSelectField.Length - 1
-            ' An entry matches when it contains sFormName anywhere, and every matching entry is
-            ' overwritten.
-            If InStr(sSelectField(nContr).ToString, sFormName) Then
+            ' An entry matches when its form name, before the comma, is sFormName.
+            If sSelectField(nContr).StartsWith(sFormName & ",") Then
                 sSelectField(nContr) = sFormName & "," & sFieldName & ";"
                 isExist = True
             End If
@@ -401,7 +400,7 @@ Public Class frmRicercaDatiTouch
         nContr = 0
         sSelectField = Split(My.Settings.SelectField.ToString, ";")
         For nContr = 0 To sSelectField.Length - 1
-            If InStr(sSelectField(nContr).ToString, sFormName) Then
+            If sSelectField(nContr).StartsWith(sFormName & ",") Then
                 sSelectFieldFind = sSelectField(nContr)
                 ' This takes the text after the first comma. The entry's trailing ';' was already
                 ' removed by the split on ';'.

@@ -1,0 +1,131 @@
+Imports System.Data.SqlClient
+Imports belneVex
+Imports Xunit
+
+''' <summary>
+''' The dialog as a host opens it: owner form, connection to the stand-in, two TextBoxes as targets.
+''' A timer answers the modal boxes the dialog opens (its About box by OK, message boxes by closing)
+''' and records what it answered.
+''' </summary>
+Public Class frmRicercaDatiTouchTests
+    Implements IClassFixture(Of SqlServerFixture), IDisposable
+
+    Private ReadOnly m_Fixture As SqlServerFixture
+    Private ReadOnly m_Host As New Form With {.Size = New Size(1000, 700)}
+    Private ReadOnly m_ID As New TextBox
+    Private ReadOnly m_Text As New TextBox
+    Private ReadOnly m_Answered As New List(Of String)
+    Private WithEvents m_Timer As New Timer With {.Interval = 50}
+
+    Public Sub New(ByVal oFixture As SqlServerFixture)
+        m_Fixture = oFixture
+        m_Host.Show()
+        m_Timer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        m_Timer.Stop()
+        m_Host.Close()
+    End Sub
+
+    Private Sub m_Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles m_Timer.Tick
+        For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If oForm Is m_Host OrElse TypeOf oForm Is frmRicercaDatiTouch Then Continue For
+            m_Answered.Add(oForm.GetType().Name)
+            If TypeOf oForm Is frmAbout Then Ctl(Of Button)(oForm, "btnOK").PerformClick() Else oForm.Close()
+        Next
+    End Sub
+
+    Private Shared Function Ctl(Of T As Control)(ByVal oForm As Form, ByVal sName As String) As T
+        Return CType(oForm.Controls.Find(sName, True)(0), T)
+    End Function
+
+    Private Function Apri(ByVal sTitle As String, ByVal bMulti As Boolean) As frmRicercaDatiTouch
+        Dim frm As New frmRicercaDatiTouch
+        frm.m_Conn = New SqlConnection(m_Fixture.ConnectionString)
+        frm.m_SQL = "SELECT Codice, Descrizione, Prezzo FROM Articoli"
+        frm.m_TitleForm = sTitle
+        frm.m_ControlFieldId = "Codice"
+        frm.m_ControlFieldText = "Descrizione"
+        frm.m_FieldOrder = "Codice"
+        frm.m_FieldSearch = "Descrizione"
+        frm.m_MultiSelect = bMulti
+        frm.ctr_ID = m_ID
+        frm.ctr_Text = m_Text
+        frm.Show(m_Host)
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub TouchKeysFilterAndThePickedRowGoesToTheHost()
+        Dim frm = Apri("Articoli", False)
+        Assert.Equal({"frmAbout"}, m_Answered)
+        Assert.Equal("Articoli (Record: 4)", frm.Text)
+
+        Ctl(Of Button)(frm, "btnKeyTouch").PerformClick()
+        Ctl(Of Button)(frm, "bP").PerformClick()
+        Ctl(Of Button)(frm, "bI").PerformClick()
+        Assert.Equal("PI", Ctl(Of TextBox)(frm, "txtTesto").Text)
+        Assert.Equal("Articoli (Record: 2)", frm.Text)
+
+        Dim dGrid = Ctl(Of DataGridView)(frm, "dGrid")
+        dGrid.CurrentCell = dGrid.Rows(1).Cells("Descrizione")
+        Ctl(Of Button)(frm, "btnSeleziona").PerformClick()
+
+        Assert.Equal("P02", m_ID.Text)
+        Assert.Equal("Pizza marinara", m_Text.Text)
+        Assert.True(frm.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub EnterInMultiSelectReturnsTheTickedRows()
+        Dim frm = Apri("Articoli multipla", True)
+        Dim dGrid = Ctl(Of DataGridView)(frm, "dGrid")
+        dGrid.Rows(0).Cells("select_icon").Value = True
+        dGrid.Rows(2).Cells("select_icon").Value = True
+
+        Ctl(Of TextBox)(frm, "txtTesto").Focus()
+        SendKeys.SendWait("{ENTER}")
+        Application.DoEvents()
+
+        Assert.Equal("A01" & vbCrLf & "P02", m_ID.Text)
+        Assert.Equal("Acqua naturale" & vbCrLf & "Pizza marinara", m_Text.Text)
+        Assert.Equal({"frmAbout"}, m_Answered)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyResultPicksNothing()
+        Dim frm = Apri("Articoli vuoto", False)
+        Ctl(Of TextBox)(frm, "txtTesto").Text = "ZZZ"
+        Assert.Equal("Articoli vuoto (Record: 0)", frm.Text)
+
+        Ctl(Of Button)(frm, "btnSeleziona").PerformClick()
+        Application.DoEvents()
+
+        Assert.Equal(2, m_Answered.Count)
+        Assert.Equal("", m_ID.Text)
+        Assert.Equal("", m_Text.Text)
+        Assert.False(frm.IsDisposed)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EachFormKeepsItsOwnSearchField()
+        ScegliCampo("ClientiFornitori", "Codice")
+        ScegliCampo("Clienti", "Prezzo")
+
+        Dim frm = Apri("ClientiFornitori", False)
+        Assert.Equal("Codice", Ctl(Of ComboBox)(frm, "cmbField").Text)
+        frm.Close()
+    End Sub
+
+    Private Sub ScegliCampo(ByVal sTitle As String, ByVal sField As String)
+        Dim frm = Apri(sTitle, False)
+        Dim cmbField = Ctl(Of ComboBox)(frm, "cmbField")
+        cmbField.Focus()
+        Application.DoEvents()
+        cmbField.SelectedItem = sField
+        frm.Close()
+    End Sub
+End Class
