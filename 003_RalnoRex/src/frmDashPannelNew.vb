@@ -1,0 +1,78 @@
+''' <summary>
+''' Main panel after login: the menu groups (ucDashboardMenu) across the top and, below, the tiles
+''' (ucDashboardButton) of the selected group. A tile opens its screen the way that screen's own
+''' callers open it; LOGOUT closes the panel and hands back to the login.
+''' </summary>
+Public Class frmDashPannelNew
+
+    ''' <summary>
+    ''' Menu group, tile code (the ucDashboardButton Tag that picks the icon) and caption. A code
+    ''' is listed once ApriModulo routes it, that is once its screen is in the build.
+    ''' </summary>
+    Private ReadOnly m_Moduli As String(,) = {
+        {"HOME", "MOD-PRO", "Produzione"},
+        {"MAGAZZINO", "MAG-PRO", "Produzione"},
+        {"IMPOSTAZIONI", "POS-IMP", "Impostazioni"}}
+
+    Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        lblUtente.Text = m_Login_Name
+        pnlMenu.Controls.Clear()
+        For i As Integer = 0 To m_Moduli.GetUpperBound(0)
+            If pnlMenu.Controls.ContainsKey(m_Moduli(i, 0)) Then Continue For
+            Dim oMenu As New ucDashboardMenu
+            oMenu.Name = m_Moduli(i, 0)
+            oMenu.item_id = m_Moduli(i, 0)
+            oMenu.item_name = m_Moduli(i, 0)
+            AddHandler oMenu.Click, AddressOf Menu_Click
+            pnlMenu.Controls.Add(oMenu)
+        Next
+        If pnlMenu.Controls.Count > 0 Then SelezionaMenu(m_Moduli(0, 0))
+    End Sub
+
+    Private Sub Menu_Click(sender As Object, e As EventArgs)
+        SelezionaMenu(CType(sender, ucDashboardMenu).item_id)
+    End Sub
+
+    ''' <summary>
+    ''' Marks the group's menu item and shows its tiles.
+    ''' </summary>
+    Private Sub SelezionaMenu(sGruppo As String)
+        For Each oMenu As ucDashboardMenu In pnlMenu.Controls
+            oMenu.item_selected = (oMenu.item_id = sGruppo)
+        Next
+        While pnlTiles.Controls.Count > 0
+            pnlTiles.Controls(0).Dispose()
+        End While
+        For i As Integer = 0 To m_Moduli.GetUpperBound(0)
+            If m_Moduli(i, 0) <> sGruppo Then Continue For
+            Dim oTile As New ucDashboardButton
+            oTile.CardID = m_Moduli(i, 1)
+            oTile.CardName = m_Moduli(i, 2)
+            oTile.Tag = m_Moduli(i, 1)
+            AddHandler oTile.Click, AddressOf Tile_Click
+            pnlTiles.Controls.Add(oTile)
+        Next
+    End Sub
+
+    Private Sub Tile_Click(sender As Object, e As EventArgs)
+        ApriModulo(CType(sender, ucDashboardButton).Tag)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the screen of a tile code, modal over the panel, as the screen's callers do.
+    ''' </summary>
+    Private Sub ApriModulo(sCodice As String)
+        Select Case sCodice
+            Case "MOD-PRO", "MAG-PRO"
+                frmProduzione.ShowDialog()
+                frmProduzione.Dispose()
+            Case "POS-IMP"
+                frmOpzioni.ShowDialog()
+                frmOpzioni.Dispose()
+        End Select
+    End Sub
+
+    Private Sub btnLogout_Click(sender As Object, e As EventArgs) Handles btnLogout.Click
+        Me.Close()
+    End Sub
+End Class
