@@ -344,8 +344,8 @@ Partial Public Class frmGestioneTavoli
 
     Private Sub mnuMonitorKicthen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        frmMonitorKitchen.ShowDialog()
-        frmMonitorKitchen.Dispose()
+        frmMonitorComande.ShowDialog()
+        frmMonitorComande.Dispose()
 
     End Sub
 

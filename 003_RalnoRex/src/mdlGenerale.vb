@@ -334,7 +334,7 @@ Partial Module mdlGenerale
             ' FormAvvio selects a dedicated start screen. Each of these branches exits Main after
             ' its form closes, so the login form is never shown for them.
             If My.Settings.FormAvvio = 6 Then
-                frmMonitorKitchen.ShowDialog() : frmMonitorKitchen.Dispose() : Exit Sub
+                frmMonitorComande.ShowDialog() : frmMonitorComande.Dispose() : Exit Sub
             End If
 
             If My.Settings.FormAvvio = 11 Then

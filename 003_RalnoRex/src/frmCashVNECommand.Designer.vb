@@ -1,0 +1,73 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmCashVNECommand
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.tTimer = New System.Windows.Forms.Timer(Me.components)
+        Me.lblTitolo = New System.Windows.Forms.Label()
+        Me.btnChiudi = New System.Windows.Forms.Button()
+        Me.lblStato = New System.Windows.Forms.Label()
+        Me.SuspendLayout()
+        '
+        'tTimer
+        '
+        Me.tTimer.Enabled = True
+        Me.tTimer.Interval = 5000
+        '
+        'lblTitolo
+        '
+        Me.lblTitolo.Dock = System.Windows.Forms.DockStyle.Top
+        Me.lblTitolo.Font = New System.Drawing.Font("Segoe UI Semibold", 20.0!, System.Drawing.FontStyle.Bold)
+        Me.lblTitolo.ForeColor = System.Drawing.Color.White
+        Me.lblTitolo.Name = "lblTitolo"
+        Me.lblTitolo.Size = New System.Drawing.Size(800, 70)
+        Me.lblTitolo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'btnChiudi
+        '
+        Me.btnChiudi.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.btnChiudi.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnChiudi.ForeColor = System.Drawing.Color.White
+        Me.btnChiudi.Name = "btnChiudi"
+        Me.btnChiudi.Size = New System.Drawing.Size(800, 50)
+        Me.btnChiudi.Text = "CHIUDI"
+        '
+        'lblStato
+        '
+        Me.lblStato.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblStato.Font = New System.Drawing.Font("Segoe UI", 20.0!, System.Drawing.FontStyle.Bold)
+        Me.lblStato.ForeColor = System.Drawing.Color.White
+        Me.lblStato.Name = "lblStato"
+        Me.lblStato.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Controls.Add(Me.lblStato)
+        '
+        'frmCashVNECommand
+        '
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(103, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.ClientSize = New System.Drawing.Size(800, 600)
+        Me.Controls.Add(Me.btnChiudi)
+        Me.Controls.Add(Me.lblTitolo)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.Name = "frmCashVNECommand"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents tTimer As System.Windows.Forms.Timer
+    Friend WithEvents lblTitolo As System.Windows.Forms.Label
+    Friend WithEvents btnChiudi As System.Windows.Forms.Button
+    Friend WithEvents lblStato As System.Windows.Forms.Label
+End Class
