@@ -154,6 +154,8 @@ namespace SqlServerStandIn
                     var type = Schema.TypeOf(decl[c]);
                     if (!type.HasValue && plan.Hints.TryGetValue(c, out var hint)) type = hint;
                     var ct = type ?? Values.Infer(rs.Rows.Select(r => r[c]));
+                    if (!type.HasValue && (ct.Item1 == ColType.Int || ct.Item1 == ColType.Float) && plan.NumHints.TryGetValue(c, out var num)) ct = num;
+                    if (plan.Unnamed.Contains(c)) rs.Names[c] = "";
                     if (ct.Item1 == ColType.Int && rs.Rows.Any(r => r[c] is long l && (l > int.MaxValue || l < int.MinValue)))
                         ct = (ColType.BigInt, 0);
                     rs.Types.Add(ct.Item1);

@@ -31,6 +31,8 @@ namespace SqlServerStandIn
         public bool NoOp;
         public Dictionary<string, (ColType, int)> ParamTypes = new Dictionary<string, (ColType, int)>(StringComparer.OrdinalIgnoreCase);
         public Dictionary<int, (ColType, int)> Hints = new Dictionary<int, (ColType, int)>();
+        public Dictionary<int, (ColType, int)> NumHints = new Dictionary<int, (ColType, int)>();
+        public HashSet<int> Unnamed = new HashSet<int>();
     }
 
     class Translator
@@ -301,6 +303,8 @@ namespace SqlServerStandIn
             RewriteCalls();
             SelectHints();
             Concatenation();
+            NestedJoins();
+            OrderByOutputNames();
             Top();
             if (t[0].Is("UPDATE")) UpdateFrom();
             plan.Sql = Render(t);
@@ -514,12 +518,14 @@ namespace SqlServerStandIn
             }
         }
 
-        /// <summary>Result types that SQLite can't tell: CAST/CONVERT in the outer select list.</summary>
+        /// <summary>What SQLite can't tell of the outer select list: the types that CAST/CONVERT give,
+        /// decimal for arithmetic and aggregates over decimal columns, and no name for an expression.</summary>
         void SelectHints()
         {
             if (!t[0].Is("SELECT")) return;
             int depth = 0, item = 0, start = 1;
-            for (int i = 1; i <= t.Count; i++)
+            if (At(1)?.Is("DISTINCT") == true || At(1)?.Is("ALL") == true) start = 2;
+            for (int i = start; i <= t.Count; i++)
             {
                 var k = At(i);
                 if (k != null && k.K == K.LP) { depth++; continue; }
@@ -527,19 +533,41 @@ namespace SqlServerStandIn
                 if (depth != 0) continue;
                 if (k != null && k.K != K.Comma && !k.Is("FROM")) continue;
                 var part = Range(start, i - 1);
-                if (part.Any(x => x.T == "*")) return;
-                if (part.Count > 0 && part[0].Is("tsql_cast"))
+                if (part.Count == 0 || part[part.Count - 1].T == "*") return;
+                int n = part.Count;
+                bool plain = (n == 1 && part[0].IsName) || (n == 3 && part[0].IsName && part[1].K == K.Dot && part[2].IsName);
+                bool named = n > 1 && part[n - 1].IsName && !part[n - 1].Is("END") && part[n - 2].K != K.Dot && part[n - 2].K != K.Op && !part[n - 2].Is("CASE") && !part[n - 2].Is("ELSE") && !part[n - 2].Is("THEN");
+                if (!plain && !named) plan.Unnamed.Add(item);
+                if (part[0].Is("tsql_cast"))
                 {
                     int depth2 = 0, endCall = 0;
-                    for (int j = 1; j < part.Count; j++)
+                    for (int j = 1; j < n; j++)
                     {
                         if (part[j].K == K.LP) depth2++;
                         if (part[j].K == K.RP && --depth2 == 0) { endCall = j; break; }
                     }
                     var typeTok = part.Take(endCall).LastOrDefault(x => x.K == K.Str);
-                    bool plain = endCall == part.Count - 1 || At2(part, endCall + 1)?.Is("AS") == true || (endCall == part.Count - 2 && part[endCall + 1].IsName);
                     var ct = typeTok == null ? null : Schema.TypeOf(typeTok.T);
-                    if (plain && ct.HasValue) plan.Hints[item] = ct.Value;
+                    if ((endCall == n - 1 || named) && ct.HasValue) plan.Hints[item] = ct.Value;
+                }
+                else if (!plain)
+                {
+                    int scale = -1;
+                    bool fl = false;
+                    for (int j = 0; j < n; j++)
+                    {
+                        if (part[j].Is("COUNT") && At2(part, j + 1)?.K == K.LP)
+                        {
+                            int d = 0;
+                            for (j++; j < n; j++) { if (part[j].K == K.LP) d++; if (part[j].K == K.RP && --d == 0) break; }
+                            continue;
+                        }
+                        if (!part[j].IsName || At2(part, j + 1)?.K == K.LP || At2(part, j + 1)?.K == K.Dot || (named && j == n - 1)) continue;
+                        var c = Lookup(j >= 2 && part[j - 1].K == K.Dot ? part[j - 2].T : null, part[j].T);
+                        if (c.HasValue && c.Value.Item1 == ColType.Decimal) scale = Math.Max(scale, c.Value.Item2);
+                        if (c.HasValue && c.Value.Item1 == ColType.Float) fl = true;
+                    }
+                    if (scale >= 0 && !fl) plan.NumHints[item] = (ColType.Decimal, scale);
                 }
                 item++;
                 start = i + 1;
@@ -588,6 +616,77 @@ namespace SqlServerStandIn
             for (int i = 1; i < t.Count - 1; i++)
                 if (t[i].K == K.Op && t[i].T == "+" && (Texty(i - 1, true) || Texty(i + 1, false)))
                     t[i] = new Tok(K.Op, "||");
+        }
+
+        /// <summary>A JOIN B JOIN C ON c1 ON c2, where the second ON belongs to the first JOIN:
+        /// SQLite needs the inner join in parentheses.</summary>
+        void NestedJoins()
+        {
+            var stacks = new Dictionary<int, Stack<int[]>>();
+            var wraps = new List<(int, string)>();
+            int depth = 0;
+            for (int i = 0; i < t.Count; i++)
+            {
+                if (t[i].K == K.LP) { depth++; continue; }
+                if (t[i].K == K.RP) { stacks.Remove(depth); depth--; continue; }
+                if (!stacks.TryGetValue(depth, out var st)) stacks[depth] = st = new Stack<int[]>();
+                if (t[i].Is("FROM") || t[i].Is("WHERE")) st.Clear();
+                if (t[i].Is("JOIN"))
+                {
+                    if (st.Count > 0) st.Peek()[1]++;
+                    st.Push(new[] { i + 1, 0 });
+                }
+                if (t[i].Is("ON") && st.Count > 0)
+                {
+                    var f = st.Pop();
+                    if (f[1] > 0) { wraps.Add((f[0], "(")); wraps.Add((i, ")")); }
+                }
+            }
+            foreach (var (at, tok) in wraps.OrderByDescending(w => w.Item1))
+                t.Insert(at, new Tok(tok == "(" ? K.LP : K.RP, tok));
+        }
+
+        /// <summary>ORDER BY name binds first to the select list's column of that name, as in SQL Server.</summary>
+        void OrderByOutputNames()
+        {
+            if (!t[0].Is("SELECT")) return;
+            var cols = new Dictionary<string, (string, string)>(StringComparer.OrdinalIgnoreCase);
+            var aliases = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+            int depth = 0, start = 1, order = -1;
+            bool inList = true;
+            for (int i = 1; i <= t.Count; i++)
+            {
+                var k = At(i);
+                if (k != null && k.K == K.LP) { depth++; continue; }
+                if (k != null && k.K == K.RP) { depth--; continue; }
+                if (depth != 0) continue;
+                if (k != null && k.Is("ORDER") && At(i + 1)?.Is("BY") == true) order = i + 2;
+                if (!inList) continue;
+                if (k != null && k.K != K.Comma && !k.Is("FROM")) continue;
+                var part = Range(start, i - 1);
+                if (part.Count == 3 && part[0].IsName && part[1].K == K.Dot && part[2].IsName) cols[part[2].T] = (part[0].T, part[2].T);
+                else if (part.Count > 1 && part[part.Count - 1].IsName) aliases.Add(part[part.Count - 1].T);
+                start = i + 1;
+                if (k == null || k.Is("FROM")) inList = false;
+            }
+            if (order < 0) return;
+            depth = 0;
+            for (int i = order; i < t.Count; i++)
+            {
+                if (t[i].K == K.LP) depth++;
+                if (t[i].K == K.RP && --depth < 0) break;
+                if (depth != 0) continue;
+                bool itemStart = i == order || t[i - 1].K == K.Comma;
+                var next = At(i + 1);
+                bool alone = next == null || next.K == K.Comma || next.K == K.RP || next.Is("ASC") || next.Is("DESC");
+                if (itemStart && t[i].IsName && alone && !aliases.Contains(t[i].T) && cols.TryGetValue(t[i].T, out var qn))
+                {
+                    t[i] = new Tok(K.Quoted, qn.Item2);
+                    t.Insert(i, new Tok(K.Dot, "."));
+                    t.Insert(i, new Tok(K.Quoted, qn.Item1));
+                    i += 2;
+                }
+            }
         }
 
         void Top()

@@ -195,7 +195,8 @@ CREATE TABLE Causali_Contabili_Conti (
     id_sys    int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     id_cau    int NULL,
     id_con    int NULL,
-    Movimento nvarchar(255) NULL
+    Movimento nvarchar(255) NULL,
+    Ordine    int NULL
 );
 
 CREATE TABLE Clienti (
@@ -241,6 +242,7 @@ CREATE TABLE Clienti_Movimenti (
     GuidMovimento nvarchar(64) NULL,
     id_cli        int NULL,
     Importo       decimal(18,4) NULL,
+    Minuti        decimal(18,4) NULL,
     punti         decimal(18,4) NULL,
     tipo          nvarchar(255) NULL
 );
