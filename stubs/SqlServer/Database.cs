@@ -153,6 +153,7 @@ namespace SqlServerStandIn
                 {
                     var type = Schema.TypeOf(decl[c]);
                     if (!type.HasValue && plan.Hints.TryGetValue(c, out var hint)) type = hint;
+                    if (!type.HasValue && rs.Rows.All(r => r[c] == null) && plan.Guess.TryGetValue(c, out var guess)) type = guess;
                     var ct = type ?? Values.Infer(rs.Rows.Select(r => r[c]));
                     if (!type.HasValue && (ct.Item1 == ColType.Int || ct.Item1 == ColType.Float) && plan.NumHints.TryGetValue(c, out var num)) ct = num;
                     if (plan.Unnamed.Contains(c)) rs.Names[c] = "";

@@ -32,6 +32,7 @@ namespace SqlServerStandIn
         public Dictionary<string, (ColType, int)> ParamTypes = new Dictionary<string, (ColType, int)>(StringComparer.OrdinalIgnoreCase);
         public Dictionary<int, (ColType, int)> Hints = new Dictionary<int, (ColType, int)>();
         public Dictionary<int, (ColType, int)> NumHints = new Dictionary<int, (ColType, int)>();
+        public Dictionary<int, (ColType, int)> Guess = new Dictionary<int, (ColType, int)>();
         public HashSet<int> Unnamed = new HashSet<int>();
     }
 
@@ -354,8 +355,11 @@ namespace SqlServerStandIn
             return Lookup(qual, name);
         }
 
+        bool certain;
+
         (ColType, int)? Lookup(string qual, string name)
         {
+            certain = true;
             if (qual != null)
             {
                 string table = alias.TryGetValue(qual, out var tb) ? tb : qual;
@@ -366,6 +370,7 @@ namespace SqlServerStandIn
                 var c = schema.Column(table, name);
                 if (c.HasValue) return c;
             }
+            certain = false;
             return schema.AnyColumn(name);
         }
 
@@ -410,7 +415,7 @@ namespace SqlServerStandIn
                 if (Values.LooksLikeDate(k.T)) t[i] = new Tok(K.Str, Values.ToCanonical(Values.ParseDate(k.T).Value));
                 return;
             }
-            object v = Values.ToStorage(k.T, type.Value.Item1);
+            object v = Values.ToStorage(k.T, type.Value.Item1, certain);
             t[i] = v is string s ? new Tok(K.Str, s) : new Tok(K.Num, Convert.ToString(v, CultureInfo.InvariantCulture));
         }
 
@@ -433,7 +438,7 @@ namespace SqlServerStandIn
             {
                 if (t[j].K == K.LP) { j = Match(j); continue; }
                 if (t[j].K != K.Comma && j != end) continue;
-                if (j - start == 1 && IsValue(t[start]) && col < cols.Count) Apply(start, schema.Column(table, cols[col]));
+                if (j - start == 1 && IsValue(t[start]) && col < cols.Count) { certain = true; Apply(start, schema.Column(table, cols[col])); }
                 col++;
                 start = j + 1;
             }
@@ -567,7 +572,11 @@ namespace SqlServerStandIn
                         if (c.HasValue && c.Value.Item1 == ColType.Decimal) scale = Math.Max(scale, c.Value.Item2);
                         if (c.HasValue && c.Value.Item1 == ColType.Float) fl = true;
                     }
+                    foreach (var x in part)
+                        if (x.K == K.Num && x.T.Contains('.') && !x.T.Contains('e') && !x.T.Contains('E'))
+                            scale = Math.Max(scale, x.T.Length - x.T.IndexOf('.') - 1);
                     if (scale >= 0 && !fl) plan.NumHints[item] = (ColType.Decimal, scale);
+                    if (part[0].K == K.Str || part.Any(x => x.T == "||")) plan.Guess[item] = (ColType.NVarChar, 0);
                 }
                 item++;
                 start = i + 1;

@@ -47,30 +47,44 @@ namespace SqlServerStandIn
             switch (v)
             {
                 case null: return null;
-                case string s: return s.Length == 0 ? new DateTime(1900, 1, 1) : ParseDate(s);
+                case string s: return s.Trim().Length == 0 ? new DateTime(1900, 1, 1) : ParseDate(s);
                 case long l: return new DateTime(1900, 1, 1).AddDays(l);
                 case double d: return new DateTime(1900, 1, 1).AddDays(d);
             }
             return null;
         }
 
-        /// <summary>A string literal as SQL Server would store it in a column of the given type.</summary>
-        public static object ToStorage(string s, ColType type)
+        /// <summary>A string literal as SQL Server would store it in a column of the given type; when the
+        /// column is surely of that type (strict), a text that doesn't convert is an error, as there.</summary>
+        public static object ToStorage(string s, ColType type, bool strict)
         {
+            string x = s.Trim();
             switch (type)
             {
                 case ColType.DateTime:
                     {
                         var d = AsDate(s);
-                        return d.HasValue ? ToCanonical(d.Value) : s;
+                        if (d.HasValue) return ToCanonical(d.Value);
+                        if (strict) throw new SqlError(241, "Conversion failed when converting date and/or time from character string.");
+                        return s;
                     }
                 case ColType.Bit:
-                    if (s.Trim().Length == 0 || s.Trim().Equals("false", StringComparison.OrdinalIgnoreCase)) return 0L;
-                    if (s.Trim().Equals("true", StringComparison.OrdinalIgnoreCase)) return 1L;
-                    return s;
+                    if (x.Length == 0 || x.Equals("false", StringComparison.OrdinalIgnoreCase)) return 0L;
+                    if (x.Equals("true", StringComparison.OrdinalIgnoreCase)) return 1L;
+                    break;
                 case ColType.Int: case ColType.BigInt:
-                    return s.Trim().Length == 0 ? (object)0L : s;
+                    if (x.Length == 0) return 0L;
+                    break;
+                case ColType.Decimal: case ColType.Float:
+                    break;
+                default:
+                    return s;
             }
+            if (decimal.TryParse(x, NumberStyles.Float, Inv, out var m))
+                return m == Math.Truncate(m) && Math.Abs(m) < long.MaxValue ? (object)(long)m : (double)m;
+            if (strict) throw new SqlError(type == ColType.Decimal || type == ColType.Float ? 8114 : 245,
+                type == ColType.Decimal || type == ColType.Float ? "Error converting data type varchar to numeric."
+                : "Conversion failed when converting the varchar value '" + s + "' to data type " + (type == ColType.Bit ? "bit" : "int") + ".");
             return s;
         }
 
@@ -88,7 +102,7 @@ namespace SqlServerStandIn
                 case short sh: return (long)sh;
                 case byte by: return (long)by;
                 case Guid g: return g.ToString().ToUpperInvariant();
-                case string s: return target.HasValue ? ToStorage(s, target.Value) : s;
+                case string s: return target.HasValue ? ToStorage(s, target.Value, false) : s;
             }
             return v;
         }
