@@ -10,7 +10,10 @@ Public Class frmDashPannelNew
     ''' is listed once ApriModulo routes it, that is once its screen is in the build.
     ''' </summary>
     Private ReadOnly m_Moduli As String(,) = {
+        {"HOME", "MOD-PER", "Personale"},
         {"HOME", "MOD-PRO", "Produzione"},
+        {"CLIENTI", "CLI-PRE", "Preventivi"},
+        {"FORNITORI", "FOR-ORD", "Ordini Fornitori"},
         {"MAGAZZINO", "MAG-PRO", "Produzione"},
         {"IMPOSTAZIONI", "POS-IMP", "Impostazioni"}}
 
@@ -44,7 +47,7 @@ Public Class frmDashPannelNew
             pnlTiles.Controls(0).Dispose()
         End While
         For i As Integer = 0 To m_Moduli.GetUpperBound(0)
-            If m_Moduli(i, 0) <> sGruppo Then Continue For
+            If m_Moduli(i, 0) <> sGruppo OrElse Not ModuloAbilitato(m_Moduli(i, 1)) Then Continue For
             Dim oTile As New ucDashboardButton
             oTile.CardID = m_Moduli(i, 1)
             oTile.CardName = m_Moduli(i, 2)
@@ -53,6 +56,18 @@ Public Class frmDashPannelNew
             pnlTiles.Controls.Add(oTile)
         Next
     End Sub
+
+    ''' <summary>
+    ''' A module sold on its own shows its tile only with its key, the one Main asks before it
+    ''' starts that module on its own.
+    ''' </summary>
+    Private Function ModuloAbilitato(sCodice As String) As Boolean
+        Select Case sCodice
+            Case "MOD-PER"
+                Return My.Settings.Hotel5StelleCode.ToUpper = "MODPRESENZE" Or My.Settings.KeyModuloPresenze.ToUpper = "MODPRESENZE"
+        End Select
+        Return True
+    End Function
 
     Private Sub Tile_Click(sender As Object, e As EventArgs)
         ApriModulo(CType(sender, ucDashboardButton).Tag)
@@ -63,9 +78,18 @@ Public Class frmDashPannelNew
     ''' </summary>
     Private Sub ApriModulo(sCodice As String)
         Select Case sCodice
+            Case "MOD-PER"
+                frmDashTimbratura.ShowDialog()
+                frmDashTimbratura.Dispose()
             Case "MOD-PRO", "MAG-PRO"
                 frmProduzione.ShowDialog()
                 frmProduzione.Dispose()
+            Case "CLI-PRE"
+                frmClientiPreventivi.ShowDialog()
+                frmClientiPreventivi.Dispose()
+            Case "FOR-ORD"
+                frmFornitoriOrdini.ShowDialog()
+                frmFornitoriOrdini.Dispose()
             Case "POS-IMP"
                 frmOpzioni.ShowDialog()
                 frmOpzioni.Dispose()
