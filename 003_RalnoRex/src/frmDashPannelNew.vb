@@ -12,7 +12,6 @@ Public Class frmDashPannelNew
     Private ReadOnly m_Moduli As String(,) = {
         {"HOME", "MOD-PER", "Personale"},
         {"HOME", "MOD-PRO", "Produzione"},
-        {"CLIENTI", "CLI-PRE", "Preventivi"},
         {"FORNITORI", "FOR-ORD", "Ordini Fornitori"},
         {"MAGAZZINO", "MAG-PRO", "Produzione"},
         {"IMPOSTAZIONI", "POS-IMP", "Impostazioni"}}
@@ -84,9 +83,6 @@ Public Class frmDashPannelNew
             Case "MOD-PRO", "MAG-PRO"
                 frmProduzione.ShowDialog()
                 frmProduzione.Dispose()
-            Case "CLI-PRE"
-                frmClientiPreventivi.ShowDialog()
-                frmClientiPreventivi.Dispose()
             Case "FOR-ORD"
                 frmFornitoriOrdini.ShowDialog()
                 frmFornitoriOrdini.Dispose()
