@@ -10,6 +10,7 @@ runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.conso
 passed=0; failed=0; rc=0
 for proj in tests/*.Tests/*.??proj; do
   name=$(basename "${proj%.*}")
+  grep -q "$name\.[cv][sb]proj" Enterprise.sln || continue   # not in the build yet (README)
   dll=$(dirname "$proj")/bin/Debug/$name.dll
   [ -f "$dll" ] || { echo "missing $dll"; failed=$((failed+1)); rc=1; continue; }
   out=$(xvfb-run -a mono "$runner" "$dll" -noshadow -parallel none 2>&1); code=$?
