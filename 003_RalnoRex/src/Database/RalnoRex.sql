@@ -704,3 +704,29 @@ CREATE TABLE Utenti_Push (
     messaggio nvarchar(max) NULL,
     stato     nvarchar(255) NULL
 );
+
+-- Functions a user other than an administrator may use (getAutorizzazioneUtente; Funzione = m_Key_Fun_*/m_Key_Frm_*).
+CREATE TABLE Utenti_Autorizzazioni (
+    id_sys   int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    id_usr   int NULL,
+    Funzione nvarchar(50) NULL
+);
+
+-- Attendance (frmDashTimbratura): one row from entry to exit, and the log of each stamp.
+CREATE TABLE Utenti_Presenze (
+    id_sys  int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    id_usr  int NULL,
+    Data    datetime NULL,
+    Entrata nvarchar(8) NULL,
+    Uscita  nvarchar(8) NULL
+);
+
+CREATE TABLE Utenti_Presenze_Log (
+    id_sys int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    id_usr int NULL,
+    Tipo   nvarchar(1) NULL,
+    Data   datetime NULL,
+    Ora    nvarchar(8) NULL,
+    Note   nvarchar(255) NULL,
+    Stato  int NULL
+);
