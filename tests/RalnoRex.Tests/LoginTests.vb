@@ -13,6 +13,8 @@ Public Class LoginTests
 
     Public Sub New(f As SqlServerFixture)
         Fixture = f
+        ' The audit codes, as Main loads them once before the login.
+        If Not CType(Leggi("oLogUtenti"), IDictionary).Contains("LOG-USR") Then Chiama("mdlGenerale", "setLogUtenti")
     End Sub
 
     Private Shared Function Valore(sSQL As String) As Object
