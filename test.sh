@@ -22,5 +22,26 @@ for proj in tests/*.Tests/*.??proj; do
   passed=$((passed + t - f - s)); failed=$((failed + f + e))
   [ $code -ne 0 ] && rc=1
 done
+
+# Each library's example, run against its stand-in (a run that ends with exit code 0 passes).
+tmp=$(mktemp -d)
+example() { local name=$1; shift
+  if (timeout 120 "$@") >"$tmp/$name.log" 2>&1; then passed=$((passed+1)); echo "example $name: ok"
+  else failed=$((failed+1)); rc=1; echo "example $name: FAILED"; tail -n 20 "$tmp/$name.log"; fi; }
+serve() { "$@" >"$tmp/serve.log" 2>&1 & sleep 3; }
+example IngenicoClass bash -c 'cd examples/IngenicoClass/bin/Debug && mono IngenicoExample.exe'
+echo installer > "$tmp/setup.exe"
+serve mono stubs/UpdateServer/bin/Debug/UpdateServer.exe 18790 "$tmp/setup.exe"
+example FensaVan mono examples/FensaVan/bin/Debug/FensaVanExample.exe http://127.0.0.1:18790/business_updates.xml
+kill $! 2>/dev/null
+serve mono stubs/PaymentsApi/bin/Debug/PaymentsApi.exe 18765
+code=$(grep -m1 -o "activation code [A-Z0-9]*" "$tmp/serve.log" | awk '{print $3}')
+example NordaVio bash -c "cd $tmp && ZALMERO_API_URL=http://127.0.0.1:18765 mono $PWD/examples/NordaVio/bin/Debug/NordaVio.Example.exe $code"
+kill $! 2>/dev/null
+serve mono stubs/FiscalPrinter/bin/Debug/FiscalPrinterStub.exe --tcp 19101
+example FiscalPrinter mono examples/FiscalPrinter/bin/Debug/FiscalPrinterExample.exe tcp 127.0.0.1 19101
+kill $! 2>/dev/null
+rm -rf "$tmp"
+
 echo "$passed passed, $failed failed"
 exit $rc
