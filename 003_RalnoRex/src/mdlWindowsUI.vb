@@ -9,7 +9,6 @@ Imports System.Reflection
 Module mdlWindowsUI
 
 #Region "Colori"
-    Public m_color_top As Color = Color.FromArgb(0, 55, 80)
     Public m_color_button As Color = Color.FromArgb(74, 141, 175)
     Public m_grid_header_backcolor As Color = Color.FromArgb(0, 55, 80)
     Public m_grid_alternate_backcolor As Color = Color.FromArgb(237, 240, 245)

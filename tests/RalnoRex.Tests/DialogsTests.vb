@@ -57,6 +57,10 @@ Public Class Risponditore
     End Sub
 End Class
 
+''' <summary>
+''' The forms run as in the program, with its database (the stand-in) behind them.
+''' </summary>
+<Collection("SqlServer")>
 Public Class DialogsTests
     Implements IDisposable
 
