@@ -186,7 +186,7 @@ namespace BelveZo
                     case 1: caughtMessage = Properties.Resources.smsSent; break;
                 }
                 caughtMessage += "\n" + Properties.Resources.codeSentMessage;
-                MainWindow.instance.PopupGUI.DisplayPopUp(title, caughtMessage);
+                MainWindow.instance.PopupGUI.DisplayPopUp(title, caughtMessage, true, "", "");
             }
             // Collapsing runs the hidden branch of UserControl_IsVisibleChanged, which resets the
             // form.

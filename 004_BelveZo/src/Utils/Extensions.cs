@@ -1,4 +1,5 @@
 using System;
+using System.Windows;
 using NordaVio;
 
 namespace BelveZo.Utils
@@ -21,6 +22,14 @@ namespace BelveZo.Utils
                 var eventName = eventType.GetType().Name + ": " + eventType.ToString();
                 Api.log?.Error($"Exception during PostWorkFlowEventAsync.Sender {sender}, {eventName}", ex);
             }
+        }
+
+        /// <summary>
+        /// The first visual descendant of type T, or null.
+        /// </summary>
+        public static T GetChildOfType<T>(this DependencyObject obj) where T : DependencyObject
+        {
+            return AppWindow.FindVisualChild<T>(obj);
         }
     }
 }
