@@ -213,9 +213,9 @@ namespace BelveZo
 
                 if (lTextView != null)
                 {
-                    // The cast needs the group Name, taken from DayGroup, to be a DateTime; it is
-                    // sent as eight digits, year then month then day.
-                    this.selectedDay = ((DateTime)lTextView.Tag).ToString("yyyyMMdd");
+                    // The Tag holds the group's date (its first payment's dailyClosureDate), sent
+                    // as the local day in eight digits, year then month then day.
+                    this.selectedDay = TimeZoneInfo.ConvertTime((DateTime)lTextView.Tag, TimeZoneInfo.Local).ToString("yyyyMMdd");
 
                     if (String.IsNullOrEmpty(this.selectedDay)) return;
 

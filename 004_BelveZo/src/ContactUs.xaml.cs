@@ -24,6 +24,11 @@ namespace BelveZo
 
         private void contactUsGrid_KeyDown(object sender, KeyEventArgs e)
         {
+            if (e.Key == Key.Escape)
+            {
+                Api.log.Info("CLICK");
+                this.Visibility = Visibility.Collapsed;
+            }
         }
 
         private void contactUsGrid_MouseLeftButtonDown(object sender, MouseButtonEventArgs e)

@@ -72,6 +72,9 @@ namespace BelveZo
             OptionsMenuGUI.Visibility = Visibility.Hidden;
             DailyClosureGUI.Visibility = Visibility.Hidden;
             PopupGUI.Visibility = Visibility.Hidden;
+            NewReleaseAvailableGUI.Visibility = Visibility.Hidden;
+            ContactUsGUI.Visibility = Visibility.Hidden;
+            PopupLockUIGui.Visibility = Visibility.Hidden;
 
             PostWorkFlowEventAsync(this, WorkFlowEventType.MainWindowCreated);
         }

@@ -18,6 +18,7 @@ namespace BelveZo
         public OptionsMenu()
         {
             InitializeComponent();
+            appVersion.Text = Utilities.GetAppVersion();
         }
 
         private void MenuCreateActivationCode_MouseDown(object sender, MouseButtonEventArgs e)

@@ -105,7 +105,9 @@ namespace BelveZo.ViewModels
             PaymentUpdateUseCase.UpdatedPayment.Subscribe(payment => NotifyPaymentStatusChanged(payment));
             // ObserveOnDispatcher binds to the dispatcher of the calling thread, so this view
             // model must be constructed on the UI thread.
-            PaymentUpdateUseCase.UpdatedPayment.Select(payment => payment.status == Payment.Status.ACCEPTED ? Status.ACCEPTED : Status.REFUSED).ObserveOnDispatcher().Subscribe(_ =>
+            PaymentUpdateUseCase.UpdatedPayment.Select(payment => payment.status == Payment.Status.ACCEPTED ? Status.ACCEPTED : Status.REFUSED).ObserveOnDispatcher().Subscribe(_paymentStatus);
+            // Every status, the in-progress ones too, is shown through the flags below.
+            _paymentStatus.Subscribe(_ =>
             {
                 NotifyPropertyChanged(nameof(Accepting));
                 NotifyPropertyChanged(nameof(Refusing));
