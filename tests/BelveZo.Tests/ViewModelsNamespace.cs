@@ -1,0 +1,2 @@
+// PaymentsComparer.cs names the namespace of the view models, which need WPF and stay out of here.
+namespace BelveZo.ViewModels { }
