@@ -302,8 +302,8 @@ namespace SqlServerStandIn
             ConvertLiterals();
             InsertValues();
             RewriteCalls();
-            SelectHints();
             Concatenation();
+            SelectHints();
             NestedJoins();
             OrderByOutputNames();
             Top();
@@ -339,6 +339,17 @@ namespace SqlServerStandIn
         (ColType, int)? ColumnAt(int i, bool forward)
         {
             var k = At(i);
+            if (k != null && !forward && k.K == K.RP)
+            {
+                int depth = 0;
+                for (int j = i; j > 0; j--)
+                {
+                    if (t[j].K == K.RP) depth++;
+                    if (t[j].K == K.LP && --depth == 0) return CallType(j - 1);
+                }
+                return null;
+            }
+            if (k != null && forward && k.K == K.Word && At(i + 1)?.K == K.LP) return CallType(i);
             if (k == null || !k.IsName || NotAlias.Contains(k.T) && k.K == K.Word) return null;
             string qual = null, name;
             if (forward)
@@ -353,6 +364,27 @@ namespace SqlServerStandIn
                 if (At(i - 1)?.K == K.Dot && At(i - 2)?.IsName == true) qual = t[i - 2].T;
             }
             return Lookup(qual, name);
+        }
+
+        /// <summary>The type of a call to CAST, CONVERT, GETDATE or DATEADD at index i (else unknown).</summary>
+        (ColType, int)? CallType(int i)
+        {
+            var fn = At(i);
+            if (fn == null || fn.K != K.Word) return null;
+            certain = false;
+            if (fn.Is("GETDATE") || fn.Is("DATEADD")) return (ColType.DateTime, 0);
+            int rp = Match(i + 1);
+            if (fn.Is("CAST"))
+            {
+                int asAt = t.FindLastIndex(rp, rp - i, x => x.Is("AS"));
+                return asAt < 0 ? null : Schema.TypeOf(string.Concat(Range(asAt + 1, rp - 1).Select(x => x.T)));
+            }
+            if (fn.Is("CONVERT"))
+            {
+                int comma = t.FindIndex(i + 2, rp - i - 1, x => x.K == K.Comma);
+                return comma < 0 ? null : Schema.TypeOf(string.Concat(Range(i + 2, comma - 1).Select(x => x.T)));
+            }
+            return null;
         }
 
         bool certain;
