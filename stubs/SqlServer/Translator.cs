@@ -298,6 +298,7 @@ namespace SqlServerStandIn
             else if (t[0].Is("UPDATE")) plan.CurCmd = 0xC5;
             else if (t[0].Is("DELETE")) plan.CurCmd = 0xC4;
             if (t[0].Is("INSERT") && !(At(1)?.Is("INTO") == true)) t.Insert(1, new Tok(K.Word, "INTO"));
+            if (t[0].Is("DELETE") && At(1)?.IsName == true && !At(1).Is("FROM") && !(At(2)?.Is("FROM") == true)) t.Insert(1, new Tok(K.Word, "FROM"));
             CollectTables();
             ConvertLiterals();
             InsertValues();
@@ -463,7 +464,19 @@ namespace SqlServerStandIn
                 cols = t.Skip(i + 1).Take(e - i - 1).Where(k => k.IsName).Select(k => k.T).ToList();
                 i = e + 1;
             }
-            else cols = schema.Columns(table).Where(c => !schema.IsIdentity(table, c)).ToList();
+            else
+            {
+                // without a column list SQL Server leaves the identity out
+                cols = schema.Columns(table).Where(c => !schema.IsIdentity(table, c)).ToList();
+                if (At(i)?.Is("VALUES") == true && cols.Count > 0)
+                {
+                    var list = new List<Tok> { new Tok(K.LP, "(") };
+                    foreach (var c in cols) { if (list.Count > 1) list.Add(new Tok(K.Comma, ",")); list.Add(new Tok(K.Quoted, c)); }
+                    list.Add(new Tok(K.RP, ")"));
+                    t.InsertRange(i, list);
+                    i += list.Count;
+                }
+            }
             if (!(At(i)?.Is("VALUES") == true) || At(i + 1)?.K != K.LP) return;
             int end = Match(i + 1), col = 0, start = i + 2;
             for (int j = i + 2; j <= end; j++)
