@@ -244,8 +244,18 @@ namespace SqlServerStandIn
             else proc = r.Str(nameLen);
             r.U16(); // option flags
             var values = new List<KeyValuePair<string, object>>();
-            while (r.Pos < r.M.Length && r.M[r.Pos] != 0x80 && r.M[r.Pos] != 0xFF)
-                values.Add(r.Param());
+            try
+            {
+                while (r.Pos < r.M.Length && r.M[r.Pos] != 0x80 && r.M[r.Pos] != 0xFF)
+                    values.Add(r.Param());
+            }
+            catch (SqlError e)
+            {
+                Error(w, e);
+                Done(w, 0xFE, DoneError, 0, 0);
+                Send(w);
+                return;
+            }
             if (!proc.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase) || values.Count == 0)
             {
                 Error(w, new SqlError(2812, "Could not find stored procedure '" + proc + "'."));
