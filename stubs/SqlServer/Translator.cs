@@ -31,6 +31,9 @@ namespace SqlServerStandIn
         public bool NoOp;
         public Dictionary<string, (ColType, int)> ParamTypes = new Dictionary<string, (ColType, int)>(StringComparer.OrdinalIgnoreCase);
         public Dictionary<int, (ColType, int)> Hints = new Dictionary<int, (ColType, int)>();
+        public Dictionary<int, (ColType, int)> NumHints = new Dictionary<int, (ColType, int)>();
+        public Dictionary<int, (ColType, int)> Guess = new Dictionary<int, (ColType, int)>();
+        public HashSet<int> Unnamed = new HashSet<int>();
     }
 
     class Translator
@@ -295,12 +298,15 @@ namespace SqlServerStandIn
             else if (t[0].Is("UPDATE")) plan.CurCmd = 0xC5;
             else if (t[0].Is("DELETE")) plan.CurCmd = 0xC4;
             if (t[0].Is("INSERT") && !(At(1)?.Is("INTO") == true)) t.Insert(1, new Tok(K.Word, "INTO"));
+            if (t[0].Is("DELETE") && At(1)?.IsName == true && !At(1).Is("FROM") && !(At(2)?.Is("FROM") == true)) t.Insert(1, new Tok(K.Word, "FROM"));
             CollectTables();
             ConvertLiterals();
             InsertValues();
             RewriteCalls();
-            SelectHints();
             Concatenation();
+            SelectHints();
+            NestedJoins();
+            OrderByOutputNames();
             Top();
             if (t[0].Is("UPDATE")) UpdateFrom();
             plan.Sql = Render(t);
@@ -334,6 +340,17 @@ namespace SqlServerStandIn
         (ColType, int)? ColumnAt(int i, bool forward)
         {
             var k = At(i);
+            if (k != null && !forward && k.K == K.RP)
+            {
+                int depth = 0;
+                for (int j = i; j > 0; j--)
+                {
+                    if (t[j].K == K.RP) depth++;
+                    if (t[j].K == K.LP && --depth == 0) return CallType(j - 1);
+                }
+                return null;
+            }
+            if (k != null && forward && k.K == K.Word && At(i + 1)?.K == K.LP) return CallType(i);
             if (k == null || !k.IsName || NotAlias.Contains(k.T) && k.K == K.Word) return null;
             string qual = null, name;
             if (forward)
@@ -350,8 +367,32 @@ namespace SqlServerStandIn
             return Lookup(qual, name);
         }
 
+        /// <summary>The type of a call to CAST, CONVERT, GETDATE or DATEADD at index i (else unknown).</summary>
+        (ColType, int)? CallType(int i)
+        {
+            var fn = At(i);
+            if (fn == null || fn.K != K.Word) return null;
+            certain = false;
+            if (fn.Is("GETDATE") || fn.Is("DATEADD")) return (ColType.DateTime, 0);
+            int rp = Match(i + 1);
+            if (fn.Is("CAST"))
+            {
+                int asAt = t.FindLastIndex(rp, rp - i, x => x.Is("AS"));
+                return asAt < 0 ? null : Schema.TypeOf(string.Concat(Range(asAt + 1, rp - 1).Select(x => x.T)));
+            }
+            if (fn.Is("CONVERT"))
+            {
+                int comma = t.FindIndex(i + 2, rp - i - 1, x => x.K == K.Comma);
+                return comma < 0 ? null : Schema.TypeOf(string.Concat(Range(i + 2, comma - 1).Select(x => x.T)));
+            }
+            return null;
+        }
+
+        bool certain;
+
         (ColType, int)? Lookup(string qual, string name)
         {
+            certain = true;
             if (qual != null)
             {
                 string table = alias.TryGetValue(qual, out var tb) ? tb : qual;
@@ -362,6 +403,7 @@ namespace SqlServerStandIn
                 var c = schema.Column(table, name);
                 if (c.HasValue) return c;
             }
+            certain = false;
             return schema.AnyColumn(name);
         }
 
@@ -406,7 +448,7 @@ namespace SqlServerStandIn
                 if (Values.LooksLikeDate(k.T)) t[i] = new Tok(K.Str, Values.ToCanonical(Values.ParseDate(k.T).Value));
                 return;
             }
-            object v = Values.ToStorage(k.T, type.Value.Item1);
+            object v = Values.ToStorage(k.T, type.Value.Item1, certain);
             t[i] = v is string s ? new Tok(K.Str, s) : new Tok(K.Num, Convert.ToString(v, CultureInfo.InvariantCulture));
         }
 
@@ -422,14 +464,26 @@ namespace SqlServerStandIn
                 cols = t.Skip(i + 1).Take(e - i - 1).Where(k => k.IsName).Select(k => k.T).ToList();
                 i = e + 1;
             }
-            else cols = schema.Columns(table).Where(c => !schema.IsIdentity(table, c)).ToList();
+            else
+            {
+                // without a column list SQL Server leaves the identity out
+                cols = schema.Columns(table).Where(c => !schema.IsIdentity(table, c)).ToList();
+                if (At(i)?.Is("VALUES") == true && cols.Count > 0)
+                {
+                    var list = new List<Tok> { new Tok(K.LP, "(") };
+                    foreach (var c in cols) { if (list.Count > 1) list.Add(new Tok(K.Comma, ",")); list.Add(new Tok(K.Quoted, c)); }
+                    list.Add(new Tok(K.RP, ")"));
+                    t.InsertRange(i, list);
+                    i += list.Count;
+                }
+            }
             if (!(At(i)?.Is("VALUES") == true) || At(i + 1)?.K != K.LP) return;
             int end = Match(i + 1), col = 0, start = i + 2;
             for (int j = i + 2; j <= end; j++)
             {
                 if (t[j].K == K.LP) { j = Match(j); continue; }
                 if (t[j].K != K.Comma && j != end) continue;
-                if (j - start == 1 && IsValue(t[start]) && col < cols.Count) Apply(start, schema.Column(table, cols[col]));
+                if (j - start == 1 && IsValue(t[start]) && col < cols.Count) { certain = true; Apply(start, schema.Column(table, cols[col])); }
                 col++;
                 start = j + 1;
             }
@@ -514,12 +568,14 @@ namespace SqlServerStandIn
             }
         }
 
-        /// <summary>Result types that SQLite can't tell: CAST/CONVERT in the outer select list.</summary>
+        /// <summary>What SQLite can't tell of the outer select list: the types that CAST/CONVERT give,
+        /// decimal for arithmetic and aggregates over decimal columns, and no name for an expression.</summary>
         void SelectHints()
         {
             if (!t[0].Is("SELECT")) return;
             int depth = 0, item = 0, start = 1;
-            for (int i = 1; i <= t.Count; i++)
+            if (At(1)?.Is("DISTINCT") == true || At(1)?.Is("ALL") == true) start = 2;
+            for (int i = start; i <= t.Count; i++)
             {
                 var k = At(i);
                 if (k != null && k.K == K.LP) { depth++; continue; }
@@ -527,19 +583,45 @@ namespace SqlServerStandIn
                 if (depth != 0) continue;
                 if (k != null && k.K != K.Comma && !k.Is("FROM")) continue;
                 var part = Range(start, i - 1);
-                if (part.Any(x => x.T == "*")) return;
-                if (part.Count > 0 && part[0].Is("tsql_cast"))
+                if (part.Count == 0 || part[part.Count - 1].T == "*") return;
+                int n = part.Count;
+                bool plain = (n == 1 && part[0].IsName) || (n == 3 && part[0].IsName && part[1].K == K.Dot && part[2].IsName);
+                bool named = n > 1 && part[n - 1].IsName && !part[n - 1].Is("END") && part[n - 2].K != K.Dot && part[n - 2].K != K.Op && !part[n - 2].Is("CASE") && !part[n - 2].Is("ELSE") && !part[n - 2].Is("THEN");
+                if (!plain && !named) plan.Unnamed.Add(item);
+                if (part[0].Is("tsql_cast"))
                 {
                     int depth2 = 0, endCall = 0;
-                    for (int j = 1; j < part.Count; j++)
+                    for (int j = 1; j < n; j++)
                     {
                         if (part[j].K == K.LP) depth2++;
                         if (part[j].K == K.RP && --depth2 == 0) { endCall = j; break; }
                     }
                     var typeTok = part.Take(endCall).LastOrDefault(x => x.K == K.Str);
-                    bool plain = endCall == part.Count - 1 || At2(part, endCall + 1)?.Is("AS") == true || (endCall == part.Count - 2 && part[endCall + 1].IsName);
                     var ct = typeTok == null ? null : Schema.TypeOf(typeTok.T);
-                    if (plain && ct.HasValue) plan.Hints[item] = ct.Value;
+                    if ((endCall == n - 1 || named) && ct.HasValue) plan.Hints[item] = ct.Value;
+                }
+                else if (!plain)
+                {
+                    int scale = -1;
+                    bool fl = false;
+                    for (int j = 0; j < n; j++)
+                    {
+                        if (part[j].Is("COUNT") && At2(part, j + 1)?.K == K.LP)
+                        {
+                            int d = 0;
+                            for (j++; j < n; j++) { if (part[j].K == K.LP) d++; if (part[j].K == K.RP && --d == 0) break; }
+                            continue;
+                        }
+                        if (!part[j].IsName || At2(part, j + 1)?.K == K.LP || At2(part, j + 1)?.K == K.Dot || (named && j == n - 1)) continue;
+                        var c = Lookup(j >= 2 && part[j - 1].K == K.Dot ? part[j - 2].T : null, part[j].T);
+                        if (c.HasValue && c.Value.Item1 == ColType.Decimal) scale = Math.Max(scale, c.Value.Item2);
+                        if (c.HasValue && c.Value.Item1 == ColType.Float) fl = true;
+                    }
+                    foreach (var x in part)
+                        if (x.K == K.Num && x.T.Contains('.') && !x.T.Contains('e') && !x.T.Contains('E'))
+                            scale = Math.Max(scale, x.T.Length - x.T.IndexOf('.') - 1);
+                    if (scale >= 0 && !fl) plan.NumHints[item] = (ColType.Decimal, scale);
+                    if (part[0].K == K.Str || part.Any(x => x.T == "||")) plan.Guess[item] = (ColType.NVarChar, 0);
                 }
                 item++;
                 start = i + 1;
@@ -588,6 +670,77 @@ namespace SqlServerStandIn
             for (int i = 1; i < t.Count - 1; i++)
                 if (t[i].K == K.Op && t[i].T == "+" && (Texty(i - 1, true) || Texty(i + 1, false)))
                     t[i] = new Tok(K.Op, "||");
+        }
+
+        /// <summary>A JOIN B JOIN C ON c1 ON c2, where the second ON belongs to the first JOIN:
+        /// SQLite needs the inner join in parentheses.</summary>
+        void NestedJoins()
+        {
+            var stacks = new Dictionary<int, Stack<int[]>>();
+            var wraps = new List<(int, string)>();
+            int depth = 0;
+            for (int i = 0; i < t.Count; i++)
+            {
+                if (t[i].K == K.LP) { depth++; continue; }
+                if (t[i].K == K.RP) { stacks.Remove(depth); depth--; continue; }
+                if (!stacks.TryGetValue(depth, out var st)) stacks[depth] = st = new Stack<int[]>();
+                if (t[i].Is("FROM") || t[i].Is("WHERE")) st.Clear();
+                if (t[i].Is("JOIN"))
+                {
+                    if (st.Count > 0) st.Peek()[1]++;
+                    st.Push(new[] { i + 1, 0 });
+                }
+                if (t[i].Is("ON") && st.Count > 0)
+                {
+                    var f = st.Pop();
+                    if (f[1] > 0) { wraps.Add((f[0], "(")); wraps.Add((i, ")")); }
+                }
+            }
+            foreach (var (at, tok) in wraps.OrderByDescending(w => w.Item1))
+                t.Insert(at, new Tok(tok == "(" ? K.LP : K.RP, tok));
+        }
+
+        /// <summary>ORDER BY name binds first to the select list's column of that name, as in SQL Server.</summary>
+        void OrderByOutputNames()
+        {
+            if (!t[0].Is("SELECT")) return;
+            var cols = new Dictionary<string, (string, string)>(StringComparer.OrdinalIgnoreCase);
+            var aliases = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+            int depth = 0, start = 1, order = -1;
+            bool inList = true;
+            for (int i = 1; i <= t.Count; i++)
+            {
+                var k = At(i);
+                if (k != null && k.K == K.LP) { depth++; continue; }
+                if (k != null && k.K == K.RP) { depth--; continue; }
+                if (depth != 0) continue;
+                if (k != null && k.Is("ORDER") && At(i + 1)?.Is("BY") == true) order = i + 2;
+                if (!inList) continue;
+                if (k != null && k.K != K.Comma && !k.Is("FROM")) continue;
+                var part = Range(start, i - 1);
+                if (part.Count == 3 && part[0].IsName && part[1].K == K.Dot && part[2].IsName) cols[part[2].T] = (part[0].T, part[2].T);
+                else if (part.Count > 1 && part[part.Count - 1].IsName) aliases.Add(part[part.Count - 1].T);
+                start = i + 1;
+                if (k == null || k.Is("FROM")) inList = false;
+            }
+            if (order < 0) return;
+            depth = 0;
+            for (int i = order; i < t.Count; i++)
+            {
+                if (t[i].K == K.LP) depth++;
+                if (t[i].K == K.RP && --depth < 0) break;
+                if (depth != 0) continue;
+                bool itemStart = i == order || t[i - 1].K == K.Comma;
+                var next = At(i + 1);
+                bool alone = next == null || next.K == K.Comma || next.K == K.RP || next.Is("ASC") || next.Is("DESC");
+                if (itemStart && t[i].IsName && alone && !aliases.Contains(t[i].T) && cols.TryGetValue(t[i].T, out var qn))
+                {
+                    t[i] = new Tok(K.Quoted, qn.Item2);
+                    t.Insert(i, new Tok(K.Dot, "."));
+                    t.Insert(i, new Tok(K.Quoted, qn.Item1));
+                    i += 2;
+                }
+            }
         }
 
         void Top()
