@@ -102,7 +102,7 @@ Public Class frmRicercaDatiTouch
         End If
 
         If Not Me.ctr_ID Is Nothing Then
-            Me.ctr_ID.Text = Me.dGrid.SelectedCells.Item(dGrid.Columns.Item("" & m_ControlFieldId & "").Index).Value
+            Me.ctr_ID.Text = Me.dGrid.Item(m_ControlFieldId, dGrid.SelectedRows.Item(0).Index).Value
         End If
 
         If Not Me.ctr_Text Is Nothing Then

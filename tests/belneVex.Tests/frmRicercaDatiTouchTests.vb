@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports System.Reflection
 Imports belneVex
 Imports Xunit
 
@@ -40,6 +41,11 @@ Public Class frmRicercaDatiTouchTests
         Return CType(oForm.Controls.Find(sName, True)(0), T)
     End Function
 
+    ''' <summary>A key as the control sees it: there is no window manager here to route a real one.</summary>
+    Private Shared Sub Premi(ByVal oControl As Control, ByVal nKey As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oControl, {New KeyEventArgs(nKey)})
+    End Sub
+
     Private Function Apri(ByVal sTitle As String, ByVal bMulti As Boolean) As frmRicercaDatiTouch
         Dim frm As New frmRicercaDatiTouch
         frm.m_Conn = New SqlConnection(m_Fixture.ConnectionString)
@@ -69,8 +75,7 @@ Public Class frmRicercaDatiTouchTests
         Assert.Equal("PI", Ctl(Of TextBox)(frm, "txtTesto").Text)
         Assert.Equal("Articoli (Record: 2)", frm.Text)
 
-        Dim dGrid = Ctl(Of DataGridView)(frm, "dGrid")
-        dGrid.CurrentCell = dGrid.Rows(1).Cells("Descrizione")
+        Premi(Ctl(Of TextBox)(frm, "txtTesto"), Keys.Down)
         Ctl(Of Button)(frm, "btnSeleziona").PerformClick()
 
         Assert.Equal("P02", m_ID.Text)
@@ -85,9 +90,8 @@ Public Class frmRicercaDatiTouchTests
         dGrid.Rows(0).Cells("select_icon").Value = True
         dGrid.Rows(2).Cells("select_icon").Value = True
 
-        Ctl(Of TextBox)(frm, "txtTesto").Focus()
-        SendKeys.SendWait("{ENTER}")
-        Application.DoEvents()
+        ' Enter as the form sees it with KeyPreview on.
+        Premi(frm, Keys.Enter)
 
         Assert.Equal("A01" & vbCrLf & "P02", m_ID.Text)
         Assert.Equal("Acqua naturale" & vbCrLf & "Pizza marinara", m_Text.Text)
@@ -107,6 +111,21 @@ Public Class frmRicercaDatiTouchTests
         Assert.Equal("", m_ID.Text)
         Assert.Equal("", m_Text.Text)
         Assert.False(frm.IsDisposed)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OperatorsCompareAndAPrefixOnANumberFallsBackToEquality()
+        Dim frm = Apri("Articoli prezzo", False)
+        Dim txtTesto = Ctl(Of TextBox)(frm, "txtTesto")
+        Ctl(Of ComboBox)(frm, "cmbField").SelectedItem = "Prezzo"
+        Ctl(Of ComboBox)(frm, "cmbOperazione").SelectedItem = "<"
+        txtTesto.Text = "5"
+        Assert.Equal("Articoli prezzo (Record: 2)", frm.Text)
+
+        Ctl(Of ComboBox)(frm, "cmbOperazione").SelectedItem = "="
+        txtTesto.Text = "6.5"
+        Assert.Equal("Articoli prezzo (Record: 1)", frm.Text)
         frm.Close()
     End Sub
 
