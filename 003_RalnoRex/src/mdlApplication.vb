@@ -98,6 +98,9 @@ Partial Module mdlApplication
         Return m_DemoVersion
     End Function
 
+    ''' <summary>The delivery service's barcode address, from the configuration (appSettings RalverixDeliveryGetBarcode); the shop key goes after it.</summary>
+    Public m_RalverixDeliveryGetBarcode As String = ConfigurationManager.AppSettings("RalverixDeliveryGetBarcode") & String.Empty
+
     ''' <summary>The RalveRix server address, from the configuration (appSettings RalveRixServer).</summary>
     Private Function getServerRalveRix() As String
         Return ConfigurationManager.AppSettings("RalveRixServer") & String.Empty
