@@ -298,12 +298,13 @@ namespace SqlServerStandIn
             else if (t[0].Is("UPDATE")) plan.CurCmd = 0xC5;
             else if (t[0].Is("DELETE")) plan.CurCmd = 0xC4;
             if (t[0].Is("INSERT") && !(At(1)?.Is("INTO") == true)) t.Insert(1, new Tok(K.Word, "INTO"));
+            if (t[0].Is("DELETE") && At(1)?.IsName == true && !At(1).Is("FROM") && !(At(2)?.Is("FROM") == true)) t.Insert(1, new Tok(K.Word, "FROM"));
             CollectTables();
             ConvertLiterals();
             InsertValues();
             RewriteCalls();
-            SelectHints();
             Concatenation();
+            SelectHints();
             NestedJoins();
             OrderByOutputNames();
             Top();
@@ -339,6 +340,17 @@ namespace SqlServerStandIn
         (ColType, int)? ColumnAt(int i, bool forward)
         {
             var k = At(i);
+            if (k != null && !forward && k.K == K.RP)
+            {
+                int depth = 0;
+                for (int j = i; j > 0; j--)
+                {
+                    if (t[j].K == K.RP) depth++;
+                    if (t[j].K == K.LP && --depth == 0) return CallType(j - 1);
+                }
+                return null;
+            }
+            if (k != null && forward && k.K == K.Word && At(i + 1)?.K == K.LP) return CallType(i);
             if (k == null || !k.IsName || NotAlias.Contains(k.T) && k.K == K.Word) return null;
             string qual = null, name;
             if (forward)
@@ -353,6 +365,27 @@ namespace SqlServerStandIn
                 if (At(i - 1)?.K == K.Dot && At(i - 2)?.IsName == true) qual = t[i - 2].T;
             }
             return Lookup(qual, name);
+        }
+
+        /// <summary>The type of a call to CAST, CONVERT, GETDATE or DATEADD at index i (else unknown).</summary>
+        (ColType, int)? CallType(int i)
+        {
+            var fn = At(i);
+            if (fn == null || fn.K != K.Word) return null;
+            certain = false;
+            if (fn.Is("GETDATE") || fn.Is("DATEADD")) return (ColType.DateTime, 0);
+            int rp = Match(i + 1);
+            if (fn.Is("CAST"))
+            {
+                int asAt = t.FindLastIndex(rp, rp - i, x => x.Is("AS"));
+                return asAt < 0 ? null : Schema.TypeOf(string.Concat(Range(asAt + 1, rp - 1).Select(x => x.T)));
+            }
+            if (fn.Is("CONVERT"))
+            {
+                int comma = t.FindIndex(i + 2, rp - i - 1, x => x.K == K.Comma);
+                return comma < 0 ? null : Schema.TypeOf(string.Concat(Range(i + 2, comma - 1).Select(x => x.T)));
+            }
+            return null;
         }
 
         bool certain;
@@ -431,7 +464,19 @@ namespace SqlServerStandIn
                 cols = t.Skip(i + 1).Take(e - i - 1).Where(k => k.IsName).Select(k => k.T).ToList();
                 i = e + 1;
             }
-            else cols = schema.Columns(table).Where(c => !schema.IsIdentity(table, c)).ToList();
+            else
+            {
+                // without a column list SQL Server leaves the identity out
+                cols = schema.Columns(table).Where(c => !schema.IsIdentity(table, c)).ToList();
+                if (At(i)?.Is("VALUES") == true && cols.Count > 0)
+                {
+                    var list = new List<Tok> { new Tok(K.LP, "(") };
+                    foreach (var c in cols) { if (list.Count > 1) list.Add(new Tok(K.Comma, ",")); list.Add(new Tok(K.Quoted, c)); }
+                    list.Add(new Tok(K.RP, ")"));
+                    t.InsertRange(i, list);
+                    i += list.Count;
+                }
+            }
             if (!(At(i)?.Is("VALUES") == true) || At(i + 1)?.K != K.LP) return;
             int end = Match(i + 1), col = 0, start = i + 2;
             for (int j = i + 2; j <= end; j++)
