@@ -12,6 +12,7 @@ Public Class frmDashPannelNew
     Private ReadOnly m_Moduli As String(,) = {
         {"HOME", "MOD-PER", "Personale"},
         {"HOME", "MOD-PRO", "Produzione"},
+        {"PRODOTTI", "MNU-SIN", "Sincronizza"},
         {"FORNITORI", "FOR-ORD", "Ordini Fornitori"},
         {"MAGAZZINO", "MAG-PRO", "Produzione"},
         {"IMPOSTAZIONI", "POS-IMP", "Impostazioni"}}
@@ -83,6 +84,9 @@ Public Class frmDashPannelNew
             Case "MOD-PRO", "MAG-PRO"
                 frmProduzione.ShowDialog()
                 frmProduzione.Dispose()
+            Case "MNU-SIN"
+                frmExportRalveRix.ShowDialog()
+                frmExportRalveRix.Dispose()
             Case "FOR-ORD"
                 frmFornitoriOrdini.ShowDialog()
                 frmFornitoriOrdini.Dispose()
