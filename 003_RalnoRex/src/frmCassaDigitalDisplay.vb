@@ -11,8 +11,15 @@ Public Class frmCassaDigitalDisplay
     End Sub
 
     Private Sub Aggiorna()
-        Dim dt As DataTable = getDataTable("SELECT TOP 1 Numero, Totale FROM Documenti WHERE id_cassa=" & My.Settings.CassaID & " ORDER BY id_sys DESC", "Documenti", Nothing, False)
-        If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
+        Dim dt As New DataTable("Documenti")
+        Try
+            Using cn As New SqlClient.SqlConnection(m_ConnectionString), da As New SqlClient.SqlDataAdapter("SELECT TOP 1 Numero, Totale FROM Documenti WHERE id_cassa=@cassa ORDER BY id_sys DESC", cn)
+                da.SelectCommand.Parameters.AddWithValue("@cassa", My.Settings.CassaID)
+                da.Fill(dt)
+            End Using
+        Catch ex As Exception
+        End Try
+        If dt.Rows.Count > 0 Then
             lblTotale.Text = "TOTALE" & vbCrLf & FormatCurrency(dt.Rows(0).Item("Totale"), 2)
         Else
             lblTotale.Text = Now.ToString("HH:mm")
