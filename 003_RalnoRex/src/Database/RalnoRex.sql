@@ -730,3 +730,6 @@ CREATE TABLE Utenti_Presenze_Log (
     Note   nvarchar(255) NULL,
     Stato  int NULL
 );
+
+-- Back office (BO): a booking's customer, read by the customer's bookings report.
+ALTER TABLE Prenotazioni ADD id_cli int NULL;

@@ -1,0 +1,200 @@
+''' <summary>
+''' Customer card: loads the customer named by m_id_cliente (or starts a new one), its
+''' statement and its fidelity movements, and joins the buttons the card offers.
+''' </summary>
+Partial Public Class frmClienti
+
+    Private Sub frmClienti_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        Static mBln As Boolean = False
+        If mBln = False Then
+            uiFormatForm(Me, True, False)
+            mBln = True
+        End If
+    End Sub
+
+    Private Sub frmClienti_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        btnFidelityPagamento.Visible = m_create_fidelity
+        If m_id_cliente > 0 Then
+            CompilaCliente(m_id_cliente)
+        Else
+            tsbNuovo_Click(sender, e)
+        End If
+        m_modified = False
+    End Sub
+
+    ''' <summary>
+    ''' Fills the card from the Clienti row, the same fields Salva writes.
+    ''' </summary>
+    Private Sub CompilaCliente(id_cliente As Long)
+        Dim dt As DataTable = getDataTable("SELECT * FROM Clienti WHERE id_sys=" & id_cliente, "Table", Nothing, True)
+        If dt.Rows.Count = 0 Then Exit Sub
+        Dim r As DataRow = dt.Rows(0)
+        txtID.Text = r("id_sys").ToString
+        txtFidelityCard.Text = r("NTessera").ToString
+        cmbTipoFidelityCard.SelectedIndex = If(IsDBNull(r("TipoFidelityCard")), -1, CInt(r("TipoFidelityCard")))
+        txtRiferiementoFattura.Tag = Val(r("id_rif").ToString)
+        If Val(r("id_rif").ToString) > 0 Then getRecord("Clienti", "id_sys", r("id_rif").ToString, "Cognome + ' ' + Nome", txtRiferiementoFattura.Text)
+        txtCategoria.Tag = Val(r("id_cat").ToString)
+        txtCognome.Text = r("Cognome").ToString
+        txtNome.Text = r("Nome").ToString
+        txtIndirizzo.Text = r("Indirizzo").ToString
+        txtCap.Text = r("Cap").ToString
+        txtCittà.Text = r("Citta").ToString
+        txtProvincia.Text = r("Provincia").ToString
+        txtRiferimentoCliente.Text = r("Riferimento").ToString
+        txtNazione.Text = r("Nazione").ToString
+        txtPartitaIva.Text = r("PartitaIva").ToString
+        txtCodFiscale.Text = r("CodFiscale").ToString
+        txtPrefisso.Text = r("Prefisso").ToString
+        txtTelefono.Text = r("Telefono").ToString
+        txtTelefono2.Text = r("Telefono2").ToString
+        txtEmail.Text = r("Email").ToString
+        txtFidelityCardPassword.Text = r("Password").ToString
+        txtSconto.Text = Val(r("Sconto").ToString)
+        txtCodiceDestinatarioSDI.Text = r("CodiceUfficio").ToString
+        cmbNewsletter.SelectedIndex = Val(r("Newsletter").ToString)
+        cmbDelivery.SelectedIndex = Val(r("Delivery").ToString)
+        cmbDeliveryListino.SelectedIndex = Val(r("Listino").ToString)
+        cmbBalckList.SelectedIndex = Val(r("BlackList").ToString)
+        txtNote.Text = r("Note").ToString
+        cmbDisattivato.SelectedIndex = Val(r("Disattivato").ToString)
+        txtFidelityCardScadenza.Text = If(IsDBNull(r("ScadenzaFidelityCard")), "", CDate(r("ScadenzaFidelityCard")).ToShortDateString)
+        txtConto.Tag = Val(r("id_con").ToString)
+        If Val(r("id_con").ToString) > 0 Then getRecord("Conti_Economici", "id_sys", r("id_con").ToString, "Descrizione", txtConto.Text)
+        txtDataNascita.Text = If(IsDBNull(r("DataNascita")), "", CDate(r("DataNascita")).ToShortDateString)
+        flpTag.Controls.Clear()
+        If r("tag").ToString <> String.Empty Then CompilaTag(r("tag").ToString)
+        CompilaMovimentiContabili()
+        CompilaMovimentiFidelity()
+    End Sub
+
+    ''' <summary>
+    ''' The card's movements, newest first.
+    ''' </summary>
+    Private Sub CompilaMovimentiFidelity()
+        dgMovimentoFidelity.Rows.Clear()
+        If Val(txtID.Text) = 0 Then Exit Sub
+        For Each r As DataRow In getDataTable("SELECT id_sys, Data, tipo, Importo, punti, Minuti FROM Clienti_Movimenti WHERE id_cli=" & Val(txtID.Text) & " ORDER BY Data DESC, id_sys DESC", "Table", Nothing, True).Rows
+            dgMovimentoFidelity.Rows.Add(r("id_sys"), r("Data"), If(r("tipo").ToString = "R", "RICARICA", "SCARICO"), FormatCurrency(Val(r("Importo").ToString), 2), Val(r("punti").ToString), Val(r("Minuti").ToString))
+        Next
+    End Sub
+
+    Private Sub tsbNuovo_Click(sender As Object, e As EventArgs)
+        For Each ctl As TextBox In {txtID, txtFidelityCard, txtCognome, txtNome, txtIndirizzo, txtCap, txtCittà, txtProvincia, txtRiferimentoCliente, txtPartitaIva, txtCodFiscale,
+                                    txtTelefono, txtTelefono2, txtEmail, txtFidelityCardPassword, txtSconto, txtCodiceDestinatarioSDI, txtNote, txtFidelityCardScadenza, txtConto, txtDataNascita,
+                                    txtRiferiementoFattura, txtCategoria}
+            ctl.Clear()
+        Next
+        txtRiferiementoFattura.Tag = 0
+        txtCategoria.Tag = 0
+        txtConto.Tag = 0
+        txtNazione.Text = "IT"
+        txtPrefisso.Text = "+39"
+        txtSconto.Text = "0"
+        cmbTipoFidelityCard.SelectedIndex = -1
+        For Each cmb As ComboBox In {cmbNewsletter, cmbDelivery, cmbDeliveryListino, cmbBalckList, cmbDisattivato}
+            cmb.SelectedIndex = If(cmb.Items.Count > 0, 0, -1)
+        Next
+        flpTag.Controls.Clear()
+        dgMovimentoContabile.Rows.Clear()
+        dgMovimentoFidelity.Rows.Clear()
+        m_modified = False
+    End Sub
+
+    ''' <summary>
+    ''' Points card: takes points off the card (a negative points movement).
+    ''' </summary>
+    Private Sub FidelityScaricaPunti()
+        Dim frmKey As New frmTastieraNumerica
+        frmKey.m_Title = "Scarico Punti"
+        frmKey.btnPercentuale.Visible = False
+        frmKey.btnPer.Visible = False
+        frmKey.ShowDialog()
+        Dim decPunti As Decimal = frmKey.m_Value
+        frmKey.Dispose()
+        If decPunti = 0 Then Exit Sub
+        If MsgBoxExt("Vuoi confermare lo scarico di punti " & decPunti & " ?", False, False, False, Nothing, "") <> Windows.Forms.DialogResult.OK Then Exit Sub
+        If setClienteFidelityCardRicarica(Val(txtID.Text), 0, -Math.Abs(decPunti), 0) Then CompilaMovimentiFidelity()
+    End Sub
+
+    ''' <summary>
+    ''' Top-up slip on the pre-bill receipt printer.
+    ''' </summary>
+    Private Sub StampaRicaricaFidelityCard(sCard As String, sCognome As String, sNome As String, sRiferimento As String, nEuro As Decimal, nMinuti As Decimal, sDescrizione As String)
+        Dim oClsPrint80mm As New clsPrint80mm
+        If My.Settings.StampantePreconto <> String.Empty Then oClsPrint80mm.m_printer_name = My.Settings.StampantePreconto
+        oClsPrint80mm.PrintIntestazioneAzienda(1, 9, False, 0, False, False, False)
+        oClsPrint80mm.PrintRow("", 0, 10, False, 0, False, "")
+        oClsPrint80mm.PrintRow("RICARICA FIDELITY CARD N. " & sCard, 1, 10, True, 0, False, "")
+        oClsPrint80mm.PrintRow((sCognome & " " & sNome).ToUpper, 1, 10, False, 0, False, "")
+        If sRiferimento <> String.Empty Then oClsPrint80mm.PrintRow(sRiferimento.ToUpper, 1, 10, False, 0, False, "")
+        oClsPrint80mm.PrintRow("", 0, 10, False, 0, False, "")
+        If nEuro <> 0 Then oClsPrint80mm.PrintRow("RICARICA " & FormatCurrency(nEuro, 2), 1, 12, True, 0, False, "")
+        If nMinuti <> 0 Then oClsPrint80mm.PrintRow("MINUTI " & nMinuti, 1, 12, True, 0, False, "")
+        If sDescrizione <> String.Empty Then oClsPrint80mm.PrintRow(sDescrizione, 1, 10, False, 0, False, "")
+        oClsPrint80mm.PrintRow(Now.ToString, 1, 9, False, 0, False, "")
+        oClsPrint80mm.Print(1)
+    End Sub
+
+    Private Sub btnTastiera_Click(sender As Object, e As EventArgs) Handles btnTastiera.Click
+        tsbTastiera_Click(sender, e)
+    End Sub
+
+    Private Sub btnPrenotazioni_Hook(sender As Object, e As EventArgs) Handles btnPrenotazioni.Click
+        btnPrenotazioni_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Invoice (F), credit note (N) or debit note (D) for this customer.
+    ''' </summary>
+    Private Sub ApriDocumento(sTipo As String)
+        If Val(txtID.Text) = 0 Then Exit Sub
+        Dim frm As New frmClientiFatturaManuale
+        frm.m_Tipo = sTipo
+        frm.m_id_cliente = Val(txtID.Text)
+        frm.ShowDialog()
+        frm.Dispose()
+        CompilaMovimentiContabili()
+    End Sub
+
+    Private Sub btnFattura_Click(sender As Object, e As EventArgs) Handles btnFattura.Click
+        ApriDocumento("F")
+    End Sub
+
+    Private Sub btnNotaCredito_Click(sender As Object, e As EventArgs) Handles btnNotaCredito.Click
+        ApriDocumento("N")
+    End Sub
+
+    Private Sub btnNotaDebito_Click(sender As Object, e As EventArgs) Handles btnNotaDebito.Click
+        ApriDocumento("D")
+    End Sub
+
+    Private Sub btnPreventivo_Click(sender As Object, e As EventArgs) Handles btnPreventivo.Click
+        If Val(txtID.Text) = 0 Then Exit Sub
+        Dim frm As New frmClientiPreventivi
+        frm.m_id_cliente = Val(txtID.Text)
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    Private Sub btnStmpaGrid_Click(sender As Object, e As EventArgs) Handles btnStmpaGrid.Click
+        StampaGrid(dgMovimentoContabile, "Movimenti Contabili - " & txtCognome.Text & " " & txtNome.Text, "", Nothing, False, True, True, 0, False, False, True)
+    End Sub
+
+    ''' <summary>
+    ''' The customer whose data go on the invoices issued to this one.
+    ''' </summary>
+    Private Sub btnSceltaCliente_Click(sender As Object, e As EventArgs) Handles btnSceltaCliente.Click
+        SceltaCliente(Me, txtRiferiementoFattura, txtRiferiementoFattura, False, False)
+        txtRiferiementoFattura.Tag = Val(txtRiferiementoFattura.Tag)
+    End Sub
+
+    Private Sub txtPartitaIva_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtPartitaIva.Validating
+        e.Cancel = Not CheckPartitaIVA(txtPartitaIva.Text, False, True)
+    End Sub
+
+    Private Sub txtSconto_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtSconto.Validating
+        e.Cancel = ValidateControl(ValidateTipoDati.Numerico, sender, 2)
+    End Sub
+
+End Class
