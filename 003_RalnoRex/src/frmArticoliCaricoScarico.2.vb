@@ -5,7 +5,7 @@ Partial Public Class frmArticoliCaricoScarico
 
     Dim clsControllaCampi As New clsValidateDati
 
-    Dim m_TIPO As String = String.Empty
+    Public m_TIPO As String = String.Empty
     Dim m_NOTE As String = String.Empty
     Dim m_ODA As Long = 0
     Dim m_ODA_List As String = String.Empty

@@ -1288,7 +1288,6 @@ Partial Class frmArticoliCaricoScarico
         '
         'cSerialPortBarcode
         '
-        Me.cSerialPortBarcode.DiscardNull = True
         Me.cSerialPortBarcode.PortName = "COM2"
         Me.cSerialPortBarcode.ReadBufferSize = 8192
         '

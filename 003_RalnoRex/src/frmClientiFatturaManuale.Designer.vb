@@ -777,7 +777,6 @@ Partial Class frmClientiFatturaManuale
         '
         'cSerialPortBarcode
         '
-        Me.cSerialPortBarcode.DiscardNull = True
         Me.cSerialPortBarcode.PortName = "COM2"
         Me.cSerialPortBarcode.ReadBufferSize = 8192
         '

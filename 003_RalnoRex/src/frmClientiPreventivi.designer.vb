@@ -806,7 +806,6 @@ Partial Class frmClientiPreventivi
         '
         'cSerialPortBarcode
         '
-        Me.cSerialPortBarcode.DiscardNull = True
         Me.cSerialPortBarcode.PortName = "COM2"
         Me.cSerialPortBarcode.ReadBufferSize = 8192
         '

@@ -15,7 +15,12 @@ Public Class frmDashPannelNew
         {"PRODOTTI", "MNU-SIN", "Sincronizza"},
         {"FORNITORI", "FOR-ORD", "Ordini Fornitori"},
         {"MAGAZZINO", "MAG-PRO", "Produzione"},
-        {"IMPOSTAZIONI", "POS-IMP", "Impostazioni"}}
+        {"IMPOSTAZIONI", "POS-IMP", "Impostazioni"},
+        {"MAGAZZINO", "MAG-CAR", "Carico Magazzino"},
+        {"MAGAZZINO", "MAG-SCA", "Scarico Magazzino"},
+        {"MAGAZZINO", "MOD-MAG", "Magazzino"},
+        {"MAGAZZINO", "ART-CAR", "Carico Immediato"},
+        {"FORNITORI", "FOR-MOV", "Movimenti Fornitori"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -93,6 +98,19 @@ Public Class frmDashPannelNew
             Case "POS-IMP"
                 frmOpzioni.ShowDialog()
                 frmOpzioni.Dispose()
+            Case "MAG-CAR", "MAG-SCA", "MOD-MAG", "FOR-MOV"
+                If Not getAutorizzazioneUtente(m_Key_Frm_Carico, True, True) Then Exit Sub
+                Dim frm As New frmArticoliCaricoScarico
+                frm.m_TIPO = If(sCodice = "MAG-SCA", "S", "C")
+                frm.ShowDialog()
+                frm.Dispose()
+            Case "ART-CAR"
+                Dim txtId As New TextBox, txtArticolo As New TextBox
+                If SceltaArticoloMagazzino(Me, txtId, txtArticolo, "") Then
+                    frmArticoliCaricoImmediato.m_IdArticolo = Val(txtId.Text)
+                    frmArticoliCaricoImmediato.ShowDialog()
+                    frmArticoliCaricoImmediato.Dispose()
+                End If
         End Select
     End Sub
 

@@ -725,7 +725,6 @@ Partial Class frmFornitoriFatturaManuale
         '
         'cSerialPortBarcode
         '
-        Me.cSerialPortBarcode.DiscardNull = True
         Me.cSerialPortBarcode.PortName = "COM2"
         Me.cSerialPortBarcode.ReadBufferSize = 8192
         '

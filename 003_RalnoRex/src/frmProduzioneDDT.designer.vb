@@ -950,7 +950,6 @@ Partial Class frmProduzioneDDT
         Me.tabDati.Size = New System.Drawing.Size(1003, 380)
         Me.tabDati.TabIndex = 9
         'cSerialPortBarcode
-        Me.cSerialPortBarcode.DiscardNull = True
         Me.cSerialPortBarcode.PortName = "COM2"
         Me.cSerialPortBarcode.ReadBufferSize = 8192
         'btnArticoli

@@ -125,6 +125,10 @@ Partial Module mdlGenerale
         Return If(oId Is Nothing, 0, CLng(oId))
     End Function
 
+    Public Function SceltaFornitore(frmOwner As Form, ctlId As Object, ctlText As Object) As Boolean
+        Return SceltaDati(frmOwner, ctlId, ctlText, "Fornitori", "SELECT id_sys, RagioneSociale AS Fornitore, PartitaIva, Citta FROM Fornitori ORDER BY RagioneSociale", "id_sys", "Fornitore")
+    End Function
+
     Public Function getClienteByFidelityCard(sCard As String) As Long
         Dim oId As Object = getScalareBO("SELECT TOP 1 id_sys FROM Clienti WHERE NTessera=@p0 ORDER BY id_sys DESC", sCard)
         Return If(oId Is Nothing, 0, CLng(oId))
