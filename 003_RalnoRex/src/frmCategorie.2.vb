@@ -11,7 +11,7 @@ Imports Newtonsoft.Json
 Partial Public Class frmCategorie
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmCategorie_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmCategorie_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim n_reparto As Integer
         Dim n_sottocategoria As Integer = Val(txtSottoCategoria.Tag)
 
@@ -39,7 +39,7 @@ Partial Public Class frmCategorie
         End If
     End Sub
 
-    Private Sub btnCategoriaColore_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnCategoriaColore_Click(sender As System.Object, e As System.EventArgs) Handles btnCategoriaColore.Click
         Dim frm As New frmSetColor
 
         frm.m_back_color = btnCategoriaColore.BackColor
@@ -109,17 +109,17 @@ Partial Public Class frmCategorie
         End If
     End Sub
 
-    Private Sub cmbCategoriaEcr_SelectedIndexChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub cmbCategoriaEcr_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbCategoriaEcr.SelectedIndexChanged
         cmbSottocategoriaEcr.Text = cmbCategoriaEcr.Text
     End Sub
 
-    Private Sub btnTraduzioni_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnTraduzioni_Click(sender As System.Object, e As System.EventArgs) Handles btnTraduzioni.Click
         frmTraduzioneLista.m_tipo = "C"
         frmTraduzioneLista.ShowDialog()
         frmTraduzioneLista.Dispose()
     End Sub
 
-    Private Sub btnTastiera_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnTastiera_Click(sender As System.Object, e As System.EventArgs) Handles btnTastiera.Click
         ApriTastieraWindows(Me, True, False)
     End Sub
 

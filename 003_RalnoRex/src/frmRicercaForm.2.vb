@@ -142,7 +142,7 @@ Partial Public Class frmRicercaForm
         End If
 
     End Sub
-    Private Sub btnNew_Click(sender As Object, e As EventArgs)
+    Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btnNew.Click
         ' The same button either returns the chosen record or starts a new one, depending on its
         ' caption.
         If btnNew.Text = "SELEZIONA" Then
@@ -167,7 +167,7 @@ Partial Public Class frmRicercaForm
         ' Focus goes back to the first filter so the next item can be searched for at once.
         txtFilter1.Focus()
     End Sub
-    Private Sub dgView_CellClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgView_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgView.CellClick
 
         ' Column 1 deletes; any other column edits. A header click passes RowIndex -1.
         If e.ColumnIndex = 1 Then
@@ -178,7 +178,7 @@ Partial Public Class frmRicercaForm
             setEditRecord(e.RowIndex)
         End If
     End Sub
-    Private Sub dgView_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub dgView_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgView.CellDoubleClick
         ' Double-click returns a record only when the key is TAB_CAS, in any letter case.
         If m_key.ToUpper = "TAB_CAS" Then
             Try

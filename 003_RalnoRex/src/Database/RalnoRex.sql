@@ -733,3 +733,10 @@ CREATE TABLE Utenti_Presenze_Log (
 
 -- Back office (BO): a booking's customer, read by the customer's bookings report.
 ALTER TABLE Prenotazioni ADD id_cli int NULL;
+-- Category names per language (frmTraduzioneLista).
+CREATE TABLE Categorie_Traduzioni (
+    id_sys      int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    id_cat      int NULL,
+    Lingua      nvarchar(255) NULL,
+    Descrizione nvarchar(255) NULL
+);
