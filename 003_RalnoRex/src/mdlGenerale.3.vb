@@ -28,8 +28,8 @@ Partial Module mdlGenerale
         Dim oFont5 As Font = FontFactory.GetFont("Helvetica", 8, Font.NORMAL)
 
         'Setting dei colori da utilizzare nel documento
-        Dim oColorGrigio_1 As New iTextSharp.text.Color(235, 235, 235)
-        Dim oColorGrigio_2 As New iTextSharp.text.Color(190, 190, 190)
+        Dim oColorGrigio_1 As New iTextSharp.text.BaseColor(235, 235, 235)
+        Dim oColorGrigio_2 As New iTextSharp.text.BaseColor(190, 190, 190)
 
         ' From here on, a failing statement is skipped rather than raised, and execution continues
         ' with the next one. The path is returned whether or not the file was fully written.
@@ -73,7 +73,7 @@ Partial Module mdlGenerale
 
         'Tabella di intestazione
         Dim oHeader As New iTextSharp.text.Table(1)
-        oHeader.WidthPercentage = 100
+        oHeader.Width = 100
         oHeader.Border = 0
 
         'Primo rigo: Logo + titolo
@@ -108,7 +108,7 @@ Partial Module mdlGenerale
 
         oTabella.TableFitsPage = True
         oTabella.Cellpadding = 2
-        oTabella.WidthPercentage = 100
+        oTabella.Width = 100
         oTabella.BorderColor = oColorGrigio_2
 
         'Larghezza colonne
@@ -201,9 +201,9 @@ Partial Module mdlGenerale
         Dim oFont3B As Font = FontFactory.GetFont("Helvetica", 6 + nFontIncrement, Font.BOLD)
 
         'Setting dei colori da utilizzare nel documento
-        Dim oColorGrigio_1 As New iTextSharp.text.Color(200, 200, 200)
-        Dim oColorGrigio_2 As New iTextSharp.text.Color(220, 220, 220)
-        Dim oColorGrigio_3 As New iTextSharp.text.Color(230, 230, 230)
+        Dim oColorGrigio_1 As New iTextSharp.text.BaseColor(200, 200, 200)
+        Dim oColorGrigio_2 As New iTextSharp.text.BaseColor(220, 220, 220)
+        Dim oColorGrigio_3 As New iTextSharp.text.BaseColor(230, 230, 230)
 
         On Error Resume Next
 
@@ -269,7 +269,7 @@ Partial Module mdlGenerale
         oTabella = New iTextSharp.text.Table(nCount)
         oTabella.TableFitsPage = True
         oTabella.Cellpadding = 2
-        oTabella.WidthPercentage = 100
+        oTabella.Width = 100
         oTabella.BorderColor = oColorGrigio_2
 
         'Larghezza colonne
@@ -415,8 +415,8 @@ Partial Module mdlGenerale
         Dim oFont3B As Font = FontFactory.GetFont("Helvetica", 10, Font.BOLD)
 
         'Setting dei colori da utilizzare nel documento
-        Dim oColorGrigio_1 As New iTextSharp.text.Color(235, 235, 235)
-        Dim oColorGrigio_2 As New iTextSharp.text.Color(200, 200, 200)
+        Dim oColorGrigio_1 As New iTextSharp.text.BaseColor(235, 235, 235)
+        Dim oColorGrigio_2 As New iTextSharp.text.BaseColor(200, 200, 200)
 
         On Error Resume Next
 
@@ -456,7 +456,7 @@ Partial Module mdlGenerale
 
         'Tabella di intestazione
         Dim oHeader As New iTextSharp.text.Table(1)
-        oHeader.WidthPercentage = 100
+        oHeader.Width = 100
         oHeader.Border = 0
 
         'Primo rigo: Logo
@@ -482,7 +482,7 @@ Partial Module mdlGenerale
 
         oTabella.TableFitsPage = True
         oTabella.Cellpadding = 2
-        oTabella.WidthPercentage = 100
+        oTabella.Width = 100
         oTabella.BorderColor = oColorGrigio_2
 
         'Larghezza colonne
@@ -564,9 +564,9 @@ Partial Module mdlGenerale
         Dim oFont3 As Font = FontFactory.GetFont("Helvetica", 8, Font.NORMAL)
         Dim oFont3B As Font = FontFactory.GetFont("Helvetica", 8, Font.BOLD)
 
-        Dim oColorGrigio_1 As New iTextSharp.text.Color(200, 200, 200)
-        Dim oColorGrigio_2 As New iTextSharp.text.Color(220, 220, 220)
-        Dim oColorGrigio_3 As New iTextSharp.text.Color(230, 230, 230)
+        Dim oColorGrigio_1 As New iTextSharp.text.BaseColor(200, 200, 200)
+        Dim oColorGrigio_2 As New iTextSharp.text.BaseColor(220, 220, 220)
+        Dim oColorGrigio_3 As New iTextSharp.text.BaseColor(230, 230, 230)
 
         On Error Resume Next
 
@@ -580,7 +580,7 @@ Partial Module mdlGenerale
 
         oTabella.TableFitsPage = True
         oTabella.Cellpadding = 2
-        oTabella.WidthPercentage = 100
+        oTabella.Width = 100
         oTabella.BorderColor = oColorGrigio_2
 
         'Evidenzio che l'header andrà replicato in ogni pagina di stampa

@@ -49,11 +49,11 @@ Partial Module mdlGenerale
         Dim fontBold As Font = FontFactory.GetFont("Helvetica", 7 + nFontIncrement, Font.BOLD)
         Dim fontTotali As Font = FontFactory.GetFont("Helvetica", 9 + nFontIncrement, Font.BOLD)
 
-        Dim Grigio As New Color(200, 200, 200)
-        Dim Bianco As New Color(255, 255, 255)
+        Dim Grigio As New BaseColor(200, 200, 200)
+        Dim Bianco As New BaseColor(255, 255, 255)
 
         'aggiungiamo il giallo più bianco che piace sempre nelle gridview
-        Dim Giallo As New Color(230, 230, 230)
+        Dim Giallo As New BaseColor(230, 230, 230)
 
         ' With this in force, a failing statement is skipped and the next one runs. A missing
         ' column or a value that will not convert does not stop the printout; the affected cell or
@@ -104,7 +104,7 @@ Partial Module mdlGenerale
         Dim myTable As New Table(NumColonne)
         myTable.TableFitsPage = True
         myTable.Cellpadding = 2
-        myTable.WidthPercentage = 100
+        myTable.Width = 100
         myTable.BorderColor = Bianco
         'setta qui, sennò mette anche il cell padding
         myTable.LastHeaderRow = 1
@@ -294,7 +294,7 @@ Partial Module mdlGenerale
                 Dim myTable2 As New Table(3)
                 myTable2.TableFitsPage = True
                 myTable2.Cellpadding = 2
-                myTable2.WidthPercentage = 100
+                myTable2.Width = 100
                 myTable2.BorderColor = Bianco
 
                 'se lo sweith si è discostato da quello nullo
@@ -500,8 +500,8 @@ Partial Module mdlGenerale
         Dim fontNormale As Font = FontFactory.GetFont("Helvetica", 9, Font.NORMAL) 'intestazione lista
         Dim fontBold As Font = FontFactory.GetFont("Helvetica", 10, Font.ITALIC)
 
-        Dim Grigio As New Color(235, 235, 235)
-        Dim Bianco As New Color(255, 255, 255)
+        Dim Grigio As New BaseColor(235, 235, 235)
+        Dim Bianco As New BaseColor(255, 255, 255)
 
         On Error Resume Next
 
@@ -529,7 +529,7 @@ Partial Module mdlGenerale
         Dim myTable As New Table(2)
         myTable.TableFitsPage = True
         myTable.Cellpadding = 0
-        myTable.WidthPercentage = 100
+        myTable.Width = 100
         ' The percentages give 90 for the item text and 10 for the price.
         myTable.Widths = New Single() {90, 10}
         myTable.BorderColor = Bianco

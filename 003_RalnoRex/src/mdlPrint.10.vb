@@ -27,7 +27,7 @@ Partial Module mdlPrint
         Dim fCell As Font = FontFactory.GetFont(FontFactory.HELVETICA, 8)
         Dim fInfo As Font = FontFactory.GetFont(FontFactory.HELVETICA, 11)
 
-        Dim colGray As New Color(235, 235, 235)
+        Dim colGray As New BaseColor(235, 235, 235)
         ' Any failing statement below is skipped and execution moves on, so an unparsable or
         ' incomplete XML gives a partial header instead of an exception.
         On Error Resume Next
@@ -45,7 +45,7 @@ Partial Module mdlPrint
         ' Two equal columns: supplier on the left, customer on the right.
         t.Widths = New Single() {50.0F, 50.0F}
         t.Cellpadding = 1
-        t.WidthPercentage = 100
+        t.Width = 100
         t.Border = 0
 
         ' With an empty sXml the table gets no cells but is still added below.

@@ -9,8 +9,8 @@ Module mdlPrint
     Private pdfFontBold As iTextSharp.text.Font
     Private pdfFontTotale As iTextSharp.text.Font
     Private pdfFontPiePagina As iTextSharp.text.Font
-    Private colBordoTab As iTextSharp.text.Color
-    Private colSfondoTab As iTextSharp.text.Color
+    Private colBordoTab As iTextSharp.text.BaseColor
+    Private colSfondoTab As iTextSharp.text.BaseColor
 
     ''' <summary>
     ''' Builds the outstanding-sales statement as a PDF in the temp folder and opens it.
@@ -69,7 +69,7 @@ Module mdlPrint
         PDFTable.Widths = nWidths
         PDFTable.Alignment = Element.ALIGN_RIGHT
         PDFTable.Cellpadding = 1
-        PDFTable.WidthPercentage = 100
+        PDFTable.Width = 100
 
 
         'Tolgo tutti i bordi alla tabella
@@ -152,7 +152,7 @@ Module mdlPrint
         nW(2) = 12
         nW(3) = 12
         PDFTable.Widths = nW
-        PDFTable.WidthPercentage = 100
+        PDFTable.Width = 100
         PDFTable.BorderColor = colBordoTab
         PDFTable.BorderWidth = 0.3
         PDFTable.DefaultCellBorderColor = colBordoTab
@@ -269,7 +269,7 @@ Module mdlPrint
         nWidths6(2) = 18.3
         nWidths6(3) = 45
         PDFTable.Widths = nWidths6
-        PDFTable.WidthPercentage = 100
+        PDFTable.Width = 100
         PDFTable.Offset = 0
         PDFTable.Cellpadding = 2
         PDFTable.Alignment = Element.ALIGN_LEFT
@@ -337,7 +337,7 @@ Module mdlPrint
         nW2(1) = 30
         nW2(2) = 15
         PDFTable.Widths = nW2
-        PDFTable.WidthPercentage = 100
+        PDFTable.Width = 100
         PDFTable.Offset = 0
         PDFTable.Cellpadding = 2
         PDFTable.BorderColor = colBordoTab

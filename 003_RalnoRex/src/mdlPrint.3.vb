@@ -90,7 +90,7 @@ Partial Module mdlPrint
         pdfTable.Widths = New Single() {25.0F, 25.0F, 25.0F, 25.0F}
         pdfTable.Alignment = Element.ALIGN_RIGHT
         pdfTable.Cellpadding = 2
-        pdfTable.WidthPercentage = 100
+        pdfTable.Width = 100
         pdfTable.Border = Rectangle.NO_BORDER
         pdfTable.DefaultCellBorderColor = colBordoTab
         pdfTable.DefaultCellBorderWidth = 0.3
@@ -141,7 +141,7 @@ Partial Module mdlPrint
         pdfTable.Offset = 0
         pdfTable.Alignment = Element.ALIGN_RIGHT
         pdfTable.Cellpadding = 2
-        pdfTable.WidthPercentage = 100
+        pdfTable.Width = 100
         pdfTable.Border = Rectangle.NO_BORDER
         pdfTable.DefaultCellBorderColor = colBordoTab
         pdfTable.DefaultCellBorderWidth = 0.3
@@ -192,7 +192,7 @@ Partial Module mdlPrint
         ' Relative column widths. The description column takes most of the space, so the seven
         ' cells of every row must be added in this header order.
         pdfTable.Widths = New Single() {5.0F, 5.0F, 8.0F, 60.0F, 8.0F, 12.0F, 12.0F}
-        pdfTable.WidthPercentage = 100
+        pdfTable.Width = 100
         pdfTable.BorderColor = colBordoTab
         pdfTable.BorderWidth = 0.3
         pdfTable.DefaultCellBorderColor = colBordoTab
@@ -569,7 +569,7 @@ Partial Module mdlPrint
         'Nuova Tabella----------------------------------------
         pdfTable = New Table(4)
         pdfTable.Widths = New Single() {18.4, 18.3, 18.3, 45}
-        pdfTable.WidthPercentage = 100
+        pdfTable.Width = 100
         pdfTable.Offset = 0
         pdfTable.Cellpadding = 2
         pdfTable.Alignment = Element.ALIGN_LEFT
@@ -652,7 +652,7 @@ Partial Module mdlPrint
 
         pdfTable = New Table(3)
         pdfTable.Widths = New Single() {55.0F, 30.0F, 15.0F}
-        pdfTable.WidthPercentage = 100
+        pdfTable.Width = 100
         pdfTable.Offset = 0
         pdfTable.Cellpadding = 2
         pdfTable.BorderColor = colBordoTab
@@ -786,7 +786,7 @@ Partial Module mdlPrint
         'trasporto
         pdfTable = New Table(2)
         pdfTable.Widths = New Single() {55.0F, 45.0F}
-        pdfTable.WidthPercentage = 100
+        pdfTable.Width = 100
         pdfTable.Offset = 0
         pdfTable.Cellpadding = 2
         pdfTable.Alignment = Element.ALIGN_LEFT
@@ -816,7 +816,7 @@ Partial Module mdlPrint
         pdfTable.Widths = New Single() {55.0F, 45.0F}
         pdfTable.Offset = 3
         pdfTable.Cellpadding = 1
-        pdfTable.WidthPercentage = 100
+        pdfTable.Width = 100
         pdfTable.Border = Rectangle.NO_BORDER
 
         Dim objBarCode As New Barcode128
@@ -824,10 +824,8 @@ Partial Module mdlPrint
         ' "odl_001234". Longer ids print in full.
         objBarCode.Code = "odl_" & Format(Val(rsTestataDoc.Rows(0)("id_sys")), "000000")
 
-        ' The barcode is drawn to a bitmap and embedded as PNG, so it appears as a raster image in
-        ' the PDF.
-        Dim bmp As System.Drawing.Image = objBarCode.CreateDrawingImage(System.Drawing.Color.Black, System.Drawing.Color.White)
-        Dim iTextImg As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(bmp, System.Drawing.Imaging.ImageFormat.Png)
+        ' The barcode is drawn as vector bars on the page (a template image).
+        Dim iTextImg As iTextSharp.text.Image = objBarCode.CreateImageWithBarcode(writer.DirectContent, Nothing, Nothing)
         pdfCell = New Cell
         pdfCell.AddElement(New Paragraph("", pdfFont))
         pdfCell.Border = Rectangle.NO_BORDER

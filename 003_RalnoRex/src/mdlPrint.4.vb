@@ -110,7 +110,7 @@ Partial Module mdlPrint
         tab.Widths = New Single() {18, 12, 12, 25, 25}
         tab.Alignment = Element.ALIGN_RIGHT
         tab.Cellpadding = 1
-        tab.WidthPercentage = 100
+        tab.Width = 100
         tab.Border = 0
 
         tab.DefaultCellBorderColor = colBordoTab
@@ -222,7 +222,7 @@ Partial Module mdlPrint
         tab.Cellpadding = 1
         tab.Cellspacing = 1
         tab.Widths = New Single() {8, 60, 5, 5, 14, 14}
-        tab.WidthPercentage = 100
+        tab.Width = 100
         tab.BorderColor = colBordoTab
         tab.BorderWidth = 0.3
         tab.DefaultCellBorderColor = colBordoTab
@@ -687,7 +687,7 @@ Partial Module mdlPrint
 
         tab = New Table(4)
         tab.Widths = New Single() {18.4, 18.3, 18.3, 45}
-        tab.WidthPercentage = 100
+        tab.Width = 100
         tab.Offset = 0
         tab.Cellpadding = 2
         tab.Alignment = Element.ALIGN_LEFT
@@ -795,7 +795,7 @@ Partial Module mdlPrint
         'Stampo la tabella con le note
         tab = New Table(3)
         tab.Widths = New Single() {55, 30, 15}
-        tab.WidthPercentage = 100
+        tab.Width = 100
         tab.Offset = 0
         tab.Cellpadding = 2
 

@@ -119,7 +119,7 @@ Partial Module mdlPrint
         tabella.Widths = New Single() {20, 20, 14, 18, 45}
         tabella.Alignment = Element.ALIGN_RIGHT
         tabella.Cellpadding = 1
-        tabella.WidthPercentage = 100
+        tabella.Width = 100
         tabella.Border = 0
         tabella.DefaultCellBorderColor = colBordoTab
         tabella.DefaultCellBorderWidth = 0.3
@@ -216,7 +216,7 @@ Partial Module mdlPrint
         tabella.Cellpadding = 0
         tabella.Cellspacing = 1
         tabella.Widths = New Single() {8, 70, 6, 12, 12}
-        tabella.WidthPercentage = 100
+        tabella.Width = 100
         tabella.BorderColor = colBordoTab
         tabella.BorderWidth = 0.3
         tabella.DefaultCellBorderColor = colBordoTab
@@ -446,7 +446,7 @@ Partial Module mdlPrint
 
         tabella = New Table(4)
         tabella.Widths = New Single() {18.4F, 18.3F, 18.3F, 45}
-        tabella.WidthPercentage = 100
+        tabella.Width = 100
         tabella.Offset = 0
         tabella.Cellpadding = 2
         tabella.Alignment = Element.ALIGN_LEFT
@@ -480,7 +480,7 @@ Partial Module mdlPrint
         Dim dtbImposta As Decimal = 0 'sommatoria di tutte le iva
         ' The VAT summary is built from every item row plus the discount, not only from the rows
         ' printed above.
-        Dim dtbIvaFattura As DataTable = getDataTableIvaFattura(dtbItem, dSconto)
+        Dim dtbIvaFattura As DataTable = getDataTableIvaFatturaPrimaNota(dtbItem, dSconto)
         Dim contariga As Integer = 0
 
         For Each r As DataRow In dtbIvaFattura.Rows
@@ -528,7 +528,7 @@ Partial Module mdlPrint
 
         tabella = New Table(3)
         tabella.Widths = New Single() {55, 30, 15}
-        tabella.WidthPercentage = 100
+        tabella.Width = 100
         tabella.Offset = 0
         tabella.Cellpadding = 2
         tabella.BorderColor = colBordoTab

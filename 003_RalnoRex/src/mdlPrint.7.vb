@@ -98,7 +98,7 @@ Partial Module mdlPrint
         tabInts.Widths = New Single() {14.0F, 12.0F, 12.0F, 25.0F, 25.0F}
         tabInts.Alignment = Element.ALIGN_RIGHT
         tabInts.Cellpadding = 1
-        tabInts.WidthPercentage = 100
+        tabInts.Width = 100
         tabInts.Border = 0
         tabInts.DefaultCellBorderColor = colBordoTab
         tabInts.DefaultCellBorderWidth = 0.3
@@ -164,7 +164,7 @@ Partial Module mdlPrint
         tabPrevItem.Cellspacing = 1
         ' Six relative widths summing to 118, so the description takes about 59% of the row.
         tabPrevItem.Widths = New Single() {70.0F, 8.0F, 6.0F, 6.0F, 14.0F, 14.0F}
-        tabPrevItem.WidthPercentage = 100
+        tabPrevItem.Width = 100
         tabPrevItem.BorderColor = colBordoTab
         tabPrevItem.BorderWidth = 0.3
         tabPrevItem.DefaultCellBorderColor = colBordoTab
@@ -423,7 +423,7 @@ Partial Module mdlPrint
         tabPrevItem = New Table(4)
         ' Four widths that sum to 100, one per column of the summary table.
         tabPrevItem.Widths = New Single() {18.4, 18.3, 18.3, 45}
-        tabPrevItem.WidthPercentage = 100
+        tabPrevItem.Width = 100
         tabPrevItem.Offset = 0
         tabPrevItem.Cellpadding = 2
         tabPrevItem.Alignment = Element.ALIGN_LEFT
@@ -502,7 +502,7 @@ Partial Module mdlPrint
         'tabella scadenze documento
         tabPrevItem = New Table(3)
         tabPrevItem.Widths = New Single() {55, 30, 15}
-        tabPrevItem.WidthPercentage = 100
+        tabPrevItem.Width = 100
         tabPrevItem.Offset = 0
         tabPrevItem.Cellpadding = 2
         tabPrevItem.BorderColor = colBordoTab

@@ -96,7 +96,7 @@ Partial Module mdlPrint
 		tbOutput.Widths = New Single() {14, 12, 12, 25, 25}
 		tbOutput.Alignment = Element.ALIGN_RIGHT
 		tbOutput.Cellpadding = 1
-		tbOutput.WidthPercentage = 100
+		tbOutput.Width = 100
 		tbOutput.Border = 0
 
 		tbOutput.DefaultCellBorderColor = colBordoTab
@@ -179,7 +179,7 @@ Partial Module mdlPrint
 		' fills one table row; adding or dropping a cell shifts every later cell into the wrong
 		' column.
 		tbOutput.Widths = New Single() {70, 6, 8, 6, 14, 14}
-		tbOutput.WidthPercentage = 100
+		tbOutput.Width = 100
 		tbOutput.BorderColor = colBordoTab
 		tbOutput.BorderWidth = 0.3
 
@@ -497,7 +497,7 @@ Partial Module mdlPrint
 		'''''tabella iva
 		tbOutput = New Table(4)
 		tbOutput.Widths = New Single() {18.4, 18.3, 18.3, 45}
-		tbOutput.WidthPercentage = 100
+		tbOutput.Width = 100
 		tbOutput.Offset = 0
 		tbOutput.Cellpadding = 2
 		tbOutput.Alignment = Element.ALIGN_LEFT
@@ -568,7 +568,7 @@ Partial Module mdlPrint
 		''''tabella totale preventivo 
 		tbOutput = New Table(3)
 		tbOutput.Widths = New Single() {55, 30, 15}
-		tbOutput.WidthPercentage = 100
+		tbOutput.Width = 100
 		tbOutput.Offset = 0
 		tbOutput.Cellpadding = 2
 		tbOutput.BorderColor = colBordoTab

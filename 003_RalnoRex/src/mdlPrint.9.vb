@@ -118,7 +118,7 @@ Partial Module mdlPrint
         pdfIntestazione.Widths = New Single() {18.0F, 12.0F, 12.0F, 25, 25}
         pdfIntestazione.Alignment = Element.ALIGN_RIGHT
         pdfIntestazione.Cellpadding = 1
-        pdfIntestazione.WidthPercentage = 100
+        pdfIntestazione.Width = 100
         pdfIntestazione.Border = Rectangle.NO_BORDER
         pdfIntestazione.DefaultCellBorderColor = colBordoTab
         pdfIntestazione.DefaultCellBorderWidth = 0.3
@@ -186,7 +186,7 @@ Partial Module mdlPrint
         pDetaglioDoc.Cellpadding = 0
         pDetaglioDoc.Cellspacing = 1
         pDetaglioDoc.Widths = New Single() {8, 70, 12, 12}
-        pDetaglioDoc.WidthPercentage = 100
+        pDetaglioDoc.Width = 100
         pDetaglioDoc.BorderColor = colBordoTab
         pDetaglioDoc.BorderWidth = 0.3
         pDetaglioDoc.DefaultCellBorderColor = colBordoTab
@@ -305,7 +305,7 @@ Partial Module mdlPrint
         Dim pPiePagina As Table
         pPiePagina = New Table(4)
         pPiePagina.Widths = New Single() {18.4F, 18.3, 18.3, 45}
-        pPiePagina.WidthPercentage = 100
+        pPiePagina.Width = 100
         pPiePagina.Offset = 0
         pPiePagina.Cellpadding = 2
         pPiePagina.Alignment = Element.ALIGN_LEFT
@@ -383,7 +383,7 @@ Partial Module mdlPrint
         myDocument.Add(pPiePagina)
         pPiePagina = New Table(3)
         pPiePagina.Widths = New Single() {55, 30, 15}
-        pPiePagina.WidthPercentage = 100
+        pPiePagina.Width = 100
         pPiePagina.Offset = 0
         pPiePagina.Cellpadding = 2
         pPiePagina.BorderColor = colBordoTab

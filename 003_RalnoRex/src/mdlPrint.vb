@@ -67,7 +67,7 @@ Partial Module mdlPrint
         objTable.Widths = New Single() {18, 12, 12, 25, 25}
         objTable.Alignment = 2
         objTable.Cellpadding = 1
-        objTable.WidthPercentage = 100.0F
+        objTable.Width = 100.0F
         objTable.Border = iTextSharp.text.Rectangle.NO_BORDER
 
         objTable.DefaultCellBorderColor = colBordoTab
@@ -139,7 +139,7 @@ Partial Module mdlPrint
         objTable.Cellpadding = 0
         objTable.Cellspacing = 1
         objTable.Widths = New Single() {8, 70, 12, 12}
-        objTable.WidthPercentage = 100.0F
+        objTable.Width = 100.0F
         objTable.BorderColor = colBordoTab
         objTable.BorderWidth = 0.3
         objTable.DefaultCellBorderColor = colBordoTab
@@ -297,7 +297,7 @@ Partial Module mdlPrint
 
         objTable = New iTextSharp.text.Table(4)
         objTable.Widths = New Single() {18.4, 18.3, 18.3, 45}
-        objTable.WidthPercentage = 100.0F
+        objTable.Width = 100.0F
         objTable.Offset = 0
         objTable.Cellpadding = 2
         objTable.Alignment = 0
@@ -349,7 +349,7 @@ Partial Module mdlPrint
 
         objTable = New iTextSharp.text.Table(3)
         objTable.Widths = New Single() {55, 30, 15}
-        objTable.WidthPercentage = 100.0F
+        objTable.Width = 100.0F
         objTable.Offset = 0
         objTable.Cellpadding = 2
         objTable.BorderColor = colBordoTab

@@ -1,0 +1,91 @@
+Imports System.Data.SqlClient
+
+Partial Module mdlGenerale
+
+    ''' <summary>
+    ''' The grid as a PDF (StampaGridPresenze does the work); returns the file. The callers pass
+    ''' False for the two row options, as the register print takes them (StampaContabRegistriIva).
+    ''' </summary>
+    Public Function StampaGrid(ByRef dGrid As System.Windows.Forms.DataGridView, ByVal sTitle As String, Optional ByVal sTitle2 As String = "", Optional ByVal sWidth() As Single = Nothing, Optional ByVal sAlignVertical As Boolean = False, Optional ByVal StampaPrimaColonna As Boolean = True, Optional ByVal bolOpenFile As Boolean = True, Optional ByVal nFontIncrement As Integer = 0, Optional ByVal bolDoubleHeight As Boolean = False, Optional ByVal bolWhiteCellColor As Boolean = False, Optional ByVal bolIntestazione As Boolean = True) As String
+        Return StampaGridPresenze(dGrid, sTitle, sTitle2, sWidth, sAlignVertical, StampaPrimaColonna, bolOpenFile, nFontIncrement)
+    End Function
+
+    ''' <summary>The takings grid as a PDF, copied to sFile when one is given; returns the file.</summary>
+    Public Function StampaGridIncassi(ByRef dGrid As System.Windows.Forms.DataGridView, ByVal sTitle As String, ByVal sTitle2 As String, ByVal sWidth() As Single, ByVal sAlignVertical As Boolean, ByVal StampaPrimaColonna As Boolean, ByVal bolOpenFile As Boolean, ByVal nFontIncrement As Integer, ByVal bolDoubleHeight As Boolean, ByVal bolWhiteCellColor As Boolean, ByVal sFile As String) As String
+        Dim sPdf As String = StampaGridPresenze(dGrid, sTitle, sTitle2, sWidth, sAlignVertical, StampaPrimaColonna, bolOpenFile, nFontIncrement)
+        If sFile = String.Empty Then Return sPdf
+        IO.File.Copy(sPdf, sFile, True)
+        Return sFile
+    End Function
+
+    ''' <summary>The VAT contained in a VAT-inclusive amount, to the cent.</summary>
+    Public Function getIvaDaPrezzo(ByVal nImporto As Decimal, ByVal nAliquota As Decimal) As Decimal
+        Return Math.Round(nImporto - nImporto * 100 / (100 + nAliquota), 2)
+    End Function
+
+    ''' <summary>A net price with its VAT added, to the cent.</summary>
+    Public Function AggiungiIva(ByVal nPrezzo As Decimal, ByVal nAliquota As Decimal) As Decimal
+        Return Math.Round(nPrezzo * (100 + nAliquota) / 100, 2)
+    End Function
+
+    ''' <summary>
+    ''' The instalments of a document in the schedule (Scadenziario), one line each, or empty when
+    ''' it has none.
+    ''' </summary>
+    Public Function getPagamentiPersonalizzati(ByVal nIdDocumento As Long) As String
+        Dim dt As New DataTable
+        Using cn As New SqlConnection(m_ConnectionString), da As New SqlDataAdapter("SELECT data, Importo FROM Scadenziario WHERE id_rif=@id ORDER BY data", cn)
+            da.SelectCommand.Parameters.AddWithValue("@id", nIdDocumento)
+            da.Fill(dt)
+        End Using
+        Dim sTesto As String = String.Empty
+        For Each r As DataRow In dt.Rows
+            If sTesto <> String.Empty Then sTesto &= vbCrLf
+            sTesto &= "SCADENZA " & CDate(r("data")).ToShortDateString & " " & FormatCurrency(r("Importo"), 2)
+        Next
+        Return sTesto
+    End Function
+
+    ''' <summary>The supplier's address on one line, or empty.</summary>
+    Public Function getIndirizzoFornitore(ByVal nIdFornitore As Long) As String
+        Dim dt As New DataTable
+        Using cn As New SqlConnection(m_ConnectionString), da As New SqlDataAdapter("SELECT Indirizzo, Cap, Citta, Provincia FROM Fornitori WHERE id_sys=@id", cn)
+            da.SelectCommand.Parameters.AddWithValue("@id", nIdFornitore)
+            da.Fill(dt)
+        End Using
+        If dt.Rows.Count = 0 Then Return String.Empty
+        Dim r As DataRow = dt.Rows(0)
+        Return r("Indirizzo").ToString & " - " & r("Cap").ToString & " " & r("Citta").ToString & " (" & r("Provincia").ToString & ")"
+    End Function
+
+    ''' <summary>The description of an e-invoice payment mode (MP01-MP23).</summary>
+    Public Function getSDIPagamento(ByVal sCodice As String) As String
+        Select Case sCodice
+            Case "MP01" : Return "CONTANTI"
+            Case "MP02" : Return "ASSEGNO"
+            Case "MP03" : Return "ASSEGNO CIRCOLARE"
+            Case "MP04" : Return "CONTANTI PRESSO TESORERIA"
+            Case "MP05" : Return "BONIFICO"
+            Case "MP06" : Return "VAGLIA CAMBIARIO"
+            Case "MP07" : Return "BOLLETTINO BANCARIO"
+            Case "MP08" : Return "CARTA DI PAGAMENTO"
+            Case "MP09" : Return "RID"
+            Case "MP10" : Return "RID UTENZE"
+            Case "MP11" : Return "RID VELOCE"
+            Case "MP12" : Return "RIBA"
+            Case "MP13" : Return "MAV"
+            Case "MP14" : Return "QUIETANZA ERARIO"
+            Case "MP15" : Return "GIROCONTO SU CONTI DI CONTABILITA' SPECIALE"
+            Case "MP16" : Return "DOMICILIAZIONE BANCARIA"
+            Case "MP17" : Return "DOMICILIAZIONE POSTALE"
+            Case "MP18" : Return "BOLLETTINO DI C/C POSTALE"
+            Case "MP19" : Return "SEPA DIRECT DEBIT"
+            Case "MP20" : Return "SEPA DIRECT DEBIT CORE"
+            Case "MP21" : Return "SEPA DIRECT DEBIT B2B"
+            Case "MP22" : Return "TRATTENUTA SU SOMME GIA' RISCOSSE"
+            Case "MP23" : Return "PAGOPA"
+        End Select
+        Return sCodice
+    End Function
+
+End Module
