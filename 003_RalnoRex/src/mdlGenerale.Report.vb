@@ -1,0 +1,92 @@
+Imports System.Data.SqlClient
+
+Partial Module mdlGenerale
+
+    ''' <summary>
+    ''' Users in the combo (text Utente, value id_sys), with "TUTTI" (value 0) first when
+    ''' bolTutti; bolAmministratori False leaves out the administrators (tipo A).
+    ''' </summary>
+    Public Sub CompilaUtenti(ByVal cmb As ComboBox, Optional ByVal bolTutti As Boolean = True, Optional ByVal bolAmministratori As Boolean = True)
+        Dim sSQL As String = "SELECT id_sys, Utente FROM Utenti"
+        If Not bolAmministratori Then sSQL &= " WHERE NOT tipo='A'"
+        Dim dt As DataTable = getDataTable(sSQL & " ORDER BY Utente", "Table", Nothing, True)
+        If bolTutti Then
+            Dim r As DataRow = dt.NewRow
+            r("id_sys") = 0
+            r("Utente") = "TUTTI"
+            dt.Rows.InsertAt(r, 0)
+        End If
+        cmb.DisplayMember = "Utente"
+        cmb.ValueMember = "id_sys"
+        cmb.DataSource = dt
+    End Sub
+
+    ''' <summary>The tills: "Tutte" then Cassa1..Cassa6, the item index being the till id.</summary>
+    Public Sub CompilaComboCassa(ByVal cmb As ComboBox)
+        cmb.Items.Clear()
+        cmb.Items.Add("Tutte")
+        For n As Integer = 1 To 6
+            cmb.Items.Add("Cassa" & n)
+        Next
+    End Sub
+
+    ''' <summary>The date (dd/MM/yyyy) of fiscal closing nNumero, or empty.</summary>
+    Public Function getDataChiusura(ByVal nNumero As Integer) As String
+        Dim dt As DataTable = getTabellaReport("SELECT ChiusuraCassaData FROM Documenti WHERE ChiusuraCassa=@p0 AND ChiusuraCassaData IS NOT NULL ORDER BY ChiusuraCassaData DESC", nNumero)
+        If dt.Rows.Count = 0 Then Return String.Empty
+        Return CDate(dt.Rows(0)(0)).ToShortDateString
+    End Function
+
+    ''' <summary>The number of the fiscal closing made on sData, or 0.</summary>
+    Public Function getNumeroChiusura(ByVal sData As String) As Long
+        Dim dt As DataTable = getTabellaReport("SELECT ChiusuraCassa FROM Documenti WHERE ChiusuraCassaData=@p0 AND ChiusuraCassa>0 ORDER BY ChiusuraCassa DESC", CDate(sData).Date)
+        If dt.Rows.Count = 0 Then Return 0
+        Return CLng(dt.Rows(0)(0))
+    End Function
+
+    ''' <summary>
+    ''' The documents of the days d1-d2 without a fiscal number (Numero 0, "NF" in the takings),
+    ''' of one user when nIdUtente > 0; withdrawals, deposits, split bills and, out of training,
+    ''' training receipts are not takings.
+    ''' </summary>
+    Private Function getFiltroNonFiscale(ByVal nIdUtente As Object, ByVal bolTraining As Boolean) As String
+        Dim sFiltro As String = " FROM Documenti WHERE Numero=0 AND Data BETWEEN @p0 AND @p1 AND tipoDocumento NOT IN ('PRE','VER','DIV','DEL','FAC','ODA','ODL','PRI')"
+        If Not bolTraining Then sFiltro &= " AND tipoDocumento<>'TIC'"
+        If Val(If(nIdUtente, 0).ToString) > 0 Then sFiltro &= " AND id_usr=" & CLng(Val(nIdUtente.ToString))
+        Return sFiltro
+    End Function
+
+    Public Function getTotaleNonFiscale(ByVal oConn As SqlConnection, ByVal d1 As Date, ByVal d2 As Date, ByVal nIdUtente As Object, ByVal bolTraining As Boolean) As Decimal
+        Dim dt As DataTable = getTabellaReport("SELECT SUM(Totale)" & getFiltroNonFiscale(nIdUtente, bolTraining), d1.Date, d2.Date)
+        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)) Then Return 0
+        Return CDec(dt.Rows(0)(0))
+    End Function
+
+    ''' <summary>The non-fiscal takings of the days, one grid row per document type.</summary>
+    Public Sub setTotaleNonFiscaleGroup(ByVal oConn As SqlConnection, ByVal dg As DataGridView, ByVal d1 As Date, ByVal d2 As Date, ByVal nIdUtente As Object, ByVal bolTraining As Boolean)
+        Dim dt As DataTable = getTabellaReport("SELECT tipoDocumento, SUM(Totale) AS tTotale" & getFiltroNonFiscale(nIdUtente, bolTraining) & " GROUP BY tipoDocumento", d1.Date, d2.Date)
+        For Each r As DataRow In dt.Rows
+            dg.Rows.Add("", "", "", "", "", "", "TOTALE NON FISCALE " & r("tipoDocumento").ToString, FormatCurrency(r("tTotale"), 2))
+        Next
+    End Sub
+
+    ''' <summary>The surcharges of the days d1-d2 (documents with a negative discount).</summary>
+    Public Function getTotaleMaggiorazione(ByVal oConn As SqlConnection, ByVal d1 As Date, ByVal d2 As Date) As Decimal
+        Dim dt As DataTable = getTabellaReport("SELECT SUM(Sconto) FROM Documenti WHERE Sconto<0 AND Data BETWEEN @p0 AND @p1", d1.Date, d2.Date)
+        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)) Then Return 0
+        Return -CDec(dt.Rows(0)(0))
+    End Function
+
+    ''' <summary>The rows of sSQL with the values as parameters @p0, @p1, ...</summary>
+    Private Function getTabellaReport(ByVal sSQL As String, ByVal ParamArray aValori() As Object) As DataTable
+        Dim dt As New DataTable
+        Using cn As New SqlConnection(m_ConnectionString), da As New SqlDataAdapter(sSQL, cn)
+            For i As Integer = 0 To aValori.Length - 1
+                da.SelectCommand.Parameters.AddWithValue("@p" & i, aValori(i))
+            Next
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+End Module
