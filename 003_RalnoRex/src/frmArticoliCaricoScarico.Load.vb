@@ -31,12 +31,12 @@ Partial Public Class frmArticoliCaricoScarico
         dgReso.Rows.Clear()
         For Each rArt As DataRow In getDataTable("SELECT Magazzino_Articoli.*, Articoli.barcode, Articoli.Articolo, Articoli.Um, Articoli.iva, Articoli.ivaA, Articoli.Disponibilita FROM Magazzino_Articoli LEFT JOIN Articoli ON Magazzino_Articoli.id_art=Articoli.id_sys WHERE Magazzino_Articoli.Id_rif=" & Val(txtID_SYS.Text) & " AND Magazzino_Articoli.tab_rif IN ('CARMAG','SCAMAG') AND ISNULL(Magazzino_Articoli.destinatario,'')<>'DISTINTABASE' ORDER BY Magazzino_Articoli.id_sys", "Table", Nothing, True).Rows
             If rArt("Reso").ToString = "True" Then
-                dgReso.Rows.Add(Nothing, rArt("id_sys"), rArt("id_art"), rArt("barcode"), rArt("Articolo"), FormatNumber(Val(rArt("prezzoA").ToString), 2), FormatNumber(Val(rArt("prezzoV").ToString), 2), Math.Abs(Val(rArt("quantita").ToString)), rArt("progressivo"))
+                dgReso.Rows.Add(Nothing, rArt("id_sys"), rArt("id_art"), rArt("barcode"), rArt("Articolo"), FormatNumber(DecimaleDB(rArt("prezzoA")), 2), FormatNumber(DecimaleDB(rArt("prezzoV")), 2), Math.Abs(DecimaleDB(rArt("quantita"))), rArt("progressivo"))
             ElseIf rArt("Tipo").ToString = sTipo OrElse (sTipo <> "C" And rArt("Tipo").ToString <> "C") Then
-                Dim nPrezzo As Decimal = If(sTipo = "C", Val(rArt("prezzoA").ToString), Val(rArt("prezzoV").ToString))
-                Dim nQnt As Decimal = Math.Abs(CDec(Val(rArt("quantita").ToString)))
+                Dim nPrezzo As Decimal = If(sTipo = "C", DecimaleDB(rArt("prezzoA")), DecimaleDB(rArt("prezzoV")))
+                Dim nQnt As Decimal = Math.Abs(DecimaleDB(rArt("quantita")))
                 dgArticoli.Rows.Add(Nothing, rArt("id_sys"), rArt("id_art"), rArt("barcode"), (rArt("Articolo").ToString & " (" & rArt("Um").ToString & ")").ToUpper, If(sTipo = "C", rArt("ivaA"), rArt("iva")).ToString & "%",
-                                    FormatNumber(Val(rArt("prezzoA").ToString), 5), FormatNumber(Val(rArt("prezzoV").ToString), 2), nQnt, FormatNumber(nPrezzo * nQnt, 2), rArt("Disponibilita"),
+                                    FormatNumber(DecimaleDB(rArt("prezzoA")), 5), FormatNumber(DecimaleDB(rArt("prezzoV")), 2), nQnt, FormatNumber(nPrezzo * nQnt, 2), rArt("Disponibilita"),
                                     If(IsDBNull(rArt("Scadenza")), "", CDate(rArt("Scadenza")).ToShortDateString), rArt("progressivo"))
             End If
         Next
@@ -84,14 +84,14 @@ Partial Public Class frmArticoliCaricoScarico
         Dim dt As DataTable = getDataTable("SELECT id_sys, barcode, Articolo, Um, iva, ivaA, PrezzoA, Listino1, Disponibilita, ProgressivoEdicola FROM Articoli WHERE id_sys=" & id_art, "Table", Nothing, True)
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
-        Dim nPrezzo As Decimal = If(UCase(m_TIPO) = "C", Val(r("PrezzoA").ToString), Val(r("Listino1").ToString))
+        Dim nPrezzo As Decimal = If(UCase(m_TIPO) = "C", DecimaleDB(r("PrezzoA")), DecimaleDB(r("Listino1")))
         With dgArticoli.Rows(nRow)
             .Cells("id_art").Value = id_art
             .Cells("Codice").Value = r("barcode").ToString
             .Cells("Descrizione").Value = (r("Articolo").ToString & " (" & r("Um").ToString & ")").ToUpper
             .Cells("Iva").Value = If(UCase(m_TIPO) = "C", r("ivaA"), r("iva")).ToString & "%"
-            .Cells("PrezzoA").Value = FormatNumber(Val(r("PrezzoA").ToString), 5)
-            .Cells("PrezzoV").Value = FormatNumber(Val(r("Listino1").ToString), 2)
+            .Cells("PrezzoA").Value = FormatNumber(DecimaleDB(r("PrezzoA")), 5)
+            .Cells("PrezzoV").Value = FormatNumber(DecimaleDB(r("Listino1")), 2)
             .Cells("Quantita").Value = nQuantita
             .Cells("Importo").Value = FormatNumber(nPrezzo * nQuantita, 2)
             .Cells("Disponibilita").Value = r("Disponibilita")
@@ -110,7 +110,7 @@ Partial Public Class frmArticoliCaricoScarico
         For Each oRow As DataGridViewRow In dgArticoli.Rows
             If oRow.IsNewRow OrElse Val(oRow.Cells("id_art").Value & "") = 0 Then Continue For
             oRow.Cells("id_sys").Value = SalvaMovimentiArticoli(UCase(m_TIPO), dtData.Value, Val(txtID_SYS.Text), If(UCase(m_TIPO) = "C", "CARMAG", "SCAMAG"), Val(oRow.Cells("id_art").Value & ""), txtDestinatario.Text,
-                                                                  CDec(Val(oRow.Cells("PrezzoA").Value & "")), CDec(Val(oRow.Cells("PrezzoV").Value & "")), CDec(oRow.Cells("Quantita").Value),
+                                                                  DecimaleDB(oRow.Cells("PrezzoA").Value), DecimaleDB(oRow.Cells("PrezzoV").Value), CDec(oRow.Cells("Quantita").Value),
                                                                   oRow.Cells("Scadenza").Value & "", oRow.Cells("Progressivo").Value & "")
         Next
     End Sub
@@ -122,7 +122,7 @@ Partial Public Class frmArticoliCaricoScarico
         For Each oRow As DataGridViewRow In dgReso.Rows
             If oRow.IsNewRow OrElse Val(oRow.Cells("id_art2").Value & "") = 0 Then Continue For
             oRow.Cells("id_sys2").Value = SalvaMovimentiArticoli("R", dtData.Value, Val(txtID_SYS.Text), "SCAMAG", Val(oRow.Cells("id_art2").Value & ""), txtDestinatario.Text,
-                                                                   CDec(Val(oRow.Cells("PrezzoA2").Value & "")), CDec(Val(oRow.Cells("PrezzoV2").Value & "")), CDec(oRow.Cells("Quantita2").Value),
+                                                                   DecimaleDB(oRow.Cells("PrezzoA2").Value), DecimaleDB(oRow.Cells("PrezzoV2").Value), CDec(oRow.Cells("Quantita2").Value),
                                                                    "", oRow.Cells("Progressivo2").Value & "", 0, "", True)
         Next
     End Sub

@@ -50,11 +50,11 @@ Partial Public Class frmClienti
         txtTelefono2.Text = r("Telefono2").ToString
         txtEmail.Text = r("Email").ToString
         txtFidelityCardPassword.Text = r("Password").ToString
-        txtSconto.Text = Val(r("Sconto").ToString)
+        txtSconto.Text = DecimaleDB(r("Sconto"))
         txtCodiceDestinatarioSDI.Text = r("CodiceUfficio").ToString
         cmbNewsletter.SelectedIndex = Val(r("Newsletter").ToString)
         cmbDelivery.SelectedIndex = Val(r("Delivery").ToString)
-        cmbDeliveryListino.SelectedIndex = Val(r("Listino").ToString)
+        cmbDeliveryListino.SelectedIndex = DecimaleDB(r("Listino"))
         cmbBalckList.SelectedIndex = Val(r("BlackList").ToString)
         txtNote.Text = r("Note").ToString
         cmbDisattivato.SelectedIndex = Val(r("Disattivato").ToString)
@@ -75,7 +75,7 @@ Partial Public Class frmClienti
         dgMovimentoFidelity.Rows.Clear()
         If Val(txtID.Text) = 0 Then Exit Sub
         For Each r As DataRow In getDataTable("SELECT id_sys, Data, tipo, Importo, punti, Minuti FROM Clienti_Movimenti WHERE id_cli=" & Val(txtID.Text) & " ORDER BY Data DESC, id_sys DESC", "Table", Nothing, True).Rows
-            dgMovimentoFidelity.Rows.Add(r("id_sys"), r("Data"), If(r("tipo").ToString = "R", "RICARICA", "SCARICO"), FormatCurrency(Val(r("Importo").ToString), 2), Val(r("punti").ToString), Val(r("Minuti").ToString))
+            dgMovimentoFidelity.Rows.Add(r("id_sys"), r("Data"), If(r("tipo").ToString = "R", "RICARICA", "SCARICO"), FormatCurrency(DecimaleDB(r("Importo")), 2), DecimaleDB(r("punti")), DecimaleDB(r("Minuti")))
         Next
     End Sub
 

@@ -56,13 +56,13 @@ Public Class frmVarianti
         Next
         txtDescrizione.Text = r("descrizione").ToString
         txtPosizione.Text = Val(r("posizione").ToString)
-        txtPrezzo.Text = FormatNumber(Val(r("prezzo").ToString), 2)
-        txtPrezzoMeno.Text = FormatNumber(Val(r("prezzo_meno").ToString), 2)
-        txtPrezzoCon.Text = FormatNumber(Val(r("prezzo_con").ToString), 2)
-        txtPrezzoSenza.Text = FormatNumber(Val(r("prezzo_senza").ToString), 2)
+        txtPrezzo.Text = FormatNumber(DecimaleDB(r("prezzo")), 2)
+        txtPrezzoMeno.Text = FormatNumber(DecimaleDB(r("prezzo_meno")), 2)
+        txtPrezzoCon.Text = FormatNumber(DecimaleDB(r("prezzo_con")), 2)
+        txtPrezzoSenza.Text = FormatNumber(DecimaleDB(r("prezzo_senza")), 2)
         txtArticolo.Tag = Val(r("id_dis").ToString)
         txtArticolo.Text = r("Articolo").ToString
-        txtQuantita.Text = FormatNumber(Val(r("Quantita").ToString), 5)
+        txtQuantita.Text = FormatNumber(DecimaleDB(r("Quantita")), 5)
     End Sub
 
     Private Sub txtNumero_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtPosizione.Validating, txtPrezzo.Validating, txtPrezzoMeno.Validating, txtPrezzoCon.Validating, txtPrezzoSenza.Validating, txtQuantita.Validating

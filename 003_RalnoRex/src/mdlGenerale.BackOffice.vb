@@ -38,6 +38,14 @@ Partial Module mdlGenerale
         End Try
     End Function
 
+    ''' <summary>
+    ''' A decimal field or cell as a number in the program's culture: 0 when null or empty.
+    ''' </summary>
+    Public Function DecimaleDB(oValore As Object) As Decimal
+        If oValore Is Nothing OrElse IsDBNull(oValore) OrElse oValore.ToString = String.Empty Then Return 0
+        Return CDec(oValore)
+    End Function
+
 #Region "Articoli e magazzino"
     ''' <summary>
     ''' Components of an item's bill of materials, with their purchase price and first price list.
@@ -90,7 +98,7 @@ Partial Module mdlGenerale
     End Sub
 
     Public Sub UpdatePrezzoAcquisto(id_art As Long, sPrezzo As String, nDecimali As Integer)
-        EseguiBO("UPDATE Articoli SET PrezzoA=@p0 WHERE id_sys=@p1", CDec(Val(sPrezzo.Replace(",", "."))), id_art)
+        EseguiBO("UPDATE Articoli SET PrezzoA=@p0 WHERE id_sys=@p1", DecimaleDB(sPrezzo), id_art)
     End Sub
 
     Public Function getCountCategoriaArticoli(id_cat As Long) As Long
