@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Partial Public Class frmContabilitaPrimaNota
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnEliminaMovimento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEliminaMovimento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEliminaMovimento.Click
         ' In VB, comparing a String to Nothing with = is also true for an empty string, so an
         ' unset or blank GUID both stop here.
         If m_MC_GUID = Nothing Then
@@ -32,7 +32,7 @@ Partial Public Class frmContabilitaPrimaNota
         Me.DialogResult = DialogResult.OK
     End Sub
 
-    Private Sub btnPdc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPdc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPdc.Click
         My.Forms.frmContabilitaPDC.ShowDialog()
         ' Disposing the default instance makes the next My.Forms access build a fresh
         ' chart-of-accounts form.

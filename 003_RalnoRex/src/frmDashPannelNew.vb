@@ -20,7 +20,9 @@ Public Class frmDashPannelNew
         {"MAGAZZINO", "MAG-SCA", "Scarico Magazzino"},
         {"MAGAZZINO", "MOD-MAG", "Magazzino"},
         {"MAGAZZINO", "ART-CAR", "Carico Immediato"},
-        {"FORNITORI", "FOR-MOV", "Movimenti Fornitori"}}
+        {"FORNITORI", "FOR-MOV", "Movimenti Fornitori"},
+        {"CONTABILITA", "MOD-CON", "Contabilità"},
+        {"CONTABILITA", "CON-PRI", "Prima Nota"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -104,6 +106,9 @@ Public Class frmDashPannelNew
                 frm.m_TIPO = If(sCodice = "MAG-SCA", "S", "C")
                 frm.ShowDialog()
                 frm.Dispose()
+            Case "MOD-CON", "CON-PRI"
+                frmContabilitaPrimaNota.ShowDialog()
+                frmContabilitaPrimaNota.Dispose()
             Case "ART-CAR"
                 Dim txtId As New TextBox, txtArticolo As New TextBox
                 If SceltaArticoloMagazzino(Me, txtId, txtArticolo, "") Then
