@@ -31,7 +31,7 @@ Public Class BackOfficeTests
 
     ''' <summary>
     ''' Runs a handler of the form as its button does, closing every dialog it opens on the way
-    ''' (the save question answered No).
+    ''' (the save question answered No) and the notices it shows.
     ''' </summary>
     Private Shared Sub Premi(frm As Form, sHandler As String)
         Dim t As New Timer With {.Interval = 100}
@@ -43,6 +43,10 @@ Public Class BackOfficeTests
         t.Start()
         frm.GetType.GetMethod(sHandler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm, EventArgs.Empty})
         t.Dispose()
+        ' The notices it left open go too, so that no other test finds them.
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) TypeOf o Is frmMsgAlert).ToList
+            f.Close()
+        Next
     End Sub
 
     Private Shared Function Documento(sTipo As String, nIdArticolo As Long, nQuantita As Decimal) As Long
