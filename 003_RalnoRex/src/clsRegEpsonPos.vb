@@ -63,8 +63,8 @@ Public Class clsRegEpsonPos
 
     Private Shared Function CertificateHandler(
         ByVal sender As Object,
-        ByVal certificate As Security.Cryptography.X509Certificates.X509Certificate,
-        ByVal chain As Security.Cryptography.X509Certificates.X509Chain,
+        ByVal certificate As System.Security.Cryptography.X509Certificates.X509Certificate,
+        ByVal chain As System.Security.Cryptography.X509Certificates.X509Chain,
         ByVal SSLerror As System.Net.Security.SslPolicyErrors) As Boolean
         CertificateHandler = True ' Ignore errors
     End Function
