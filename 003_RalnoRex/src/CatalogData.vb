@@ -578,3 +578,12 @@ Public Class Deals
         End Set
     End Property
 End Class
+
+''' <summary>
+''' A product variant (skus of Product) and a catalogue category (categories of CatalogData).
+''' </summary>
+Public Class Sku
+End Class
+
+Public Class Category
+End Class

@@ -320,4 +320,37 @@ Partial Public Class frmDashLogin
 
     End Function
 
+    ''' <summary>
+    ''' Reads the articles (sheet "Articoli": Codice, CodicePM3, Descrizione, UM) and the
+    ''' stock-deduction links (sheet "Distinta_base": CodicePadre, CodiceFiglio, Descrizione, UM,
+    ''' Quantita) from row 2 on, like IxreRagetCategorieFromFileExcel.
+    ''' </summary>
+    Function IxreRagetArticoliFromFileExcel(sFile As String) As DataTable
+        Return IxreRagetFoglioExcel(sFile, "Articoli", {"Codice", "CodicePM3", "Descrizione", "UM"})
+    End Function
+
+    Function IxreRagetDistintaFromFileExcel(sFile As String) As DataTable
+        Return IxreRagetFoglioExcel(sFile, "Distinta_base", {"CodicePadre", "CodiceFiglio", "Descrizione", "UM", "Quantita"})
+    End Function
+
+    Private Function IxreRagetFoglioExcel(sFile As String, sFoglio As String, sColonne() As String) As DataTable
+        Dim dt As New DataTable(sFoglio)
+        For Each sColonna As String In sColonne
+            dt.Columns.Add(sColonna)
+        Next
+        On Error Resume Next
+        Dim objEx As Object = CreateObject("Excel.Application")
+        Dim objWb As Object = objEx.Workbooks.Open(sFile, , False)
+        Dim objWs As Object = objWb.Worksheets(sFoglio)
+        For i As Integer = 2 To objWs.UsedRange.Rows.Count
+            Dim oRiga As DataRow = dt.NewRow
+            For c As Integer = 0 To sColonne.Length - 1
+                oRiga(c) = objWs.Cells(i, c + 1).Value
+            Next
+            dt.Rows.Add(oRiga)
+        Next
+        objEx.Quit()
+        Return dt
+    End Function
+
 End Class

@@ -730,3 +730,10 @@ CREATE TABLE Utenti_Presenze_Log (
     Note   nvarchar(255) NULL,
     Stato  int NULL
 );
+
+-- DEV (cash machines, outside services, imports)
+CREATE TABLE Casse_Automatiche_Livelli (
+    id_cassa          int NOT NULL PRIMARY KEY,
+    Livelli           nvarchar(max) NULL,
+    DataAggiornamento datetime NULL
+);

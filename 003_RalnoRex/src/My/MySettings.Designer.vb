@@ -898,6 +898,26 @@ Namespace My
         End Property
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")>
+        Public Property UrlAI() As String
+            Get
+                Return CType(Me("UrlAI"), String)
+            End Get
+            Set(value As String)
+                Me("UrlAI") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")>
+        Public Property UrlWhatsApp() As String
+            Get
+                Return CType(Me("UrlWhatsApp"), String)
+            End Get
+            Set(value As String)
+                Me("UrlWhatsApp") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")>
         Public Property UrlTelefonCall() As String
             Get
                 Return CType(Me("UrlTelefonCall"), String)
