@@ -12,6 +12,8 @@ Public Class frmDashPannelNew
     Private ReadOnly m_Moduli As String(,) = {
         {"HOME", "MOD-PER", "Personale"},
         {"HOME", "MOD-PRO", "Produzione"},
+        {"HOME", "MOD-MAR", "Marketing"},
+        {"HOME", "MOD-AIN", "RalveRix AI"},
         {"PRODOTTI", "MNU-SIN", "Sincronizza"},
         {"FORNITORI", "FOR-ORD", "Ordini Fornitori"},
         {"MAGAZZINO", "MAG-PRO", "Produzione"},
@@ -93,6 +95,12 @@ Public Class frmDashPannelNew
             Case "POS-IMP"
                 frmOpzioni.ShowDialog()
                 frmOpzioni.Dispose()
+            Case "MOD-MAR"
+                frmMarketingQrCode.ShowDialog()
+                frmMarketingQrCode.Dispose()
+            Case "MOD-AIN"
+                frmAI.ShowDialog()
+                frmAI.Dispose()
         End Select
     End Sub
 
