@@ -737,3 +737,6 @@ CREATE TABLE Casse_Automatiche_Livelli (
     Livelli           nvarchar(max) NULL,
     DataAggiornamento datetime NULL
 );
+
+-- Back office (BO): a booking's customer, read by the customer's bookings report.
+ALTER TABLE Prenotazioni ADD id_cli int NULL;
