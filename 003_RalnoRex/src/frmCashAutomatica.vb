@@ -43,7 +43,7 @@ Public Class frmCashAutomatica
     End Sub
 
     Private Sub btnPagato_Click(sender As Object, e As EventArgs) Handles btnPagato.Click
-        If m_PagamentoID = String.Empty Then m_PagamentoID = getPagamentoID(m_CodicePagamento)
+        If m_PagamentoID = String.Empty Then m_PagamentoID = getPagamentoByCodice(m_CodicePagamento, False)
         If Not m_dtPagamenti.Columns.Contains("Codice") Then
             m_dtPagamenti.Columns.Add("Codice", Type.GetType("System.String"))
             m_dtPagamenti.Columns.Add("Totale", Type.GetType("System.Decimal"))
