@@ -77,8 +77,8 @@ Public Class PanelTests
 
         Assert.Equal("Mario Rossi", utente)
         Assert.Equal({"HOME", "PRODOTTI", "FORNITORI", "MAGAZZINO", "IMPOSTAZIONI"}, gruppi)
-        ' Without the attendance key, HOME holds production alone.
-        Assert.Equal({"MOD-PRO"}, tiles)
+        ' Without the attendance key, HOME holds production, marketing and the AI assistant.
+        Assert.Equal({"MOD-PRO", "MOD-MAR", "MOD-AIN"}, tiles)
         Assert.Equal({"frmProduzione", "frmFornitoriOrdini"}, aperte.ToArray)
         Assert.True(pannello.IsDisposed)
     End Sub
