@@ -8,22 +8,22 @@ Partial Module mdlGenerale
 
 #Region "Cassa automatica"
     ''' <summary>
-    ''' The address of the payment type whose Codice is sCodice (GLORYAPI, CASHMATICAPI...):
-    ''' DriverPosIp, with ":" and DriverPosPort when a port is set; empty when none.
+    ''' The address of the payment type whose description or driver is sNome (GLORYAPI,
+    ''' CASHMATICAPI...): DriverPosIp, with ":" and DriverPosPort when a port is set; empty when none.
     ''' </summary>
-    Public Function getvneIP(sCodice As String) As String
-        Return getIndirizzoPagamento("Codice", sCodice)
+    Public Function getvneIP(sNome As String) As String
+        Return getIndirizzoPagamento("UPPER(Descrizione)=@valore OR UPPER(Driver)=@valore", sNome.ToUpper)
     End Function
 
     ''' <summary>
-    ''' The same address, for the payment type of id nIdPagamento.
+    ''' The same address, for the payment type of code sCodice.
     ''' </summary>
-    Public Function getvneIPByPagamento(nIdPagamento As String) As String
-        Return getIndirizzoPagamento("id_sys", Val(nIdPagamento))
+    Public Function getvneIPByPagamento(sCodice As String) As String
+        Return getIndirizzoPagamento("Codice=@valore", sCodice)
     End Function
 
-    Private Function getIndirizzoPagamento(sCampo As String, oValore As Object) As String
-        Dim dt As DataTable = getTipoPagamento(sCampo, oValore)
+    Private Function getIndirizzoPagamento(sWhere As String, oValore As Object) As String
+        Dim dt As DataTable = getTipoPagamento(sWhere, oValore)
         If dt.Rows.Count = 0 Then Return String.Empty
         Dim sIp As String = dt.Rows(0)("DriverPosIp").ToString.Trim
         Dim sPorta As String = dt.Rows(0)("DriverPosPort").ToString.Trim
@@ -31,10 +31,10 @@ Partial Module mdlGenerale
         Return sIp
     End Function
 
-    Private Function getTipoPagamento(sCampo As String, oValore As Object) As DataTable
+    Private Function getTipoPagamento(sWhere As String, oValore As Object) As DataTable
         Dim dt As New DataTable
         Try
-            Using cn As SqlConnection = getNuovaConnessione(Nothing), da As New SqlDataAdapter("SELECT * FROM Tipo_Pagamenti WHERE " & sCampo & "=@valore", cn)
+            Using cn As SqlConnection = getNuovaConnessione(Nothing), da As New SqlDataAdapter("SELECT * FROM Tipo_Pagamenti WHERE " & sWhere, cn)
                 da.SelectCommand.Parameters.AddWithValue("@valore", oValore)
                 da.Fill(dt)
             End Using
@@ -64,13 +64,14 @@ Partial Module mdlGenerale
     End Sub
 
     ''' <summary>
-    ''' The payment type code of the fiscal printer for the payment of id sIdPagamento:
-    ''' 0 cash, 1 cheque, 2 card or other electronic payment, 3 meal ticket, 5 not collected.
+    ''' The payment type code of the fiscal printer for the payment of code sCodice, from its
+    ''' description: 0 cash, 1 cheque, 2 card or other electronic payment, 3 meal ticket, 5 not
+    ''' collected.
     ''' </summary>
-    Public Function getPagamentoRT(sIdPagamento As String) As Integer
-        Dim dt As DataTable = getTipoPagamento("id_sys", Val(sIdPagamento))
+    Public Function getPagamentoRT(sCodice As String) As Integer
+        Dim dt As DataTable = getTipoPagamento("Codice=@valore", sCodice)
         If dt.Rows.Count = 0 Then Return 0
-        Dim sNome As String = (dt.Rows(0)("Codice").ToString & " " & dt.Rows(0)("Descrizione").ToString).ToUpper
+        Dim sNome As String = dt.Rows(0)("Descrizione").ToString.ToUpper
         If sNome.Contains("CONTANT") Then Return 0
         If sNome.Contains("ASSEGN") Then Return 1
         If sNome.Contains("BUON") Or sNome.Contains("TICKET") Then Return 3

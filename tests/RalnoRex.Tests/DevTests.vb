@@ -49,7 +49,8 @@ Public Class DevTests
         Loop
     End Sub
 
-    Private Shared Function Tipo_Pagamento(sCodice As String, sDescrizione As String, sIp As String, sPorta As String) As Long
+    '''<summary>A payment type: its code, description and the address of its machine.</summary>
+    Private Shared Sub Tipo_Pagamento(sCodice As String, sDescrizione As String, sIp As String, sPorta As String)
         Dim db As New clsSqlDB
         db.sqlConnection = Leggi("connDB")
         db.sqlTable = "Tipo_Pagamenti"
@@ -59,8 +60,7 @@ Public Class DevTests
         db.sqlSetField("DriverPosPort", sPorta, clsSqlDB.sqlTipoDati.Testo)
         db.sqlSetField("Tipo", "P", clsSqlDB.sqlTipoDati.Testo)
         Assert.True(db.sqlInsert())
-        Return CLng(Chiama("mdlGenerale", "getDataTable", "SELECT MAX(id_sys) FROM Tipo_Pagamenti", "Table", Nothing, True).Rows(0)(0))
-    End Function
+    End Sub
 
     <Fact>
     Public Sub AssistenteAIRispondeAllaDomanda()
@@ -124,17 +124,41 @@ Public Class DevTests
 
     <Fact>
     Public Sub CassaAutomaticaIndirizzoETipoDiPagamentoDelRegistratore()
-        Dim nGlory As Long = Tipo_Pagamento("GLORYAPI-T", "Glory", "10.0.0.5", "8080")
-        Tipo_Pagamento("VNE-T", "VNE", "10.0.0.6", "")
+        Tipo_Pagamento("81", "GloryApi-T", "10.0.0.5", "8080")
+        Tipo_Pagamento("82", "VNE-T", "10.0.0.6", "")
+        Tipo_Pagamento("83", "Contanti", "", "")
+        Tipo_Pagamento("84", "Buoni pasto", "", "")
         Assert.Equal("10.0.0.5:8080", Chiama("mdlGenerale", "getvneIP", "GLORYAPI-T"))
-        Assert.Equal("10.0.0.5:8080", Chiama("mdlGenerale", "getvneIPByPagamento", CStr(nGlory)))
+        Assert.Equal("10.0.0.5:8080", Chiama("mdlGenerale", "getvneIPByPagamento", "81"))
         Assert.Equal("10.0.0.6", Chiama("mdlGenerale", "getvneIP", "VNE-T"))
         Assert.Equal(String.Empty, Chiama("mdlGenerale", "getvneIP", "NESSUNA"))
         ' The printer's payment types: cash, meal ticket, and electronic for the rest.
-        Assert.Equal(0, Chiama("mdlGenerale", "getPagamentoRT", CStr(Tipo_Pagamento("CONTANTI-T", "Contanti", "", ""))))
-        Assert.Equal(3, Chiama("mdlGenerale", "getPagamentoRT", CStr(Tipo_Pagamento("TICKET-T", "Buoni pasto", "", ""))))
-        Assert.Equal(2, Chiama("mdlGenerale", "getPagamentoRT", CStr(nGlory)))
+        Assert.Equal(0, Chiama("mdlGenerale", "getPagamentoRT", "83"))
+        Assert.Equal(3, Chiama("mdlGenerale", "getPagamentoRT", "84"))
+        Assert.Equal(2, Chiama("mdlGenerale", "getPagamentoRT", "81"))
         ' The machine takes the amount rounded up to the cent.
         Assert.Equal(12.35D, Chiama("mdlGenerale", "ArrotondaNumeroPerEccesso", 12.341D, 2))
+    End Sub
+    <Fact>
+    Public Sub CashmaticIncassaERestituisceIlResto()
+        Using cm As New StandIn("Cashmatic"), oUtente As New Risponditore
+            Tipo_Pagamento("91", "CASHMATIC", "", "")
+            Tipo_Pagamento("92", "Cashmatic Api", "127.0.0.1", New Uri(cm.Url).Port.ToString)
+            Chiama("mdlGenerale", "OpenConnection", True, False)
+            ' The customer puts in two 10 euro notes for 12,50 due.
+            oUtente.Quando("frmCashMaticV2", Sub(f)
+                                                 Using wc As New WebClient
+                                                     wc.UploadString(cm.Url & "insert?value=1000", "")
+                                                     wc.UploadString(cm.Url & "insert?value=1000", "")
+                                                 End Using
+                                             End Sub)
+            Dim args() As Object = {12.5D, New DataTable, "92"}
+            Assert.True(Chiama("mdlCashMatic", "cashmaticInitPagamentoApi", args))
+            Dim dt As DataTable = args(1)
+            Assert.Equal(1, dt.Rows.Count)
+            Assert.Equal("91", dt.Rows(0)("Codice"))
+            Assert.Equal(20D, CDec(dt.Rows(0)("Totale")))
+            Assert.Equal(7.5D, CDec(dt.Rows(0)("Resto")))
+        End Using
     End Sub
 End Class
