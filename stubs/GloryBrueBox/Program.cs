@@ -5,8 +5,8 @@
 // XxxResponse with the attribute result (0 success, 1 cancelled, 10 change short):
 //   StatusRequest        Cash: the pieces put in during the running payment or deposit
 //   InventoryRequest     Cash type 4 (recycler) and type 3 (cashbox): pieces and level 0-4 per piece
-//   ChangeRequest Amount waits until the pieces put in cover Amount (cents), then pays the change
-//                        out of the recycler; a negative Amount pays that sum out
+//   ChangeRequest Amount waits until the pieces put in cover Amount (cents), then, a second later,
+//                        pays the change out of the recycler; a negative Amount pays that sum out
 //   ChangeCancelRequest  ends the waiting payment (result 1), giving back what was put in
 //   StartCashinRequest / EndCashinRequest  a deposit, answered with the pieces put in
 //   CashoutRequest / CollectRequest        pays out / moves to the cashbox the pieces of its Cash
@@ -97,6 +97,8 @@ static class Program
                 Inserted = new List<int>();
                 Cancelled = false;
                 while (!Cancelled && Inserted.Sum() < amount) Monitor.Wait(Lock);
+                // Counting and paying out take the machine a second; its status still shows the pieces.
+                if (!Cancelled) Monitor.Wait(Lock, 1000);
                 int paid = Inserted.Sum();
                 Store();
                 if (Cancelled) { PayOut(paid); return 1; }
