@@ -731,6 +731,13 @@ CREATE TABLE Utenti_Presenze_Log (
     Stato  int NULL
 );
 
+-- DEV (cash machines, outside services, imports)
+CREATE TABLE Casse_Automatiche_Livelli (
+    id_cassa          int NOT NULL PRIMARY KEY,
+    Livelli           nvarchar(max) NULL,
+    DataAggiornamento datetime NULL
+);
+
 -- Back office (BO): a booking's customer, read by the customer's bookings report.
 ALTER TABLE Prenotazioni ADD id_cli int NULL;
 -- Category names per language (frmTraduzioneLista).
