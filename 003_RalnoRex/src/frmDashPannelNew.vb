@@ -15,7 +15,10 @@ Public Class frmDashPannelNew
         {"PRODOTTI", "MNU-SIN", "Sincronizza"},
         {"FORNITORI", "FOR-ORD", "Ordini Fornitori"},
         {"MAGAZZINO", "MAG-PRO", "Produzione"},
-        {"IMPOSTAZIONI", "POS-IMP", "Impostazioni"}}
+        {"IMPOSTAZIONI", "POS-IMP", "Impostazioni"},
+        {"REPORT", "MOD-INC", "Incassi"},
+        {"REPORT", "REP-COR", "Corrispettivi"},
+        {"REPORT", "MOD-ORD", "Ordini"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -93,6 +96,12 @@ Public Class frmDashPannelNew
             Case "POS-IMP"
                 frmOpzioni.ShowDialog()
                 frmOpzioni.Dispose()
+            Case "MOD-INC", "REP-COR"
+                frmReportIncassiGiornalieri.ShowDialog()
+                frmReportIncassiGiornalieri.Dispose()
+            Case "MOD-ORD"
+                frmProduzioneRepOrdini.ShowDialog()
+                frmProduzioneRepOrdini.Dispose()
         End Select
     End Sub
 

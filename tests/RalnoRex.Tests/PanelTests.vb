@@ -76,7 +76,7 @@ Public Class PanelTests
         login.Dispose()
 
         Assert.Equal("Mario Rossi", utente)
-        Assert.Equal({"HOME", "PRODOTTI", "FORNITORI", "MAGAZZINO", "IMPOSTAZIONI"}, gruppi)
+        Assert.Equal({"HOME", "PRODOTTI", "FORNITORI", "MAGAZZINO", "IMPOSTAZIONI", "REPORT"}, gruppi)
         ' Without the attendance key, HOME holds production alone.
         Assert.Equal({"MOD-PRO"}, tiles)
         Assert.Equal({"frmProduzione", "frmFornitoriOrdini"}, aperte.ToArray)

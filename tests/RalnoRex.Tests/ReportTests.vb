@@ -1,0 +1,96 @@
+Imports System.Reflection
+Imports RalnoRex
+
+''' <summary>
+''' The daily takings as the panel opens them, and the grid printed to PDF.
+''' </summary>
+<Collection("SqlServer")>
+Public Class ReportTests
+    Private ReadOnly Fixture As SqlServerFixture
+
+    Public Sub New(f As SqlServerFixture)
+        Fixture = f
+    End Sub
+
+    Private Shared Sub Documento(sTipo As String, nNumero As Integer, nTotale As Decimal, Optional nUtente As Long = 0)
+        Dim db As New clsSqlDB
+        db.sqlConnection = Leggi("connDB")
+        db.sqlTable = "Documenti"
+        db.sqlSetField("tipoDocumento", sTipo, clsSqlDB.sqlTipoDati.Testo)
+        db.sqlSetField("Numero", nNumero, clsSqlDB.sqlTipoDati.Numerico)
+        db.sqlSetField("Totale", nTotale, clsSqlDB.sqlTipoDati.Numerico)
+        db.sqlSetField("Data", Today, clsSqlDB.sqlTipoDati.DataOra)
+        db.sqlSetField("Ora", "12:30", clsSqlDB.sqlTipoDati.Testo)
+        db.sqlSetField("Note", "", clsSqlDB.sqlTipoDati.Testo)
+        db.sqlSetField("id_usr", nUtente, clsSqlDB.sqlTipoDati.Numerico)
+        db.sqlSetField("id_cassa", 1, clsSqlDB.sqlTipoDati.Numerico)
+        db.sqlSetField("id_tav", 0, clsSqlDB.sqlTipoDati.Numerico)
+        db.sqlSetField("ChiusuraCassa", 0, clsSqlDB.sqlTipoDati.Numerico)
+        db.sqlSetField("ChiusuraTurno", 0, clsSqlDB.sqlTipoDati.Numerico)
+        db.sqlSetField("Asporto", False, clsSqlDB.sqlTipoDati.Booleano)
+        Assert.True(db.sqlInsert())
+    End Sub
+
+    ''' <summary>The text of column 6 and the amount of every grid row.</summary>
+    Private Shared Function Righe(frm As Form) As Dictionary(Of String, String)
+        Dim dg As DataGridView = frm.Controls.Find("dgDati", True)(0)
+        Dim d As New Dictionary(Of String, String)
+        For Each r As DataGridViewRow In dg.Rows
+            Dim s As String = If(r.Cells("Utente").Value, "").ToString
+            If s <> String.Empty Then d(s.Trim) = If(r.Cells("Importo").Value, "").ToString
+        Next
+        Return d
+    End Function
+
+    Private Shared Sub Aggiorna(frm As Form)
+        frm.GetType.GetMethod("tTimer_Tick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {Nothing, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub IncassiGiornalieriTotaliDelGiorno()
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Documenti", False, Nothing)
+        Imposta("m_Login_Type", "A")
+        Imposta("m_Login_User", "ADMIN")
+        Documento("SCO", 5, 20D)
+        Documento("SCO", 0, 5D)
+        Documento("PRE", 0, -3D)
+        Documento("TIC", 6, 7D)
+        Dim frm As New frmReportIncassiGiornalieri
+        Try
+            frm.Show()
+            Aggiorna(frm)
+            ' The report opens on the totals by document type.
+            Dim d As Dictionary(Of String, String) = Righe(frm)
+            Assert.Equal(FormatCurrency(25, 2), d("SCO"))
+            Assert.Equal(FormatCurrency(25, 2), d("TOTALE"))
+            Assert.False(d.ContainsKey("TIC"))
+
+            CType(frm.Controls.Find("cmbTipoReport", True)(0), ComboBox).SelectedIndex = 0
+            d = Righe(frm)
+            ' The training receipt is left out; the non-fiscal receipt and the withdrawal are not sales.
+            Assert.Equal(FormatCurrency(25, 2), d("TOTALE VENDITE"))
+            Assert.Equal(FormatCurrency(20, 2), d("TOTALE SCONTRINI"))
+            Assert.Equal(FormatCurrency(5, 2), d("TOTALE NON FISCALE SCO"))
+            Assert.Equal(FormatCurrency(-3, 2), d("TOTALE PRELIEVI CASSA"))
+            Assert.Equal(FormatCurrency(22, 2), d.First(Function(k) k.Key.StartsWith("SALDO CASSA")).Value)
+
+        Finally
+            frm.Close()
+            frm.Dispose()
+            Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Documenti", False, Nothing)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StampaGridScriveIlPdf()
+        Imposta("m_Local_Dir_Temp", Fixture.Cartella & IO.Path.DirectorySeparatorChar)
+        Dim frm As New Form
+        Dim dg As New DataGridView With {.ColumnCount = 2}
+        frm.Controls.Add(dg)
+        dg.Rows.Add("Pizza", "12,50")
+        Dim sFile As String = Chiama("mdlGenerale", "StampaGrid", dg, "TITOLO", "", Nothing, False, True, False, 0, False, False, True)
+        Dim b As Byte() = IO.File.ReadAllBytes(sFile)
+        Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(b, 0, 4))
+        frm.Dispose()
+    End Sub
+End Class
