@@ -18,7 +18,13 @@ Public Class frmDashPannelNew
         {"IMPOSTAZIONI", "POS-IMP", "Impostazioni"},
         {"REPORT", "MOD-INC", "Incassi"},
         {"REPORT", "REP-COR", "Corrispettivi"},
-        {"REPORT", "MOD-ORD", "Ordini"}}
+        {"REPORT", "MOD-ORD", "Ordini"},
+        {"REPORT", "REP-VEN", "Vendite"},
+        {"REPORT", "REP-RIC", "Ricavi"},
+        {"REPORT", "REP-FOR", "Fornitori"},
+        {"REPORT", "REP-ANA", "Analisi"},
+        {"REPORT", "CON-BIL", "Bilancio"},
+        {"REPORT", "CON-ANC", "Analisi Conti"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -102,6 +108,9 @@ Public Class frmDashPannelNew
             Case "MOD-ORD"
                 frmProduzioneRepOrdini.ShowDialog()
                 frmProduzioneRepOrdini.Dispose()
+            Case "REP-VEN", "REP-RIC", "REP-FOR", "REP-ANA", "CON-BIL", "CON-ANC"
+                frmReportControlloGestione.ShowDialog()
+                frmReportControlloGestione.Dispose()
         End Select
     End Sub
 

@@ -41,7 +41,7 @@ Partial Public Class frmReportFatturePA
 
         ' A zero id means no supplier matched the VAT number or fiscal code, so one is created
         ' from the row.
-        If nFornitoreID = 0 Then nFornitoreID = SalvaNuovoFornitore(RowInvoice)
+        If nFornitoreID = 0 Then nFornitoreID = frmReportControlloGestione.SalvaNuovoFornitore(RowInvoice)
 
         Dim sRiferimentoAmministazione As String
         sRiferimentoAmministazione = getXMLValue(XmlDoc, "RiferimentoAmministrazione")
@@ -102,7 +102,7 @@ Partial Public Class frmReportFatturePA
                 cImportoTotale = (dImportoNetto + dImportoIva).ToString
             End If
 
-            nSDITipoPagamento = getSDITipoPagamento(cTipoPagamento)
+            nSDITipoPagamento = frmReportControlloGestione.getSDITipoPagamento(cTipoPagamento)
 
             '-INSERIMENTO DI INTESTAZIONE DOCUMENTO
             SQL = New clsSqlDB
