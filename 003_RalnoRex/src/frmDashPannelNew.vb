@@ -24,7 +24,10 @@ Public Class frmDashPannelNew
         {"REPORT", "REP-FOR", "Fornitori"},
         {"REPORT", "REP-ANA", "Analisi"},
         {"REPORT", "CON-BIL", "Bilancio"},
-        {"REPORT", "CON-ANC", "Analisi Conti"}}
+        {"REPORT", "CON-ANC", "Analisi Conti"},
+        {"REPORT", "REP-ART", "Articoli"},
+        {"REPORT", "REP-INV", "Inventario"},
+        {"REPORT", "SCO-MIN", "Scorte"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -111,6 +114,9 @@ Public Class frmDashPannelNew
             Case "REP-VEN", "REP-RIC", "REP-FOR", "REP-ANA", "CON-BIL", "CON-ANC"
                 frmReportControlloGestione.ShowDialog()
                 frmReportControlloGestione.Dispose()
+            Case "REP-ART", "REP-INV", "SCO-MIN"
+                frmReportArticoli.ShowDialog()
+                frmReportArticoli.Dispose()
         End Select
     End Sub
 

@@ -173,7 +173,7 @@ Partial Public Class frmReportArticoli
         Return risp
     End Function
 
-    Private Sub cmbCassa_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbCassa_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbCassa.SelectedIndexChanged
         ' Changes made in code while the box is not focused, such as at load, do not trigger a
         ' refresh.
         If cmbCassa.Focused Then
@@ -181,13 +181,13 @@ Partial Public Class frmReportArticoli
         End If
     End Sub
 
-    Private Sub cmbTurni_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbTurni_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbTurni.SelectedIndexChanged
         If cmbTurni.Focused Then
             InitCompila()
         End If
     End Sub
 
-    Private Sub cmbScarichiZero_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmbScarichiZero_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbScarichiZero.SelectedIndexChanged
         If cmbScarichiZero.Focused Then
             'SE SELEZIONO SCARICHI CON QUANTITA' DIVERSO DA ZERO ALLORA METTO "ESCLUDI GLI IMPORTI MINORI O UGUALI A ZERO" ("NON" SELEZIONATO) E METTO "ESCLUDI VARIANTI" (NO)
             If cmbScarichiZero.SelectedIndex = 1 Then
@@ -198,7 +198,7 @@ Partial Public Class frmReportArticoli
         End If
     End Sub
 
-    Private Sub btnFoodCost_Click(sender As Object, e As EventArgs)
+    Private Sub btnFoodCost_Click(sender As Object, e As EventArgs) Handles btnFoodCost.Click
         frmReportFoodCost.ShowDialog()
         frmReportFoodCost.Dispose()
     End Sub

@@ -88,4 +88,26 @@ Partial Module mdlGenerale
         Return sCodice
     End Function
 
+    ''' <summary>
+    ''' The driver of a department printer (Stampanti.stampante: a Windows printer or the IP of a
+    ''' network receipt printer); a name that is no department is a printer name itself.
+    ''' </summary>
+    Public Function getDriverStampante(ByVal sReparto As String) As String
+        Dim dt As New DataTable
+        Using cn As New SqlConnection(m_ConnectionString), da As New SqlDataAdapter("SELECT stampante FROM Stampanti WHERE reparto=@p0", cn)
+            da.SelectCommand.Parameters.AddWithValue("@p0", sReparto)
+            da.Fill(dt)
+        End Using
+        If dt.Rows.Count = 0 OrElse dt.Rows(0)(0).ToString = String.Empty Then Return sReparto
+        Return dt.Rows(0)(0).ToString
+    End Function
+
+    ''' <summary>Empty when the printer (the default one for an empty name) is installed, else the error.</summary>
+    Public Function getStatusPrint(ByVal sStampante As String) As String
+        Dim ps As New System.Drawing.Printing.PrinterSettings
+        If sStampante <> String.Empty Then ps.PrinterName = sStampante
+        If ps.IsValid Then Return String.Empty
+        Return "Stampante non disponibile: " & If(sStampante = String.Empty, "predefinita", sStampante)
+    End Function
+
 End Module

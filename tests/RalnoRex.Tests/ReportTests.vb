@@ -93,4 +93,49 @@ Public Class ReportTests
         Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(b, 0, 4))
         frm.Dispose()
     End Sub
+    <Fact>
+    Public Sub ReportArticoliSommaLeVenditePerArticolo()
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Documenti", False, Nothing)
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Documenti_Item", False, Nothing)
+        Dim db As New clsSqlDB
+        db.sqlConnection = Leggi("connDB")
+        db.sqlTable = "Articoli"
+        db.sqlSetField("Articolo", "MARGHERITA", clsSqlDB.sqlTipoDati.Testo)
+        db.sqlSetField("PrezzoA", "1,5", clsSqlDB.sqlTipoDati.Numerico)
+        Assert.True(db.sqlInsert())
+        Dim nArticolo As Long = db.sqlID
+        Documento("SCO", 8, 15D)
+        Dim nDoc As Long = CLng(Chiama("mdlGenerale", "getDataTable", "SELECT MAX(id_sys) FROM Documenti", "Table", Nothing, False).Rows(0)(0))
+        For Each riga In {({nArticolo, 2D, 10D}), ({nArticolo, 1D, 5D}), ({0L, 1D, 0.5D})}
+            Dim it As New clsSqlDB
+            it.sqlConnection = Leggi("connDB")
+            it.sqlTable = "Documenti_Item"
+            it.sqlSetField("id_rif", nDoc, clsSqlDB.sqlTipoDati.Numerico)
+            it.sqlSetField("id_art", riga(0), clsSqlDB.sqlTipoDati.Numerico)
+            it.sqlSetField("Articolo", If(CLng(riga(0)) = 0, "+ FUNGHI", "MARGHERITA"), clsSqlDB.sqlTipoDati.Testo)
+            it.sqlSetField("Quantita", riga(1), clsSqlDB.sqlTipoDati.Numerico)
+            it.sqlSetField("Importo", riga(2), clsSqlDB.sqlTipoDati.Numerico)
+            Assert.True(it.sqlInsert())
+        Next
+        Dim frm As New frmReportArticoli
+        Try
+            frm.Show()
+            Aggiorna(frm)
+            Dim dg As DataGridView = frm.Controls.Find("dgDati", True)(0)
+            Dim righe = dg.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList
+            ' The variant line (no article) is left out by default; the two lines make one row.
+            Assert.Equal(2, righe.Count)
+            Assert.Equal("MARGHERITA", righe(0).Cells("Descrizione").Value)
+            Assert.Equal(3D, CDec(righe(0).Cells("Quantita").Value))
+            Assert.Equal(15D, CDec(righe(0).Cells("ImportoV").Value))
+            Assert.Equal(5D, CDec(righe(0).Cells("Prezzo").Value))
+            Assert.Equal(4.5D, CDec(righe(0).Cells("ImportoA").Value))
+            Assert.Equal("TOTALE", righe(1).Cells("Descrizione").Value)
+        Finally
+            frm.Close()
+            frm.Dispose()
+            Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Documenti", False, Nothing)
+            Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Documenti_Item", False, Nothing)
+        End Try
+    End Sub
 End Class
