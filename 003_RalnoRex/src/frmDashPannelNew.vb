@@ -16,6 +16,13 @@ Public Class frmDashPannelNew
         {"FORNITORI", "FOR-ORD", "Ordini Fornitori"},
         {"MAGAZZINO", "MAG-PRO", "Produzione"},
         {"IMPOSTAZIONI", "POS-IMP", "Impostazioni"},
+        {"MAGAZZINO", "MAG-CAR", "Carico Magazzino"},
+        {"MAGAZZINO", "MAG-SCA", "Scarico Magazzino"},
+        {"MAGAZZINO", "MOD-MAG", "Magazzino"},
+        {"MAGAZZINO", "ART-CAR", "Carico Immediato"},
+        {"FORNITORI", "FOR-MOV", "Movimenti Fornitori"},
+        {"CONTABILITA", "MOD-CON", "Contabilità"},
+        {"CONTABILITA", "CON-PRI", "Prima Nota"},
         {"REPORT", "MOD-INC", "Incassi"},
         {"REPORT", "REP-COR", "Corrispettivi"},
         {"REPORT", "MOD-ORD", "Ordini"},
@@ -23,8 +30,8 @@ Public Class frmDashPannelNew
         {"REPORT", "REP-RIC", "Ricavi"},
         {"REPORT", "REP-FOR", "Fornitori"},
         {"REPORT", "REP-ANA", "Analisi"},
-        {"REPORT", "CON-BIL", "Bilancio"},
-        {"REPORT", "CON-ANC", "Analisi Conti"},
+        {"CONTABILITA", "CON-BIL", "Bilancio"},
+        {"CONTABILITA", "CON-ANC", "Analisi Conti"},
         {"REPORT", "REP-ART", "Articoli"},
         {"REPORT", "REP-INV", "Inventario"},
         {"REPORT", "SCO-MIN", "Scorte"}}
@@ -105,6 +112,22 @@ Public Class frmDashPannelNew
             Case "POS-IMP"
                 frmOpzioni.ShowDialog()
                 frmOpzioni.Dispose()
+            Case "MAG-CAR", "MAG-SCA", "MOD-MAG", "FOR-MOV"
+                If Not getAutorizzazioneUtente(m_Key_Frm_Carico, True, True) Then Exit Sub
+                Dim frm As New frmArticoliCaricoScarico
+                frm.m_TIPO = If(sCodice = "MAG-SCA", "S", "C")
+                frm.ShowDialog()
+                frm.Dispose()
+            Case "MOD-CON", "CON-PRI"
+                frmContabilitaPrimaNota.ShowDialog()
+                frmContabilitaPrimaNota.Dispose()
+            Case "ART-CAR"
+                Dim txtId As New TextBox, txtArticolo As New TextBox
+                If SceltaArticoloMagazzino(Me, txtId, txtArticolo, "") Then
+                    frmArticoliCaricoImmediato.m_IdArticolo = Val(txtId.Text)
+                    frmArticoliCaricoImmediato.ShowDialog()
+                    frmArticoliCaricoImmediato.Dispose()
+                End If
             Case "MOD-INC", "REP-COR"
                 frmReportIncassiGiornalieri.ShowDialog()
                 frmReportIncassiGiornalieri.Dispose()
