@@ -34,7 +34,9 @@ Public Class frmDashPannelNew
         {"CONTABILITA", "CON-ANC", "Analisi Conti"},
         {"REPORT", "REP-ART", "Articoli"},
         {"REPORT", "REP-INV", "Inventario"},
-        {"REPORT", "SCO-MIN", "Scorte"}}
+        {"REPORT", "SCO-MIN", "Scorte"},
+        {"REPORT", "REP-CLI", "Clienti"},
+        {"REPORT", "REP-MAN", "Mance"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -140,6 +142,12 @@ Public Class frmDashPannelNew
             Case "REP-ART", "REP-INV", "SCO-MIN"
                 frmReportArticoli.ShowDialog()
                 frmReportArticoli.Dispose()
+            Case "REP-CLI"
+                frmReportClienti.ShowDialog()
+                frmReportClienti.Dispose()
+            Case "REP-MAN"
+                frmReportMance.ShowDialog()
+                frmReportMance.Dispose()
         End Select
     End Sub
 

@@ -62,7 +62,7 @@ Public Class frmReportAsporto
     End Sub
 
     Private Sub btnExportExcel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExportExcel.Click
-        Call mdlApplication.ExportGridToExcel(Me, dgDati, "", True, True)
+        Call mdlGenerale.ExportGridToExcel(Me, dgDati, "", True, True)
     End Sub
 
     Private Sub dtData1_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtDataDal.Validating

@@ -339,7 +339,7 @@ Public Class frmReportClienti
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub btnEsporta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEsporta.Click
-        ExportGridToExcel(Me, dgDati, "")
+        ExportGridToExcel(Me, dgDati, "", True, True)
     End Sub
 
     ''' <summary>

@@ -89,4 +89,23 @@ Partial Module mdlGenerale
         Return dt
     End Function
 
+    ''' <summary>
+    ''' The cost of a quote: each line's quantity times the cost of its article, the recipe
+    ''' (bill of materials) when it has one, else its purchase price.
+    ''' </summary>
+    Public Function getCostiPreventivo(ByVal nIdPreventivo As Long) As Decimal
+        Dim nCosto As Decimal = 0
+        Dim dt As DataTable = getTabellaReport("SELECT Preventivi_Item.id_art, Preventivi_Item.Quantita, Articoli.PrezzoA FROM Preventivi_Item LEFT JOIN Articoli ON Preventivi_Item.id_art=Articoli.id_sys WHERE Preventivi_Item.id_pre=@p0", nIdPreventivo)
+        For Each r As DataRow In dt.Rows
+            Dim nCostoArticolo As Decimal = DecimaleDB(r("PrezzoA"))
+            Dim dtDistinta As DataTable = getDistintaBaseTable(CLng(Val(r("id_art").ToString)))
+            If dtDistinta.Rows.Count > 0 Then nCostoArticolo = 0
+            For Each c As DataRow In dtDistinta.Rows
+                nCostoArticolo += DecimaleDB(c("Quantita")) * DecimaleDB(c("PrezzoA"))
+            Next
+            nCosto += DecimaleDB(r("Quantita")) * nCostoArticolo
+        Next
+        Return nCosto
+    End Function
+
 End Module
