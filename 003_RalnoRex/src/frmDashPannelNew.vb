@@ -36,7 +36,8 @@ Public Class frmDashPannelNew
         {"REPORT", "REP-INV", "Inventario"},
         {"REPORT", "SCO-MIN", "Scorte"},
         {"REPORT", "REP-CLI", "Clienti"},
-        {"REPORT", "REP-MAN", "Mance"}}
+        {"REPORT", "REP-MAN", "Mance"},
+        {"CONTABILITA", "MOD-FTE", "Fatture Elettroniche"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -148,6 +149,9 @@ Public Class frmDashPannelNew
             Case "REP-MAN"
                 frmReportMance.ShowDialog()
                 frmReportMance.Dispose()
+            Case "MOD-FTE"
+                frmReportFatturePA.ShowDialog()
+                frmReportFatturePA.Dispose()
         End Select
     End Sub
 

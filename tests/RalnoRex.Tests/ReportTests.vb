@@ -138,4 +138,31 @@ Public Class ReportTests
             Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Documenti_Item", False, Nothing)
         End Try
     End Sub
+    <Fact>
+    Public Sub FatturePAElencaLeFattureDiAcquisto()
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Documenti", False, Nothing)
+        Dim db As New clsSqlDB
+        db.sqlConnection = Leggi("connDB")
+        db.sqlTable = "Fornitori"
+        db.sqlSetField("RagioneSociale", "Molino Rossi", clsSqlDB.sqlTipoDati.Testo)
+        Assert.True(db.sqlInsert())
+        Documento("FAC", 12, 150D)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti SET id_for=" & db.sqlID & ", sdi_stato='RICEVUTA'", False, Nothing)
+        Documento("FAT", 3, 80D)
+        Dim frm As New frmReportFatturePA
+        Try
+            frm.Show()
+            frm.GetType.GetMethod("tTimer_Tick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {Nothing, EventArgs.Empty})
+            CType(frm.Controls.Find("btnFattureAcquisto", True)(0), Button).PerformClick()
+            Dim righe = CType(frm.Controls.Find("dgDati", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList
+            Assert.Single(righe)
+            Assert.Equal("MOLINO ROSSI", righe(0).Cells("Destinatario").Value)
+            Assert.Equal("RICEVUTA", righe(0).Cells("Stato").Value)
+            Assert.Equal(FormatCurrency(150, 2), righe(0).Cells("Totale").Value)
+        Finally
+            frm.Close()
+            frm.Dispose()
+            Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Documenti", False, Nothing)
+        End Try
+    End Sub
 End Class
