@@ -110,4 +110,9 @@ Partial Module mdlGenerale
         Return "Stampante non disponibile: " & If(sStampante = String.Empty, "predefinita", sStampante)
     End Function
 
+    ''' <summary>VAT summary of the lines (the rate of each article, no invoice rate).</summary>
+    Public Function getDataTableIva(ByRef oTableArticoli As DataTable, Optional ByVal nSconto As Decimal = 0, Optional ByVal bolPrezziInclusiIva As Boolean = True, Optional ByVal nTipoFatturazione As Integer = 0) As DataTable
+        Return getDataTableIvaFatturaManuale(oTableArticoli, nSconto, bolPrezziInclusiIva, nTipoFatturazione, 0)
+    End Function
+
 End Module

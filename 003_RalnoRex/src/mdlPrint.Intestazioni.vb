@@ -67,11 +67,6 @@ Partial Module mdlPrint
         pdfDoc.Add(New Paragraph(" ", pdfFont))
     End Sub
 
-    ''' <summary>VAT summary of the lines (the rate of each article, no invoice rate).</summary>
-    Public Function getDataTableIva(ByRef oTableArticoli As DataTable, Optional ByVal nSconto As Decimal = 0, Optional ByVal bolPrezziInclusiIva As Boolean = True, Optional ByVal nTipoFatturazione As Integer = 0) As DataTable
-        Return getDataTableIvaFatturaManuale(oTableArticoli, nSconto, bolPrezziInclusiIva, nTipoFatturazione, 0)
-    End Function
-
     ''' <summary>The rows of sSQL for the record whose id is @id.</summary>
     Private Function getTabellaStampa(ByVal sSQL As String, ByVal nId As Long) As DataTable
         Dim dt As New DataTable
