@@ -124,13 +124,13 @@ Public Class DevTests
 
     <Fact>
     Public Sub CassaAutomaticaIndirizzoETipoDiPagamentoDelRegistratore()
-        Tipo_Pagamento("81", "GloryApi-T", "10.0.0.5", "8080")
-        Tipo_Pagamento("82", "VNE-T", "10.0.0.6", "")
+        Tipo_Pagamento("81", "GloryApi-T", "127.0.0.5", "8080")
+        Tipo_Pagamento("82", "VNE-T", "127.0.0.6", "")
         Tipo_Pagamento("83", "Contanti", "", "")
         Tipo_Pagamento("84", "Buoni pasto", "", "")
-        Assert.Equal("10.0.0.5:8080", Chiama("mdlGenerale", "getvneIP", "GLORYAPI-T"))
-        Assert.Equal("10.0.0.5:8080", Chiama("mdlGenerale", "getvneIPByPagamento", "81"))
-        Assert.Equal("10.0.0.6", Chiama("mdlGenerale", "getvneIP", "VNE-T"))
+        Assert.Equal("127.0.0.5:8080", Chiama("mdlGenerale", "getvneIP", "GLORYAPI-T"))
+        Assert.Equal("127.0.0.5:8080", Chiama("mdlGenerale", "getvneIPByPagamento", "81"))
+        Assert.Equal("127.0.0.6", Chiama("mdlGenerale", "getvneIP", "VNE-T"))
         Assert.Equal(String.Empty, Chiama("mdlGenerale", "getvneIP", "NESSUNA"))
         ' The printer's payment types: cash, meal ticket, and electronic for the rest.
         Assert.Equal(0, Chiama("mdlGenerale", "getPagamentoRT", "83"))
@@ -159,6 +159,35 @@ Public Class DevTests
             Assert.Equal("91", dt.Rows(0)("Codice"))
             Assert.Equal(20D, CDec(dt.Rows(0)("Totale")))
             Assert.Equal(7.5D, CDec(dt.Rows(0)("Resto")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GloryIncassaIlPagamentoEScriveLaRiga()
+        Using g As New StandIn("GloryBrueBox"), oUtente As New Risponditore
+            Tipo_Pagamento("93", "GLORYAPI", "127.0.0.1", New Uri(g.Url).Port.ToString)
+            ' The customer pays 12,50 exactly, a piece every second while the window polls.
+            oUtente.Quando("frmCashGloryV2", Sub(f)
+                                                 Dim t As New Threading.Thread(Sub()
+                                                                                   Using wc As New WebClient
+                                                                                       For Each fv As String In {"1000", "200", "50"}
+                                                                                           Threading.Thread.Sleep(1000)
+                                                                                           wc.DownloadString(g.Url & "insert?fv=" & fv)
+                                                                                       Next
+                                                                                   End Using
+                                                                               End Sub)
+                                                 t.Start()
+                                             End Sub)
+            Dim frm As New frmCashGloryV2
+            frm.m_ValoreDaPagare = 12.5D
+            frm.m_dtPagamenti = New DataTable
+            Assert.Equal(DialogResult.OK, frm.ShowDialog())
+            Dim dt As DataTable = frm.m_dtPagamenti
+            frm.Dispose()
+            Assert.Equal(1, dt.Rows.Count)
+            Assert.Equal("93", dt.Rows(0)("Codice"))
+            Assert.Equal(12.5D, CDec(dt.Rows(0)("Totale")))
+            Assert.Equal(0D, CDec(dt.Rows(0)("Resto")))
         End Using
     End Sub
 End Class

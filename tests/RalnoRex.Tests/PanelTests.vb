@@ -76,7 +76,7 @@ Public Class PanelTests
         login.Dispose()
 
         Assert.Equal("Mario Rossi", utente)
-        Assert.Equal({"HOME", "PRODOTTI", "FORNITORI", "MAGAZZINO", "IMPOSTAZIONI", "CONTABILITA"}, gruppi)
+        Assert.Equal({"HOME", "PRODOTTI", "FORNITORI", "MAGAZZINO", "IMPOSTAZIONI", "CONTABILITA", "REPORT"}, gruppi)
         ' Without the attendance key, HOME holds production, marketing and the AI assistant.
         Assert.Equal({"MOD-PRO", "MOD-MAR", "MOD-AIN"}, tiles)
         Assert.Equal({"frmProduzione", "frmFornitoriOrdini"}, aperte.ToArray)
