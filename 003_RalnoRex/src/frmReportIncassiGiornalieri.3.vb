@@ -78,7 +78,7 @@ Partial Public Class frmReportIncassiGiornalieri
 
         ' For users with the hide-takings permission, except ADMIN in any case, amounts are drawn
         ' transparent. The values stay in the grid, and the print buttons are hidden.
-        If getAutorizzazioneUtente(m_Key_Fun_NascondiIncassiGiornalieri, False) = True And m_Login_User.ToUpper <> "ADMIN" Then
+        If getAutorizzazioneUtente(m_Key_Fun_NascondiIncassiGiornalieri) = True And m_Login_User.ToUpper <> "ADMIN" Then
             dgDati.Columns("Importo").CellTemplate.Style.ForeColor = System.Drawing.Color.Transparent
             dgDati.Columns("Importo").CellTemplate.Style.SelectionForeColor = System.Drawing.Color.Transparent
             btnStampa80m.Visible = False

@@ -49,7 +49,7 @@ Partial Module mdlApplication
     ''' when bolAdmin, any other user only with a row in Utenti_Autorizzazioni. With bolMessage a
     ''' refusal is shown.
     ''' </summary>
-    Public Function getAutorizzazioneUtente(sKey As String, Optional bolMessage As Boolean = True, Optional bolAdmin As Boolean = True) As Boolean
+    Public Function getAutorizzazioneUtente(sKey As String, Optional bolMessage As Boolean = False, Optional bolAdmin As Boolean = False) As Boolean
         If bolAdmin And m_Login_Type = "A" Then Return True
 
         Dim bolResult As Boolean = False
