@@ -340,7 +340,7 @@ Partial Module mdlGenerale
     ''' <summary>
     ''' Writes one Utenti_Log row and returns the id of the new row.
     ''' </summary>
-    Public Function WriteLogUtente(id_usr As Long, Data As Date, Tavolo As String, Voce As String, CodiceOperazione As String, Importo As Decimal, RifDocumento As String, RifNumero As String, RifData As String, nQntPre As String, nQntPost As String, nValorePre As Decimal, nValorePost As Decimal, Optional Note As String = "") As Long
+    Public Function WriteLogUtente(id_usr As Long, Data As Date, Tavolo As String, Voce As String, CodiceOperazione As String, Optional Importo As Decimal = 0, Optional RifDocumento As String = "", Optional RifNumero As String = "", Optional RifData As String = "", Optional nQntPre As String = "0", Optional nQntPost As String = "0", Optional nValorePre As Decimal = 0, Optional nValorePost As Decimal = 0, Optional Note As String = "") As Long
         Dim db As New clsSqlDB
         Dim nIDRec As Long = 0
 

@@ -730,3 +730,10 @@ CREATE TABLE Utenti_Presenze_Log (
     Note   nvarchar(255) NULL,
     Stato  int NULL
 );
+
+-- POS (tables and till): a table's amount, opening time, turns sent and RFID tag, kept by
+-- setStatoTavolo / setImportoTavolo / setTurnoCountTavolo (mdlGenerale.Pos.vb).
+ALTER TABLE Tavoli ADD Importo decimal(18,4) NULL;
+ALTER TABLE Tavoli ADD OraApertura nvarchar(8) NULL;
+ALTER TABLE Tavoli ADD TurnoCount int NULL;
+ALTER TABLE Tavoli ADD RFID nvarchar(255) NULL;
