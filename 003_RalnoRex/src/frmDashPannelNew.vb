@@ -22,7 +22,22 @@ Public Class frmDashPannelNew
         {"MAGAZZINO", "ART-CAR", "Carico Immediato"},
         {"FORNITORI", "FOR-MOV", "Movimenti Fornitori"},
         {"CONTABILITA", "MOD-CON", "Contabilità"},
-        {"CONTABILITA", "CON-PRI", "Prima Nota"}}
+        {"CONTABILITA", "CON-PRI", "Prima Nota"},
+        {"REPORT", "MOD-INC", "Incassi"},
+        {"REPORT", "REP-COR", "Corrispettivi"},
+        {"REPORT", "MOD-ORD", "Ordini"},
+        {"REPORT", "REP-VEN", "Vendite"},
+        {"REPORT", "REP-RIC", "Ricavi"},
+        {"REPORT", "REP-FOR", "Fornitori"},
+        {"REPORT", "REP-ANA", "Analisi"},
+        {"CONTABILITA", "CON-BIL", "Bilancio"},
+        {"CONTABILITA", "CON-ANC", "Analisi Conti"},
+        {"REPORT", "REP-ART", "Articoli"},
+        {"REPORT", "REP-INV", "Inventario"},
+        {"REPORT", "SCO-MIN", "Scorte"},
+        {"REPORT", "REP-CLI", "Clienti"},
+        {"REPORT", "REP-MAN", "Mance"},
+        {"CONTABILITA", "MOD-FTE", "Fatture Elettroniche"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -116,6 +131,27 @@ Public Class frmDashPannelNew
                     frmArticoliCaricoImmediato.ShowDialog()
                     frmArticoliCaricoImmediato.Dispose()
                 End If
+            Case "MOD-INC", "REP-COR"
+                frmReportIncassiGiornalieri.ShowDialog()
+                frmReportIncassiGiornalieri.Dispose()
+            Case "MOD-ORD"
+                frmProduzioneRepOrdini.ShowDialog()
+                frmProduzioneRepOrdini.Dispose()
+            Case "REP-VEN", "REP-RIC", "REP-FOR", "REP-ANA", "CON-BIL", "CON-ANC"
+                frmReportControlloGestione.ShowDialog()
+                frmReportControlloGestione.Dispose()
+            Case "REP-ART", "REP-INV", "SCO-MIN"
+                frmReportArticoli.ShowDialog()
+                frmReportArticoli.Dispose()
+            Case "REP-CLI"
+                frmReportClienti.ShowDialog()
+                frmReportClienti.Dispose()
+            Case "REP-MAN"
+                frmReportMance.ShowDialog()
+                frmReportMance.Dispose()
+            Case "MOD-FTE"
+                frmReportFatturePA.ShowDialog()
+                frmReportFatturePA.Dispose()
         End Select
     End Sub
 
