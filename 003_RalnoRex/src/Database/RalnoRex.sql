@@ -738,6 +738,13 @@ ALTER TABLE Tavoli ADD OraApertura nvarchar(8) NULL;
 ALTER TABLE Tavoli ADD TurnoCount int NULL;
 ALTER TABLE Tavoli ADD RFID nvarchar(255) NULL;
 
+-- DEV (cash machines, outside services, imports)
+CREATE TABLE Casse_Automatiche_Livelli (
+    id_cassa          int NOT NULL PRIMARY KEY,
+    Livelli           nvarchar(max) NULL,
+    DataAggiornamento datetime NULL
+);
+
 -- Back office (BO): a booking's customer, read by the customer's bookings report.
 ALTER TABLE Prenotazioni ADD id_cli int NULL;
 -- Category names per language (frmTraduzioneLista).
