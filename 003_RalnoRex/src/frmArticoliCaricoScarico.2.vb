@@ -7,7 +7,7 @@ Partial Public Class frmArticoliCaricoScarico
 
     Public m_TIPO As String = String.Empty
     Dim m_NOTE As String = String.Empty
-    Dim m_ODA As Long = 0
+    Public m_ODA As Long = 0
     Dim m_ODA_List As String = String.Empty
     Dim m_modified As Boolean = False
 

@@ -22,6 +22,22 @@ Partial Module mdlGenerale
         End Using
     End Function
 
+    ''' <summary>
+    ''' The rows of sSQL run with the given @p0, @p1... values.
+    ''' </summary>
+    Public Function getDataTableBO(sSQL As String, ParamArray aValori() As Object) As DataTable
+        Dim dt As New DataTable("Table")
+        Using cn As New SqlConnection(If(connDB.ConnectionString = String.Empty, m_ConnectionString, connDB.ConnectionString)), cmd As New SqlCommand(sSQL, cn)
+            For i As Integer = 0 To aValori.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, If(aValori(i), DBNull.Value))
+            Next
+            Using da As New SqlDataAdapter(cmd)
+                da.Fill(dt)
+            End Using
+        End Using
+        Return dt
+    End Function
+
     Private Function EseguiBO(sSQL As String, ParamArray aValori() As Object) As Boolean
         Try
             Using cn As New SqlConnection(If(connDB.ConnectionString = String.Empty, m_ConnectionString, connDB.ConnectionString)), cmd As New SqlCommand(sSQL, cn)

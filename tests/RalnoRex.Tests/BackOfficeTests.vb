@@ -13,12 +13,12 @@ Public Class BackOfficeTests
         Fixture = f
     End Sub
 
-    Private Shared Function Valore(sSQL As String) As Object
+    Friend Shared Function Valore(sSQL As String) As Object
         Dim dt As DataTable = Chiama("mdlGenerale", "getDataTable", sSQL, "Table", Nothing, False)
         Return dt.Rows(0)(0)
     End Function
 
-    Private Shared Function Inserisci(sTabella As String, ParamArray aCampi() As Object) As Long
+    Friend Shared Function Inserisci(sTabella As String, ParamArray aCampi() As Object) As Long
         Dim db As New clsSqlDB
         db.sqlConnection = Leggi("connDB")
         db.sqlTable = sTabella
@@ -33,7 +33,7 @@ Public Class BackOfficeTests
     ''' Runs a handler of the form as its button does, closing every dialog it opens on the way
     ''' (the save question answered No) and the notices it shows.
     ''' </summary>
-    Private Shared Sub Premi(frm As Form, sHandler As String)
+    Friend Shared Sub Premi(frm As Form, sHandler As String)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList

@@ -1,0 +1,202 @@
+''' <summary>
+''' Production cockpit: the customer orders (Documenti of type ODL) by delivery date, platform,
+''' customer and number; list print and export; the menu opens the back-office screens.
+''' </summary>
+Partial Class frmProduzione
+
+    Private Sub frmProduzione_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If Not bolFirstOpen Then
+            uiFormatForm(Me, True, False)
+            bolFirstOpen = True
+        End If
+    End Sub
+
+    Private Sub frmProduzione_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        If MSQL_Name <> String.Empty Then lblConnection.Text = MSQL_Name
+        lblAnno.Text = Today.Year.ToString
+        dtData1.Value = Today
+        dtData2.Value = Today.AddDays(7)
+        cmbPiattaforma.SelectedIndex = 0
+    End Sub
+
+    Private Sub frmProduzione_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F5 Then Compila()
+        If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' The orders whose delivery date falls between the two dates, with the filters applied.
+    ''' </summary>
+    Private Sub Compila()
+        Dim sSQL As String = "SELECT Documenti.id_sys, Documenti.Numero, Documenti.nome_ordine, Documenti.Data, (ISNULL(Clienti.Cognome,'') + ' ' + ISNULL(Clienti.Nome,'')) AS Cliente, " &
+                             "Clienti.Citta, Documenti.Stato_Ordine, Documenti.Canale, Documenti.data_consegna, Documenti.Imponibile, Documenti.Totale, Documenti.Pagato " &
+                             "FROM Documenti LEFT JOIN Clienti ON Documenti.id_cli = Clienti.id_sys " &
+                             "WHERE Documenti.tipoDocumento = 'ODL' AND Documenti.data_consegna BETWEEN @p0 AND @p1"
+        If txtFiltroCliente.Text <> String.Empty Then sSQL &= " AND (ISNULL(Clienti.Cognome,'') + ' ' + ISNULL(Clienti.Nome,'')) LIKE @p2"
+        If txtNumeroOrdine.Text <> String.Empty Then sSQL &= " AND Documenti.Numero = @p3"
+        If cmbPiattaforma.SelectedIndex > 0 Then sSQL &= " AND Documenti.Canale = @p4"
+        Dim dt As DataTable = getDataTableBO(sSQL & " ORDER BY Documenti.data_consegna, Documenti.Numero", dtData1.Value.Date, dtData2.Value.Date.AddDays(1).AddSeconds(-1),
+                                             "%" & txtFiltroCliente.Text & "%", CLng(Val(txtNumeroOrdine.Text)), cmbPiattaforma.SelectedIndex.ToString)
+        dgDati.Rows.Clear()
+        For Each r As DataRow In dt.Rows
+            Dim nCanale As Integer = CInt(Val(r("Canale").ToString))
+            dgDati.Rows.Add(r("id_sys"), r("Numero"), r("nome_ordine"), CDate(r("Data")).ToShortDateString, r("Cliente").ToString.Trim.ToUpper, r("Citta"), r("Stato_Ordine"),
+                            If(nCanale > 0 And nCanale < cmbPiattaforma.Items.Count, cmbPiattaforma.Items(nCanale), ""),
+                            If(IsDBNull(r("data_consegna")), "", CDate(r("data_consegna")).ToShortDateString),
+                            FormatCurrency(DecimaleDB(r("Imponibile")), 2), FormatCurrency(DecimaleDB(r("Totale")), 2), r("Pagato").ToString = "True", Nothing)
+        Next
+        lblCount.Text = dt.Rows.Count & " ordini"
+        lblOrdiniCorso.Visible = dt.Rows.Count = 0
+    End Sub
+
+    Private Sub tTimer_Tick(sender As Object, e As EventArgs) Handles tTimer.Tick
+        tTimer.Enabled = False
+        Compila()
+        picProgress.Visible = False
+    End Sub
+
+    Private Sub btnAggiorna_Click(sender As Object, e As EventArgs) Handles btnAggiorna.Click
+        Compila()
+    End Sub
+
+    Private Sub dtData_ValueChanged(sender As Object, e As EventArgs) Handles dtData1.ValueChanged, dtData2.ValueChanged
+        If Not tTimer.Enabled Then Compila()
+    End Sub
+
+    Private Sub dtData_KeyDown(sender As Object, e As KeyEventArgs) Handles dtData1.KeyDown, dtData2.KeyDown
+        If e.KeyCode = Keys.Enter Then Compila()
+    End Sub
+
+    Private Sub Filtri_Changed(sender As Object, e As EventArgs) Handles cmbPiattaforma.SelectedIndexChanged, txtFiltroCliente.TextChanged, txtNumeroOrdine.TextChanged
+        If Not tTimer.Enabled Then Compila()
+    End Sub
+
+    ''' <summary>
+    ''' The day before or after: both dates move by one day.
+    ''' </summary>
+    Private Sub btnPrecedente_Click(sender As Object, e As EventArgs) Handles btnPrecedente.Click
+        SpostaDate(-1)
+    End Sub
+
+    Private Sub btnSuccessivo_Click(sender As Object, e As EventArgs) Handles btnSuccessivo.Click
+        SpostaDate(1)
+    End Sub
+
+    Private Sub SpostaDate(nGiorni As Integer)
+        tTimer.Enabled = True
+        dtData1.Value = dtData1.Value.AddDays(nGiorni)
+        dtData2.Value = dtData2.Value.AddDays(nGiorni)
+        tTimer.Enabled = False
+        Compila()
+    End Sub
+
+    Private Sub btnCliente_Click(sender As Object, e As EventArgs) Handles btnCliente.Click
+        Dim txtId As New TextBox
+        SceltaCliente(Me, txtId, txtFiltroCliente, False, False)
+        txtId.Dispose()
+    End Sub
+
+    Private Sub btnStampaOrdine_Click(sender As Object, e As EventArgs) Handles btnStampaOrdine.Click
+        StampaGrid(dgDati, "ELENCO ORDINI CLIENTI", "CONSEGNA DAL " & dtData1.Value.ToShortDateString & " AL " & dtData2.Value.ToShortDateString & " - " & lblCount.Text.ToUpper)
+    End Sub
+
+    Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
+        ExportGridToExcel(Me, dgDati, "ordini", True, True)
+    End Sub
+
+    Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudi.Click
+        Me.Close()
+    End Sub
+
+#Region "Menu"
+    Private Sub ApriForm(frm As Form)
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    Private Sub mnuAnaClienti_Click(sender As Object, e As EventArgs) Handles mnuAnaClienti.Click
+        ApriForm(New frmClienti)
+    End Sub
+
+    Private Sub mnuPreventivi_Click(sender As Object, e As EventArgs) Handles mnuPreventivi.Click
+        ApriForm(New frmClientiPreventivi)
+    End Sub
+
+    Private Sub mnuCliDDT_Click(sender As Object, e As EventArgs) Handles mnuCliDDT.Click, mnuProSpedizione.Click
+        ApriForm(New frmProduzioneDDT)
+    End Sub
+
+    ''' <summary>
+    ''' Sales invoice (F), credit note (N) or debit note (D).
+    ''' </summary>
+    Private Sub ApriFatturaVendita(sTipo As String)
+        Dim frm As New frmClientiFatturaManuale
+        frm.m_Tipo = sTipo
+        ApriForm(frm)
+    End Sub
+
+    Private Sub mnuFattureVendita_Click(sender As Object, e As EventArgs) Handles mnuFattureVendita.Click, mnuDocFatturaVendita.Click
+        ApriFatturaVendita("F")
+    End Sub
+
+    Private Sub mnuNotaDiCredito_Click(sender As Object, e As EventArgs) Handles mnuNotaDiCredito.Click
+        ApriFatturaVendita("N")
+    End Sub
+
+    Private Sub mnuNotaDiDebito_Click(sender As Object, e As EventArgs) Handles mnuNotaDiDebito.Click
+        ApriFatturaVendita("D")
+    End Sub
+
+    Private Sub mnuScadenziarioClienti_Click(sender As Object, e As EventArgs) Handles mnuScadenziarioClienti.Click, mnuScadenziarioFornitori.Click
+        Dim frm As New frmContabilitaScadenziario
+        frm.m_Tipo = If(sender Is mnuScadenziarioFornitori, "F", "C")
+        ApriForm(frm)
+    End Sub
+
+    Private Sub mnuOrdineAcquisti_Click(sender As Object, e As EventArgs) Handles mnuOrdineAcquisti.Click
+        ApriForm(New frmFornitoriOrdini)
+    End Sub
+
+    Private Sub mnuFattureAcquisti_Click(sender As Object, e As EventArgs) Handles mnuFattureAcquisti.Click, mnuDocFatturaAcquisti.Click
+        Dim frm As New frmFornitoriFatturaManuale
+        frm.m_Tipo = "F"
+        ApriForm(frm)
+    End Sub
+
+    Private Sub mnuProCategorie_Click(sender As Object, e As EventArgs) Handles mnuProCategorie.Click
+        ApriForm(New frmCategorieEdit)
+    End Sub
+
+    Private Sub mnuProMagazzino_Click(sender As Object, e As EventArgs) Handles mnuProMagazzino.Click
+        If Not getAutorizzazioneUtente(m_Key_Frm_Carico, True, True) Then Exit Sub
+        Dim frm As New frmArticoliCaricoScarico
+        frm.m_TIPO = "C"
+        ApriForm(frm)
+    End Sub
+
+    Private Sub mnuRepProdotti_Click(sender As Object, e As EventArgs) Handles mnuRepProdotti.Click
+        ApriForm(New frmReportArticoli)
+    End Sub
+
+    Private Sub mnuPianoDeiConti_Click(sender As Object, e As EventArgs) Handles mnuPianoDeiConti.Click
+        ApriForm(New frmContabilitaPDC)
+    End Sub
+
+    Private Sub mnuDocPrimaNota_Click(sender As Object, e As EventArgs) Handles mnuDocPrimaNota.Click
+        ApriForm(New frmContabilitaPrimaNota)
+    End Sub
+
+    Private Sub mnuFatturazioneElettronica_Click(sender As Object, e As EventArgs) Handles mnuFatturazioneElettronica.Click
+        ApriForm(New frmReportFatturePA)
+    End Sub
+
+    Private Sub mnuRegistroCorrispettivi_Click(sender As Object, e As EventArgs) Handles mnuRegistroCorrispettivi.Click
+        ApriForm(New frmReportIncassiGiornalieri)
+    End Sub
+
+    Private Sub mnuRalveRix_Click(sender As Object, e As EventArgs) Handles mnuRalveRix.Click
+        ApriForm(New frmExportRalveRix)
+    End Sub
+#End Region
+
+End Class
