@@ -153,6 +153,16 @@ Partial Module mdlGenerale
         Return SceltaDati(frmOwner, ctlId, ctlText, "Fornitori", "SELECT id_sys, RagioneSociale AS Fornitore, PartitaIva, Citta FROM Fornitori ORDER BY RagioneSociale", "id_sys", "Fornitore")
     End Function
 
+    ''' <summary>
+    ''' Customer quotes; nIdCliente above zero keeps that customer's only.
+    ''' </summary>
+    Public Function SceltaPreventivo(frmOwner As Form, ctlId As Object, ctlText As Object, nIdCliente As Long) As Boolean
+        Dim sSQL As String = "SELECT Preventivi.id_sys, Preventivi.Numero, Preventivi.Data, (Clienti.Cognome + ' ' + Clienti.Nome) AS Cliente, Preventivi.Oggetto, Preventivi.Stato, Preventivi.Totale " &
+                             "FROM Preventivi LEFT JOIN Clienti ON Preventivi.id_cli = Clienti.id_sys"
+        If nIdCliente > 0 Then sSQL &= " WHERE Preventivi.id_cli = " & CLng(nIdCliente)
+        Return SceltaDati(frmOwner, ctlId, ctlText, "Preventivi", sSQL & " ORDER BY Preventivi.Data DESC", "id_sys", "Numero")
+    End Function
+
     Public Function getClienteByFidelityCard(sCard As String) As Long
         Dim oId As Object = getScalareBO("SELECT TOP 1 id_sys FROM Clienti WHERE NTessera=@p0 ORDER BY id_sys DESC", sCard)
         Return If(oId Is Nothing, 0, CLng(oId))

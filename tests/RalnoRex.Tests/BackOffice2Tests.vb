@@ -76,4 +76,52 @@ Public Class BackOffice2Tests
         frm.Close()
         frm.Dispose()
     End Sub
+    <Fact>
+    Public Sub PreventivoSalvatoConRigheEAnalisi()
+        Dim nCli As Long = Inserisci("Clienti", "Cognome", "NERI", "Nome", "LUCA")
+        Dim nComp As Long = Inserisci("Articoli", "Articolo", "PANNA", "Um", "LT", "PrezzoA", 4D, "Listino1", 0D, "Disponibilita", 2D)
+        Dim nArt As Long = Inserisci("Articoli", "Articolo", "TORTA", "Um", "PZ", "PrezzoA", 6D, "Listino1", 10D, "iva", 22D)
+        Inserisci("Articoli_Legami_Scarico", "id_rif", nArt, "id_art", nComp, "Quantita", 0.5D)
+        Dim frm As New frmClientiPreventivi
+        frm.m_id_cliente = nCli
+        frm.Show()
+        frm.SelezionaArticolo(frm.dgPreventivo.Rows.Add(), nArt, 3)
+        BackOfficeTests.Premi(frm, "btnSalva_Click")
+        Dim nPre As Long = CLng(frm.txtID.Text)
+        frm.Close()
+        frm.Dispose()
+        Assert.Equal(36.6D, CDec(Valore("SELECT Totale FROM Preventivi WHERE id_sys=" & nPre)))
+        Assert.Equal(30D, CDec(Valore("SELECT Importo FROM Preventivi_Item WHERE id_pre=" & nPre)))
+
+        ' Read back, the stock analysis asks for the components of the bill of materials.
+        frm = New frmClientiPreventivi
+        frm.m_id_preventivo = nPre
+        frm.Show()
+        Assert.Equal("NERI LUCA", frm.txtCliente.Text)
+        frm.tabPreventivo.SelectedIndex = 2
+        Assert.Equal("PANNA", frm.dgMagazzino.Rows(0).Cells("MagArticolo").Value)
+        Assert.Equal(1.5D, CDec(frm.dgMagazzino.Rows(0).Cells("MagQuantita").Value))
+        frm.Close()
+        frm.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub DdtSpedisceLeRigheDellOrdine()
+        Dim nCli As Long = Inserisci("Clienti", "Cognome", "BAR", "Nome", "CENTRALE", "Citta", "PAVIA")
+        Dim nArt As Long = Inserisci("Articoli", "Articolo", "CORNETTO", "Um", "PZ", "PrezzoA", 0.3D, "Listino1", 1D, "Disponibilita", 0D)
+        Dim nOrdine As Long = Inserisci("Documenti", "tipoDocumento", "ODL", "id_cli", nCli, "Numero", 12)
+        Dim nRiga As Long = Inserisci("Documenti_Item", "id_doc", nOrdine, "id_art", nArt, "Quantita", 40D, "prezzo", 0.9D)
+        Dim frm As New frmProduzioneDDT
+        frm.m_IdOrdine = nOrdine
+        frm.Show()
+        Assert.Equal("BAR CENTRALE", frm.txtDestinatario.Text)
+        Assert.Equal(40D, CDec(frm.dgArticoli.Rows(0).Cells("Quantita").Value))
+        BackOfficeTests.Premi(frm, "btnSalva_Click")
+        Dim nDdt As Long = CLng(frm.txtID_SYS.Text)
+        frm.Close()
+        frm.Dispose()
+        Assert.Equal(40D, CDec(Valore("SELECT QuantitaSpedita FROM Documenti_Item WHERE id_sys=" & nRiga)))
+        Assert.Equal(nDdt, CLng(Valore("SELECT id_ddt FROM Documenti WHERE id_sys=" & nOrdine)))
+        Assert.Equal(-40D, CDec(Valore("SELECT Disponibilita FROM Articoli WHERE id_sys=" & nArt)))
+    End Sub
 End Class

@@ -740,3 +740,16 @@ CREATE TABLE Categorie_Traduzioni (
     Lingua      nvarchar(255) NULL,
     Descrizione nvarchar(255) NULL
 );
+-- Back office, second part (BO2): a quote's rows as the quote screen writes them and its printer
+-- reads them, and the quote's notes, taxable and VAT.
+ALTER TABLE Preventivi ADD Note nvarchar(4000) NULL;
+ALTER TABLE Preventivi ADD Imponibile decimal(18,4) NULL;
+ALTER TABLE Preventivi ADD Iva decimal(18,4) NULL;
+ALTER TABLE Preventivi_Item ADD Codice nvarchar(255) NULL;
+ALTER TABLE Preventivi_Item ADD Descrizione nvarchar(255) NULL;
+ALTER TABLE Preventivi_Item ADD UM nvarchar(255) NULL;
+ALTER TABLE Preventivi_Item ADD PrezzoA decimal(18,4) NULL;
+ALTER TABLE Preventivi_Item ADD PrezzoV decimal(18,4) NULL;
+ALTER TABLE Preventivi_Item ADD Iva decimal(18,4) NULL;
+ALTER TABLE Preventivi_Item ADD Sconto decimal(18,4) NULL;
+ALTER TABLE Preventivi_Item ADD Importo decimal(18,4) NULL;
