@@ -189,8 +189,9 @@ Partial Public Class frmContabilitaPrimaNota
                     sColonna = "Dare"
             End Select
             ' The values are positional and must stay in step with the grid's column order. Saldo
-            ' is the current balance and the Dare/Avere choice comes from Movimento.
-            dgMC.Rows.Add("", "", dwrow("id_con"), dwrow("Codice"), dwrow("Sottoconto"), dwrow("Tipo"), "", nSaldo, sColonna, "", "")
+            ' is the current balance and the Dare/Avere choice comes from Movimento. The image
+            ' column takes no text: Mono can't paint a string there and ends the program.
+            dgMC.Rows.Add(Nothing, "", dwrow("id_con"), dwrow("Codice"), dwrow("Sottoconto"), dwrow("Tipo"), "", nSaldo, sColonna, "", "")
             nSaldo = 0
         Next
     End Sub

@@ -124,4 +124,28 @@ Public Class BackOffice2Tests
         Assert.Equal(nDdt, CLng(Valore("SELECT id_ddt FROM Documenti WHERE id_sys=" & nOrdine)))
         Assert.Equal(-40D, CDec(Valore("SELECT Disponibilita FROM Articoli WHERE id_sys=" & nArt)))
     End Sub
+    <Fact>
+    Public Sub PrimaNotaSalvaSoloSeDareUgualeAvere()
+        Dim nCassa As Long = Inserisci("Conti_Economici", "Codice", "CASSA01", "Descrizione", "CASSA", "Tipo", "P")
+        Dim nBanca As Long = Inserisci("Conti_Economici", "Codice", "BANCA01", "Descrizione", "BANCA", "Tipo", "P")
+        Dim nCau As Long = Inserisci("Causali_Contabili", "codice", "GIRO", "Causale", "GIROCONTO", "Tipo", "N")
+        Inserisci("Causali_Contabili_Conti", "id_cau", nCau, "id_con", nBanca, "Movimento", "D", "Ordine", 1)
+        Inserisci("Causali_Contabili_Conti", "id_cau", nCau, "id_con", nCassa, "Movimento", "A", "Ordine", 2)
+        Dim frm As New frmContabilitaPrimaNota
+        frm.Show()
+        frm.CompilaCausale(nCau)
+        Assert.Equal(2, frm.dgMC.Rows.Cast(Of DataGridViewRow).Count(Function(o) Not o.IsNewRow))
+        frm.dgMC.Rows(0).Cells("Dare").Value = 150D
+        frm.dgMC.Rows(1).Cells("Avere").Value = 100D
+        BackOfficeTests.Premi(frm, "btnSalva_Click")
+        Assert.Equal(0, CInt(Valore("SELECT COUNT(*) FROM Movimenti_Contabili WHERE Cod_Causale='GIRO'")))
+
+        frm.dgMC.Rows(1).Cells("Avere").Value = 150D
+        BackOfficeTests.Premi(frm, "btnSalva_Click")
+        frm.Close()
+        frm.Dispose()
+        Assert.Equal(2, CInt(Valore("SELECT COUNT(*) FROM Movimenti_Contabili WHERE Cod_Causale='GIRO'")))
+        Assert.Equal(150D, CDec(Valore("SELECT Dare FROM Movimenti_Contabili WHERE Cod_Causale='GIRO' AND Conto='BANCA01'")))
+        Assert.Equal(1, CInt(Valore("SELECT COUNT(DISTINCT Reg_Guid) FROM Movimenti_Contabili WHERE Cod_Causale='GIRO'")))
+    End Sub
 End Class
