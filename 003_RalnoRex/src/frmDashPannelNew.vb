@@ -39,7 +39,11 @@ Public Class frmDashPannelNew
         {"REPORT", "SCO-MIN", "Scorte"},
         {"REPORT", "REP-CLI", "Clienti"},
         {"REPORT", "REP-MAN", "Mance"},
-        {"CONTABILITA", "MOD-FTE", "Fatture Elettroniche"}}
+        {"CONTABILITA", "MOD-FTE", "Fatture Elettroniche"},
+        {"HOME", "MOD-TAV", "Tavoli"},
+        {"HOME", "MOD-PRE", "Prenotazioni"},
+        {"HOME", "MOD-ASP", "Asporto"},
+        {"PRODOTTI", "DIS-GIO", "Disponibilità"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -160,6 +164,20 @@ Public Class frmDashPannelNew
             Case "MOD-FTE"
                 frmReportFatturePA.ShowDialog()
                 frmReportFatturePA.Dispose()
+            Case "MOD-TAV"
+                Dim frm As New frmGestioneTavoli
+                frm.ShowDialog()
+                frm.Dispose()
+            Case "MOD-PRE"
+                Dim frm As New frmPrenotazioni
+                frm.ShowDialog()
+                frm.Dispose()
+            Case "MOD-ASP"
+                frmGestioneAsporto.ShowDialog()
+                frmGestioneAsporto.Dispose()
+            Case "DIS-GIO"
+                frmArticoliDisponibilita.ShowDialog()
+                frmArticoliDisponibilita.Dispose()
         End Select
     End Sub
 

@@ -194,4 +194,139 @@ Partial Module mdlGenerale
 
 #End Region
 
+#Region "Prenotazioni"
+
+    ''' <summary>
+    ''' The booking data of a table as printed on its bills and orders, one item a line: the kind
+    ''' (e.g. CONSEGNA), name, phone, with bolIndirizzo the address, and the booked date and time.
+    ''' Empty when the table holds no booking.
+    ''' </summary>
+    Public Function getDatiPrenotazione(nIdTavolo As Long, Optional bolIndirizzo As Boolean = True) As String
+        Dim dt As DataTable = getDataTablePos("SELECT * FROM Tavoli WHERE id_sys=@p0", nIdTavolo)
+        If dt.Rows.Count = 0 OrElse dt.Rows(0)("prenotazione_nome").ToString.Trim = String.Empty Then Return String.Empty
+        Dim r As DataRow = dt.Rows(0)
+        Dim aRighe As New List(Of String)
+        If r("prenotazione_tipo").ToString <> String.Empty Then aRighe.Add(r("prenotazione_tipo").ToString)
+        aRighe.Add(r("prenotazione_nome").ToString)
+        If r("Prenotazione_Telefono").ToString <> String.Empty Then aRighe.Add("TEL. " & r("Prenotazione_Telefono").ToString)
+        If bolIndirizzo AndAlso r("prenotazione_indirizzo").ToString <> String.Empty Then
+            aRighe.Add(r("prenotazione_indirizzo").ToString)
+            aRighe.Add((r("prenotazione_cap").ToString & " " & r("prenotazione_citta").ToString & " " & r("prenotazione_provincia").ToString).Trim)
+        End If
+        If r("prenotazione_data") IsNot DBNull.Value Then aRighe.Add((CDate(r("prenotazione_data")).ToShortDateString & " " & r("prenotazione_ora").ToString).Trim)
+        Return String.Join(vbNewLine, aRighe)
+    End Function
+
+    ''' <summary>
+    ''' The customer of the table's booking: "C" the customer the booking was taken for, "P" the
+    ''' customer known by the booking's phone number (whose preferences apply); 0 when none.
+    ''' </summary>
+    Public Function getIDClienteByPrenotazione(nIdTavolo As Long, sTipo As String) As Long
+        If nIdTavolo <= 0 Then Return 0
+        If sTipo.ToUpper = "C" Then
+            Return CLng(Val(getValorePos("SELECT id_cli FROM Prenotazioni WHERE id_tav=@p0 AND Data=@p1 AND id_cli>0 ORDER BY Ora", nIdTavolo, Today)))
+        End If
+        Dim sTelefono As String = CStr(If(getValorePos("SELECT Prenotazione_Telefono FROM Tavoli WHERE id_sys=@p0", nIdTavolo), String.Empty))
+        If sTelefono.Trim = String.Empty Then Return 0
+        Return CLng(Val(getValorePos("SELECT id_sys FROM Clienti WHERE Telefono=@p0 OR Telefono2=@p0", sTelefono.Trim)))
+    End Function
+
+    ''' <summary>
+    ''' Puts a booking on its table: the table holds the booking's name, phone, date and time, and
+    ''' a free table shows as booked (state P, with the guests as covers).
+    ''' </summary>
+    Public Sub setPrenotazioneTavolo(nIdPrenotazione As Long)
+        Dim dt As DataTable = getDataTablePos("SELECT * FROM Prenotazioni WHERE id_sys=@p0", nIdPrenotazione)
+        If dt.Rows.Count = 0 OrElse Val(dt.Rows(0)("id_tav").ToString) <= 0 Then Exit Sub
+        Dim r As DataRow = dt.Rows(0)
+        Dim nIdTavolo As Long = CLng(r("id_tav"))
+        ExecuteQueryPos("UPDATE Tavoli SET prenotazione_nome=@p1, Prenotazione_Telefono=@p2, Prenotazione_email=@p3, prenotazione_data=@p4, prenotazione_ora=@p5, prenotazione_tipo='PRENOTAZIONE' WHERE id_sys=@p0",
+                        nIdTavolo, r("Nome").ToString, r("Telefono").ToString, r("Email").ToString, r("Data"), r("Ora").ToString)
+        If getStatoTavolo(nIdTavolo) = "L" Then setStatoTavolo(nIdTavolo, "P", False, True, CInt(Val(r("Ospiti").ToString)))
+    End Sub
+
+#End Region
+
+#Region "Registratore di cassa"
+
+    ''' <summary>Guid of the orders that come in from the WSimpact ordering app (Tavoli_Ordini.GuidCloud).</summary>
+    Public m_WSimmpact_guid As String = "WSIMPACT"
+
+    ''' <summary>
+    ''' Keeps the register's answer for a receipt (its fiscal key) on the document.
+    ''' </summary>
+    Public Sub UpdateEcrResult(nIdDocumento As Long, sResult As String)
+        If nIdDocumento <= 0 Then Exit Sub
+        ExecuteQueryPos("UPDATE Documenti SET EcrResult=@p1 WHERE id_sys=@p0", nIdDocumento, sResult)
+    End Sub
+
+    ''' <summary>
+    ''' The customer of a document ("Cognome Nome"), empty when it has none.
+    ''' </summary>
+    Public Function getClienteByDocument(nIdDocumento As Long) As String
+        Dim dt As DataTable = getDataTablePos("SELECT Clienti.Cognome, Clienti.Nome FROM Documenti INNER JOIN Clienti ON Documenti.id_cli=Clienti.id_sys WHERE Documenti.id_sys=@p0", nIdDocumento)
+        If dt.Rows.Count = 0 Then Return String.Empty
+        Return (dt.Rows(0)("Cognome").ToString & " " & dt.Rows(0)("Nome").ToString).Trim
+    End Function
+
+    ''' <summary>
+    ''' The customer's row, as printed under a receipt left on account.
+    ''' </summary>
+    Public Function getDataTableCliente(nIdCliente As Long) As DataTable
+        Return getDataTablePos("SELECT * FROM Clienti WHERE id_sys=@p0", nIdCliente)
+    End Function
+
+    ''' <summary>
+    ''' The fiscal department of the tip (the MANCIA article), 1 when it has none.
+    ''' </summary>
+    Public Function getRepartoFiscaleMancia() As Integer
+        Dim nReparto As Integer = CInt(Val(getValorePos("SELECT reparto_fiscale FROM Articoli WHERE Articolo='MANCIA'")))
+        Return If(nReparto > 0, nReparto, 1)
+    End Function
+
+#End Region
+
+#Region "Turni"
+
+    ''' <summary>
+    ''' The number the shift now closing takes: one more than the last closed shift.
+    ''' </summary>
+    Public Function getNumeroChiusuraTurno(oConn As SqlConnection) As Long
+        Return CLng(Val(getValorePos("SELECT MAX(ChiusuraTurno) FROM Documenti"))) + 1
+    End Function
+
+    Private Function getFiltroCassaTurno() As String
+        Return If(My.Settings.Multicassa > 0, " AND id_cassa=" & CInt(My.Settings.CassaID), String.Empty)
+    End Function
+
+    ''' <summary>
+    ''' When the open shift began: the date and time of its first document, now when it has none.
+    ''' </summary>
+    Public Function getInizioTurno() As String
+        Dim dt As DataTable = getDataTablePos("SELECT Data, Ora FROM Documenti WHERE (ChiusuraTurno=0 OR ChiusuraTurno IS NULL)" & getFiltroCassaTurno() & " ORDER BY Data, Ora")
+        If dt.Rows.Count = 0 OrElse dt.Rows(0)("Data") Is DBNull.Value Then Return CStr(Now)
+        Return CDate(dt.Rows(0)("Data")).ToShortDateString & " " & dt.Rows(0)("Ora").ToString
+    End Function
+
+    ''' <summary>The cash withdrawals (documents PRE) of the open shift: note and totale.</summary>
+    Public Function getTurnoPrelievi() As DataTable
+        Return getDataTablePos("SELECT Note, Totale FROM Documenti WHERE tipoDocumento='PRE' AND (ChiusuraTurno=0 OR ChiusuraTurno IS NULL)" & getFiltroCassaTurno() & " ORDER BY id_sys")
+    End Function
+
+    ''' <summary>The cash deposits (documents VER) of the open shift: note and totale.</summary>
+    Public Function getTurnoVersamenti() As DataTable
+        Return getDataTablePos("SELECT Note, Totale FROM Documenti WHERE tipoDocumento='VER' AND (ChiusuraTurno=0 OR ChiusuraTurno IS NULL)" & getFiltroCassaTurno() & " ORDER BY id_sys")
+    End Function
+
+    ''' <summary>
+    ''' What the till holds for a closed shift: its takings less the withdrawals, plus the
+    ''' deposits (cancelled documents left out).
+    ''' </summary>
+    Public Function getTotaleTurnoCassa(nTurno As Integer) As Decimal
+        Dim oTotale As Object = getValorePos("SELECT SUM(CASE WHEN tipoDocumento='PRE' THEN -Totale ELSE Totale END) FROM Documenti WHERE ChiusuraTurno=@p0 AND tipoDocumento<>'DEL'" & getFiltroCassaTurno(), nTurno)
+        Return If(oTotale Is Nothing, 0D, CDec(oTotale))
+    End Function
+
+#End Region
+
 End Module

@@ -754,3 +754,18 @@ CREATE TABLE Categorie_Traduzioni (
     Lingua      nvarchar(255) NULL,
     Descrizione nvarchar(255) NULL
 );
+
+-- POSB (tables, bookings, fiscal register): a booking's day, time, guests, contact, table and
+-- state (0 to confirm, 1 confirmed, 2 arrived, 3 cancelled, 4 no show), kept by frmPrenotazioni;
+-- the register's answer for a receipt (UpdateEcrResult).
+ALTER TABLE Prenotazioni ADD Data datetime NULL;
+ALTER TABLE Prenotazioni ADD Ora nvarchar(8) NULL;
+ALTER TABLE Prenotazioni ADD Ospiti int NULL;
+ALTER TABLE Prenotazioni ADD Nome nvarchar(255) NULL;
+ALTER TABLE Prenotazioni ADD Telefono nvarchar(255) NULL;
+ALTER TABLE Prenotazioni ADD Email nvarchar(255) NULL;
+ALTER TABLE Prenotazioni ADD id_tav int NULL;
+ALTER TABLE Prenotazioni ADD id_usr int NULL;
+ALTER TABLE Prenotazioni ADD Note nvarchar(max) NULL;
+ALTER TABLE Prenotazioni ADD Stato int NULL;
+ALTER TABLE Documenti ADD EcrResult nvarchar(255) NULL;
