@@ -49,10 +49,13 @@ Public Class SqlServerFixture
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        CType(Leggi("connDB"), SqlClient.SqlConnection).Close()
-        SqlClient.SqlConnection.ClearAllPools()
-        If Not Server.HasExited Then Server.Kill()
-        Server.WaitForExit()
+        Try
+            CType(Leggi("connDB"), SqlClient.SqlConnection).Close()
+            SqlClient.SqlConnection.ClearAllPools()
+        Finally
+            If Not Server.HasExited Then Server.Kill()
+            Server.WaitForExit()
+        End Try
     End Sub
 End Class
 
