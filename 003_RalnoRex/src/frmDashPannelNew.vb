@@ -39,7 +39,10 @@ Public Class frmDashPannelNew
         {"REPORT", "SCO-MIN", "Scorte"},
         {"REPORT", "REP-CLI", "Clienti"},
         {"REPORT", "REP-MAN", "Mance"},
-        {"CONTABILITA", "MOD-FTE", "Fatture Elettroniche"}}
+        {"CONTABILITA", "MOD-FTE", "Fatture Elettroniche"},
+        {"PRODOTTI", "MNU-STA", "Stampanti"},
+        {"IMPOSTAZIONI", "TAB-STA", "Stampanti"},
+        {"CONTABILITA", "CON-SRI", "Stampanti RT"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -160,6 +163,9 @@ Public Class frmDashPannelNew
             Case "MOD-FTE"
                 frmReportFatturePA.ShowDialog()
                 frmReportFatturePA.Dispose()
+            Case "MNU-STA", "TAB-STA", "CON-SRI"
+                frmStampanti.ShowDialog()
+                frmStampanti.Dispose()
         End Select
     End Sub
 

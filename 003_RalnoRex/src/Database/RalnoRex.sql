@@ -747,3 +747,5 @@ CREATE TABLE Categorie_Traduzioni (
     Lingua      nvarchar(255) NULL,
     Descrizione nvarchar(255) NULL
 );
+-- PRN2 (printers): a predefined message belongs to a department printer (frmStampanti).
+ALTER TABLE Messaggi_Predefiniti ADD id_rep int NULL;
