@@ -115,4 +115,32 @@ Partial Module mdlGenerale
         Return getDataTableIvaFatturaManuale(oTableArticoli, nSconto, bolPrezziInclusiIva, nTipoFatturazione, 0)
     End Function
 
+    ''' <summary>
+    ''' The customer's name (Cognome Nome), empty for no customer; with bolTessera, as printed
+    ''' beside a fidelity card balance, followed by the card number.
+    ''' </summary>
+    Public Function getCliente(ByVal nIdCliente As Long, Optional ByVal bolTessera As Boolean = False) As String
+        Dim dt As New DataTable
+        Using cn As New SqlConnection(m_ConnectionString), da As New SqlDataAdapter("SELECT Cognome, Nome, NTessera FROM Clienti WHERE id_sys=@p0", cn)
+            da.SelectCommand.Parameters.AddWithValue("@p0", nIdCliente)
+            da.Fill(dt)
+        End Using
+        If dt.Rows.Count = 0 Then Return String.Empty
+        Dim sCliente As String = Trim(dt.Rows(0)("Cognome").ToString & " " & dt.Rows(0)("Nome").ToString)
+        If bolTessera AndAlso dt.Rows(0)("NTessera").ToString <> String.Empty Then sCliente &= " - CARD " & dt.Rows(0)("NTessera").ToString
+        Return sCliente
+    End Function
+
+    ''' <summary>The name of an article, empty when there is none.</summary>
+    Public Function getArticolo(ByVal nIdArticolo As Long) As String
+        Return If(EseguiComandoFornitori("SELECT Articolo FROM Articoli WHERE id_sys=@p0", True, nIdArticolo), String.Empty).ToString
+    End Function
+
+    ''' <summary>The selling price of an article in price list nListino (1 to 5), 0 when unset.</summary>
+    Public Function getArticoloPrezzo(ByVal nIdArticolo As Long, ByVal nListino As Integer) As Decimal
+        Dim o As Object = EseguiComandoFornitori("SELECT Listino" & CInt(nListino) & " FROM Articoli WHERE id_sys=@p0", True, nIdArticolo)
+        If o Is Nothing OrElse IsDBNull(o) Then Return 0
+        Return CDec(o)
+    End Function
+
 End Module

@@ -73,4 +73,51 @@ Public Class StampaTests
             Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Messaggi_Predefiniti", False, Nothing)
         End Try
     End Sub
+
+    Private Shared Function Inserisci(sTabella As String, ParamArray aCampi() As Object) As Long
+        Dim db As New clsSqlDB
+        db.sqlConnection = Leggi("connDB")
+        db.sqlTable = sTabella
+        For i As Integer = 0 To aCampi.Length - 1 Step 2
+            db.sqlSetField(aCampi(i), aCampi(i + 1), If(TypeOf aCampi(i + 1) Is String, clsSqlDB.sqlTipoDati.Testo, clsSqlDB.sqlTipoDati.Numerico))
+        Next
+        Assert.True(db.sqlInsert())
+        Return db.sqlID
+    End Function
+
+    ''' <summary>The text the pages of a PDF draw, as its content streams hold it.</summary>
+    Private Shared Function TestoPdf(sFile As String) As String
+        Dim r As New iTextSharp.text.pdf.PdfReader(sFile)
+        Dim s As New Text.StringBuilder
+        For p As Integer = 1 To r.NumberOfPages
+            s.Append(Text.Encoding.GetEncoding(1252).GetString(r.GetPageContent(p)))
+        Next
+        r.Close()
+        Return s.ToString
+    End Function
+
+    <Fact>
+    Public Sub PreventivoClientePdf()
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Attività", False, Nothing)
+        Inserisci("Attività", "Ragione", "Trattoria Da Gino", "intestatario", "Trattoria Da Gino S.r.l.", "PartitaIva", "01234567897", "Iban", "IT60X0542811101000000123456", "Indirizzo", "Via Verdi 3", "Citta", "Parma")
+        Dim nCliente As Long = Inserisci("Clienti", "Cognome", "Bianchi", "Nome", "Luca", "indirizzo", "Via Roma 1", "Citta", "Parma")
+        Dim nPreventivo As Long = Inserisci("Preventivi", "id_cli", nCliente, "Numero", 7, "Oggetto", "Cena aziendale", "ModalitaPagamento", "Bonifico", "Totale", 61)
+        Dim db As New clsSqlDB
+        db.sqlConnection = Leggi("connDB")
+        db.sqlTable = "Preventivi"
+        db.sqlSetField("Data", "15/03/2026", clsSqlDB.sqlTipoDati.DataOra)
+        db.sqlSetWhere("id_sys", nPreventivo, clsSqlDB.sqlTipoDati.Numerico)
+        Assert.True(db.sqlUpdate())
+        Inserisci("Preventivi_Item", "id_pre", nPreventivo, "id_art", 0, "Posizione", "1", "Descrizione", "Menu degustazione", "UM", "PZ", "Quantita", 2, "PrezzoV", 25, "Iva", 10, "Importo", 50)
+        Inserisci("Preventivi_Item", "id_pre", nPreventivo, "id_art", 0, "Posizione", "2", "Descrizione", "Vino della casa", "UM", "LT", "Quantita", 1, "PrezzoV", 11, "Iva", 22, "Importo", 11)
+        Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(sDir)
+
+        Dim sFile As String = Chiama("mdlPrint", "StampaPreventivoClientePDF", nPreventivo, sDir, False)
+        Assert.EndsWith("pre_trattoria da gino srl_2026_00007.pdf", sFile)
+        Dim sTesto As String = TestoPdf(sFile)
+        For Each s As String In {"BIANCHI LUCA", "7/2026", "OGGETTO: Cena aziendale", "MENU DEGUSTAZIONE", "50,00", "VINO DELLA CASA", "11,00", "Aliquota 22 %", "Aliquota 10 %"}
+            Assert.Contains(s.ToUpper, sTesto.ToUpper)
+        Next
+    End Sub
 End Class

@@ -749,3 +749,10 @@ CREATE TABLE Categorie_Traduzioni (
 );
 -- PRN2 (printers): a predefined message belongs to a department printer (frmStampanti).
 ALTER TABLE Messaggi_Predefiniti ADD id_rep int NULL;
+-- PRN2: the quote lines as the quote PDF prints them (mdlPrint.7) and its VAT summary reads them (note).
+ALTER TABLE Preventivi_Item ADD Descrizione nvarchar(255) NULL;
+ALTER TABLE Preventivi_Item ADD UM nvarchar(255) NULL;
+ALTER TABLE Preventivi_Item ADD Iva int NULL;
+ALTER TABLE Preventivi_Item ADD PrezzoV decimal(18,4) NULL;
+ALTER TABLE Preventivi_Item ADD Importo decimal(18,4) NULL;
+ALTER TABLE Preventivi_Item ADD Note nvarchar(255) NULL;
