@@ -120,4 +120,28 @@ Public Class StampaTests
             Assert.Contains(s.ToUpper, sTesto.ToUpper)
         Next
     End Sub
+
+    <Fact>
+    Public Sub FoodCostPiatto()
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Articoli_Legami_Scarico", False, Nothing)
+        Dim nPiatto As Long = Inserisci("Articoli", "Articolo", "Carbonara", "Listino1", 10)
+        Dim nPasta As Long = Inserisci("Articoli", "Articolo", "Spaghetti", "Um", "KG", "PrezzoA", 2)
+        Dim nUova As Long = Inserisci("Articoli", "Articolo", "Uova", "Um", "PZ", "PrezzoA", 0.5)
+        Inserisci("Articoli_Legami_Scarico", "id_rif", nPiatto, "id_art", nPasta, "quantita", 0.125, "Prezzo", 2)
+        Inserisci("Articoli_Legami_Scarico", "id_rif", nPiatto, "id_art", nUova, "quantita", 2, "Prezzo", 0.5)
+        Dim frm As New frmReportFoodCost
+        Try
+            frm.Show()
+            ' The report fills on the form's first activation.
+            frm.GetType.GetMethod("frmReportFoodCost_Activated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm, EventArgs.Empty})
+            Dim dg As DataGridView = frm.Controls.Find("dgDati", True)(0)
+            ' The dish heads its block, with price, recipe cost (0,25 + 1,00), margin and food cost.
+            Assert.Equal("CARBONARA - PREZZO VENDITA € 10,00- COSTO € 1,25 - MARGINE € 8,75 - FOOD COST 12,50%", dg.Rows(0).Cells("Articolo").Value)
+            Assert.Equal({"   0,1250 KG - SPAGHETTI", "   2,0000 PZ - UOVA"}, {dg.Rows(1).Cells("Articolo").Value, dg.Rows(2).Cells("Articolo").Value})
+        Finally
+            frm.Close()
+            frm.Dispose()
+            Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Articoli_Legami_Scarico", False, Nothing)
+        End Try
+    End Sub
 End Class
