@@ -22,6 +22,22 @@ Partial Module mdlGenerale
         End Using
     End Function
 
+    ''' <summary>
+    ''' The rows of sSQL run with the given @p0, @p1... values.
+    ''' </summary>
+    Public Function getDataTableBO(sSQL As String, ParamArray aValori() As Object) As DataTable
+        Dim dt As New DataTable("Table")
+        Using cn As New SqlConnection(If(connDB.ConnectionString = String.Empty, m_ConnectionString, connDB.ConnectionString)), cmd As New SqlCommand(sSQL, cn)
+            For i As Integer = 0 To aValori.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, If(aValori(i), DBNull.Value))
+            Next
+            Using da As New SqlDataAdapter(cmd)
+                da.Fill(dt)
+            End Using
+        End Using
+        Return dt
+    End Function
+
     Private Function EseguiBO(sSQL As String, ParamArray aValori() As Object) As Boolean
         Try
             Using cn As New SqlConnection(If(connDB.ConnectionString = String.Empty, m_ConnectionString, connDB.ConnectionString)), cmd As New SqlCommand(sSQL, cn)
@@ -135,6 +151,16 @@ Partial Module mdlGenerale
 
     Public Function SceltaFornitore(frmOwner As Form, ctlId As Object, ctlText As Object) As Boolean
         Return SceltaDati(frmOwner, ctlId, ctlText, "Fornitori", "SELECT id_sys, RagioneSociale AS Fornitore, PartitaIva, Citta FROM Fornitori ORDER BY RagioneSociale", "id_sys", "Fornitore")
+    End Function
+
+    ''' <summary>
+    ''' Customer quotes; nIdCliente above zero keeps that customer's only.
+    ''' </summary>
+    Public Function SceltaPreventivo(frmOwner As Form, ctlId As Object, ctlText As Object, nIdCliente As Long) As Boolean
+        Dim sSQL As String = "SELECT Preventivi.id_sys, Preventivi.Numero, Preventivi.Data, (Clienti.Cognome + ' ' + Clienti.Nome) AS Cliente, Preventivi.Oggetto, Preventivi.Stato, Preventivi.Totale " &
+                             "FROM Preventivi LEFT JOIN Clienti ON Preventivi.id_cli = Clienti.id_sys"
+        If nIdCliente > 0 Then sSQL &= " WHERE Preventivi.id_cli = " & CLng(nIdCliente)
+        Return SceltaDati(frmOwner, ctlId, ctlText, "Preventivi", sSQL & " ORDER BY Preventivi.Data DESC", "id_sys", "Numero")
     End Function
 
     Public Function getClienteByFidelityCard(sCard As String) As Long
