@@ -143,4 +143,17 @@ Partial Module mdlGenerale
         Return CDec(o)
     End Function
 
+    ''' <summary>
+    ''' An article description fitted to a print line of nLunghezza characters: with bolPulisci
+    ''' without quotes and line breaks (they would end a printer command or a line), cut to the
+    ''' length, upper case with bolMaiuscolo, padded with spaces to the length with bolRiempi.
+    ''' </summary>
+    Public Function FormatArticolo(ByVal sArticolo As String, ByVal nLunghezza As Integer, ByVal bolMaiuscolo As Boolean, ByVal bolPulisci As Boolean, ByVal bolRiempi As Boolean) As String
+        Dim s As String = If(sArticolo, String.Empty)
+        If bolPulisci Then s = s.Replace("'", "").Replace("’", "").Replace("""", "").Replace(vbCr, " ").Replace(vbLf, " ").Replace(vbTab, " ").Trim
+        If s.Length > nLunghezza Then s = s.Substring(0, nLunghezza)
+        If bolMaiuscolo Then s = s.ToUpper
+        If bolRiempi Then s = s.PadRight(nLunghezza)
+        Return s
+    End Function
 End Module

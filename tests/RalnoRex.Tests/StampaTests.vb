@@ -144,4 +144,23 @@ Public Class StampaTests
             Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Articoli_Legami_Scarico", False, Nothing)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub FatturaVenditaPdf()
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Attività", False, Nothing)
+        Inserisci("Attività", "Ragione", "Trattoria Da Gino", "intestatario", "Trattoria Da Gino S.r.l.", "PartitaIva", "01234567897", "Iban", "IT60X0542811101000000123456")
+        Dim nCliente As Long = Inserisci("Clienti", "Cognome", "Verdi", "Nome", "Anna", "PartitaIva", "09876543210")
+        Dim nFattura As Long = Inserisci("Documenti", "tipoDocumento", "FAT", "Numero", 12, "id_cli", nCliente, "Totale", 33, "TipoFatturazione", 0)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti SET Data='20/05/2026', IvaArticoli=1 WHERE id_sys=" & nFattura, False, Nothing)
+        Inserisci("Documenti_Item", "id_rif", nFattura, "id_art", 0, "Articolo", "Pranzo di lavoro 'completo'", "Quantita", 3, "Prezzo", 11, "Importo", 33, "Iva", 10)
+        Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(sDir)
+
+        Dim sFile As String = Chiama("mdlPrint", "StampaFatturaVenditaPDF", nFattura, sDir, False, False)
+        Assert.EndsWith("fve_trattoria da gino srl_2026_00012.pdf", sFile)
+        Dim sTesto As String = TestoPdf(sFile).ToUpper
+        For Each s As String In {"VERDI ANNA", "FATTURA DI VENDITA", "20/05/2026", "PRANZO DI LAVORO COMPLETO", "30,00", "ALIQUOTA 10 %", "3,00", "33,00"}
+            Assert.Contains(s, sTesto)
+        Next
+    End Sub
 End Class
