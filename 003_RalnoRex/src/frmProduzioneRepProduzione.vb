@@ -249,7 +249,7 @@ Public Class frmProduzioneRepProduzione
         If (nRowIndex < 0) Then Exit Sub
 
         ' Val turns an empty or non-numeric cell into 0, which stops here.
-        Dim nId As Long = Val(dgDati("id", nRowIndex).Value)
+        Dim nId As Long = Val(dgDati("ID", nRowIndex).Value)
         If (nId = 0) Then Exit Sub
 
         My.Forms.frmClientiOrdine.txtID.Text = nId

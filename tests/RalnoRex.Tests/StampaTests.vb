@@ -163,4 +163,40 @@ Public Class StampaTests
             Assert.Contains(s, sTesto)
         Next
     End Sub
+
+    <Fact>
+    Public Sub ProduzioneDaOrdiniPerClienteApreGliOrdini()
+        Dim nCliente As Long = Inserisci("Clienti", "Cognome", "Neri", "Nome", "Paola")
+        Dim nTorta As Long = Inserisci("Articoli", "Articolo", "Torta di mele", "Listino3", 20)
+        Dim nOrdine As Long = Inserisci("Documenti", "tipoDocumento", "ODL", "Numero", 3, "id_cli", nCliente, "Canale", "1")
+        Inserisci("Documenti_Item", "id_rif", nOrdine, "id_art", nTorta, "Articolo", "Torta di mele", "Quantita", 2)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti_Item SET data_produzione='" & Today.ToShortDateString & "' WHERE id_rif=" & nOrdine, False, Nothing)
+        Dim frm As New frmProduzioneRepProduzione
+        Dim righeOrdine As Integer = -1, sTitolo As String = Nothing
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f As frmClientiOrdine = Application.OpenForms.OfType(Of frmClientiOrdine).FirstOrDefault
+                               If f Is Nothing Then Exit Sub
+                               righeOrdine = f.dgDati.Rows.Count : sTitolo = f.lblTitolo.Text
+                               f.Close()
+                           End Sub
+        Try
+            frm.Show()
+            frm.cmbRaggruppamento.SelectedIndex = 1
+            frm.GetType.GetMethod("tTimer_Tick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm, EventArgs.Empty})
+            ' Grouped by customer: the ordered quantity valued at the article's Listino3 price.
+            Dim r As DataGridViewRow = frm.dgDati.Rows.Cast(Of DataGridViewRow).Single(Function(x) x.Cells("ID").Value.ToString = nCliente.ToString)
+            Assert.Equal({"Neri Paola", "TORTA DI MELE", FormatCurrency(40, 2)}, {r.Cells("Cliente").Value, r.Cells("Articolo").Value, r.Cells("Totale").Value})
+
+            ' A double-click on the customer opens the customer's orders.
+            t.Start()
+            frm.GetType.GetMethod("SelezionaDocumento", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {r.Index})
+            Assert.Equal(1, righeOrdine)
+            Assert.Equal(" Ordini cliente - NERI PAOLA", sTitolo)
+        Finally
+            t.Dispose()
+            frm.Close()
+            frm.Dispose()
+        End Try
+    End Sub
 End Class
