@@ -731,6 +731,13 @@ CREATE TABLE Utenti_Presenze_Log (
     Stato  int NULL
 );
 
+-- POS (tables and till): a table's amount, opening time, turns sent and RFID tag, kept by
+-- setStatoTavolo / setImportoTavolo / setTurnoCountTavolo (mdlGenerale.Pos.vb).
+ALTER TABLE Tavoli ADD Importo decimal(18,4) NULL;
+ALTER TABLE Tavoli ADD OraApertura nvarchar(8) NULL;
+ALTER TABLE Tavoli ADD TurnoCount int NULL;
+ALTER TABLE Tavoli ADD RFID nvarchar(255) NULL;
+
 -- DEV (cash machines, outside services, imports)
 CREATE TABLE Casse_Automatiche_Livelli (
     id_cassa          int NOT NULL PRIMARY KEY,
