@@ -245,14 +245,7 @@ Partial Public Class frmStampanti
         My.Settings.CassaCredenziali2 = txtNomeUtente2.Text
         My.Settings.CassaSetDisplay = Math.Max(0, cmbCassaSetDisplay.SelectedIndex)
         My.Settings.Save()
-        m_RegCassaName = My.Settings.RegistratoreCassa
-        m_RegCassaCom = My.Settings.ComCassa
-        m_RegBaundRate = Val(My.Settings.ComBaundRate)
-        m_RegUser = My.Settings.CassaCredenziali
-        m_RegCassa2Name = My.Settings.RegistratoreCassa2
-        m_RegCassa2Com = My.Settings.ComCassa2
-        m_RegBaund2Rate = Val(My.Settings.ComBaundRate2)
-        m_RegUser2 = My.Settings.CassaCredenziali2
+        ImpostaRegistratori()
         fs_client_apiKey = txtFsApiKey.Text
         fs_client_apiSecret = txtFsApiSecret.Text
         fs_client_systemId = txtFsApiSystemId.Text
@@ -374,6 +367,60 @@ Partial Public Class frmStampanti
         Dim sModello As String = If(CType(sender, ComboBox).SelectedItem, String.Empty).ToString
         Dim bolSeriale As Boolean = Not sModello.Contains("ETHERNET") AndAlso sModello <> "DITRON WINECR" AndAlso sModello <> "NESSUNO"
         If sender Is cmbRegistratoreCassa Then txtComBaund.Enabled = bolSeriale Else txtComBaund2.Enabled = bolSeriale
+    End Sub
+
+    ''' <summary>
+    ''' The program's register settings (m_Reg*) as the screen shows them, for the tests and for
+    ''' the till once saved.
+    ''' </summary>
+    Private Sub ImpostaRegistratori()
+        m_RegCassaName = If(cmbRegistratoreCassa.SelectedItem, String.Empty).ToString
+        m_RegCassaCom = cmbCOM.Text
+        m_RegBaundRate = Val(txtComBaund.Text)
+        m_RegUser = txtNomeUtente.Text
+        m_RegCassa2Name = If(cmbRegistratoreCassa2.SelectedItem, String.Empty).ToString
+        m_RegCassa2Com = cmbCOM2.Text
+        m_RegBaund2Rate = Val(txtComBaund2.Text)
+        m_RegUser2 = txtNomeUtente2.Text
+    End Sub
+
+    ''' <summary>
+    ''' The driver of a network register (1 or 2) for its model, as the program's fiscal code
+    ''' creates it; Nothing for the serial models.
+    ''' </summary>
+    Private Function getRegistratore(nCassa As Integer) As Object
+        ImpostaRegistratori()
+        Select Case UCase(If(nCassa = 1, m_RegCassaName, m_RegCassa2Name))
+            Case "XON/XOFF ETHERNET" : Return New clsRegXonXoff(nCassa)
+            Case "RCH ETHERNET" : Return New clsRegRCH(nCassa)
+            Case "EPSON ETHERNET" : Return New clsRegEpsonPos(nCassa)
+            Case "CUSTOM ETHERNET" : Return New clsRegCustomPos(nCassa)
+            Case "MICRELEC ETHERNET", "MICRELEC ETHERNET 2.0" : Return New clsRegMicrelec(nCassa, 0)
+            Case "DITRON WINECR" : Return New clsDitronWinEcr(nCassa)
+        End Select
+        Return Nothing
+    End Function
+
+    ''' <summary>A non-fiscal test slip on the register.</summary>
+    Private Sub btnTest_Click(sender As Object, e As EventArgs) Handles btnTest.Click, btnTest2.Click
+        Dim oReg As Object = getRegistratore(If(sender Is btnTest2, 2, 1))
+        If oReg Is Nothing Then Exit Sub
+        If oReg.NoFiscalOpen() AndAlso oReg.NoFiscalPrintRow("PROVA DI STAMPA") AndAlso oReg.NoFiscalPrintRow(Today & "  " & TimeOfDay) AndAlso oReg.NoFiscalClose() Then
+            MsgAlert("Registratore di cassa collegato", "info", False, False)
+        Else
+            MsgBoxExt("Registratore di cassa non raggiungibile")
+        End If
+    End Sub
+
+    ''' <summary>Sets the register's clock to this computer's date and time (e.g. at a time change).</summary>
+    Private Sub btnCambioOrario_Click(sender As Object, e As EventArgs) Handles btnCambioOrario.Click, btnCambioOrario2.Click
+        Dim oReg As Object = getRegistratore(If(sender Is btnCambioOrario2, 2, 1))
+        If oReg Is Nothing Then Exit Sub
+        If oReg.CashChangeData(Today.ToShortDateString & " " & Now.ToShortTimeString) Then
+            MsgAlert("Data e ora del registratore impostate", "info", False, False)
+        Else
+            MsgBoxExt("Registratore di cassa non raggiungibile")
+        End If
     End Sub
 #End Region
 
