@@ -111,6 +111,13 @@ Partial Public Class frmReportIncassiGiornalieri
         StampaGrid(dgDati, lblTitolo.Text, "Data dal " & dtData1.Text & " al " & dtData2.Text & " - " & cmbTipoReport.Text, Nothing, False, True, True, 0, False, False, True)
     End Sub
 
+    ''' <summary>The fiscal reading (X report) of the till's register.</summary>
+    Private Sub btnLetturaFiscale_Click(sender As Object, e As EventArgs) Handles btnLetturaFiscale.Click
+        Dim oReg As Object = getRegistratoreCassa(1)
+        If oReg Is Nothing Then Exit Sub
+        If Not oReg.CashReadFiscalClose() Then MsgBoxExt("Registratore di cassa non raggiungibile")
+    End Sub
+
     ''' <summary>The grid on the pre-bill printer (80 mm).</summary>
     Private Sub btnStampa80m_Click(sender As Object, e As EventArgs) Handles btnStampa80m.Click
         Dim oPrint As New clsPrint80mm

@@ -384,26 +384,10 @@ Partial Public Class frmStampanti
         m_RegUser2 = txtNomeUtente2.Text
     End Sub
 
-    ''' <summary>
-    ''' The driver of a network register (1 or 2) for its model, as the program's fiscal code
-    ''' creates it; Nothing for the serial models.
-    ''' </summary>
-    Private Function getRegistratore(nCassa As Integer) As Object
-        ImpostaRegistratori()
-        Select Case UCase(If(nCassa = 1, m_RegCassaName, m_RegCassa2Name))
-            Case "XON/XOFF ETHERNET" : Return New clsRegXonXoff(nCassa)
-            Case "RCH ETHERNET" : Return New clsRegRCH(nCassa)
-            Case "EPSON ETHERNET" : Return New clsRegEpsonPos(nCassa)
-            Case "CUSTOM ETHERNET" : Return New clsRegCustomPos(nCassa)
-            Case "MICRELEC ETHERNET", "MICRELEC ETHERNET 2.0" : Return New clsRegMicrelec(nCassa, 0)
-            Case "DITRON WINECR" : Return New clsDitronWinEcr(nCassa)
-        End Select
-        Return Nothing
-    End Function
-
     ''' <summary>A non-fiscal test slip on the register.</summary>
     Private Sub btnTest_Click(sender As Object, e As EventArgs) Handles btnTest.Click, btnTest2.Click
-        Dim oReg As Object = getRegistratore(If(sender Is btnTest2, 2, 1))
+        ImpostaRegistratori()
+        Dim oReg As Object = getRegistratoreCassa(If(sender Is btnTest2, 2, 1))
         If oReg Is Nothing Then Exit Sub
         If oReg.NoFiscalOpen() AndAlso oReg.NoFiscalPrintRow("PROVA DI STAMPA") AndAlso oReg.NoFiscalPrintRow(Today & "  " & TimeOfDay) AndAlso oReg.NoFiscalClose() Then
             MsgAlert("Registratore di cassa collegato", "info", False, False)
@@ -414,7 +398,8 @@ Partial Public Class frmStampanti
 
     ''' <summary>Sets the register's clock to this computer's date and time (e.g. at a time change).</summary>
     Private Sub btnCambioOrario_Click(sender As Object, e As EventArgs) Handles btnCambioOrario.Click, btnCambioOrario2.Click
-        Dim oReg As Object = getRegistratore(If(sender Is btnCambioOrario2, 2, 1))
+        ImpostaRegistratori()
+        Dim oReg As Object = getRegistratoreCassa(If(sender Is btnCambioOrario2, 2, 1))
         If oReg Is Nothing Then Exit Sub
         If oReg.CashChangeData(Today.ToShortDateString & " " & Now.ToShortTimeString) Then
             MsgAlert("Data e ora del registratore impostate", "info", False, False)

@@ -156,4 +156,20 @@ Partial Module mdlGenerale
         If bolRiempi Then s = s.PadRight(nLunghezza)
         Return s
     End Function
+
+    ''' <summary>
+    ''' The driver of a network fiscal register (1 or 2) for its model (m_RegCassaName,
+    ''' m_RegCassa2Name), as the program's fiscal code creates it; Nothing for the serial models.
+    ''' </summary>
+    Public Function getRegistratoreCassa(nCassa As Integer) As Object
+        Select Case UCase(If(nCassa = 1, m_RegCassaName, m_RegCassa2Name))
+            Case "XON/XOFF ETHERNET" : Return New clsRegXonXoff(nCassa)
+            Case "RCH ETHERNET" : Return New clsRegRCH(nCassa)
+            Case "EPSON ETHERNET" : Return New clsRegEpsonPos(nCassa)
+            Case "CUSTOM ETHERNET" : Return New clsRegCustomPos(nCassa)
+            Case "MICRELEC ETHERNET", "MICRELEC ETHERNET 2.0" : Return New clsRegMicrelec(nCassa, 0)
+            Case "DITRON WINECR" : Return New clsDitronWinEcr(nCassa)
+        End Select
+        Return Nothing
+    End Function
 End Module

@@ -199,4 +199,42 @@ Public Class StampaTests
             frm.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub IncassiLetturaFiscaleSulRegistratore()
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start() : Dim nPorta As Integer = CType(l.LocalEndpoint, IPEndPoint).Port : l.Stop()
+        ' The fiscal printer stand-in answers on TCP and writes each command it takes.
+        Dim uscita As New Text.StringBuilder, pronto As New Threading.ManualResetEvent(False)
+        Dim psi As New ProcessStartInfo("mono", """" & IO.Path.Combine(Radice(), "stubs", "FiscalPrinter", "bin", "Debug", "FiscalPrinterStub.exe") & """ --tcp " & nPorta) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim oStampante As New Process With {.StartInfo = psi}
+        AddHandler oStampante.OutputDataReceived, Sub(s, e)
+                                                      If e.Data Is Nothing Then Exit Sub
+                                                      SyncLock uscita : uscita.AppendLine(e.Data) : End SyncLock
+                                                      If e.Data.Contains("READY") Then pronto.Set()
+                                                  End Sub
+        oStampante.Start() : oStampante.BeginOutputReadLine()
+        Imposta("m_Login_Type", "A")
+        Imposta("m_Login_User", "ADMIN")
+        Imposta("m_RegCassaName", "RCH ETHERNET")
+        Imposta("m_RegCassaCom", "127.0.0.1")
+        Imposta("m_RegBaundRate", nPorta)
+        Dim frm As New frmReportIncassiGiornalieri
+        Try
+            Assert.True(pronto.WaitOne(30000))
+            frm.Show()
+            Premi(frm, "btnLetturaFiscale_Click")
+            Threading.Thread.Sleep(500)
+            SyncLock uscita
+                Assert.Matches("(?m)^\S*\s*X/", uscita.ToString)
+            End SyncLock
+        Finally
+            Imposta("m_RegCassaName", "")
+            Imposta("m_RegCassaCom", "")
+            frm.Close()
+            frm.Dispose()
+            If Not oStampante.HasExited Then oStampante.Kill()
+            oStampante.WaitForExit()
+        End Try
+    End Sub
 End Class
