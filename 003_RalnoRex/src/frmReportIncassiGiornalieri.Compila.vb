@@ -111,6 +111,10 @@ Partial Public Class frmReportIncassiGiornalieri
         StampaGrid(dgDati, lblTitolo.Text, "Data dal " & dtData1.Text & " al " & dtData2.Text & " - " & cmbTipoReport.Text, Nothing, False, True, True, 0, False, False, True)
     End Sub
 
+    Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
+        ExportGridToExcel(Me, dgDati, "incassi_" & Replace(dtData1.Text, "/", "") & "_" & Replace(dtData2.Text, "/", ""), True, True)
+    End Sub
+
     ''' <summary>The fiscal reading (X report) of the till's register.</summary>
     Private Sub btnLetturaFiscale_Click(sender As Object, e As EventArgs) Handles btnLetturaFiscale.Click
         Dim oReg As Object = getRegistratoreCassa(1)
