@@ -43,7 +43,10 @@ Public Class frmDashPannelNew
         {"HOME", "MOD-TAV", "Tavoli"},
         {"HOME", "MOD-PRE", "Prenotazioni"},
         {"HOME", "MOD-ASP", "Asporto"},
-        {"PRODOTTI", "DIS-GIO", "Disponibilità"}}
+        {"PRODOTTI", "DIS-GIO", "Disponibilità"},
+        {"PRODOTTI", "MNU-STA", "Stampanti"},
+        {"IMPOSTAZIONI", "TAB-STA", "Stampanti"},
+        {"CONTABILITA", "CON-SRI", "Stampanti RT"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -178,6 +181,9 @@ Public Class frmDashPannelNew
             Case "DIS-GIO"
                 frmArticoliDisponibilita.ShowDialog()
                 frmArticoliDisponibilita.Dispose()
+            Case "MNU-STA", "TAB-STA", "CON-SRI"
+                frmStampanti.ShowDialog()
+                frmStampanti.Dispose()
         End Select
     End Sub
 

@@ -115,4 +115,61 @@ Partial Module mdlGenerale
         Return getDataTableIvaFatturaManuale(oTableArticoli, nSconto, bolPrezziInclusiIva, nTipoFatturazione, 0)
     End Function
 
+    ''' <summary>
+    ''' The customer's name (Cognome Nome), empty for no customer; with bolTessera, as printed
+    ''' beside a fidelity card balance, followed by the card number.
+    ''' </summary>
+    Public Function getCliente(ByVal nIdCliente As Long, Optional ByVal bolTessera As Boolean = False) As String
+        Dim dt As New DataTable
+        Using cn As New SqlConnection(m_ConnectionString), da As New SqlDataAdapter("SELECT Cognome, Nome, NTessera FROM Clienti WHERE id_sys=@p0", cn)
+            da.SelectCommand.Parameters.AddWithValue("@p0", nIdCliente)
+            da.Fill(dt)
+        End Using
+        If dt.Rows.Count = 0 Then Return String.Empty
+        Dim sCliente As String = Trim(dt.Rows(0)("Cognome").ToString & " " & dt.Rows(0)("Nome").ToString)
+        If bolTessera AndAlso dt.Rows(0)("NTessera").ToString <> String.Empty Then sCliente &= " - CARD " & dt.Rows(0)("NTessera").ToString
+        Return sCliente
+    End Function
+
+    ''' <summary>The name of an article, empty when there is none.</summary>
+    Public Function getArticolo(ByVal nIdArticolo As Long) As String
+        Return If(EseguiComandoFornitori("SELECT Articolo FROM Articoli WHERE id_sys=@p0", True, nIdArticolo), String.Empty).ToString
+    End Function
+
+    ''' <summary>The selling price of an article in price list nListino (1 to 5), 0 when unset.</summary>
+    Public Function getArticoloPrezzo(ByVal nIdArticolo As Long, ByVal nListino As Integer) As Decimal
+        Dim o As Object = EseguiComandoFornitori("SELECT Listino" & CInt(nListino) & " FROM Articoli WHERE id_sys=@p0", True, nIdArticolo)
+        If o Is Nothing OrElse IsDBNull(o) Then Return 0
+        Return CDec(o)
+    End Function
+
+    ''' <summary>
+    ''' An article description fitted to a print line of nLunghezza characters: with bolPulisci
+    ''' without quotes and line breaks (they would end a printer command or a line), cut to the
+    ''' length, upper case with bolMaiuscolo, padded with spaces to the length with bolRiempi.
+    ''' </summary>
+    Public Function FormatArticolo(ByVal sArticolo As String, ByVal nLunghezza As Integer, ByVal bolMaiuscolo As Boolean, ByVal bolPulisci As Boolean, ByVal bolRiempi As Boolean) As String
+        Dim s As String = If(sArticolo, String.Empty)
+        If bolPulisci Then s = s.Replace("'", "").Replace("’", "").Replace("""", "").Replace(vbCr, " ").Replace(vbLf, " ").Replace(vbTab, " ").Trim
+        If s.Length > nLunghezza Then s = s.Substring(0, nLunghezza)
+        If bolMaiuscolo Then s = s.ToUpper
+        If bolRiempi Then s = s.PadRight(nLunghezza)
+        Return s
+    End Function
+
+    ''' <summary>
+    ''' The driver of a network fiscal register (1 or 2) for its model (m_RegCassaName,
+    ''' m_RegCassa2Name), as the program's fiscal code creates it; Nothing for the serial models.
+    ''' </summary>
+    Public Function getRegistratoreCassa(nCassa As Integer) As Object
+        Select Case UCase(If(nCassa = 1, m_RegCassaName, m_RegCassa2Name))
+            Case "XON/XOFF ETHERNET" : Return New clsRegXonXoff(nCassa)
+            Case "RCH ETHERNET" : Return New clsRegRCH(nCassa)
+            Case "EPSON ETHERNET" : Return New clsRegEpsonPos(nCassa)
+            Case "CUSTOM ETHERNET" : Return New clsRegCustomPos(nCassa)
+            Case "MICRELEC ETHERNET", "MICRELEC ETHERNET 2.0" : Return New clsRegMicrelec(nCassa, 0)
+            Case "DITRON WINECR" : Return New clsDitronWinEcr(nCassa)
+        End Select
+        Return Nothing
+    End Function
 End Module

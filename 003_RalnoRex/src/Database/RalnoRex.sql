@@ -779,6 +779,10 @@ ALTER TABLE Prenotazioni ADD Telefono nvarchar(255) NULL;
 ALTER TABLE Prenotazioni ADD Email nvarchar(255) NULL;
 ALTER TABLE Prenotazioni ADD id_tav int NULL;
 ALTER TABLE Prenotazioni ADD id_usr int NULL;
-ALTER TABLE Prenotazioni ADD Note nvarchar(max) NULL;
+ALTER TABLE Prenotazioni ADD Note nvarchar(1000) NULL;
 ALTER TABLE Prenotazioni ADD Stato int NULL;
 ALTER TABLE Documenti ADD EcrResult nvarchar(255) NULL;
+-- PRN2 (printers): a predefined message belongs to a department printer (frmStampanti).
+ALTER TABLE Messaggi_Predefiniti ADD id_rep int NULL;
+-- PRN2: the quote PDF's VAT summary reads each row's note (getDataTableIvaFatturaManuale).
+ALTER TABLE Preventivi_Item ADD Note nvarchar(255) NULL;

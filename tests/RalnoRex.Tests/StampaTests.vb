@@ -1,0 +1,240 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports RalnoRex
+
+''' <summary>
+''' Printing set-up and documents (PRN2): the department printers screen, against the SQL Server
+''' stand-in.
+''' </summary>
+<Collection("SqlServer")>
+Public Class StampaTests
+    Private ReadOnly Fixture As SqlServerFixture
+
+    Public Sub New(f As SqlServerFixture)
+        Fixture = f
+    End Sub
+
+    ''' <summary>Runs a handler of the form as its button does, and closes the notices it shows.</summary>
+    Private Shared Sub Premi(frm As Form, sHandler As String)
+        frm.GetType.GetMethod(sHandler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm, EventArgs.Empty})
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) TypeOf o Is frmMsgAlert).ToList
+            f.Close()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub StampantiRepartoSalvaERiceveLaProva()
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Stampanti", False, Nothing)
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Messaggi_Predefiniti", False, Nothing)
+        ' A network receipt printer: it answers the status request online, then takes the slip.
+        Dim oPrinter As New TcpListener(IPAddress.Loopback, 0)
+        oPrinter.Start()
+        Dim sIp As String = "127.0.0.1:" & CType(oPrinter.LocalEndpoint, IPEndPoint).Port
+        Dim ricevuto As New IO.MemoryStream
+        Dim tServer As Threading.Tasks.Task = Threading.Tasks.Task.Run(Sub()
+                                           Using c As TcpClient = oPrinter.AcceptTcpClient()
+                                               c.GetStream.ReadByte() : c.GetStream.ReadByte() : c.GetStream.ReadByte()
+                                               c.GetStream.WriteByte(&H12)
+                                           End Using
+                                           Using c As TcpClient = oPrinter.AcceptTcpClient()
+                                               c.GetStream.CopyTo(ricevuto)
+                                           End Using
+                                       End Sub)
+        Dim frm As New frmStampanti
+        Try
+            frm.Show()
+            Premi(frm, "btnNuovo_Click")
+            frm.dgStampanti.EndEdit()
+            Dim r As DataGridViewRow = frm.dgStampanti.Rows(0)
+            r.Cells("Reparto").Value = "bar"
+            r.Cells("Ip").Value = sIp
+            Premi(frm, "btnSalva_Click")
+            frm.txtMessaggio.Text = "Senza ghiaccio"
+            Premi(frm, "btnSalvaMessaggi_Click")
+
+            ' Saved and read back: the IP is the printer of the department, in upper case.
+            Dim dt As DataTable = Chiama("mdlGenerale", "getDataTable", "SELECT reparto, stampante FROM Stampanti", "Table", Nothing, False)
+            Assert.Equal({"BAR", sIp}, {dt.Rows(0)(0).ToString, dt.Rows(0)(1).ToString})
+            Assert.Equal(sIp, Chiama("mdlGenerale", "getDriverStampante", "BAR"))
+            Assert.Equal(1, frm.dgStampanti.Rows.Count)
+            Assert.Equal(sIp, frm.dgStampanti.Rows(0).Cells("Ip").Value)
+            Assert.Equal("BAR", frm.dgMessaggi.Rows(0).Cells("NomeReparto").Value)
+
+            frm.dgStampanti.CurrentCell = frm.dgStampanti.Rows(0).Cells("Reparto")
+            Premi(frm, "btnStampa_Click")
+            Assert.True(tServer.Wait(5000))
+            Assert.Contains("REPARTO: BAR", Text.Encoding.ASCII.GetString(ricevuto.ToArray))
+        Finally
+            oPrinter.Stop()
+            frm.Close()
+            frm.Dispose()
+            Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Stampanti", False, Nothing)
+            Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Messaggi_Predefiniti", False, Nothing)
+        End Try
+    End Sub
+
+    Private Shared Function Inserisci(sTabella As String, ParamArray aCampi() As Object) As Long
+        Dim db As New clsSqlDB
+        db.sqlConnection = Leggi("connDB")
+        db.sqlTable = sTabella
+        For i As Integer = 0 To aCampi.Length - 1 Step 2
+            db.sqlSetField(aCampi(i), aCampi(i + 1), If(TypeOf aCampi(i + 1) Is String, clsSqlDB.sqlTipoDati.Testo, clsSqlDB.sqlTipoDati.Numerico))
+        Next
+        Assert.True(db.sqlInsert())
+        Return db.sqlID
+    End Function
+
+    ''' <summary>The text the pages of a PDF draw, as its content streams hold it.</summary>
+    Private Shared Function TestoPdf(sFile As String) As String
+        Dim r As New iTextSharp.text.pdf.PdfReader(sFile)
+        Dim s As New Text.StringBuilder
+        For p As Integer = 1 To r.NumberOfPages
+            s.Append(Text.Encoding.GetEncoding(1252).GetString(r.GetPageContent(p)))
+        Next
+        r.Close()
+        Return s.ToString
+    End Function
+
+    <Fact>
+    Public Sub PreventivoClientePdf()
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Attività", False, Nothing)
+        Inserisci("Attività", "Ragione", "Trattoria Da Gino", "intestatario", "Trattoria Da Gino S.r.l.", "PartitaIva", "01234567897", "Iban", "IT60X0542811101000000123456", "Indirizzo", "Via Verdi 3", "Citta", "Parma")
+        Dim nCliente As Long = Inserisci("Clienti", "Cognome", "Bianchi", "Nome", "Luca", "indirizzo", "Via Roma 1", "Citta", "Parma")
+        Dim nPreventivo As Long = Inserisci("Preventivi", "id_cli", nCliente, "Numero", 7, "Oggetto", "Cena aziendale", "ModalitaPagamento", "Bonifico", "Totale", 61)
+        Dim db As New clsSqlDB
+        db.sqlConnection = Leggi("connDB")
+        db.sqlTable = "Preventivi"
+        db.sqlSetField("Data", "15/03/2026", clsSqlDB.sqlTipoDati.DataOra)
+        db.sqlSetWhere("id_sys", nPreventivo, clsSqlDB.sqlTipoDati.Numerico)
+        Assert.True(db.sqlUpdate())
+        Inserisci("Preventivi_Item", "id_pre", nPreventivo, "id_art", 0, "Posizione", "1", "Descrizione", "Menu degustazione", "UM", "PZ", "Quantita", 2, "PrezzoV", 25, "Iva", 10, "Importo", 50)
+        Inserisci("Preventivi_Item", "id_pre", nPreventivo, "id_art", 0, "Posizione", "2", "Descrizione", "Vino della casa", "UM", "LT", "Quantita", 1, "PrezzoV", 11, "Iva", 22, "Importo", 11)
+        Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(sDir)
+
+        Dim sFile As String = Chiama("mdlPrint", "StampaPreventivoClientePDF", nPreventivo, sDir, False)
+        Assert.EndsWith("pre_trattoria da gino srl_2026_00007.pdf", sFile)
+        Dim sTesto As String = TestoPdf(sFile)
+        For Each s As String In {"BIANCHI LUCA", "7/2026", "OGGETTO: Cena aziendale", "MENU DEGUSTAZIONE", "50,00", "VINO DELLA CASA", "11,00", "Aliquota 22 %", "Aliquota 10 %"}
+            Assert.Contains(s.ToUpper, sTesto.ToUpper)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FoodCostPiatto()
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Articoli_Legami_Scarico", False, Nothing)
+        Dim nPiatto As Long = Inserisci("Articoli", "Articolo", "Carbonara", "Listino1", 10)
+        Dim nPasta As Long = Inserisci("Articoli", "Articolo", "Spaghetti", "Um", "KG", "PrezzoA", 2)
+        Dim nUova As Long = Inserisci("Articoli", "Articolo", "Uova", "Um", "PZ", "PrezzoA", 0.5)
+        Inserisci("Articoli_Legami_Scarico", "id_rif", nPiatto, "id_art", nPasta, "quantita", 0.125, "Prezzo", 2)
+        Inserisci("Articoli_Legami_Scarico", "id_rif", nPiatto, "id_art", nUova, "quantita", 2, "Prezzo", 0.5)
+        Dim frm As New frmReportFoodCost
+        Try
+            frm.Show()
+            ' The report fills on the form's first activation.
+            frm.GetType.GetMethod("frmReportFoodCost_Activated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm, EventArgs.Empty})
+            Dim dg As DataGridView = frm.Controls.Find("dgDati", True)(0)
+            ' The dish heads its block, with price, recipe cost (0,25 + 1,00), margin and food cost.
+            Assert.Equal("CARBONARA - PREZZO VENDITA € 10,00- COSTO € 1,25 - MARGINE € 8,75 - FOOD COST 12,50%", dg.Rows(0).Cells("Articolo").Value)
+            Assert.Equal({"   0,1250 KG - SPAGHETTI", "   2,0000 PZ - UOVA"}, {dg.Rows(1).Cells("Articolo").Value, dg.Rows(2).Cells("Articolo").Value})
+        Finally
+            frm.Close()
+            frm.Dispose()
+            Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Articoli_Legami_Scarico", False, Nothing)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FatturaVenditaPdf()
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Attività", False, Nothing)
+        Inserisci("Attività", "Ragione", "Trattoria Da Gino", "intestatario", "Trattoria Da Gino S.r.l.", "PartitaIva", "01234567897", "Iban", "IT60X0542811101000000123456")
+        Dim nCliente As Long = Inserisci("Clienti", "Cognome", "Verdi", "Nome", "Anna", "PartitaIva", "09876543210")
+        Dim nFattura As Long = Inserisci("Documenti", "tipoDocumento", "FAT", "Numero", 12, "id_cli", nCliente, "Totale", 33, "TipoFatturazione", 0)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti SET Data='20/05/2026', IvaArticoli=1 WHERE id_sys=" & nFattura, False, Nothing)
+        Inserisci("Documenti_Item", "id_rif", nFattura, "id_art", 0, "Articolo", "Pranzo di lavoro 'completo'", "Quantita", 3, "Prezzo", 11, "Importo", 33, "Iva", 10)
+        Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(sDir)
+
+        Dim sFile As String = Chiama("mdlPrint", "StampaFatturaVenditaPDF", nFattura, sDir, False, False)
+        Assert.EndsWith("fve_trattoria da gino srl_2026_00012.pdf", sFile)
+        Dim sTesto As String = TestoPdf(sFile).ToUpper
+        For Each s As String In {"VERDI ANNA", "FATTURA DI VENDITA", "20/05/2026", "PRANZO DI LAVORO COMPLETO", "30,00", "ALIQUOTA 10 %", "3,00", "33,00"}
+            Assert.Contains(s, sTesto)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ProduzioneDaOrdiniPerClienteApreGliOrdini()
+        Dim nCliente As Long = Inserisci("Clienti", "Cognome", "Neri", "Nome", "Paola")
+        Dim nTorta As Long = Inserisci("Articoli", "Articolo", "Torta di mele", "Listino3", 20)
+        Dim nOrdine As Long = Inserisci("Documenti", "tipoDocumento", "ODL", "Numero", 3, "id_cli", nCliente, "Canale", "1")
+        Inserisci("Documenti_Item", "id_rif", nOrdine, "id_art", nTorta, "Articolo", "Torta di mele", "Quantita", 2)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti_Item SET data_produzione='" & Today.ToShortDateString & "' WHERE id_rif=" & nOrdine, False, Nothing)
+        Dim frm As New frmProduzioneRepProduzione
+        Dim righeOrdine As Integer = -1, sTitolo As String = Nothing
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f As frmClientiOrdine = Application.OpenForms.OfType(Of frmClientiOrdine).FirstOrDefault
+                               If f Is Nothing Then Exit Sub
+                               righeOrdine = f.dgDati.Rows.Count : sTitolo = f.lblTitolo.Text
+                               f.Close()
+                           End Sub
+        Try
+            frm.Show()
+            frm.cmbRaggruppamento.SelectedIndex = 1
+            frm.GetType.GetMethod("tTimer_Tick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm, EventArgs.Empty})
+            ' Grouped by customer: the ordered quantity valued at the article's Listino3 price.
+            Dim r As DataGridViewRow = frm.dgDati.Rows.Cast(Of DataGridViewRow).Single(Function(x) x.Cells("ID").Value.ToString = nCliente.ToString)
+            Assert.Equal({"Neri Paola", "TORTA DI MELE", FormatCurrency(40, 2)}, {r.Cells("Cliente").Value, r.Cells("Articolo").Value, r.Cells("Totale").Value})
+
+            ' A double-click on the customer opens the customer's orders.
+            t.Start()
+            frm.GetType.GetMethod("SelezionaDocumento", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {r.Index})
+            Assert.Equal(1, righeOrdine)
+            Assert.Equal(" Ordini cliente - NERI PAOLA", sTitolo)
+        Finally
+            t.Dispose()
+            frm.Close()
+            frm.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub IncassiLetturaFiscaleSulRegistratore()
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start() : Dim nPorta As Integer = CType(l.LocalEndpoint, IPEndPoint).Port : l.Stop()
+        ' The fiscal printer stand-in answers on TCP and writes each command it takes.
+        Dim uscita As New Text.StringBuilder, pronto As New Threading.ManualResetEvent(False)
+        Dim psi As New ProcessStartInfo("mono", """" & IO.Path.Combine(Radice(), "stubs", "FiscalPrinter", "bin", "Debug", "FiscalPrinterStub.exe") & """ --tcp " & nPorta) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim oStampante As New Process With {.StartInfo = psi}
+        AddHandler oStampante.OutputDataReceived, Sub(s, e)
+                                                      If e.Data Is Nothing Then Exit Sub
+                                                      SyncLock uscita : uscita.AppendLine(e.Data) : End SyncLock
+                                                      If e.Data.Contains("READY") Then pronto.Set()
+                                                  End Sub
+        oStampante.Start() : oStampante.BeginOutputReadLine()
+        Imposta("m_Login_Type", "A")
+        Imposta("m_Login_User", "ADMIN")
+        Imposta("m_RegCassaName", "RCH ETHERNET")
+        Imposta("m_RegCassaCom", "127.0.0.1")
+        Imposta("m_RegBaundRate", nPorta)
+        Dim frm As New frmReportIncassiGiornalieri
+        Try
+            Assert.True(pronto.WaitOne(30000))
+            frm.Show()
+            Premi(frm, "btnLetturaFiscale_Click")
+            Threading.Thread.Sleep(500)
+            SyncLock uscita
+                Assert.Matches("(?m)^\S*\s*X/", uscita.ToString)
+            End SyncLock
+        Finally
+            Imposta("m_RegCassaName", "")
+            Imposta("m_RegCassaCom", "")
+            frm.Close()
+            frm.Dispose()
+            If Not oStampante.HasExited Then oStampante.Kill()
+            oStampante.WaitForExit()
+        End Try
+    End Sub
+End Class
