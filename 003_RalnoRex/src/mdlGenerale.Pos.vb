@@ -303,7 +303,7 @@ Partial Module mdlGenerale
     ''' When the open shift began: the date and time of its first document, now when it has none.
     ''' </summary>
     Public Function getInizioTurno() As String
-        Dim dt As DataTable = getDataTablePos("SELECT Data, Ora FROM Documenti WHERE (ChiusuraTurno=0 OR ChiusuraTurno IS NULL)" & getFiltroCassaTurno() & " ORDER BY Data, Ora")
+        Dim dt As DataTable = getDataTablePos("SELECT Data, Ora FROM Documenti WHERE Data IS NOT NULL AND (ChiusuraTurno=0 OR ChiusuraTurno IS NULL)" & getFiltroCassaTurno() & " ORDER BY Data, Ora")
         If dt.Rows.Count = 0 OrElse dt.Rows(0)("Data") Is DBNull.Value Then Return CStr(Now)
         Return CDate(dt.Rows(0)("Data")).ToShortDateString & " " & dt.Rows(0)("Ora").ToString
     End Function

@@ -766,6 +766,6 @@ ALTER TABLE Prenotazioni ADD Telefono nvarchar(255) NULL;
 ALTER TABLE Prenotazioni ADD Email nvarchar(255) NULL;
 ALTER TABLE Prenotazioni ADD id_tav int NULL;
 ALTER TABLE Prenotazioni ADD id_usr int NULL;
-ALTER TABLE Prenotazioni ADD Note nvarchar(max) NULL;
+ALTER TABLE Prenotazioni ADD Note nvarchar(1000) NULL;
 ALTER TABLE Prenotazioni ADD Stato int NULL;
 ALTER TABLE Documenti ADD EcrResult nvarchar(255) NULL;
