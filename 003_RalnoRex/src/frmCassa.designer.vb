@@ -394,7 +394,6 @@ Partial Class frmCassa
         '
         'cSerialPortBarcode
         '
-        Me.cSerialPortBarcode.DiscardNull = True
         Me.cSerialPortBarcode.PortName = "COM2"
         Me.cSerialPortBarcode.ReadBufferSize = 8192
         '

@@ -72,7 +72,7 @@ Partial Module mdlGenerale
     ''' tag; any other state keeps the opening time of the first one (bolOra), the covers when
     ''' bolCoperti and nCoperti are given, the RFID tag and the amount when given.
     ''' </summary>
-    Public Sub setStatoTavolo(nIdTavolo As Long, sStato As String, Optional bolOra As Boolean = True, Optional bolCoperti As Boolean = True, Optional nCoperti As Integer = 0, Optional bolPrenotazione As Boolean = False, Optional sRFID As String = "", Optional nImporto As Decimal = 0, Optional nIdCliente As Long = 0, Optional sNote As String = "")
+    Public Sub setStatoTavolo(nIdTavolo As Long, sStato As String, Optional bolOra As Boolean = True, Optional bolCoperti As Boolean = True, Optional nCoperti As Integer = 0, Optional bolPrenotazione As Boolean = False, Optional sRFID As String = "", Optional nImporto As Decimal = 0, Optional nIdCliente As Long = 0, Optional sNote As String = "", Optional sTagSottoTavolo As String = "")
         If nIdTavolo <= 0 Then Exit Sub
         If sStato.ToUpper = "L" Then
             ExecuteQueryPos("UPDATE Tavoli SET Stato='L', coperti_totali=0, Importo=0, OraApertura=NULL, TurnoCount=0, RFID=NULL WHERE id_sys=@p0", nIdTavolo)
@@ -85,7 +85,7 @@ Partial Module mdlGenerale
         If nImporto <> 0 Then setImportoTavolo(nIdTavolo, nImporto)
     End Sub
 
-    Public Sub setImportoTavolo(nIdTavolo As Long, nImporto As Decimal)
+    Public Sub setImportoTavolo(nIdTavolo As Long, nImporto As Decimal, Optional nCoperti As Integer = -1)
         ExecuteQueryPos("UPDATE Tavoli SET Importo=@p1 WHERE id_sys=@p0", nIdTavolo, nImporto)
     End Sub
 

@@ -769,3 +769,8 @@ ALTER TABLE Prenotazioni ADD id_usr int NULL;
 ALTER TABLE Prenotazioni ADD Note nvarchar(max) NULL;
 ALTER TABLE Prenotazioni ADD Stato int NULL;
 ALTER TABLE Documenti ADD EcrResult nvarchar(255) NULL;
+-- POSA (till): the payments of a table kept by the payments window (frmCassaPagamenti: gruppo,
+-- codice, quantita, tipo_pagamento, importo, codice_rientro, guid_pagamento).
+ALTER TABLE tavoli_pagamenti ADD codice nvarchar(255) NULL;
+ALTER TABLE tavoli_pagamenti ADD quantita decimal(18,4) NULL;
+ALTER TABLE tavoli_pagamenti ADD importo decimal(18,4) NULL;
