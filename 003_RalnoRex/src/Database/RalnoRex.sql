@@ -786,3 +786,8 @@ ALTER TABLE Documenti ADD EcrResult nvarchar(255) NULL;
 ALTER TABLE Messaggi_Predefiniti ADD id_rep int NULL;
 -- PRN2: the quote PDF's VAT summary reads each row's note (getDataTableIvaFatturaManuale).
 ALTER TABLE Preventivi_Item ADD Note nvarchar(255) NULL;
+-- POSA (till): the payments of a table kept by the payments window (frmCassaPagamenti: gruppo,
+-- codice, quantita, tipo_pagamento, importo, codice_rientro, guid_pagamento).
+ALTER TABLE tavoli_pagamenti ADD codice nvarchar(255) NULL;
+ALTER TABLE tavoli_pagamenti ADD quantita decimal(18,4) NULL;
+ALTER TABLE tavoli_pagamenti ADD importo decimal(18,4) NULL;
