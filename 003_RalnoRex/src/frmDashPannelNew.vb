@@ -46,7 +46,12 @@ Public Class frmDashPannelNew
         {"PRODOTTI", "DIS-GIO", "Disponibilità"},
         {"PRODOTTI", "MNU-STA", "Stampanti"},
         {"IMPOSTAZIONI", "TAB-STA", "Stampanti"},
-        {"CONTABILITA", "CON-SRI", "Stampanti RT"}}
+        {"CONTABILITA", "CON-SRI", "Stampanti RT"},
+        {"HOME", "MOD-CAS", "Cassa"},
+        {"HOME", "MOD-CLI", "Clienti"},
+        {"PRODOTTI", "MOD-CAT", "Categorie"},
+        {"FORNITORI", "MOD-FOR", "Fornitori"},
+        {"IMPOSTAZIONI", "TAB-CAU", "Causali"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -184,6 +189,16 @@ Public Class frmDashPannelNew
             Case "MNU-STA", "TAB-STA", "CON-SRI"
                 frmStampanti.ShowDialog()
                 frmStampanti.Dispose()
+            Case "MOD-CAS"
+                m_ID_Tavolo_Selezionato = 0
+                frmCassa.ShowDialog()
+                frmCassa.Dispose()
+            Case "MOD-CLI", "MOD-FOR", "MOD-CAT", "TAB-CAU"
+                If sCodice = "MOD-CLI" AndAlso Not getAutorizzazioneUtente(m_Key_Frm_Clienti, True, True) Then Exit Sub
+                If sCodice = "MOD-FOR" AndAlso Not getAutorizzazioneUtente(m_Key_Frm_Fornitori, True, True) Then Exit Sub
+                frmRicercaForm.m_key = "TAB_" & Mid(sCodice, 5)
+                frmRicercaForm.ShowDialog()
+                frmRicercaForm.Dispose()
         End Select
     End Sub
 

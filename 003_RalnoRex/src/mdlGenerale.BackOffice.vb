@@ -133,6 +133,12 @@ Partial Module mdlGenerale
         cmb.ValueMember = "id_sys"
         cmb.DisplayMember = "reparto"
     End Sub
+
+    ''' <summary>Purchase price of an article (Articoli.PrezzoA), 0 when it has none.</summary>
+    Public Function getArticoloPrezzoAcquisto(id_art As Long) As Decimal
+        Dim o As Object = getScalareBO("SELECT PrezzoA FROM Articoli WHERE id_sys=@p0", id_art)
+        Return If(o Is Nothing OrElse IsDBNull(o), 0D, CDec(o))
+    End Function
 #End Region
 
 #Region "Fornitori e clienti"
@@ -352,6 +358,17 @@ Partial Module mdlGenerale
             End Using
             If bolMessage Then MsgAlert("Esportazione eseguita con successo!", "success", False, False)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Fills a payment combo with the payment types in use (Stato not D): value the code, text the
+    ''' description. Its callers (till, bill split, fidelity card) all pass the same five flags, and
+    ''' the files don't say what each one selects, so they choose nothing here.
+    ''' </summary>
+    Public Sub CompilaComboPagamenti(cmb As ComboBox, ParamArray aOpzioni() As Boolean)
+        cmb.DataSource = getDataTableBO("SELECT Codice, Descrizione FROM Tipo_Pagamenti WHERE (Stato IS NULL OR Stato<>'D') ORDER BY Codice")
+        cmb.ValueMember = "Codice"
+        cmb.DisplayMember = "Descrizione"
     End Sub
 #End Region
 

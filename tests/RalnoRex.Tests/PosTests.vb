@@ -62,16 +62,16 @@ Public Class PosTests
         Dim nT As Long = NuovoTavolo("T3", "")
         Try
             Assert.Equal("L", Chiama("mdlGenerale", "getStatoTavolo", nT))
-            Chiama("mdlGenerale", "setStatoTavolo", nT, "P", True, True, 4, False, "", 0D, 0L, "")
+            Chiama("mdlGenerale", "setStatoTavolo", nT, "P", True, True, 4, False, "", 0D, 0L, "", "")
             Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Tavoli SET OraApertura='09:00:00' WHERE id_sys=" & nT, False, Nothing)
-            Chiama("mdlGenerale", "setStatoTavolo", nT, "O", True, False, 0, False, "", 25.5D, 0L, "")
+            Chiama("mdlGenerale", "setStatoTavolo", nT, "O", True, False, 0, False, "", 25.5D, 0L, "", "")
             Assert.Equal("09:00:00", Valore("SELECT OraApertura FROM Tavoli WHERE id_sys=" & nT))
             Assert.Equal(4, CInt(Valore("SELECT coperti_totali FROM Tavoli WHERE id_sys=" & nT)))
             Assert.Equal(25.5D, CDec(Valore("SELECT Importo FROM Tavoli WHERE id_sys=" & nT)))
             Dim sDescrizione As String = ""
             Assert.Equal("O", Chiama("mdlGenerale", "getStatoTavoloAdv", nT, sDescrizione))
 
-            Chiama("mdlGenerale", "setStatoTavolo", nT, "L", True, True, 0, False, "", 0D, 0L, "")
+            Chiama("mdlGenerale", "setStatoTavolo", nT, "L", True, True, 0, False, "", 0D, 0L, "", "")
             Assert.Equal("", Valore("SELECT OraApertura FROM Tavoli WHERE id_sys=" & nT))
             Assert.Equal(0, CInt(Valore("SELECT coperti_totali FROM Tavoli WHERE id_sys=" & nT)))
             Assert.Equal(0D, CDec(Valore("SELECT Importo FROM Tavoli WHERE id_sys=" & nT)))
