@@ -110,7 +110,7 @@ Partial Public Class frmClientiFatturaManuale
             oDB.sqlSetField("id_rep", 1, clsSqlDB.sqlTipoDati.Numerico)
             oDB.sqlSetField("Articolo", dgArticoli(dgArticoli.Columns("Descrizione").Index, nRiga).Value, clsSqlDB.sqlTipoDati.Testo)
             oDB.sqlSetField("Quantita", dgArticoli(dgArticoli.Columns("Quantita").Index, nRiga).Value.ToString, clsSqlDB.sqlTipoDati.Numerico)
-            oDB.sqlSetField("UM", dgArticoli(dgArticoli.Columns("Um").Index, nRiga).Value.ToString, clsSqlDB.sqlTipoDati.Testo)
+            oDB.sqlSetField("UM", dgArticoli(dgArticoli.Columns("UM").Index, nRiga).Value.ToString, clsSqlDB.sqlTipoDati.Testo)
 
             Dim nPrezzo As Decimal = 0
             Dim nImporto As Decimal = 0

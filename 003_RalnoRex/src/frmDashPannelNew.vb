@@ -51,7 +51,11 @@ Public Class frmDashPannelNew
         {"HOME", "MOD-CLI", "Clienti"},
         {"PRODOTTI", "MOD-CAT", "Categorie"},
         {"FORNITORI", "MOD-FOR", "Fornitori"},
-        {"IMPOSTAZIONI", "TAB-CAU", "Causali"}}
+        {"IMPOSTAZIONI", "TAB-CAU", "Causali"},
+        {"HOME", "CLI-FAT", "Fatture"},
+        {"HOME", "CLI-DEB", "Note di Debito"},
+        {"HOME", "CLI-CRE", "Note di Credito"},
+        {"FORNITORI", "FOR-FAT", "Fatture Acquisto"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -199,6 +203,11 @@ Public Class frmDashPannelNew
                 frmRicercaForm.m_key = "TAB_" & Mid(sCodice, 5)
                 frmRicercaForm.ShowDialog()
                 frmRicercaForm.Dispose()
+            Case "CLI-FAT", "CLI-DEB", "CLI-CRE"
+                Dim frm As New frmClientiFatturaManuale
+                frm.m_Tipo = If(sCodice = "CLI-DEB", "D", If(sCodice = "CLI-CRE", "N", "F"))
+                frm.ShowDialog()
+                frm.Dispose()
         End Select
     End Sub
 

@@ -1,0 +1,171 @@
+''' <summary>
+''' Manual sales invoice (m_Tipo F), debit note (D) or credit note (N): new, search, save, delete,
+''' the recipient and the rows.
+''' </summary>
+Partial Public Class frmClientiFatturaManuale
+
+    Private Sub frmClientiFatturaManuale_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        uiFormatForm(Me, True, False)
+        clsControllaCampi = New clsValidateDati
+        clsControllaCampi.addControl(txtDestinatario, "Destinatario", clsValidateDati.tipoControlli.testo)
+        If MSQL_Name <> String.Empty Then lblConnection.Text = MSQL_Name
+        CompilaComboPagamenti(cmbTipoPagamento)
+        If m_Tipo = "N" Then
+            lblTitolo.Text = "NOTA DI CREDITO"
+        ElseIf m_Tipo = "D" Then
+            lblTitolo.Text = "NOTA DI DEBITO"
+        Else
+            m_Tipo = "F"
+            lblTitolo.Text = "FATTURA"
+        End If
+        btnNuovo_Click(Nothing, Nothing)
+        If m_id_fatt_nota_credito > 0 Then
+            txtID.Text = m_id_fatt_nota_credito.ToString
+            CompilaFattura(True)
+            CalcolaTotali()
+        ElseIf m_id_cliente > 0 Then
+            CompilaCliente(m_id_cliente, True)
+        End If
+    End Sub
+
+    Private Sub btnNuovo_Click(sender As Object, e As EventArgs) Handles btnNuovo.Click
+        txtID.Text = String.Empty
+        txtNumero.Text = String.Empty
+        dtData.Value = Today
+        cmbRegistro.Text = m_Attivita_RegistroVendite
+        txtDestinatario.Tag = Nothing
+        For Each oText As TextBox In {txtDestinatario, txtPartitaIva, txtCodFiscale, txtCodiceDestinatario, txtEmailPec, txtNazione, txtNote, txtCIG, txtCUP}
+            oText.Text = String.Empty
+        Next
+        cmbIvaArticoli.SelectedIndex = 1
+        cmbPagato.SelectedIndex = 0
+        cmbTipoFattura.SelectedIndex = 0
+        dgArticoli.Rows.Clear()
+        MC_GUID = String.Empty
+        oTableContabilita = Nothing
+        m_listino_cliente = 1
+        CalcolaTotali()
+        BoolModifica = False
+    End Sub
+
+    Private Sub btnRicercaDestinatario_Click(sender As Object, e As EventArgs) Handles btnRicercaDestinatario.Click
+        Dim txtId As New TextBox
+        If SceltaCliente(Me, txtId, txtDestinatario, False, False) Then CompilaCliente(txtId.Text, True)
+        txtId.Dispose()
+    End Sub
+
+    Private Sub btnCercaArticolo_Click(sender As Object, e As EventArgs) Handles btnCercaArticolo.Click
+        Dim txtId As New TextBox, txtTesto As New TextBox
+        If SceltaArticolo(Me, txtId, txtTesto, "", False, False, False, False) Then AggiungiArticolo(CLng(Val(txtId.Text)), 1D)
+        txtId.Dispose()
+        txtTesto.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' A row for the item id_art at the customer's price list.
+    ''' </summary>
+    Public Sub AggiungiArticolo(id_art As Long, nQuantita As Decimal)
+        Dim dt As DataTable = getDataTable("SELECT * FROM Articoli WHERE id_sys=" & id_art, "Table", Nothing, True)
+        If dt.Rows.Count = 0 Then Exit Sub
+        Dim r As DataRow = dt.Rows(0)
+        Dim sListino As String = "Listino" & Math.Min(5, Math.Max(1, m_listino_cliente))
+        dgArticoli.Rows.Add(Nothing, Nothing, id_art, r("Barcode").ToString, r("Articolo").ToString.ToUpper, FormatNumber(nQuantita, 2), r("UM").ToString, FormatNumber(DecimaleDB(r(sListino)), 2), DecimaleDB(r("Iva")), Nothing)
+        CalcolaTotali()
+        BoolModifica = True
+    End Sub
+
+    ''' <summary>
+    ''' A free row, with no item behind it: its text comes from the keyboard.
+    ''' </summary>
+    Private Sub btnLibero_Click(sender As Object, e As EventArgs) Handles btnLibero.Click
+        Dim sTesto As String = InputBox("Descrizione", "Riga Libera")
+        If sTesto = String.Empty Then Exit Sub
+        dgArticoli.Rows.Add(Nothing, Nothing, 0, "", sTesto.ToUpper, FormatNumber(1, 2), "", FormatNumber(0, 2), 22D, Nothing)
+        CalcolaTotali()
+        BoolModifica = True
+    End Sub
+
+    Private Sub dgArticoli_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles dgArticoli.CellValidating
+        Dim sColonna As String = dgArticoli.Columns(e.ColumnIndex).Name
+        If sColonna = "Quantita" OrElse sColonna = "PrezzoV" OrElse sColonna = "Iva" Then e.Cancel = Not IsNumeric(e.FormattedValue)
+    End Sub
+
+    Private Sub dgArticoli_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgArticoli.CellEndEdit
+        CalcolaTotali()
+        BoolModifica = True
+    End Sub
+
+    Private Sub dgArticoli_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgArticoli.UserDeletingRow
+        If Val(e.Row.Cells("id_sys").Value & "") > 0 Then ExecuteQuery("DELETE FROM Documenti_Item WHERE id_sys=" & Val(e.Row.Cells("id_sys").Value & ""), True, Nothing)
+    End Sub
+
+    Private Sub btnSalva_Click(sender As Object, e As EventArgs) Handles btnSalva.Click
+        If Not clsControllaCampi.controllaDati Then
+            MsgBoxExt(clsControllaCampi.getError, True, True, False, Nothing, "")
+            Exit Sub
+        End If
+        If dgArticoli.Rows.Count = 0 Then
+            MsgBoxExt("Attenzione, inserire almeno un articolo!", True, True, False, Nothing, "")
+            Exit Sub
+        End If
+        CalcolaTotali()
+        If m_modulo_contabilita AndAlso Not ConfermaConti() Then Exit Sub
+        Me.Cursor = Cursors.WaitCursor
+        SalvaCliente()
+        SalvaFattura()
+        Me.Cursor = Cursors.Default
+        BoolModifica = False
+    End Sub
+
+    ''' <summary>
+    ''' With accounting on, the accounts dialog must be confirmed before an invoice is saved.
+    ''' </summary>
+    Private Function ConfermaConti() As Boolean
+        frmClientiFatturaManualeConti.m_tipo_fattura = If(m_Tipo = "N", "NCV", If(m_Tipo = "D", "NDV", "FAT"))
+        frmClientiFatturaManualeConti.n_totale_imponibile = CDec(txtImponibile.Text)
+        frmClientiFatturaManualeConti.n_totale_iva = CDec(txtIva.Text)
+        frmClientiFatturaManualeConti.n_totale_totale = CDec(txtTotale.Text)
+        frmClientiFatturaManualeConti.nIdCliente = CLng(Val(txtDestinatario.Tag & ""))
+        frmClientiFatturaManualeConti.MC_GUID = MC_GUID
+        ConfermaConti = (frmClientiFatturaManualeConti.ShowDialog(Me) = DialogResult.OK)
+        If ConfermaConti Then oTableContabilita = frmClientiFatturaManualeConti.oTableContabilita
+        frmClientiFatturaManualeConti.Dispose()
+        If Not ConfermaConti Then MsgBoxExt("Attenzione, confermare i conti per salvare la fattura!", False, False, False, Nothing, "")
+    End Function
+
+    Private Sub btnElimina_Click(sender As Object, e As EventArgs) Handles btnElimina.Click
+        If txtID.Text = String.Empty Then Exit Sub
+        If MsgBoxExt("Eliminare il documento?", False, False, True, Nothing, "") = DialogResult.No Then Exit Sub
+        EliminaMC()
+        DeletePagamenti()
+        ExecuteQuery("DELETE FROM Documenti_Item WHERE id_rif=" & Val(txtID.Text), True, Nothing)
+        ExecuteQuery("DELETE FROM Documenti WHERE id_sys=" & Val(txtID.Text), True, Nothing)
+        btnNuovo_Click(Nothing, Nothing)
+    End Sub
+
+    Private Sub btnAnagraficaClienti_Click(sender As Object, e As EventArgs) Handles btnAnagraficaClienti.Click
+        If Val(txtDestinatario.Tag & "") = 0 Then Exit Sub
+        frmClienti.m_id_cliente = CLng(Val(txtDestinatario.Tag & ""))
+        frmClienti.ShowDialog()
+        frmClienti.Dispose()
+        CompilaCliente(txtDestinatario.Tag)
+    End Sub
+    ''' <summary>
+    ''' Fills the recipient and its e-invoicing fields from the customer id_cli; with bolListino
+    ''' the customer's price list becomes the one the rows take.
+    ''' </summary>
+    Private Sub CompilaCliente(ByVal id_cli As Object, Optional ByVal bolListino As Boolean = False)
+        Dim dt As DataTable = getDataTable("SELECT * FROM Clienti WHERE id_sys=" & Val(id_cli & ""), "Table", Nothing, True)
+        If dt.Rows.Count = 0 Then Exit Sub
+        Dim r As DataRow = dt.Rows(0)
+        txtDestinatario.Tag = r("id_sys").ToString
+        txtDestinatario.Text = (r("Cognome").ToString & " " & r("Nome").ToString).Trim.ToUpper
+        txtPartitaIva.Text = r("PartitaIva").ToString
+        txtCodFiscale.Text = r("CodFiscale").ToString
+        txtCodiceDestinatario.Text = r("CodiceUfficio").ToString
+        txtEmailPec.Text = r("Email").ToString
+        txtNazione.Text = r("Nazione").ToString
+        If bolListino Then m_listino_cliente = CInt(Math.Max(1, Val(r("Listino").ToString)))
+    End Sub
+
+End Class
