@@ -208,6 +208,11 @@ Public Class frmDashPannelNew
                 frm.m_Tipo = If(sCodice = "CLI-DEB", "D", If(sCodice = "CLI-CRE", "N", "F"))
                 frm.ShowDialog()
                 frm.Dispose()
+            Case "FOR-FAT"
+                Dim frm As New frmFornitoriFatturaManuale
+                frm.m_Tipo = "F"
+                frm.ShowDialog()
+                frm.Dispose()
         End Select
     End Sub
 

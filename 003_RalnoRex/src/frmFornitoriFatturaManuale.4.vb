@@ -7,7 +7,7 @@ Imports SF20_NET
 Partial Public Class frmFornitoriFatturaManuale
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnMovimentiContabili_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnMovimentiContabili_Click(sender As System.Object, e As System.EventArgs) Handles btnMovimentiContabili.Click
 
         ' Nothing opens unless all three amounts are numeric, and no message is shown. The CDec
         ' conversions below rely on this check.
@@ -35,7 +35,7 @@ Partial Public Class frmFornitoriFatturaManuale
         End If
     End Sub
 
-    Private Sub btnRicercaCentro_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnRicercaCentro_Click(sender As System.Object, e As System.EventArgs) Handles btnRicercaCentro.Click
         Dim txtMC_Sottoconto As New TextBox
         Dim txtMC_SottocontoDesc As New TextBox
 
