@@ -27,8 +27,8 @@ Partial Public Class frmClientiFatture
         Dim fontdef4 As Font = Nothing
         Dim fontdef5 As Font = Nothing
 
-        Dim intBaseColor As New Color(175, 184, 207)
-        Dim intBaseColorBack As New Color(235, 235, 235)
+        Dim intBaseColor As New BaseColor(175, 184, 207)
+        Dim intBaseColorBack As New BaseColor(235, 235, 235)
 
         Dim numfatt As New String("")
         Dim bolStampaIntestazione As Boolean = True
@@ -63,7 +63,7 @@ Partial Public Class frmClientiFatture
         ' Alignment 2 is Element.ALIGN_RIGHT, so the 80%-wide box sits against the right margin.
         tablet.Alignment = 2
         tablet.Cellpadding = 1
-        tablet.WidthPercentage = 80
+        tablet.Width = 80
         tablet.Border = 00
         tablet.DefaultCellBorderColor = intBaseColor
         tablet.DefaultCellBorderWidth = 0.3
@@ -111,7 +111,7 @@ Partial Public Class frmClientiFatture
 
         tablet.Cellpadding = 1
         tablet.Widths = New Single() {50, 50}
-        tablet.WidthPercentage = 100
+        tablet.Width = 100
         tablet.Alignment = 2
         tablet.Border = 00
         tablet.DefaultCellBorderColor = intBaseColor
@@ -167,7 +167,7 @@ Partial Public Class frmClientiFatture
             tablet.Cellpadding = 0
             tablet.Cellspacing = 0
             tablet.Widths = New Single() {10, 60, 10, 10, 10}
-            tablet.WidthPercentage = 100
+            tablet.Width = 100
             ' A border of 2 is the bottom edge only.
             tablet.Border = 2
             tablet.BorderColor = intBaseColor
@@ -332,7 +332,7 @@ Partial Public Class frmClientiFatture
             'Stampo le note
             tablet = New iTextSharp.text.Table(3)
             tablet.Widths = New Single() {55, 30, 15}
-            tablet.WidthPercentage = 100
+            tablet.Width = 100
             tablet.Offset = 0
             tablet.Cellpadding = 1
             tablet.BorderColor = intBaseColor
@@ -459,7 +459,7 @@ Partial Public Class frmClientiFatture
                 tablet = New iTextSharp.text.Table(2)
                 tablet.Widths = New Single() {20.0F, 80.0F}
                 tablet.Cellpadding = 2
-                tablet.WidthPercentage = 100
+                tablet.Width = 100
                 tablet.Border = 00
 
                 'Devo caricare in una variabile di memoria il file in formato binary (Memory Stream)
@@ -491,7 +491,7 @@ Partial Public Class frmClientiFatture
                 ' A border of 2 underlines the business name.
                 cell.Border = 2
                 cell.BorderWidth = 0.5
-                cell.BorderColor = New iTextSharp.text.Color(175, 184, 207)
+                cell.BorderColor = New BaseColor(175, 184, 207)
 
                 cell.AddElement(New Paragraph(rs("ragione").ToString(), arial16B))
                 cell.VerticalAlignment = Element.ALIGN_TOP
