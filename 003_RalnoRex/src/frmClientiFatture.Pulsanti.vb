@@ -1,0 +1,92 @@
+''' <summary>
+''' The buttons of the invoice form: save and send, reprint, view, delete, credit note, the
+''' customer searches, the payment type and the discount per cent.
+''' </summary>
+Partial Public Class frmClientiFatture
+
+    Private Sub btnSalvaFattura_Click(sender As Object, e As EventArgs) Handles btnSalvaFattura.Click
+        Salva()
+    End Sub
+
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnStampa_Click(sender As Object, e As EventArgs) Handles btnStampa.Click
+        If txtID.Text <> String.Empty Then StampaFattura()
+    End Sub
+
+    Private Sub btnDocumentView_Click(sender As Object, e As EventArgs) Handles btnDocumentView.Click
+        If txtID.Text <> String.Empty Then StampaFatturaVenditaPDF(CLng(Val(txtID.Text)), "", True, False)
+    End Sub
+
+    Private Sub btnElimina_Click(sender As Object, e As EventArgs) Handles btnElimina.Click
+        If txtID.Text = String.Empty Then Exit Sub
+        If MsgBoxExt("Eliminare la fattura?", False, False, True, Nothing, "") = DialogResult.No Then Exit Sub
+        ExecuteQuery("DELETE FROM Documenti_Pagamenti WHERE id_doc=" & Val(txtID.Text), True, Nothing)
+        ExecuteQuery("DELETE FROM Documenti_Item WHERE id_rif=" & Val(txtID.Text), True, Nothing)
+        ExecuteQuery("DELETE FROM Documenti WHERE id_sys=" & Val(txtID.Text), True, Nothing)
+        Me.DialogResult = DialogResult.OK
+    End Sub
+
+    Private Sub btnNotaCredito_Click(sender As Object, e As EventArgs) Handles btnNotaCredito.Click
+        If txtID.Text = String.Empty Then Exit Sub
+        Dim frm As New frmClientiFatturaManuale
+        frm.m_Tipo = "N"
+        frm.m_id_fatt_nota_credito = CLng(Val(txtID.Text))
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    Private Sub btnCercaCliente_Click(sender As Object, e As EventArgs) Handles btnCercaCliente.Click
+        Dim txtId As New TextBox, txtTesto As New TextBox
+        If SceltaCliente(Me, txtId, txtTesto, False, False) Then CompilaCliente(CLng(Val(txtId.Text)), True)
+        txtId.Dispose()
+        txtTesto.Dispose()
+    End Sub
+
+    Private Sub btnCercaClientePreferenze_Click(sender As Object, e As EventArgs) Handles btnCercaClientePreferenze.Click
+        Dim txtId As New TextBox, txtTesto As New TextBox
+        If SceltaCliente(Me, txtId, txtTesto, False, False) Then CompilaClientePreferenze(CLng(Val(txtId.Text)))
+        txtId.Dispose()
+        txtTesto.Dispose()
+    End Sub
+
+    Private Sub btnGestioneClienti_Click(sender As Object, e As EventArgs) Handles btnGestioneClienti.Click
+        frmClienti.m_id_cliente = CLng(Val(txtIdCliente.Text))
+        frmClienti.ShowDialog()
+        frmClienti.Dispose()
+        If Val(txtIdCliente.Text) > 0 Then CompilaCliente(CLng(Val(txtIdCliente.Text)))
+    End Sub
+
+    Private Sub txtTipoPagamento_Click(sender As Object, e As EventArgs) Handles txtTipoPagamento.Click, btnPagamenti.Click
+        Dim txtId As New TextBox, txtTesto As New TextBox
+        If SceltaPagamenti(Me, txtId, txtTesto, "") Then setTextBoxPagamento(txtTipoPagamento, txtId.Text)
+        txtId.Dispose()
+        txtTesto.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' The discount typed as a per cent of the rows' total.
+    ''' </summary>
+    Private Sub btnPercentuale_Click(sender As Object, e As EventArgs) Handles btnPercentuale.Click
+        Dim frm As New frmTastieraNumerica
+        frm.m_Title = "SCONTO %"
+        If frm.ShowDialog() = DialogResult.OK Then
+            txtSconto.Text = "0"
+            CalcolaTotali()
+            txtSconto.Text = FormatNumber(CDec(txtTotale.Text) * CDec(frm.m_Value) / 100, 2)
+            CalcolaTotali()
+        End If
+        frm.Dispose()
+    End Sub
+
+    Private Sub btnTastiera_Click(sender As Object, e As EventArgs) Handles btnTastiera.Click
+        ApriTastieraWindows(Me, True, False)
+    End Sub
+
+    Private Sub txtMaiuscolo_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtProvincia.Validating, txtNazione.Validating, txtCodFiscale.Validating, txtCodiceDestinatario.Validating
+        CType(sender, TextBox).Text = CType(sender, TextBox).Text.Trim.ToUpper
+    End Sub
+
+End Class
