@@ -35,4 +35,37 @@ Public Class InvoiceTests
         Assert.Equal(24.4D, CDec(BackOfficeTests.Valore("SELECT SUM(Importo) FROM Documenti_Item WHERE id_rif=" & nId & " AND id_art=" & nArt)))
         Assert.Equal(24.4D, CDec(BackOfficeTests.Valore("SELECT Importo FROM Documenti_Pagamenti WHERE id_doc=" & nId)))
     End Sub
+
+    <Fact>
+    Public Sub FatturaDaOrdineSalvataConRigheEIva()
+        Dim nArt As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "LASAGNA", "Um", "PZ", "PrezzoA", 3D, "Listino1", 11D, "iva", 10D)
+        BackOfficeTests.Inserisci("Tipo_Pagamenti", "Codice", "1", "Descrizione", "CONTANTI")
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Attività", False, Nothing)
+        BackOfficeTests.Inserisci("Attività", "Ragione", "Trattoria Da Gino", "PartitaIva", "01234567897", "Indirizzo", "Via Verdi 3", "Cap", "43121", "Citta", "Parma", "Provincia", "PR", "nazione", "IT")
+        Dim frm As New frmClientiFatture
+        frm.mDataTableOrdine = New DataTable
+        For Each sColonna As String In {"id_art", "articolo", "quantita", "prezzo", "importo", "Variante", "QntRichiesta"}
+            frm.mDataTableOrdine.Columns.Add(sColonna)
+        Next
+        frm.mDataTableOrdine.Rows.Add(nArt, "LASAGNA", 2, 11, 22, "", 0)
+        frm.Show()
+        frm.txtCognome.Text = "VERDI SRL"
+        frm.txtIndirizzo.Text = "VIA ROMA 1"
+        frm.txtCap.Text = "00100"
+        frm.txtCittà.Text = "ROMA"
+        frm.txtProvincia.Text = "RM"
+        frm.txtPartitaIva.Text = "01234567897"
+        frm.txtCodiceDestinatario.Text = "0000000"
+        BackOfficeTests.Premi(frm, "btnSalvaFattura_Click")
+        Dim nId As Long = CLng(Val(frm.txtID.Text))
+        frm.Close()
+        frm.Dispose()
+
+        Assert.True(nId > 0)
+        ' 22.00 with 10% VAT inside: 20.00 taxable, 2.00 VAT.
+        Assert.Equal(22D, CDec(BackOfficeTests.Valore("SELECT Totale FROM Documenti WHERE id_sys=" & nId)))
+        Assert.Equal(20D, CDec(BackOfficeTests.Valore("SELECT Imponibile FROM Documenti WHERE id_sys=" & nId)))
+        Assert.Equal(2D, CDec(BackOfficeTests.Valore("SELECT Quantita FROM Documenti_Item WHERE id_rif=" & nId & " AND id_art=" & nArt)))
+        Assert.Equal("VERDI SRL", BackOfficeTests.Valore("SELECT c.Cognome FROM Clienti c JOIN Documenti d ON d.id_cli=c.id_sys WHERE d.id_sys=" & nId).ToString)
+    End Sub
 End Class
