@@ -168,4 +168,21 @@ Partial Public Class frmClientiFatturaManuale
         If bolListino Then m_listino_cliente = CInt(Math.Max(1, Val(r("Listino").ToString)))
     End Sub
 
+    Private Sub txtPartitaIva_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtPartitaIva.Validating
+        e.Cancel = txtPartitaIva.Text.Trim <> String.Empty AndAlso ValidateControl(ValidateTipoDati.PartitaIva, txtPartitaIva, 0)
+    End Sub
+
+    Private Sub txtCodFiscale_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtCodFiscale.Validating
+        txtCodFiscale.Text = txtCodFiscale.Text.Trim.ToUpper
+        e.Cancel = ValidateControl(ValidateTipoDati.CoficeFiscale, txtCodFiscale, 0)
+    End Sub
+
+    Private Sub txtCodiceDestinatario_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtCodiceDestinatario.Validating
+        txtCodiceDestinatario.Text = txtCodiceDestinatario.Text.Trim.ToUpper
+    End Sub
+
+    Private Sub txtNumero_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtNumero.Validating
+        e.Cancel = ValidateControl(ValidateTipoDati.Numerico, txtNumero, 0)
+    End Sub
+
 End Class

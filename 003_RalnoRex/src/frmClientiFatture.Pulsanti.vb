@@ -85,8 +85,26 @@ Partial Public Class frmClientiFatture
         ApriTastieraWindows(Me, True, False)
     End Sub
 
-    Private Sub txtMaiuscolo_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtProvincia.Validating, txtNazione.Validating, txtCodFiscale.Validating, txtCodiceDestinatario.Validating
+    Private Sub txtMaiuscolo_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtProvincia.Validating, txtNazione.Validating, txtCodFiscale.Validating, txtCodiceDestinatario.Validating, txtCIG.Validating
         CType(sender, TextBox).Text = CType(sender, TextBox).Text.Trim.ToUpper
+    End Sub
+
+    Private Sub txtPartitaIva_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtPartitaIva.Validating
+        e.Cancel = txtPartitaIva.Text.Trim <> String.Empty AndAlso ValidateControl(ValidateTipoDati.PartitaIva, txtPartitaIva, 0)
+    End Sub
+
+    Private Sub txtCap_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtCap.Validating
+        e.Cancel = ValidateControl(ValidateTipoDati.Numerico, txtCap, 0)
+    End Sub
+
+    ''' <summary>
+    ''' The customer whose VAT number is the one typed.
+    ''' </summary>
+    Private Sub btnFindPiva_Click(sender As Object, e As EventArgs) Handles btnFindPiva.Click
+        Dim sId As String = String.Empty
+        If txtPartitaIva.Text.Trim = String.Empty Then Exit Sub
+        getRecord("Clienti", "PartitaIva", txtPartitaIva.Text.Trim, "id_sys", sId)
+        If Val(sId) > 0 Then CompilaCliente(CLng(Val(sId)), True) Else MsgBoxExt("Cliente non trovato!", True, True, False, Nothing, "")
     End Sub
 
 End Class

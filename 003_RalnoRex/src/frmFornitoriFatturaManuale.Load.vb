@@ -186,4 +186,26 @@ Partial Public Class frmFornitoriFatturaManuale
         e.Cancel = ValidateControl(ValidateTipoDati.tipo_numero, CType(sender, TextBox), 2)
     End Sub
 
+    Private Sub txtPartitaIva_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtPartitaIva.Validating
+        e.Cancel = txtPartitaIva.Text.Trim <> String.Empty AndAlso ValidateControl(ValidateTipoDati.PartitaIva, txtPartitaIva, 0)
+    End Sub
+
+    Private Sub txtCodFiscale_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtCodFiscale.Validating
+        txtCodFiscale.Text = txtCodFiscale.Text.Trim.ToUpper
+        e.Cancel = ValidateControl(ValidateTipoDati.CoficeFiscale, txtCodFiscale, 0)
+    End Sub
+
+    Private Sub dgArticoli_KeyDown(sender As Object, e As KeyEventArgs) Handles dgArticoli.KeyDown
+        If e.KeyCode = Keys.Delete AndAlso dgArticoli.CurrentRow IsNot Nothing Then
+            deleteRow(dgArticoli.CurrentRow.Index)
+            CalcolaTotali(False)
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub dgArticoli_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles dgArticoli.CellValidating
+        Dim sColonna As String = dgArticoli.Columns(e.ColumnIndex).Name
+        If sColonna = "Quantita" OrElse sColonna = "PrezzoA" OrElse sColonna = "Iva" Then e.Cancel = Not IsNumeric(e.FormattedValue)
+    End Sub
+
 End Class
