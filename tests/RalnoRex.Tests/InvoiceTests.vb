@@ -68,4 +68,31 @@ Public Class InvoiceTests
         Assert.Equal(2D, CDec(BackOfficeTests.Valore("SELECT Quantita FROM Documenti_Item WHERE id_rif=" & nId & " AND id_art=" & nArt)))
         Assert.Equal("VERDI SRL", BackOfficeTests.Valore("SELECT c.Cognome FROM Clienti c JOIN Documenti d ON d.id_cli=c.id_sys WHERE d.id_sys=" & nId).ToString)
     End Sub
+
+    <Fact>
+    Public Sub FatturaAcquistoSalvataDallaMaschera()
+        Dim nFor As Long = BackOfficeTests.Inserisci("Fornitori", "RagioneSociale", "MOLINO ROSSI", "PartitaIva", "01234567897")
+        Dim frm As New frmFornitoriFatturaManuale
+        frm.m_Tipo = "F"
+        frm.m_id_fornitore = nFor
+        frm.Show()
+        Assert.Equal("MOLINO ROSSI", frm.txtFornitore.Text)
+        frm.txtNumero.Text = "77/B"
+        frm.txtTipoPagamento.Text = "BONIFICO"
+        frm.txtTipoPagamento.Tag = "2"
+        frm.dgArticoli.Rows.Add(Nothing, 0, 0, "", "F-01", "FARINA 00", "10", "0,80", 4D, Nothing)
+        ' Choosing prices without VAT recalculates the totals.
+        frm.cmbIvaArticoli.SelectedIndex = 0
+        BackOfficeTests.Premi(frm, "btnSalva_Click")
+        Dim nId As Long = CLng(Val(frm.txtID.Text))
+        frm.Close()
+        frm.Dispose()
+
+        Assert.True(nId > 0)
+        ' Prices without VAT: 10 × 0.80 = 8.00 taxable, 4% VAT 0.32, total 8.32.
+        Assert.Equal("FAC", BackOfficeTests.Valore("SELECT tipoDocumento FROM Documenti WHERE id_sys=" & nId).ToString)
+        Assert.Equal("77/B", BackOfficeTests.Valore("SELECT Note FROM Documenti WHERE id_sys=" & nId).ToString)
+        Assert.Equal(8D, CDec(BackOfficeTests.Valore("SELECT Imponibile FROM Documenti WHERE id_sys=" & nId)))
+        Assert.Equal(8.32D, CDec(BackOfficeTests.Valore("SELECT Totale FROM Documenti WHERE id_sys=" & nId)))
+    End Sub
 End Class
