@@ -185,4 +185,14 @@ Partial Public Class frmClientiFatturaManuale
         e.Cancel = ValidateControl(ValidateTipoDati.Numerico, txtNumero, 0)
     End Sub
 
+    Private Sub dgArticoli_KeyDown(sender As Object, e As KeyEventArgs) Handles dgArticoli.KeyDown
+        If e.KeyCode = Keys.Delete AndAlso dgArticoli.CurrentRow IsNot Nothing Then
+            dgArticoli_UserDeletingRow(dgArticoli, New DataGridViewRowCancelEventArgs(dgArticoli.CurrentRow))
+            dgArticoli.Rows.Remove(dgArticoli.CurrentRow)
+            CalcolaTotali()
+            BoolModifica = True
+            e.Handled = True
+        End If
+    End Sub
+
 End Class
