@@ -98,7 +98,7 @@ Partial Public Class frmArticoli
         MsgBox("Importazione Articoli eseguita con successo!", MsgBoxStyle.Information)
     End Sub
 
-    Private Sub btnImportZentador_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnImportZentador_Click(sender As System.Object, e As System.EventArgs) Handles btnImportZentador.Click
         ' These temporary text boxes only receive the id and barcode chosen in SceltaArticoloLab.
         Dim txtIdArticolo As New TextBox
         Dim txtBarcodeArticolo As New TextBox

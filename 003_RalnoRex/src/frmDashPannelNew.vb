@@ -51,7 +51,8 @@ Public Class frmDashPannelNew
         {"HOME", "MOD-CLI", "Clienti"},
         {"PRODOTTI", "MOD-CAT", "Categorie"},
         {"FORNITORI", "MOD-FOR", "Fornitori"},
-        {"IMPOSTAZIONI", "TAB-CAU", "Causali"}}
+        {"IMPOSTAZIONI", "TAB-CAU", "Causali"},
+        {"PRODOTTI", "MOD-ART", "Articoli"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -199,6 +200,10 @@ Public Class frmDashPannelNew
                 frmRicercaForm.m_key = "TAB_" & Mid(sCodice, 5)
                 frmRicercaForm.ShowDialog()
                 frmRicercaForm.Dispose()
+            Case "MOD-ART"
+                If Not getAutorizzazioneUtente(m_Key_Frm_Prodotti, True, True) Then Exit Sub
+                frmArticoli.ShowDialog()
+                frmArticoli.Dispose()
         End Select
     End Sub
 

@@ -1,0 +1,190 @@
+Partial Public Class frmArticoli
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' The caller sets txtID before ShowDialog; an empty id opens a blank card for a new item.
+    ''' </summary>
+    Private Sub frmArticoli_Load(sender As Object, e As EventArgs) Handles Me.Load
+        AzzeraForm()
+        If Val(txtID.Text) > 0 Then CompilaArticolo()
+    End Sub
+
+    ''' <summary>
+    ''' Empties every field, grid and picture of the card; the item id is left to the caller.
+    ''' </summary>
+    Private Sub AzzeraForm()
+        For Each ctl As Control In New Control() {txtBarcode, txtProgressivoEdicola, txtArticolo, txtPosizione, txtPreferitiPosizione, txtDescrizioneArticoloFull, txtAllergeni, txtQntScortaMin, txtNote, txtCantina, txtRegione, txtAnnata, txtTempoProduzione, txtFornitore, txtCodiceFornitore}
+            ctl.Text = String.Empty
+        Next
+        For Each txt As TextBox In New TextBox() {txtPrezzoA, txtFoodCost, txtListino1, txtListino2, txtListino3, txtListino4, txtListino5, txtDisponibilità, txtDisponibilitàGiornaliera, txtYouCanEatCountPranzo, txtYouCanEatCountCena, txtPeso, txtTara}
+            txt.Text = "0"
+        Next
+        txtFornitore.Tag = Nothing
+        cmbUM.Text = "PZ"
+        For Each cmb As ComboBox In New ComboBox() {cmbPreferiti, cmbTipoArticolo, cmbGestioneMagazzino, cmbYouCanEat, cmbMenuGiorno, cmbMenuPrezzoFisso, cmbControllaPrezzo, cmbTipoScadenzaEdicola}
+            cmb.SelectedIndex = 0
+        Next
+        cmbVisibileCassa.SelectedIndex = 1
+        cmbSincroMenuKiosk.SelectedIndex = 1
+        cmbSincroDeliveryTakeAway.SelectedIndex = 1
+        cmbRepartoFiscale.SelectedIndex = 1
+        gbDatiArticolo.Text = "Dati Articolo"
+        dgMenuGiorno.Rows.Clear()
+        dgDistintaBase.Rows.Clear()
+        picFotoArticolo.Image = Nothing
+        m_modified = False
+    End Sub
+
+    ''' <summary>
+    ''' Production cost: the sum of each component's price times its quantity. It shows as food
+    ''' cost, with its share of and margin on the first price list; with bolPrezzoA it also
+    ''' becomes the item's purchase price.
+    ''' </summary>
+    Private Sub CalcolaCostoProduzione(bolPrezzoA As Boolean)
+        Dim nCosto As Decimal = 0
+        For Each R As DataGridViewRow In dgDistintaBase.Rows
+            nCosto += Val(R.Cells("Prezzo").Value) * Val(R.Cells("Quantita").Value)
+        Next
+        txtFoodCost.Text = FormatNumber(nCosto, 5)
+        If bolPrezzoA Then txtPrezzoA.Text = FormatNumber(nCosto, 5)
+        Dim nListino As Decimal = If(IsNumeric(txtListino1.Text), CDec(txtListino1.Text), 0)
+        txtFoodCostMargine.Text = FormatNumber(nListino - nCosto, 2)
+        txtFoodCostPer.Text = If(nListino = 0, "0", FormatNumber(nCosto / nListino * 100, 2))
+    End Sub
+
+    ''' <summary>
+    ''' The courses of the daily menu whose menu item is in txtID (Articoli_Menu_Giorno.Id_rif).
+    ''' </summary>
+    Private Sub CompilaGridMenuGiorno()
+        dgMenuGiorno.Rows.Clear()
+        Dim dt As DataTable = getDataTable("SELECT Articoli_Menu_Giorno.id_sys, Articoli_Menu_Giorno.id_art, Categorie.Descrizione AS Sottocategoria, Articoli.Articolo, Articoli.Descrizione, Articoli.Listino1 " &
+                                           " FROM Articoli_Menu_Giorno INNER JOIN Articoli ON Articoli_Menu_Giorno.id_art = Articoli.id_sys LEFT JOIN Categorie ON Articoli.id_sca = Categorie.id_sys WHERE Articoli_Menu_Giorno.Id_rif='" & Val(txtID.Text) & "' ORDER BY Articoli_Menu_Giorno.id_sys", "Table", Nothing, True)
+        For Each R As DataRow In dt.Rows
+            Dim iRow As Integer = dgMenuGiorno.Rows.Add()
+            With dgMenuGiorno.Rows(iRow)
+                .Cells("MenuId_sys").Value = R("id_sys")
+                .Cells("MenuId_art").Value = R("id_art")
+                .Cells("MenuCategoria").Value = R("Sottocategoria").ToString
+                .Cells("MenuArticolo").Value = R("Articolo").ToString
+                .Cells("MenuDescrizione").Value = R("Descrizione").ToString
+                .Cells("MenuPrezzoArticolo").Value = R("Listino1")
+            End With
+        Next
+        dt.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the picture in sFile, or with an empty name the item's stored photo (Articoli_Foto).
+    ''' </summary>
+    Private Sub CaricaImmagine(sFile As String)
+        picFotoArticolo.Image = Nothing
+        If sFile <> String.Empty Then
+            picFotoArticolo.Image = Image.FromFile(sFile)
+            Exit Sub
+        End If
+        Dim dt As DataTable = getDataTable("SELECT TOP 1 id_sys, img_foto FROM Articoli_Foto WHERE id_art='" & Val(txtID.Text) & "'", "Table", Nothing, True)
+        If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)("img_foto")) Then
+            id_foto = dt.Rows(0)("id_sys")
+            picFotoArticolo.Image = Image.FromStream(New IO.MemoryStream(CType(dt.Rows(0)("img_foto"), Byte())))
+        End If
+        dt.Dispose()
+    End Sub
+
+    Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudi.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Saves the card and empties it for the next item.
+    ''' </summary>
+    Private Sub btnSalvaNuovo_Click(sender As Object, e As EventArgs) Handles btnSalvaNuovo.Click
+        If Not SalvaArticolo() Then Exit Sub
+        txtID.Clear()
+        AzzeraForm()
+        txtArticolo.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Saves the card and closes it, leaving the saved id in m_save_last_id for the caller.
+    ''' </summary>
+    Private Sub btnSalvaEsci_Click(sender As Object, e As EventArgs) Handles btnSalvaEsci.Click
+        If Not SalvaArticolo() Then Exit Sub
+        m_save_closing = True
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Writes the card to Articoli, the columns CompilaArticolo reads: a new row when txtID is
+    ''' empty (its id goes into txtID), else that row.
+    ''' </summary>
+    Private Function SalvaArticolo() As Boolean
+        If txtArticolo.Text.Trim = String.Empty Then
+            MsgBoxExt("Inserire il nome dell'articolo!", True)
+            Return False
+        End If
+        Dim c As New clsSqlDB
+        c.sqlConnection = connDB
+        c.sqlTable = "articoli"
+        c.sqlSetField("barcode", txtBarcode.Text, clsSqlDB.sqlTipoDati.Testo)
+        c.sqlSetField("ProgressivoEdicola", txtProgressivoEdicola.Text, clsSqlDB.sqlTipoDati.Testo)
+        c.sqlSetField("articolo", txtArticolo.Text, clsSqlDB.sqlTipoDati.Testo)
+        c.sqlSetField("posizione", Val(txtPosizione.Text), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("PreferitiTipo", cmbPreferiti.SelectedIndex, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("Preferiti", Val(txtPreferitiPosizione.Text), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("descrizione", txtDescrizioneArticoloFull.Text, clsSqlDB.sqlTipoDati.Testo)
+        c.sqlSetField("allergeni", txtAllergeni.Text, clsSqlDB.sqlTipoDati.Testo)
+        c.sqlSetField("um", cmbUM.Text, clsSqlDB.sqlTipoDati.Testo)
+        c.sqlSetField("richiedi_quantita", cmbTipoArticolo.SelectedIndex, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("QntScortaMinima", Val(txtQntScortaMin.Text), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("visibile", cmbVisibileCassa.SelectedIndex = 1, clsSqlDB.sqlTipoDati.Booleano)
+        c.sqlSetField("visibile_cliente", cmbSincroMenuKiosk.SelectedIndex, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("Sincronizza", cmbSincroDeliveryTakeAway.SelectedIndex, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("reparto_fiscale", cmbRepartoFiscale.SelectedIndex, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("id_cat", Val(cmbCategoria.SelectedValue), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("id_sca", Val(cmbSottocategoria.SelectedValue), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("GestioneMagazzino", cmbGestioneMagazzino.SelectedIndex, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("TakeAway", cmbYouCanEat.SelectedIndex, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("iva", Val(cmbIvaV.Text), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("ivaA", Val(cmbIvaA.Text), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("prezzoA", txtPrezzoA.Text, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("Listino1", txtListino1.Text, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("Listino2", txtListino2.Text, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("Listino3", txtListino3.Text, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("Listino4", txtListino4.Text, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("Listino5", txtListino5.Text, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("disponibilitaGiornaliera", Val(txtDisponibilitàGiornaliera.Text), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("note", txtNote.Text, clsSqlDB.sqlTipoDati.Testo)
+        c.sqlSetField("Cantina", txtCantina.Text, clsSqlDB.sqlTipoDati.Testo)
+        c.sqlSetField("Regione", txtRegione.Text, clsSqlDB.sqlTipoDati.Testo)
+        c.sqlSetField("Annata", Val(txtAnnata.Text), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("StampanteReparto", Val(cmbStampanteReparto1.SelectedValue), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("StampanteReparto2", Val(cmbStampanteReparto2.SelectedValue), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("StampanteReparto3", Val(cmbStampanteReparto3.SelectedValue), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("MenuGiorno", cmbMenuGiorno.SelectedIndex, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("MenuGiornoPrezzoFisso", cmbMenuPrezzoFisso.SelectedIndex, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("TempoProduzione", Val(txtTempoProduzione.Text), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("ControllaPrezzoZero", cmbControllaPrezzo.SelectedIndex = 1, clsSqlDB.sqlTipoDati.Booleano)
+        c.sqlSetField("id_for", Val(txtFornitore.Tag), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("CodiceFornitore", txtCodiceFornitore.Text, clsSqlDB.sqlTipoDati.Testo)
+        c.sqlSetField("TipoScadenza", cmbTipoScadenzaEdicola.SelectedIndex, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("YouCanEatCountPranzo", Val(txtYouCanEatCountPranzo.Text), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("YouCanEatCount", Val(txtYouCanEatCountCena.Text), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("Peso", txtPeso.Text, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("Tara", txtTara.Text, clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("DataModifica", Today, clsSqlDB.sqlTipoDati.DataOra)
+        Dim bolOk As Boolean
+        If Val(txtID.Text) <= 0 Then
+            bolOk = c.sqlInsert()
+            If bolOk Then txtID.Text = c.sqlID
+        Else
+            c.sqlSetWhere("id_sys", Val(txtID.Text), clsSqlDB.sqlTipoDati.Numerico)
+            bolOk = c.sqlUpdate()
+        End If
+        If bolOk Then
+            m_save_last_id = Val(txtID.Text)
+            m_modified = False
+        End If
+        Return bolOk
+    End Function
+
+End Class

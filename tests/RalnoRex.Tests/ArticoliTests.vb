@@ -1,0 +1,43 @@
+Imports RalnoRex
+
+''' <summary>
+''' The item card against the SQL Server stand-in.
+''' </summary>
+<Collection("SqlServer")>
+Public Class ArticoliTests
+    Private ReadOnly Fixture As SqlServerFixture
+
+    Public Sub New(f As SqlServerFixture)
+        Fixture = f
+    End Sub
+
+    <Fact>
+    Public Sub ArticoloSalvatoDallaSchedaSiRiapre()
+        Dim frm As New frmArticoli
+        frm.Show()
+        frm.txtArticolo.Text = "TIRAMISU"
+        frm.txtBarcode.Text = "8001234567895"
+        frm.cmbUM.Text = "PZ"
+        frm.cmbIvaV.Text = "10"
+        frm.txtListino1.Text = "5,50"
+        frm.txtNote.Text = "della casa"
+        BackOfficeTests.Premi(frm, "btnSalvaEsci_Click")
+        Dim nId As Long = frm.m_save_last_id
+        frm.Dispose()
+        Assert.True(nId > 0)
+        Assert.Equal("TIRAMISU", BackOfficeTests.Valore("SELECT Articolo FROM Articoli WHERE id_sys=" & nId))
+        Assert.Equal(5.5D, CDec(BackOfficeTests.Valore("SELECT Listino1 FROM Articoli WHERE id_sys=" & nId)))
+
+        ' The card opened on the saved id, as its callers open it, shows what was saved.
+        Dim frm2 As New frmArticoli
+        frm2.txtID.Text = nId
+        frm2.Show()
+        Assert.Equal("TIRAMISU", frm2.txtArticolo.Text)
+        Assert.Equal("8001234567895", frm2.txtBarcode.Text)
+        Assert.Equal("5,50", frm2.txtListino1.Text)
+        Assert.Equal("della casa", frm2.txtNote.Text)
+        frm2.Close()
+        frm2.Dispose()
+    End Sub
+
+End Class
