@@ -90,6 +90,25 @@ Partial Public Class frmArticoli
         dt.Dispose()
     End Sub
 
+    Private Sub btnNuovoProdotto_Click(sender As Object, e As EventArgs) Handles btnNuovoProdotto.Click
+        txtID.Clear()
+        AzzeraForm()
+        txtArticolo.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the card's data without its id, so that the next save writes a new item.
+    ''' </summary>
+    Private Sub btnDuplica_Click(sender As Object, e As EventArgs) Handles btnDuplica.Click
+        txtID.Clear()
+        gbDatiArticolo.Text = "Dati Articolo"
+    End Sub
+
+    Private Sub btnDeleteArticolo_Click(sender As Object, e As EventArgs) Handles btnDeleteArticolo.Click
+        If Val(txtID.Text) <= 0 Then Exit Sub
+        If recordDelete(connDB, "Articoli", "id_sys", Val(txtID.Text).ToString, True) Then Me.Close()
+    End Sub
+
     Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudi.Click
         Me.Close()
     End Sub
