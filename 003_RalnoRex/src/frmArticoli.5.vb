@@ -5,8 +5,36 @@ Partial Public Class frmArticoli
     ''' The caller sets txtID before ShowDialog; an empty id opens a blank card for a new item.
     ''' </summary>
     Private Sub frmArticoli_Load(sender As Object, e As EventArgs) Handles Me.Load
+        CompilaCombo()
         AzzeraForm()
         If Val(txtID.Text) > 0 Then CompilaArticolo()
+    End Sub
+
+    ''' <summary>
+    ''' Categories (Categorie rows with no parent) and the kitchen printers; printer 0 is "Come da
+    ''' categoria", the category's own printer.
+    ''' </summary>
+    Private Sub CompilaCombo()
+        cmbCategoria.DisplayMember = "Descrizione"
+        cmbCategoria.ValueMember = "id_sys"
+        cmbCategoria.DataSource = getDataTable("SELECT id_sys, Descrizione FROM Categorie WHERE ISNULL(id_rif,0)=0 ORDER BY Descrizione", "Table", Nothing, True)
+        Dim dtStampanti As DataTable = getDataTable("SELECT id_sys, reparto FROM Stampanti ORDER BY Reparto", "Table", Nothing, True)
+        dtStampanti.Rows.Add(0, "Come da categoria")
+        For Each cmb As ComboBox In New ComboBox() {cmbStampanteReparto1, cmbStampanteReparto2, cmbStampanteReparto3}
+            cmb.DisplayMember = "reparto"
+            cmb.ValueMember = "id_sys"
+            cmb.DataSource = dtStampanti.Copy
+            cmb.SelectedValue = 0
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The subcategories of the chosen category.
+    ''' </summary>
+    Private Sub cmbCategoria_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbCategoria.SelectedIndexChanged
+        cmbSottocategoria.DisplayMember = "Descrizione"
+        cmbSottocategoria.ValueMember = "id_sys"
+        cmbSottocategoria.DataSource = getDataTable("SELECT id_sys, Descrizione FROM Categorie WHERE id_rif='" & Val(cmbCategoria.SelectedValue & "") & "' ORDER BY Descrizione", "Table", Nothing, True)
     End Sub
 
     ''' <summary>

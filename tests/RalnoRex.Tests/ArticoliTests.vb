@@ -13,8 +13,12 @@ Public Class ArticoliTests
 
     <Fact>
     Public Sub ArticoloSalvatoDallaSchedaSiRiapre()
+        Dim nCat As Long = BackOfficeTests.Inserisci("Categorie", "Descrizione", "DOLCI", "id_rif", 0D)
+        Dim nSca As Long = BackOfficeTests.Inserisci("Categorie", "Descrizione", "DOLCI DELLA CASA", "id_rif", CDec(nCat))
         Dim frm As New frmArticoli
         frm.Show()
+        frm.cmbCategoria.SelectedValue = CInt(nCat)
+        frm.cmbSottocategoria.SelectedValue = CInt(nSca)
         frm.txtArticolo.Text = "TIRAMISU"
         frm.txtBarcode.Text = "8001234567895"
         frm.cmbUM.Text = "PZ"
@@ -36,6 +40,7 @@ Public Class ArticoliTests
         Assert.Equal("8001234567895", frm2.txtBarcode.Text)
         Assert.Equal("5,50", frm2.txtListino1.Text)
         Assert.Equal("della casa", frm2.txtNote.Text)
+        Assert.Equal("DOLCI DELLA CASA", frm2.cmbSottocategoria.Text)
         frm2.Close()
         frm2.Dispose()
     End Sub
