@@ -52,6 +52,7 @@ Public Class frmDashPannelNew
         {"PRODOTTI", "MOD-CAT", "Categorie"},
         {"FORNITORI", "MOD-FOR", "Fornitori"},
         {"IMPOSTAZIONI", "TAB-CAU", "Causali"},
+        {"PRODOTTI", "MOD-ART", "Articoli"},
         {"HOME", "CLI-FAT", "Fatture"},
         {"HOME", "CLI-DEB", "Note di Debito"},
         {"HOME", "CLI-CRE", "Note di Credito"},
@@ -203,6 +204,10 @@ Public Class frmDashPannelNew
                 frmRicercaForm.m_key = "TAB_" & Mid(sCodice, 5)
                 frmRicercaForm.ShowDialog()
                 frmRicercaForm.Dispose()
+            Case "MOD-ART"
+                If Not getAutorizzazioneUtente(m_Key_Frm_Prodotti, True, True) Then Exit Sub
+                frmArticoli.ShowDialog()
+                frmArticoli.Dispose()
             Case "CLI-FAT", "CLI-DEB", "CLI-CRE"
                 Dim frm As New frmClientiFatturaManuale
                 frm.m_Tipo = If(sCodice = "CLI-DEB", "D", If(sCodice = "CLI-CRE", "N", "F"))
