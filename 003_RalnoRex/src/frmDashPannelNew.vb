@@ -56,7 +56,10 @@ Public Class frmDashPannelNew
         {"HOME", "CLI-FAT", "Fatture"},
         {"HOME", "CLI-DEB", "Note di Debito"},
         {"HOME", "CLI-CRE", "Note di Credito"},
-        {"FORNITORI", "FOR-FAT", "Fatture Acquisto"}}
+        {"FORNITORI", "FOR-FAT", "Fatture Acquisto"},
+        {"HOME", "CLI-PRE", "Preventivi"},
+        {"HOME", "CLI-CAT", "Categorie Clienti"},
+        {"IMPOSTAZIONI", "TAB-CAS", "Articoli Cassa"}}
 
     Private Sub frmDashPannelNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         lblUtente.Text = m_Login_Name
@@ -218,6 +221,17 @@ Public Class frmDashPannelNew
                 frm.m_Tipo = "F"
                 frm.ShowDialog()
                 frm.Dispose()
+            Case "CLI-PRE"
+                Dim frm As New frmClientiPreventivi
+                frm.ShowDialog()
+                frm.Dispose()
+            Case "CLI-CAT"
+                frmClientiCategorie.ShowDialog()
+                frmClientiCategorie.Dispose()
+            Case "TAB-CAS"
+                frmRicercaForm.m_key = "TAB_CAS"
+                frmRicercaForm.ShowDialog()
+                frmRicercaForm.Dispose()
         End Select
     End Sub
 

@@ -78,7 +78,7 @@ Public Class PanelTests
         Assert.Equal("Mario Rossi", utente)
         Assert.Equal({"HOME", "PRODOTTI", "FORNITORI", "MAGAZZINO", "IMPOSTAZIONI", "CONTABILITA", "REPORT"}, gruppi)
         ' Without the attendance key, HOME holds production, marketing, the AI assistant, tables, bookings and takeaway, the till, customers and their invoices, debit and credit notes.
-        Assert.Equal({"MOD-PRO", "MOD-MAR", "MOD-AIN", "MOD-TAV", "MOD-PRE", "MOD-ASP", "MOD-CAS", "MOD-CLI", "CLI-FAT", "CLI-DEB", "CLI-CRE"}, tiles)
+        Assert.Equal({"MOD-PRO", "MOD-MAR", "MOD-AIN", "MOD-TAV", "MOD-PRE", "MOD-ASP", "MOD-CAS", "MOD-CLI", "CLI-FAT", "CLI-DEB", "CLI-CRE", "CLI-PRE", "CLI-CAT"}, tiles)
         Assert.Equal({"frmProduzione", "frmFornitoriOrdini"}, aperte.ToArray)
         Assert.True(pannello.IsDisposed)
     End Sub
