@@ -35,7 +35,7 @@ Partial Class frmProduzione
         If txtFiltroCliente.Text <> String.Empty Then sSQL &= " AND (ISNULL(Clienti.Cognome,'') + ' ' + ISNULL(Clienti.Nome,'')) LIKE @p2"
         If txtNumeroOrdine.Text <> String.Empty Then sSQL &= " AND Documenti.Numero = @p3"
         If cmbPiattaforma.SelectedIndex > 0 Then sSQL &= " AND Documenti.Canale = @p4"
-        Dim dt As DataTable = getDataTableBO(sSQL & " ORDER BY Documenti.data_consegna, Documenti.Numero", dtData1.Value.Date, dtData2.Value.Date.AddDays(1).AddSeconds(-1),
+        Dim dt As DataTable = getDataTableParametri(sSQL & " ORDER BY Documenti.data_consegna, Documenti.Numero", dtData1.Value.Date, dtData2.Value.Date.AddDays(1).AddSeconds(-1),
                                              "%" & txtFiltroCliente.Text & "%", CLng(Val(txtNumeroOrdine.Text)), cmbPiattaforma.SelectedIndex.ToString)
         dgDati.Rows.Clear()
         For Each r As DataRow In dt.Rows

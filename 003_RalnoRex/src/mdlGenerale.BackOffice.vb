@@ -22,22 +22,6 @@ Partial Module mdlGenerale
         End Using
     End Function
 
-    ''' <summary>
-    ''' The rows of sSQL run with the given @p0, @p1... values.
-    ''' </summary>
-    Public Function getDataTableBO(sSQL As String, ParamArray aValori() As Object) As DataTable
-        Dim dt As New DataTable("Table")
-        Using cn As New SqlConnection(If(connDB.ConnectionString = String.Empty, m_ConnectionString, connDB.ConnectionString)), cmd As New SqlCommand(sSQL, cn)
-            For i As Integer = 0 To aValori.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, If(aValori(i), DBNull.Value))
-            Next
-            Using da As New SqlDataAdapter(cmd)
-                da.Fill(dt)
-            End Using
-        End Using
-        Return dt
-    End Function
-
     Private Function EseguiBO(sSQL As String, ParamArray aValori() As Object) As Boolean
         Try
             Using cn As New SqlConnection(If(connDB.ConnectionString = String.Empty, m_ConnectionString, connDB.ConnectionString)), cmd As New SqlCommand(sSQL, cn)
@@ -366,7 +350,7 @@ Partial Module mdlGenerale
     ''' the files don't say what each one selects, so they choose nothing here.
     ''' </summary>
     Public Sub CompilaComboPagamenti(cmb As ComboBox, ParamArray aOpzioni() As Boolean)
-        cmb.DataSource = getDataTableBO("SELECT Codice, Descrizione FROM Tipo_Pagamenti WHERE (Stato IS NULL OR Stato<>'D') ORDER BY Codice")
+        cmb.DataSource = getDataTableParametri("SELECT Codice, Descrizione FROM Tipo_Pagamenti WHERE (Stato IS NULL OR Stato<>'D') ORDER BY Codice")
         cmb.ValueMember = "Codice"
         cmb.DisplayMember = "Descrizione"
     End Sub

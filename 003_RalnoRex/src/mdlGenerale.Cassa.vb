@@ -212,7 +212,7 @@ Partial Module mdlGenerale
     ''' Stock of an article (Disponibilita) and, in nScortaMinima, its minimum stock.
     ''' </summary>
     Public Function getArticoloDisponibilita(oIdArt As Object, ByRef nScortaMinima As Integer) As Integer
-        Dim dt As DataTable = getDataTablePos("SELECT ISNULL(Disponibilita,0), ISNULL(QntScortaMinima,0) FROM Articoli WHERE id_sys=@p0", CLng(Val(oIdArt)))
+        Dim dt As DataTable = getDataTableParametri("SELECT ISNULL(Disponibilita,0), ISNULL(QntScortaMinima,0) FROM Articoli WHERE id_sys=@p0", CLng(Val(oIdArt)))
         If dt.Rows.Count = 0 Then Return 0
         nScortaMinima = CInt(dt.Rows(0)(1))
         Return CInt(dt.Rows(0)(0))
@@ -257,7 +257,7 @@ Partial Module mdlGenerale
     ''' Name, address, town and VAT number of a customer on one line each, for a bill.
     ''' </summary>
     Public Function getClienteAll(nIdCliente As Long) As String
-        Dim dt As DataTable = getDataTablePos("SELECT Cognome, Nome, indirizzo, cap, Citta, Provincia, PartitaIva, CodFiscale FROM Clienti WHERE id_sys=@p0", nIdCliente)
+        Dim dt As DataTable = getDataTableParametri("SELECT Cognome, Nome, indirizzo, cap, Citta, Provincia, PartitaIva, CodFiscale FROM Clienti WHERE id_sys=@p0", nIdCliente)
         If dt.Rows.Count = 0 Then Return String.Empty
         Dim r As DataRow = dt.Rows(0)
         Return (r("Cognome") & " " & r("Nome")).ToString.Trim & vbCrLf & r("indirizzo").ToString & vbCrLf & (r("cap") & " " & r("Citta") & " " & r("Provincia")).ToString.Trim &
@@ -345,7 +345,7 @@ Partial Module mdlGenerale
     ''' Takeaway details of a table for the document's notes: type, time and booking name.
     ''' </summary>
     Public Function getDatiAsporto(nIdTavolo As Long) As String
-        Dim dt As DataTable = getDataTablePos("SELECT prenotazione_tipo, prenotazione_ora, prenotazione_nome, prenotazione_indirizzo FROM Tavoli WHERE id_sys=@p0", nIdTavolo)
+        Dim dt As DataTable = getDataTableParametri("SELECT prenotazione_tipo, prenotazione_ora, prenotazione_nome, prenotazione_indirizzo FROM Tavoli WHERE id_sys=@p0", nIdTavolo)
         If dt.Rows.Count = 0 Then Return String.Empty
         Return String.Join(" ", dt.Rows(0).ItemArray.Select(Function(o) o.ToString).Where(Function(s) s <> String.Empty))
     End Function

@@ -10,20 +10,6 @@ Partial Module mdlGenerale
 
 #Region "Tavoli"
 
-    ''' <summary>
-    ''' Parameters of one statement run on its own connection; the rows come back as a table.
-    ''' </summary>
-    Private Function getDataTablePos(sSQL As String, ParamArray aValori() As Object) As DataTable
-        Dim dt As New DataTable("Table")
-        Using cn As New SqlConnection(m_ConnectionString), da As New SqlDataAdapter(sSQL, cn)
-            For i As Integer = 0 To aValori.Length - 1
-                da.SelectCommand.Parameters.AddWithValue("@p" & i, If(aValori(i), DBNull.Value))
-            Next
-            da.Fill(dt)
-        End Using
-        Return dt
-    End Function
-
     Private Sub ExecuteQueryPos(sSQL As String, ParamArray aValori() As Object)
         Using cn As New SqlConnection(m_ConnectionString), cmd As New SqlCommand(sSQL, cn)
             For i As Integer = 0 To aValori.Length - 1
@@ -35,7 +21,7 @@ Partial Module mdlGenerale
     End Sub
 
     Private Function getValorePos(sSQL As String, ParamArray aValori() As Object) As Object
-        Dim dt As DataTable = getDataTablePos(sSQL, aValori)
+        Dim dt As DataTable = getDataTableParametri(sSQL, aValori)
         If dt.Rows.Count = 0 OrElse dt.Rows(0)(0) Is DBNull.Value Then Return Nothing
         Return dt.Rows(0)(0)
     End Function
@@ -178,7 +164,7 @@ Partial Module mdlGenerale
                 sSQL &= " AND (Stato IS NULL OR Stato='L')"
             End If
         End If
-        cmbTavoli.DataSource = getDataTablePos(sSQL & " ORDER BY id_sys", nIdSala)
+        cmbTavoli.DataSource = getDataTableParametri(sSQL & " ORDER BY id_sys", nIdSala)
         cmbTavoli.DisplayMember = "Descrizione"
         cmbTavoli.ValueMember = "id_sys"
     End Sub
@@ -187,7 +173,7 @@ Partial Module mdlGenerale
     ''' The customer's name for a phone number, empty when unknown.
     ''' </summary>
     Public Function getClienteByTelefono(sTelefono As String) As String
-        Dim dt As DataTable = getDataTablePos("SELECT Cognome, Nome FROM Clienti WHERE Telefono=@p0 OR Telefono2=@p0", sTelefono)
+        Dim dt As DataTable = getDataTableParametri("SELECT Cognome, Nome FROM Clienti WHERE Telefono=@p0 OR Telefono2=@p0", sTelefono)
         If dt.Rows.Count = 0 Then Return String.Empty
         Return (dt.Rows(0)("Cognome").ToString & " " & dt.Rows(0)("Nome").ToString).Trim
     End Function
@@ -202,7 +188,7 @@ Partial Module mdlGenerale
     ''' Empty when the table holds no booking.
     ''' </summary>
     Public Function getDatiPrenotazione(nIdTavolo As Long, Optional bolIndirizzo As Boolean = True) As String
-        Dim dt As DataTable = getDataTablePos("SELECT * FROM Tavoli WHERE id_sys=@p0", nIdTavolo)
+        Dim dt As DataTable = getDataTableParametri("SELECT * FROM Tavoli WHERE id_sys=@p0", nIdTavolo)
         If dt.Rows.Count = 0 OrElse dt.Rows(0)("prenotazione_nome").ToString.Trim = String.Empty Then Return String.Empty
         Dim r As DataRow = dt.Rows(0)
         Dim aRighe As New List(Of String)
@@ -236,7 +222,7 @@ Partial Module mdlGenerale
     ''' a free table shows as booked (state P, with the guests as covers).
     ''' </summary>
     Public Sub setPrenotazioneTavolo(nIdPrenotazione As Long)
-        Dim dt As DataTable = getDataTablePos("SELECT * FROM Prenotazioni WHERE id_sys=@p0", nIdPrenotazione)
+        Dim dt As DataTable = getDataTableParametri("SELECT * FROM Prenotazioni WHERE id_sys=@p0", nIdPrenotazione)
         If dt.Rows.Count = 0 OrElse Val(dt.Rows(0)("id_tav").ToString) <= 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         Dim nIdTavolo As Long = CLng(r("id_tav"))
@@ -264,7 +250,7 @@ Partial Module mdlGenerale
     ''' The customer of a document ("Cognome Nome"), empty when it has none.
     ''' </summary>
     Public Function getClienteByDocument(nIdDocumento As Long) As String
-        Dim dt As DataTable = getDataTablePos("SELECT Clienti.Cognome, Clienti.Nome FROM Documenti INNER JOIN Clienti ON Documenti.id_cli=Clienti.id_sys WHERE Documenti.id_sys=@p0", nIdDocumento)
+        Dim dt As DataTable = getDataTableParametri("SELECT Clienti.Cognome, Clienti.Nome FROM Documenti INNER JOIN Clienti ON Documenti.id_cli=Clienti.id_sys WHERE Documenti.id_sys=@p0", nIdDocumento)
         If dt.Rows.Count = 0 Then Return String.Empty
         Return (dt.Rows(0)("Cognome").ToString & " " & dt.Rows(0)("Nome").ToString).Trim
     End Function
@@ -273,7 +259,7 @@ Partial Module mdlGenerale
     ''' The customer's row, as printed under a receipt left on account.
     ''' </summary>
     Public Function getDataTableCliente(nIdCliente As Long) As DataTable
-        Return getDataTablePos("SELECT * FROM Clienti WHERE id_sys=@p0", nIdCliente)
+        Return getDataTableParametri("SELECT * FROM Clienti WHERE id_sys=@p0", nIdCliente)
     End Function
 
     ''' <summary>
@@ -303,19 +289,19 @@ Partial Module mdlGenerale
     ''' When the open shift began: the date and time of its first document, now when it has none.
     ''' </summary>
     Public Function getInizioTurno() As String
-        Dim dt As DataTable = getDataTablePos("SELECT Data, Ora FROM Documenti WHERE Data IS NOT NULL AND (ChiusuraTurno=0 OR ChiusuraTurno IS NULL)" & getFiltroCassaTurno() & " ORDER BY Data, Ora")
+        Dim dt As DataTable = getDataTableParametri("SELECT Data, Ora FROM Documenti WHERE Data IS NOT NULL AND (ChiusuraTurno=0 OR ChiusuraTurno IS NULL)" & getFiltroCassaTurno() & " ORDER BY Data, Ora")
         If dt.Rows.Count = 0 OrElse dt.Rows(0)("Data") Is DBNull.Value Then Return CStr(Now)
         Return CDate(dt.Rows(0)("Data")).ToShortDateString & " " & dt.Rows(0)("Ora").ToString
     End Function
 
     ''' <summary>The cash withdrawals (documents PRE) of the open shift: note and totale.</summary>
     Public Function getTurnoPrelievi() As DataTable
-        Return getDataTablePos("SELECT Note, Totale FROM Documenti WHERE tipoDocumento='PRE' AND (ChiusuraTurno=0 OR ChiusuraTurno IS NULL)" & getFiltroCassaTurno() & " ORDER BY id_sys")
+        Return getDataTableParametri("SELECT Note, Totale FROM Documenti WHERE tipoDocumento='PRE' AND (ChiusuraTurno=0 OR ChiusuraTurno IS NULL)" & getFiltroCassaTurno() & " ORDER BY id_sys")
     End Function
 
     ''' <summary>The cash deposits (documents VER) of the open shift: note and totale.</summary>
     Public Function getTurnoVersamenti() As DataTable
-        Return getDataTablePos("SELECT Note, Totale FROM Documenti WHERE tipoDocumento='VER' AND (ChiusuraTurno=0 OR ChiusuraTurno IS NULL)" & getFiltroCassaTurno() & " ORDER BY id_sys")
+        Return getDataTableParametri("SELECT Note, Totale FROM Documenti WHERE tipoDocumento='VER' AND (ChiusuraTurno=0 OR ChiusuraTurno IS NULL)" & getFiltroCassaTurno() & " ORDER BY id_sys")
     End Function
 
     ''' <summary>

@@ -32,14 +32,14 @@ Partial Module mdlGenerale
 
     ''' <summary>The date (dd/MM/yyyy) of fiscal closing nNumero, or empty.</summary>
     Public Function getDataChiusura(ByVal nNumero As Integer) As String
-        Dim dt As DataTable = getTabellaReport("SELECT ChiusuraCassaData FROM Documenti WHERE ChiusuraCassa=@p0 AND ChiusuraCassaData IS NOT NULL ORDER BY ChiusuraCassaData DESC", nNumero)
+        Dim dt As DataTable = getDataTableParametri("SELECT ChiusuraCassaData FROM Documenti WHERE ChiusuraCassa=@p0 AND ChiusuraCassaData IS NOT NULL ORDER BY ChiusuraCassaData DESC", nNumero)
         If dt.Rows.Count = 0 Then Return String.Empty
         Return CDate(dt.Rows(0)(0)).ToShortDateString
     End Function
 
     ''' <summary>The number of the fiscal closing made on sData, or 0.</summary>
     Public Function getNumeroChiusura(ByVal sData As String) As Long
-        Dim dt As DataTable = getTabellaReport("SELECT ChiusuraCassa FROM Documenti WHERE ChiusuraCassaData=@p0 AND ChiusuraCassa>0 ORDER BY ChiusuraCassa DESC", CDate(sData).Date)
+        Dim dt As DataTable = getDataTableParametri("SELECT ChiusuraCassa FROM Documenti WHERE ChiusuraCassaData=@p0 AND ChiusuraCassa>0 ORDER BY ChiusuraCassa DESC", CDate(sData).Date)
         If dt.Rows.Count = 0 Then Return 0
         Return CLng(dt.Rows(0)(0))
     End Function
@@ -57,14 +57,14 @@ Partial Module mdlGenerale
     End Function
 
     Public Function getTotaleNonFiscale(ByVal oConn As SqlConnection, ByVal d1 As Date, ByVal d2 As Date, ByVal nIdUtente As Object, ByVal bolTraining As Boolean) As Decimal
-        Dim dt As DataTable = getTabellaReport("SELECT SUM(Totale)" & getFiltroNonFiscale(nIdUtente, bolTraining), d1.Date, d2.Date)
+        Dim dt As DataTable = getDataTableParametri("SELECT SUM(Totale)" & getFiltroNonFiscale(nIdUtente, bolTraining), d1.Date, d2.Date)
         If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)) Then Return 0
         Return CDec(dt.Rows(0)(0))
     End Function
 
     ''' <summary>The non-fiscal takings of the days, one grid row per document type.</summary>
     Public Sub setTotaleNonFiscaleGroup(ByVal oConn As SqlConnection, ByVal dg As DataGridView, ByVal d1 As Date, ByVal d2 As Date, ByVal nIdUtente As Object, ByVal bolTraining As Boolean)
-        Dim dt As DataTable = getTabellaReport("SELECT tipoDocumento, SUM(Totale) AS tTotale" & getFiltroNonFiscale(nIdUtente, bolTraining) & " GROUP BY tipoDocumento", d1.Date, d2.Date)
+        Dim dt As DataTable = getDataTableParametri("SELECT tipoDocumento, SUM(Totale) AS tTotale" & getFiltroNonFiscale(nIdUtente, bolTraining) & " GROUP BY tipoDocumento", d1.Date, d2.Date)
         For Each r As DataRow In dt.Rows
             dg.Rows.Add("", "", "", "", "", "", "TOTALE NON FISCALE " & r("tipoDocumento").ToString, FormatCurrency(r("tTotale"), 2))
         Next
@@ -72,21 +72,9 @@ Partial Module mdlGenerale
 
     ''' <summary>The surcharges of the days d1-d2 (documents with a negative discount).</summary>
     Public Function getTotaleMaggiorazione(ByVal oConn As SqlConnection, ByVal d1 As Date, ByVal d2 As Date) As Decimal
-        Dim dt As DataTable = getTabellaReport("SELECT SUM(Sconto) FROM Documenti WHERE Sconto<0 AND Data BETWEEN @p0 AND @p1", d1.Date, d2.Date)
+        Dim dt As DataTable = getDataTableParametri("SELECT SUM(Sconto) FROM Documenti WHERE Sconto<0 AND Data BETWEEN @p0 AND @p1", d1.Date, d2.Date)
         If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)) Then Return 0
         Return -CDec(dt.Rows(0)(0))
-    End Function
-
-    ''' <summary>The rows of sSQL with the values as parameters @p0, @p1, ...</summary>
-    Private Function getTabellaReport(ByVal sSQL As String, ByVal ParamArray aValori() As Object) As DataTable
-        Dim dt As New DataTable
-        Using cn As New SqlConnection(m_ConnectionString), da As New SqlDataAdapter(sSQL, cn)
-            For i As Integer = 0 To aValori.Length - 1
-                da.SelectCommand.Parameters.AddWithValue("@p" & i, aValori(i))
-            Next
-            da.Fill(dt)
-        End Using
-        Return dt
     End Function
 
     ''' <summary>
@@ -95,7 +83,7 @@ Partial Module mdlGenerale
     ''' </summary>
     Public Function getCostiPreventivo(ByVal nIdPreventivo As Long) As Decimal
         Dim nCosto As Decimal = 0
-        Dim dt As DataTable = getTabellaReport("SELECT Preventivi_Item.id_art, Preventivi_Item.Quantita, Articoli.PrezzoA FROM Preventivi_Item LEFT JOIN Articoli ON Preventivi_Item.id_art=Articoli.id_sys WHERE Preventivi_Item.id_pre=@p0", nIdPreventivo)
+        Dim dt As DataTable = getDataTableParametri("SELECT Preventivi_Item.id_art, Preventivi_Item.Quantita, Articoli.PrezzoA FROM Preventivi_Item LEFT JOIN Articoli ON Preventivi_Item.id_art=Articoli.id_sys WHERE Preventivi_Item.id_pre=@p0", nIdPreventivo)
         For Each r As DataRow In dt.Rows
             Dim nCostoArticolo As Decimal = DecimaleDB(r("PrezzoA"))
             Dim dtDistinta As DataTable = getDistintaBaseTable(CLng(Val(r("id_art").ToString)))
