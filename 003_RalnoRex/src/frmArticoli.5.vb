@@ -34,7 +34,13 @@ Partial Public Class frmArticoli
     Private Sub cmbCategoria_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbCategoria.SelectedIndexChanged
         cmbSottocategoria.DisplayMember = "Descrizione"
         cmbSottocategoria.ValueMember = "id_sys"
-        cmbSottocategoria.DataSource = getDataTable("SELECT id_sys, Descrizione FROM Categorie WHERE id_rif='" & Val(cmbCategoria.SelectedValue & "") & "' ORDER BY Descrizione", "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT id_sys, Descrizione FROM Categorie WHERE id_rif=@p0 ORDER BY Descrizione", Val(cmbCategoria.SelectedValue & ""))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+        cmbSottocategoria.DataSource = dt
     End Sub
 
     ''' <summary>
@@ -85,8 +91,13 @@ Partial Public Class frmArticoli
     ''' </summary>
     Private Sub CompilaGridMenuGiorno()
         dgMenuGiorno.Rows.Clear()
-        Dim dt As DataTable = getDataTable("SELECT Articoli_Menu_Giorno.id_sys, Articoli_Menu_Giorno.id_art, Categorie.Descrizione AS Sottocategoria, Articoli.Articolo, Articoli.Descrizione, Articoli.Listino1 " &
-                                           " FROM Articoli_Menu_Giorno INNER JOIN Articoli ON Articoli_Menu_Giorno.id_art = Articoli.id_sys LEFT JOIN Categorie ON Articoli.id_sca = Categorie.id_sys WHERE Articoli_Menu_Giorno.Id_rif='" & Val(txtID.Text) & "' ORDER BY Articoli_Menu_Giorno.id_sys", "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT Articoli_Menu_Giorno.id_sys, Articoli_Menu_Giorno.id_art, Categorie.Descrizione AS Sottocategoria, Articoli.Articolo, Articoli.Descrizione, Articoli.Listino1 " &
+                    " FROM Articoli_Menu_Giorno INNER JOIN Articoli ON Articoli_Menu_Giorno.id_art = Articoli.id_sys LEFT JOIN Categorie ON Articoli.id_sca = Categorie.id_sys WHERE Articoli_Menu_Giorno.Id_rif=@p0 ORDER BY Articoli_Menu_Giorno.id_sys", Val(txtID.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         For Each R As DataRow In dt.Rows
             Dim iRow As Integer = dgMenuGiorno.Rows.Add()
             With dgMenuGiorno.Rows(iRow)
@@ -110,7 +121,12 @@ Partial Public Class frmArticoli
             picFotoArticolo.Image = Image.FromFile(sFile)
             Exit Sub
         End If
-        Dim dt As DataTable = getDataTable("SELECT TOP 1 id_sys, img_foto FROM Articoli_Foto WHERE id_art='" & Val(txtID.Text) & "'", "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT TOP 1 id_sys, img_foto FROM Articoli_Foto WHERE id_art=@p0", Val(txtID.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)("img_foto")) Then
             id_foto = dt.Rows(0)("id_sys")
             picFotoArticolo.Image = Image.FromStream(New IO.MemoryStream(CType(dt.Rows(0)("img_foto"), Byte())))

@@ -11,7 +11,12 @@ Partial Public Class frmArticoliCaricoScarico
     ''' Reads the document txtID_SYS and its rows of movement type sTipo.
     ''' </summary>
     Private Sub CompilaDocumento(sTipo As String)
-        Dim dt As DataTable = getDataTable("SELECT * FROM Magazzino_Documenti WHERE id_sys=" & Val(txtID_SYS.Text), "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT * FROM Magazzino_Documenti WHERE id_sys=@p0", Val(txtID_SYS.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         dtData.Value = r("data")
@@ -29,7 +34,13 @@ Partial Public Class frmArticoliCaricoScarico
         txtNote.Text = r("Note").ToString
         dgArticoli.Rows.Clear()
         dgReso.Rows.Clear()
-        For Each rArt As DataRow In getDataTable("SELECT Magazzino_Articoli.*, Articoli.barcode, Articoli.Articolo, Articoli.Um, Articoli.iva, Articoli.ivaA, Articoli.Disponibilita FROM Magazzino_Articoli LEFT JOIN Articoli ON Magazzino_Articoli.id_art=Articoli.id_sys WHERE Magazzino_Articoli.Id_rif=" & Val(txtID_SYS.Text) & " AND Magazzino_Articoli.tab_rif IN ('CARMAG','SCAMAG') AND ISNULL(Magazzino_Articoli.destinatario,'')<>'DISTINTABASE' ORDER BY Magazzino_Articoli.id_sys", "Table", Nothing, True).Rows
+        Dim dtArticoli As New DataTable("Table")
+        Try
+            dtArticoli = getDataTableParametri("SELECT Magazzino_Articoli.*, Articoli.barcode, Articoli.Articolo, Articoli.Um, Articoli.iva, Articoli.ivaA, Articoli.Disponibilita FROM Magazzino_Articoli LEFT JOIN Articoli ON Magazzino_Articoli.id_art=Articoli.id_sys WHERE Magazzino_Articoli.Id_rif=@p0 AND Magazzino_Articoli.tab_rif IN ('CARMAG','SCAMAG') AND ISNULL(Magazzino_Articoli.destinatario,'')<>'DISTINTABASE' ORDER BY Magazzino_Articoli.id_sys", Val(txtID_SYS.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+        For Each rArt As DataRow In dtArticoli.Rows
             If rArt("Reso").ToString = "True" Then
                 dgReso.Rows.Add(Nothing, rArt("id_sys"), rArt("id_art"), rArt("barcode"), rArt("Articolo"), FormatNumber(DecimaleDB(rArt("prezzoA")), 2), FormatNumber(DecimaleDB(rArt("prezzoV")), 2), Math.Abs(DecimaleDB(rArt("quantita"))), rArt("progressivo"))
             ElseIf rArt("Tipo").ToString = sTipo OrElse (sTipo <> "C" And rArt("Tipo").ToString <> "C") Then
@@ -64,12 +75,24 @@ Partial Public Class frmArticoliCaricoScarico
     Private Sub CompilaODA(nIdOrdine As Long, sListaOrdini As String)
         Dim sOrdini As String = If(nIdOrdine > 0, nIdOrdine.ToString, sListaOrdini)
         Dim aId As String() = sOrdini.Split(","c).Select(Function(s) CLng(Val(s)).ToString).ToArray
-        Dim dtOrdini As DataTable = getDataTable("SELECT id_for, Numero, Data FROM Documenti WHERE id_sys IN (" & String.Join(",", aId) & ")", "Table", Nothing, True)
+        Dim sIn As String = String.Join(",", aId.Select(Function(s, i) "@p" & i))
+        Dim dtOrdini As New DataTable("Table")
+        Try
+            dtOrdini = getDataTableParametri("SELECT id_for, Numero, Data FROM Documenti WHERE id_sys IN (" & sIn & ")", aId.Select(Function(s) CObj(CLng(s))).ToArray)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dtOrdini.Rows.Count = 0 Then Exit Sub
         txtDestinatario.Tag = dtOrdini.Rows(0)("id_for").ToString
         txtDestinatario.Text = getFornitore(Val(dtOrdini.Rows(0)("id_for").ToString))
         txtRiferimento.Text = "ODA " & String.Join(", ", dtOrdini.Rows.Cast(Of DataRow).Select(Function(o) o("Numero").ToString))
-        For Each rArt As DataRow In getDataTable("SELECT id_art, SUM(Quantita) AS Quantita FROM Documenti_Item WHERE id_doc IN (" & String.Join(",", aId) & ") AND id_art > 0 GROUP BY id_art", "Table", Nothing, True).Rows
+        Dim dtRighe As New DataTable("Table")
+        Try
+            dtRighe = getDataTableParametri("SELECT id_art, SUM(Quantita) AS Quantita FROM Documenti_Item WHERE id_doc IN (" & sIn & ") AND id_art > 0 GROUP BY id_art", aId.Select(Function(s) CObj(CLng(s))).ToArray)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+        For Each rArt As DataRow In dtRighe.Rows
             SelezionaArticolo(dgArticoli.Rows.Add(), CInt(rArt("id_art")), False, CDec(rArt("Quantita")))
         Next
         CalcolaTotali(False)
@@ -81,7 +104,12 @@ Partial Public Class frmArticoliCaricoScarico
     Public Sub SelezionaArticolo(nRow As Integer, id_art As Integer, bSelezionaQuantita As Boolean, nQuantita As Decimal)
         Dim sBarcode As String = String.Empty
         getRecord("Articoli", "id_sys", id_art, "barcode", sBarcode)
-        Dim dt As DataTable = getDataTable("SELECT id_sys, barcode, Articolo, Um, iva, ivaA, PrezzoA, Listino1, Disponibilita, ProgressivoEdicola FROM Articoli WHERE id_sys=" & id_art, "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT id_sys, barcode, Articolo, Um, iva, ivaA, PrezzoA, Listino1, Disponibilita, ProgressivoEdicola FROM Articoli WHERE id_sys=@p0", id_art)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         Dim nPrezzo As Decimal = If(UCase(m_TIPO) = "C", DecimaleDB(r("PrezzoA")), DecimaleDB(r("Listino1")))
@@ -106,7 +134,7 @@ Partial Public Class frmArticoliCaricoScarico
     ''' stock).
     ''' </summary>
     Private Sub SalvaGridArticoli()
-        ExecuteQuery("DELETE FROM Magazzino_Articoli WHERE Id_rif=" & Val(txtID_SYS.Text) & " AND tab_rif IN ('CARMAG','SCAMAG')", True, Nothing)
+        ExecuteQueryParametri("DELETE FROM Magazzino_Articoli WHERE Id_rif=@p0 AND tab_rif IN ('CARMAG','SCAMAG')", Val(txtID_SYS.Text))
         For Each oRow As DataGridViewRow In dgArticoli.Rows
             If oRow.IsNewRow OrElse Val(oRow.Cells("id_art").Value & "") = 0 Then Continue For
             oRow.Cells("id_sys").Value = SalvaMovimentiArticoli(UCase(m_TIPO), dtData.Value, Val(txtID_SYS.Text), If(UCase(m_TIPO) = "C", "CARMAG", "SCAMAG"), Val(oRow.Cells("id_art").Value & ""), txtDestinatario.Text,

@@ -106,7 +106,11 @@ Partial Public Class frmCassa
                                             If(Val(oArt("MenuGiornoPrezzoFisso").ToString) > 0, "1", "0"), oArt("Note").ToString,
                                             oArt("Annata").ToString, oArt("descrizione").ToString, oArt("Disponibilita").ToString, oArt("visibile").ToString})
             If Val(oArt("StampanteReparto").ToString) = 0 Then
-                Dim oRep As Object = getDataTable("SELECT id_rep FROM Categorie WHERE id_sys=" & CLng(Val(oArt("id_sca").ToString)), "Table", Nothing, False).Select().FirstOrDefault
+                Dim oRep As Object = Nothing
+                Try
+                    oRep = getDataTableParametri("SELECT id_rep FROM Categorie WHERE id_sys=@p0", CLng(Val(oArt("id_sca").ToString))).Select().FirstOrDefault
+                Catch ex As Exception
+                End Try
                 If oRep IsNot Nothing Then oCella.Tag = ImpostaCampoTag(oCella.Tag, 4, CType(oRep, DataRow)(0).ToString)
             End If
             If oArt("CellBackColor") IsNot DBNull.Value Then oCella.Style.BackColor = Color.FromArgb(CInt(oArt("CellBackColor")))
@@ -230,7 +234,12 @@ Partial Public Class frmCassa
     ''' A phone order (Tavoli_Ordini with no table) comes into the grid like a table's order.
     ''' </summary>
     Private Sub getOrdineTavoloMobile(nIdOrdine As Long)
-        Dim dt As DataTable = getDataTable("SELECT * FROM Tavoli_Ordini_Articoli WHERE id_ord=" & nIdOrdine & " ORDER BY id_sys", "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT * FROM Tavoli_Ordini_Articoli WHERE id_ord=@p0 ORDER BY id_sys", nIdOrdine)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         For Each r As DataRow In dt.Rows
             dgArticoliOrdinati.Rows.Add("0", r("id_art").ToString, FormatNumber(Val(r("Quantita").ToString), 0), r("Articolo").ToString,
                 FormatNumber(Val(r("prezzo").ToString), 2), FormatNumber(Val(r("importo").ToString), 2), False, r("Note").ToString, "0",
@@ -243,7 +252,13 @@ Partial Public Class frmCassa
     ''' A customer's order (document ODL) comes into the grid to be billed.
     ''' </summary>
     Private Sub getODLCliente(nIdDocumento As Long)
-        For Each r As DataRow In getDataTable("SELECT * FROM Documenti_Item WHERE id_rif=" & nIdDocumento & " ORDER BY id_sys", "Table", Nothing, True).Rows
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT * FROM Documenti_Item WHERE id_rif=@p0 ORDER BY id_sys", nIdDocumento)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+        For Each r As DataRow In dt.Rows
             dgArticoliOrdinati.Rows.Add("0", r("id_art").ToString, FormatNumber(Val(r("Quantita").ToString), 0), r("Articolo").ToString,
                 FormatNumber(Val(r("prezzo").ToString), 2), FormatNumber(Val(r("importo").ToString), 2), False, r("Note").ToString, "0",
                 r("id_rep").ToString, "", "0", m_current_turno, Now, "", False, bmpImageNull, "", m_current_posto)
@@ -432,7 +447,7 @@ Partial Public Class frmCassa
     Private Function CheckPrezziZero(bolMessage As Boolean) As Boolean
         For Each oRiga As DataGridViewRow In dgArticoliOrdinati.Rows
             If Val(oRiga.Cells("id_art").Value) > 0 AndAlso IsNumeric(oRiga.Cells("Prezzo").Value) AndAlso CDec(oRiga.Cells("Prezzo").Value) = 0 Then
-                If Val(getDataTable("SELECT ISNULL(ControllaPrezzoZero,0) FROM Articoli WHERE id_sys=" & CLng(Val(oRiga.Cells("id_art").Value)), "Table", Nothing, False).Rows(0)(0).ToString) <> 0 Then
+                If Val(getDataTableParametri("SELECT ISNULL(ControllaPrezzoZero,0) FROM Articoli WHERE id_sys=@p0", CLng(Val(oRiga.Cells("id_art").Value))).Rows(0)(0).ToString) <> 0 Then
                     If bolMessage Then MsgBoxExt("Attenzione, l'articolo " & oRiga.Cells("Articolo").Value & " ha prezzo zero!", False, False, False, Nothing, "")
                     Return False
                 End If
@@ -552,7 +567,7 @@ Partial Public Class frmCassa
     End Sub
 
     Private Sub AddCreditoTavolo(nIdTavolo As Long)
-        Dim nImporto As Decimal = CDec(Val(getDataTable("SELECT ISNULL(Importo,0) FROM Tavoli WHERE id_sys=" & nIdTavolo, "Table", Nothing, False).Rows(0)(0).ToString.Replace(",", ".")))
+        Dim nImporto As Decimal = CDec(Val(getDataTableParametri("SELECT ISNULL(Importo,0) FROM Tavoli WHERE id_sys=@p0", nIdTavolo).Rows(0)(0).ToString.Replace(",", ".")))
         If nImporto > 0 Then AggiungiRiga(-7, "CREDITO TAVOLO", 1, -nImporto)
     End Sub
 

@@ -129,7 +129,13 @@ Partial Public Class frmCassa
     ''' name, number and the document's number on the pre-bill printer.
     ''' </summary>
     Private Sub StampaTicketConsumazioni(nIdDocumento As Long, Optional nNumeroDocumento As Long = 0)
-        For Each r As DataRow In getDataTable("SELECT Articolo, Quantita, progressivo FROM Documenti_Item WHERE id_rif=" & nIdDocumento & " AND id_art>0", "Table", Nothing, True).Rows
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT Articolo, Quantita, progressivo FROM Documenti_Item WHERE id_rif=@p0 AND id_art>0", nIdDocumento)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+        For Each r As DataRow In dt.Rows
             For n As Integer = 1 To CInt(Math.Max(1, Val(r("Quantita").ToString)))
                 Dim oStampa As New clsPrint80mm
                 If My.Settings.StampantePreconto <> "Stampante Predefinita" Then oStampa.m_printer_name = My.Settings.StampantePreconto
@@ -170,9 +176,9 @@ Partial Public Class frmCassa
     Private Sub RistampaReparti(nRow As Integer, bolTutte As Boolean, bolVariazione As Boolean)
         If m_ID_Tavolo_Selezionato = 0 Then Exit Sub
         If nRow >= 0 And Not bolTutte Then
-            If Val(dgArticoliOrdinati.Item("id_sys", nRow).Value) > 0 Then ExecuteQuery("UPDATE Tavoli_Ordini_Articoli SET Stampa=0, Note='" & Replace(dgArticoliOrdinati.Item("Note", nRow).Value.ToString, "'", "''") & "' WHERE id_sys=" & CLng(Val(dgArticoliOrdinati.Item("id_sys", nRow).Value)), True, Nothing)
+            If Val(dgArticoliOrdinati.Item("id_sys", nRow).Value) > 0 Then ExecuteQueryParametri("UPDATE Tavoli_Ordini_Articoli SET Stampa=0, Note=@p0 WHERE id_sys=@p1", dgArticoliOrdinati.Item("Note", nRow).Value.ToString, CLng(Val(dgArticoliOrdinati.Item("id_sys", nRow).Value)))
         Else
-            ExecuteQuery("UPDATE Tavoli_Ordini_Articoli SET Stampa=0 WHERE id_ord IN (SELECT id_sys FROM Tavoli_Ordini WHERE Stato='A' AND id_tav=" & m_ID_Tavolo_Selezionato & ")", True, Nothing)
+            ExecuteQueryParametri("UPDATE Tavoli_Ordini_Articoli SET Stampa=0 WHERE id_ord IN (SELECT id_sys FROM Tavoli_Ordini WHERE Stato='A' AND id_tav=@p0)", m_ID_Tavolo_Selezionato)
         End If
     End Sub
 
@@ -224,7 +230,12 @@ Partial Public Class frmCassa
     ''' An article with descriptions to pick (type 3): its name with the note typed.
     ''' </summary>
     Private Sub ArticoloAddNoteDescrizioni(oIdArt As Object)
-        Dim dt As DataTable = getDataTable("SELECT Articolo, Listino1, StampanteReparto, reparto_fiscale FROM Articoli WHERE id_sys=" & CLng(Val(oIdArt)), "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT Articolo, Listino1, StampanteReparto, reparto_fiscale FROM Articoli WHERE id_sys=@p0", CLng(Val(oIdArt)))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         frmNotaLibera.m_Titolo = dt.Rows(0)("Articolo").ToString.ToUpper
         frmNotaLibera.m_Nota_Libera = String.Empty
@@ -242,7 +253,12 @@ Partial Public Class frmCassa
     ''' row comes back (a card top-up loads it).
     ''' </summary>
     Private Function ArticoloRichiestaQuantita(oIdArt As Object, nIdRep As Long, nRepartoFiscale As Long, nMenuGiorno As Integer) As Decimal
-        Dim dt As DataTable = getDataTable("SELECT Articolo, Listino1, Um FROM Articoli WHERE id_sys=" & CLng(Val(oIdArt)), "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT Articolo, Listino1, Um FROM Articoli WHERE id_sys=@p0", CLng(Val(oIdArt)))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Return 0
         Dim nPrezzo As Decimal = CDec(Val(dt.Rows(0)("Listino1").ToString.Replace(",", ".")))
         Dim frm As New frmTastieraNumerica With {.m_Title = dt.Rows(0)("Articolo").ToString.ToUpper & If(nPrezzo = 0, " - IMPORTO", " - QUANTITA'"), .m_Decimal = 3}
@@ -284,7 +300,7 @@ Partial Public Class frmCassa
     ''' A tile of type 9 runs the till function named in the article's note (fxClienti, ...).
     ''' </summary>
     Private Sub getFx(oIdArt As Object)
-        Dim sFx As String = getDataTable("SELECT ISNULL(Note,'') FROM Articoli WHERE id_sys=" & CLng(Val(oIdArt)), "Table", Nothing, False).Rows(0)(0).ToString.Trim
+        Dim sFx As String = getDataTableParametri("SELECT ISNULL(Note,'') FROM Articoli WHERE id_sys=@p0", CLng(Val(oIdArt))).Rows(0)(0).ToString.Trim
         Select Case sFx.ToUpper
             Case "FXCLIENTI" : fxClienti()
             Case "FXFORNITORI" : fxFornitori()
@@ -300,7 +316,7 @@ Partial Public Class frmCassa
     ''' A customer's discount (Clienti.Sconto, per cent) on the bill.
     ''' </summary>
     Private Sub ControllaScontoCliente(nIdCliente As Long)
-        Dim nSconto As Decimal = CDec(Val(getDataTable("SELECT ISNULL(Sconto,0) FROM Clienti WHERE id_sys=" & nIdCliente, "Table", Nothing, False).Rows(0)(0).ToString.Replace(",", ".")))
+        Dim nSconto As Decimal = CDec(Val(getDataTableParametri("SELECT ISNULL(Sconto,0) FROM Clienti WHERE id_sys=@p0", nIdCliente).Rows(0)(0).ToString.Replace(",", ".")))
         If nSconto > 0 Then CalcolaSconto("SCONTO CLIENTE", nSconto, True, -4, False)
     End Sub
 

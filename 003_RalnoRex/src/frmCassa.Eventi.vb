@@ -216,9 +216,19 @@ Partial Public Class frmCassa
         If dgArticoliOrdinati.RowCount = 0 Then Exit Sub
         Dim nRow As Integer = getPosizioneVariante()
         Dim frm As New frmVarianti
-        frm.m_id_sottocategoria = CLng(Val(getDataTable("SELECT ISNULL(id_sca,0) FROM Articoli WHERE id_sys=" & CLng(Val(dgArticoliOrdinati.Item("id_art", nRow).Value)), "Table", Nothing, False).Select().Select(Function(r) r(0).ToString).FirstOrDefault))
+        Dim sSottocategoria As String = Nothing
+        Try
+            sSottocategoria = getDataTableParametri("SELECT ISNULL(id_sca,0) FROM Articoli WHERE id_sys=@p0", CLng(Val(dgArticoliOrdinati.Item("id_art", nRow).Value))).Select().Select(Function(r) r(0).ToString).FirstOrDefault
+        Catch ex As Exception
+        End Try
+        frm.m_id_sottocategoria = CLng(Val(sSottocategoria))
         If frm.ShowDialog() = DialogResult.OK And frm.m_id_variante > 0 Then
-            Dim dt As DataTable = getDataTable("SELECT Descrizione, ISNULL(Prezzo,0) AS Prezzo FROM Categorie_Varianti WHERE id_sys=" & frm.m_id_variante, "Table", Nothing, True)
+            Dim dt As New DataTable("Table")
+            Try
+                dt = getDataTableParametri("SELECT Descrizione, ISNULL(Prezzo,0) AS Prezzo FROM Categorie_Varianti WHERE id_sys=@p0", frm.m_id_variante)
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            End Try
             If dt.Rows.Count > 0 Then
                 Dim bolPiu As Boolean = (sender Is btnVariantiPiu)
                 Dim nPrezzo As Decimal = If(bolPiu, 1, 0) * CDec(dt.Rows(0)("Prezzo"))
@@ -481,7 +491,7 @@ Partial Public Class frmCassa
         If nIdArt = 0 Then Exit Sub
         Dim sCampo As String = If(sender Is mnuAbilitaArticolo Or sender Is mnuDisabilitaArticolo, "visibile", "visibile_cliente")
         Dim nValore As Integer = If(sender Is mnuAbilitaArticolo Or sender Is mnuAbilitaOrdineCliente, 1, 0)
-        ExecuteQuery("UPDATE Articoli SET " & sCampo & "=" & nValore & " WHERE id_sys=" & nIdArt, True, Nothing)
+        ExecuteQueryParametri("UPDATE Articoli SET " & sCampo & "=@p0 WHERE id_sys=@p1", nValore, nIdArt)
         CompilaPage(m_id_cat, m_id_sca, "", "", True)
     End Sub
 
@@ -490,7 +500,7 @@ Partial Public Class frmCassa
         If nIdArt = 0 Then Exit Sub
         Using dlg As New ColorDialog
             If dlg.ShowDialog() = DialogResult.OK Then
-                ExecuteQuery("UPDATE Articoli SET CellBackColor=" & dlg.Color.ToArgb & " WHERE id_sys=" & nIdArt, True, Nothing)
+                ExecuteQueryParametri("UPDATE Articoli SET CellBackColor=@p0 WHERE id_sys=@p1", dlg.Color.ToArgb, nIdArt)
                 CompilaArticoli(m_PageCurrent)
             End If
         End Using
@@ -499,7 +509,12 @@ Partial Public Class frmCassa
     Private Sub mnuInfoArticolo_Click(sender As Object, e As EventArgs) Handles mnuInfoArticolo.Click
         Dim nIdArt As Long = ArticoloMenu()
         If nIdArt = 0 Then Exit Sub
-        Dim dt As DataTable = getDataTable("SELECT Articolo, descrizione, allergeni, Disponibilita FROM Articoli WHERE id_sys=" & nIdArt, "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT Articolo, descrizione, allergeni, Disponibilita FROM Articoli WHERE id_sys=@p0", nIdArt)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count > 0 Then MsgBoxExt(dt.Rows(0)("Articolo") & vbCrLf & dt.Rows(0)("descrizione") & vbCrLf & dt.Rows(0)("allergeni") & vbCrLf & "DISPONIBILITA': " & dt.Rows(0)("Disponibilita").ToString, False, False, False, Nothing, "")
     End Sub
 
@@ -519,9 +534,9 @@ Partial Public Class frmCassa
         Dim nIdArt As Long = ArticoloMenu()
         If nIdArt = 0 Then Exit Sub
         If sender Is mnuPosizionaPreferiti Then
-            ExecuteQuery("UPDATE Articoli SET Preferiti=1 WHERE id_sys=" & nIdArt, True, Nothing)
+            ExecuteQueryParametri("UPDATE Articoli SET Preferiti=1 WHERE id_sys=@p0", nIdArt)
         Else
-            ExecuteQuery("UPDATE Articoli SET posizione=" & CInt(Val(txtDisplay.Text)) & " WHERE id_sys=" & nIdArt, True, Nothing)
+            ExecuteQueryParametri("UPDATE Articoli SET posizione=@p0 WHERE id_sys=@p1", CInt(Val(txtDisplay.Text)), nIdArt)
         End If
         CompilaPage(m_id_cat, m_id_sca, "", "", True)
     End Sub

@@ -11,7 +11,12 @@ Partial Public Class frmCassa
     ''' </summary>
     Private Sub AddMenuGiorno(nIdArt As Long, nQuantita As Decimal, dtArticoli As DataTable, nPosizione As Integer, nPrezzo As Decimal, nTurno As Integer, nTipo As Integer, bolCalcola As Boolean)
         If nQuantita <= 0 Then nQuantita = 1
-        Dim dt As DataTable = getDataTable("SELECT Articolo, Listino1, StampanteReparto, reparto_fiscale FROM Articoli WHERE id_sys=" & nIdArt, "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT Articolo, Listino1, StampanteReparto, reparto_fiscale FROM Articoli WHERE id_sys=@p0", nIdArt)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         If nPrezzo = 0 And nTipo <> 100 Then nPrezzo = CDec(Val(dt.Rows(0)("Listino1").ToString.Replace(",", ".")))
         Dim sTurno As String = If(nTurno > 0, nTurno & "T", m_current_turno)
@@ -47,7 +52,12 @@ Partial Public Class frmCassa
     ''' Type 7: the article goes in at price zero (its course of a menu already paid).
     ''' </summary>
     Private Sub AddMenuGiornoAzzeraItem(nIdArt As Long)
-        Dim dt As DataTable = getDataTable("SELECT Articolo FROM Articoli WHERE id_sys=" & nIdArt, "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT Articolo FROM Articoli WHERE id_sys=@p0", nIdArt)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count > 0 Then AggiungiRiga(nIdArt, dt.Rows(0)("Articolo").ToString, m_PER, 0)
         m_PER = 1
     End Sub

@@ -43,9 +43,9 @@ Public Class frmCassaImpostaQuantita
     ''' </summary>
     Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
         Dim nQuantita As Decimal = CDec(Val(txtQuantita.Text.Replace(",", ".")))
-        Dim nListino As Decimal = CDec(Val(getDataTable("SELECT ISNULL(Listino1,0) FROM Articoli WHERE id_sys=" & m_IDART, "Table", Nothing, False).Rows(0)(0).ToString.Replace(",", ".")))
+        Dim nListino As Decimal = CDec(Val(getDataTableParametri("SELECT ISNULL(Listino1,0) FROM Articoli WHERE id_sys=@p0", m_IDART).Rows(0)(0).ToString.Replace(",", ".")))
         m_IsCambioQuantita = (nQuantita <> m_QuantitaCassa)
-        m_Articolo = getDataTable("SELECT Articolo FROM Articoli WHERE id_sys=" & m_IDART, "Table", Nothing, False).Rows(0)(0).ToString
+        m_Articolo = getDataTableParametri("SELECT Articolo FROM Articoli WHERE id_sys=@p0", m_IDART).Rows(0)(0).ToString
         If nQuantita = Math.Truncate(nQuantita) Then
             m_QuantitaCassa = nQuantita : m_QuantitaScarico = 0 : m_Prezzo = nListino
         Else

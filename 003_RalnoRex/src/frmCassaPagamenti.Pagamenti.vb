@@ -70,12 +70,17 @@ Partial Public Class frmCassaPagamenti
     ''' Paid by the fidelity card's credit (its top-ups less its payments).
     ''' </summary>
     Private Sub btnFidelityCard_Click(sender As Object, e As EventArgs) Handles btnFidelityCard.Click
-        Dim dt As DataTable = getDataTable("SELECT TOP 1 id_sys FROM Clienti WHERE NTessera='" & txtFidelityCard.Text.Trim.Replace("'", "''") & "'", "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT TOP 1 id_sys FROM Clienti WHERE NTessera=@p0", txtFidelityCard.Text.Trim)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then
             lblFidelityCardInfo.Text = "CARD NON TROVATA"
             Exit Sub
         End If
-        Dim nCredito As Decimal = Valore(getDataTable("SELECT ISNULL(SUM(Importo),0) FROM Clienti_Movimenti WHERE id_cli=" & dt.Rows(0)(0).ToString, "Table", Nothing, False).Rows(0)(0).ToString)
+        Dim nCredito As Decimal = Valore(getDataTableParametri("SELECT ISNULL(SUM(Importo),0) FROM Clienti_Movimenti WHERE id_cli=@p0", dt.Rows(0)(0)).Rows(0)(0).ToString)
         Dim nImporto As Decimal = Math.Min(nCredito, Math.Max(0, Valore(txtTotale.Text) - Math.Abs(Valore(txtSconto.Text)) - Valore(txtIncassato.Text)))
         lblFidelityCardInfo.Text = "CREDITO " & FormatCurrency(nCredito, 2)
         If nImporto <= 0 Then Exit Sub
@@ -144,7 +149,7 @@ Partial Public Class frmCassaPagamenti
     ''' Keeps the payments taken so far on the table, to go on later.
     ''' </summary>
     Private Sub btnSalva_Click(sender As Object, e As EventArgs) Handles btnSalva.Click
-        ExecuteQuery("DELETE FROM tavoli_pagamenti WHERE id_tav=" & m_ID_Tavolo_Selezionato, True, Nothing)
+        ExecuteQueryParametri("DELETE FROM tavoli_pagamenti WHERE id_tav=@p0", m_ID_Tavolo_Selezionato)
         For Each oRiga As DataGridViewRow In dgPagamenti.Rows
             Using cmd As New SqlClient.SqlCommand("INSERT INTO tavoli_pagamenti (id_tav, gruppo, codice, quantita, tipo_pagamento, importo, codice_rientro, guid_pagamento) VALUES (@t, @g, @c, @q, @tp, @i, @r, @gu)", connDB)
                 cmd.Parameters.AddWithValue("@t", m_ID_Tavolo_Selezionato)

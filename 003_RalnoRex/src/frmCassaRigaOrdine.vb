@@ -81,7 +81,7 @@ Public Class frmCassaRigaOrdine
     Private Sub btnElimina_Click(sender As Object, e As EventArgs) Handles btnElimina.Click
         Dim oCassa As frmCassa = Cassa()
         If oCassa Is Nothing OrElse m_nRow >= oCassa.dgArticoliOrdinati.RowCount Then Exit Sub
-        If m_IdOrdArticolo > 0 Then ExecuteQuery("DELETE FROM Tavoli_Ordini_Articoli WHERE id_sys=" & m_IdOrdArticolo, True, Nothing)
+        If m_IdOrdArticolo > 0 Then ExecuteQueryParametri("DELETE FROM Tavoli_Ordini_Articoli WHERE id_sys=@p0", m_IdOrdArticolo)
         oCassa.dgArticoliOrdinati.Rows.RemoveAt(m_nRow)
         m_ModificaQuantita = 1
         DialogResult = DialogResult.OK

@@ -26,7 +26,12 @@ Partial Public Class frmClienti
     ''' Fills the card from the Clienti row, the same fields Salva writes.
     ''' </summary>
     Private Sub CompilaCliente(id_cliente As Long)
-        Dim dt As DataTable = getDataTable("SELECT * FROM Clienti WHERE id_sys=" & id_cliente, "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT * FROM Clienti WHERE id_sys=@p0", id_cliente)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         txtID.Text = r("id_sys").ToString
@@ -74,7 +79,13 @@ Partial Public Class frmClienti
     Private Sub CompilaMovimentiFidelity()
         dgMovimentoFidelity.Rows.Clear()
         If Val(txtID.Text) = 0 Then Exit Sub
-        For Each r As DataRow In getDataTable("SELECT id_sys, Data, tipo, Importo, punti, Minuti FROM Clienti_Movimenti WHERE id_cli=" & Val(txtID.Text) & " ORDER BY Data DESC, id_sys DESC", "Table", Nothing, True).Rows
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT id_sys, Data, tipo, Importo, punti, Minuti FROM Clienti_Movimenti WHERE id_cli=@p0 ORDER BY Data DESC, id_sys DESC", Val(txtID.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+        For Each r As DataRow In dt.Rows
             dgMovimentoFidelity.Rows.Add(r("id_sys"), r("Data"), If(r("tipo").ToString = "R", "RICARICA", "SCARICO"), FormatCurrency(DecimaleDB(r("Importo")), 2), DecimaleDB(r("punti")), DecimaleDB(r("Minuti")))
         Next
     End Sub
