@@ -65,7 +65,12 @@ Partial Public Class frmClientiFatturaManuale
     ''' A row for the item id_art at the customer's price list.
     ''' </summary>
     Public Sub AggiungiArticolo(id_art As Long, nQuantita As Decimal)
-        Dim dt As DataTable = getDataTable("SELECT * FROM Articoli WHERE id_sys=" & id_art, "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT * FROM Articoli WHERE id_sys=@p0", id_art)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         Dim sListino As String = "Listino" & Math.Min(5, Math.Max(1, m_listino_cliente))
@@ -96,7 +101,7 @@ Partial Public Class frmClientiFatturaManuale
     End Sub
 
     Private Sub dgArticoli_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgArticoli.UserDeletingRow
-        If Val(e.Row.Cells("id_sys").Value & "") > 0 Then ExecuteQuery("DELETE FROM Documenti_Item WHERE id_sys=" & Val(e.Row.Cells("id_sys").Value & ""), True, Nothing)
+        If Val(e.Row.Cells("id_sys").Value & "") > 0 Then ExecuteQueryParametri("DELETE FROM Documenti_Item WHERE id_sys=@p0", Val(e.Row.Cells("id_sys").Value & ""))
     End Sub
 
     Private Sub btnSalva_Click(sender As Object, e As EventArgs) Handles btnSalva.Click
@@ -138,8 +143,8 @@ Partial Public Class frmClientiFatturaManuale
         If MsgBoxExt("Eliminare il documento?", False, False, True, Nothing, "") = DialogResult.No Then Exit Sub
         EliminaMC()
         DeletePagamenti()
-        ExecuteQuery("DELETE FROM Documenti_Item WHERE id_rif=" & Val(txtID.Text), True, Nothing)
-        ExecuteQuery("DELETE FROM Documenti WHERE id_sys=" & Val(txtID.Text), True, Nothing)
+        ExecuteQueryParametri("DELETE FROM Documenti_Item WHERE id_rif=@p0", Val(txtID.Text))
+        ExecuteQueryParametri("DELETE FROM Documenti WHERE id_sys=@p0", Val(txtID.Text))
         btnNuovo_Click(Nothing, Nothing)
     End Sub
 
@@ -155,7 +160,12 @@ Partial Public Class frmClientiFatturaManuale
     ''' the customer's price list becomes the one the rows take.
     ''' </summary>
     Private Sub CompilaCliente(ByVal id_cli As Object, Optional ByVal bolListino As Boolean = False)
-        Dim dt As DataTable = getDataTable("SELECT * FROM Clienti WHERE id_sys=" & Val(id_cli & ""), "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT * FROM Clienti WHERE id_sys=@p0", Val(id_cli & ""))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         txtDestinatario.Tag = r("id_sys").ToString

@@ -36,13 +36,24 @@ Public Class frmClientiFatturaManualeConti
     End Sub
 
     Private Sub frmClientiFatturaManualeConti_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        oTableContabilita = getDataTable("SELECT id_sys AS id_mov, Conto, Conto_Tipo AS Tipo, Dare, Avere FROM Movimenti_Contabili WHERE Reg_Guid='" & MC_GUID.Replace("'", "''") & "' ORDER BY id_sys", "Table", Nothing, True)
+        oTableContabilita = New DataTable("Table")
+        Try
+            oTableContabilita = getDataTableParametri("SELECT id_sys AS id_mov, Conto, Conto_Tipo AS Tipo, Dare, Avere FROM Movimenti_Contabili WHERE Reg_Guid=@p0 ORDER BY id_sys", MC_GUID)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If oTableContabilita.Rows.Count = 0 Then
             Dim sCausale As String = If(m_tipo_fattura = "FAT", "FVE", m_tipo_fattura)
             Dim aImporti() As Decimal = {Math.Abs(n_totale_totale), Math.Abs(n_totale_imponibile), Math.Abs(n_totale_iva)}
             Dim nRiga As Integer = 0
-            For Each r As DataRow In getDataTable("SELECT Conti_Economici.Codice, Conti_Economici.Tipo, Causali_Contabili_Conti.Movimento FROM Causali_Contabili_Conti, Conti_Economici, Causali_Contabili " &
-                                                  "WHERE Causali_Contabili_Conti.id_con=Conti_Economici.id_sys AND Causali_Contabili_Conti.id_cau=Causali_Contabili.id_sys AND Causali_Contabili.codice='" & sCausale & "' ORDER BY Causali_Contabili_Conti.Ordine", "Table", Nothing, True).Rows
+            Dim dtConti As New DataTable("Table")
+            Try
+                dtConti = getDataTableParametri("SELECT Conti_Economici.Codice, Conti_Economici.Tipo, Causali_Contabili_Conti.Movimento FROM Causali_Contabili_Conti, Conti_Economici, Causali_Contabili " &
+                                                  "WHERE Causali_Contabili_Conti.id_con=Conti_Economici.id_sys AND Causali_Contabili_Conti.id_cau=Causali_Contabili.id_sys AND Causali_Contabili.codice=@p0 ORDER BY Causali_Contabili_Conti.Ordine", sCausale)
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            End Try
+            For Each r As DataRow In dtConti.Rows
                 Dim nImporto As Decimal = If(nRiga < aImporti.Length, aImporti(nRiga), 0D)
                 If r("Movimento").ToString = "A" Then
                     oTableContabilita.Rows.Add(0, r("Codice"), r("Tipo"), 0, nImporto)

@@ -42,7 +42,12 @@ Partial Public Class frmClientiFatture
     ''' Fills the customer's fields; with bolListino its price list becomes the invoice's.
     ''' </summary>
     Private Sub CompilaCliente(id_cli As Long, Optional bolListino As Boolean = False)
-        Dim dt As DataTable = getDataTable("SELECT * FROM Clienti WHERE id_sys=" & id_cli, "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT * FROM Clienti WHERE id_sys=@p0", id_cli)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         txtIdCliente.Text = id_cli.ToString
@@ -72,7 +77,12 @@ Partial Public Class frmClientiFatture
     ''' Reads back the invoice txtID: header, customer, payment and its rows into mDataTableOrdine.
     ''' </summary>
     Private Sub CompilaFattura()
-        Dim dt As DataTable = getDataTable("SELECT Documenti.*, Documenti_Pagamenti.CodicePagamento FROM Documenti LEFT JOIN Documenti_Pagamenti ON Documenti.id_sys=Documenti_Pagamenti.id_doc WHERE Documenti.id_sys=" & Val(txtID.Text), "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT Documenti.*, Documenti_Pagamenti.CodicePagamento FROM Documenti LEFT JOIN Documenti_Pagamenti ON Documenti.id_sys=Documenti_Pagamenti.id_doc WHERE Documenti.id_sys=@p0", Val(txtID.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         txtNumero.Text = r("Numero").ToString
@@ -88,7 +98,12 @@ Partial Public Class frmClientiFatture
         txtCUP.Text = r("CUP").ToString
         txtNote.Text = r("Note").ToString
         txtSconto.Text = FormatNumber(DecimaleDB(r("Sconto")), 2)
-        mDataTableOrdine = getDataTable("SELECT id_art, Articolo AS articolo, Quantita AS quantita, Prezzo AS prezzo, Importo AS importo, '' AS Variante, 0 AS QntRichiesta FROM Documenti_Item WHERE id_rif=" & Val(txtID.Text) & " AND Articolo<>'SCONTO' ORDER BY id_sys", "Table", Nothing, True)
+        mDataTableOrdine = New DataTable("Table")
+        Try
+            mDataTableOrdine = getDataTableParametri("SELECT id_art, Articolo AS articolo, Quantita AS quantita, Prezzo AS prezzo, Importo AS importo, '' AS Variante, 0 AS QntRichiesta FROM Documenti_Item WHERE id_rif=@p0 AND Articolo<>'SCONTO' ORDER BY id_sys", Val(txtID.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         CalcolaTotali()
         txtTotale.Text = FormatNumber(DecimaleDB(r("Totale")), 2)
     End Sub

@@ -23,9 +23,9 @@ Partial Public Class frmClientiFatture
     Private Sub btnElimina_Click(sender As Object, e As EventArgs) Handles btnElimina.Click
         If txtID.Text = String.Empty Then Exit Sub
         If MsgBoxExt("Eliminare la fattura?", False, False, True, Nothing, "") = DialogResult.No Then Exit Sub
-        ExecuteQuery("DELETE FROM Documenti_Pagamenti WHERE id_doc=" & Val(txtID.Text), True, Nothing)
-        ExecuteQuery("DELETE FROM Documenti_Item WHERE id_rif=" & Val(txtID.Text), True, Nothing)
-        ExecuteQuery("DELETE FROM Documenti WHERE id_sys=" & Val(txtID.Text), True, Nothing)
+        ExecuteQueryParametri("DELETE FROM Documenti_Pagamenti WHERE id_doc=@p0", Val(txtID.Text))
+        ExecuteQueryParametri("DELETE FROM Documenti_Item WHERE id_rif=@p0", Val(txtID.Text))
+        ExecuteQueryParametri("DELETE FROM Documenti WHERE id_sys=@p0", Val(txtID.Text))
         Me.DialogResult = DialogResult.OK
     End Sub
 

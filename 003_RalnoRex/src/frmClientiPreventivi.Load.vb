@@ -36,7 +36,12 @@ Partial Public Class frmClientiPreventivi
     ''' Reads the quote txtID back with its rows.
     ''' </summary>
     Private Sub CompilaPreventivo()
-        Dim dt As DataTable = getDataTable("SELECT * FROM Preventivi WHERE id_sys=" & Val(txtID.Text), "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT * FROM Preventivi WHERE id_sys=@p0", Val(txtID.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         txtNumero.Text = r("Numero").ToString
@@ -48,7 +53,13 @@ Partial Public Class frmClientiPreventivi
         txtAcconto.Text = FormatNumber(DecimaleDB(r("Acconto")), 2)
         cmbStato.SelectedIndex = Math.Max(0, cmbStato.Items.IndexOf(r("Stato").ToString))
         dgPreventivo.Rows.Clear()
-        For Each rArt As DataRow In getDataTable("SELECT * FROM Preventivi_Item WHERE id_pre=" & Val(txtID.Text) & " ORDER BY Posizione, id_sys", "Table", Nothing, True).Rows
+        Dim dtRighe As New DataTable("Table")
+        Try
+            dtRighe = getDataTableParametri("SELECT * FROM Preventivi_Item WHERE id_pre=@p0 ORDER BY Posizione, id_sys", Val(txtID.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+        For Each rArt As DataRow In dtRighe.Rows
             dgPreventivo.Rows.Add(Nothing, rArt("id_sys"), rArt("id_art"), rArt("Codice"), rArt("Descrizione"), DecimaleDB(rArt("Quantita")), rArt("UM"),
                                   FormatNumber(DecimaleDB(rArt("PrezzoA")), 2), FormatNumber(DecimaleDB(rArt("PrezzoV")), 2), DecimaleDB(rArt("Iva")), DecimaleDB(rArt("Sconto")), Nothing)
         Next
@@ -60,7 +71,12 @@ Partial Public Class frmClientiPreventivi
     ''' Fills row nRow with the item id_art at its first price list.
     ''' </summary>
     Public Sub SelezionaArticolo(nRow As Integer, id_art As Long, nQuantita As Decimal)
-        Dim dt As DataTable = getDataTable("SELECT barcode, Articolo, Um, iva, PrezzoA, Listino1 FROM Articoli WHERE id_sys=" & id_art, "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT barcode, Articolo, Um, iva, PrezzoA, Listino1 FROM Articoli WHERE id_sys=@p0", id_art)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         With dgPreventivo.Rows(nRow)
@@ -163,7 +179,7 @@ Partial Public Class frmClientiPreventivi
             Exit Sub
         End If
         txtID.Text = oDB.sqlID
-        ExecuteQuery("DELETE FROM Preventivi_Item WHERE id_pre=" & Val(txtID.Text), True, Nothing)
+        ExecuteQueryParametri("DELETE FROM Preventivi_Item WHERE id_pre=@p0", Val(txtID.Text))
         For Each oRow As DataGridViewRow In dgPreventivo.Rows
             If oRow.IsNewRow Then Continue For
             Dim oItem As New clsSqlDB
@@ -197,7 +213,7 @@ Partial Public Class frmClientiPreventivi
         If txtID.Text = String.Empty Then Exit Sub
         If Not getAutorizzazioneUtente(m_Key_Fun_EliminaDocumenti, True, True) Then Exit Sub
         If recordDelete(connDB, "Preventivi", "id_sys", Val(txtID.Text).ToString, True) Then
-            ExecuteQuery("DELETE FROM Preventivi_Item WHERE id_pre=" & Val(txtID.Text), True, Nothing)
+            ExecuteQueryParametri("DELETE FROM Preventivi_Item WHERE id_pre=@p0", Val(txtID.Text))
             btnNuovo_Click(sender, e)
         End If
     End Sub
@@ -337,7 +353,12 @@ Partial Public Class frmClientiPreventivi
     End Sub
 
     Private Sub AggiungiMagazzino(id_art As Long, nQuantita As Decimal)
-        Dim dt As DataTable = getDataTable("SELECT Articolo, Disponibilita, Um, PrezzoA FROM Articoli WHERE id_sys=" & id_art, "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT Articolo, Disponibilita, Um, PrezzoA FROM Articoli WHERE id_sys=@p0", id_art)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         dgMagazzino.Rows.Add(r("Articolo").ToString.ToUpper, DecimaleDB(r("Disponibilita")), nQuantita, r("Um"), FormatNumber(DecimaleDB(r("PrezzoA")) * nQuantita, 2))

@@ -43,7 +43,7 @@ Partial Public Class frmContabilitaPrimaNota
     ''' Deletes the lines of a registration.
     ''' </summary>
     Private Sub EliminaMC(sGuid As String)
-        ExecuteQuery("DELETE FROM Movimenti_Contabili WHERE Reg_Guid='" & Replace(sGuid, "'", "''") & "'", True, Nothing)
+        ExecuteQueryParametri("DELETE FROM Movimenti_Contabili WHERE Reg_Guid=@p0", sGuid)
     End Sub
 
     ''' <summary>
@@ -51,11 +51,17 @@ Partial Public Class frmContabilitaPrimaNota
     ''' dates, for the given document types.
     ''' </summary>
     Private Sub EliminaDocumentiMC(sTipi As String, sScadenze As String)
-        For Each r As DataRow In getDataTable("SELECT id_sys FROM Documenti WHERE MC_Guid='" & Replace(m_MC_GUID, "'", "''") & "' AND tipoDocumento IN (" & sTipi & ")", "Table", Nothing, True).Rows
-            ExecuteQuery("DELETE FROM Documenti_Item WHERE id_doc=" & r("id_sys"), True, Nothing)
-            ExecuteQuery("DELETE FROM Documenti_Pagamenti WHERE id_doc=" & r("id_sys"), True, Nothing)
-            ExecuteQuery("DELETE FROM Scadenziario WHERE id_rif=" & r("id_sys") & " AND Tab_rif IN (" & sScadenze & ")", True, Nothing)
-            ExecuteQuery("DELETE FROM Documenti WHERE id_sys=" & r("id_sys"), True, Nothing)
+        Dim dtDocumenti As New DataTable("Table")
+        Try
+            dtDocumenti = getDataTableParametri("SELECT id_sys FROM Documenti WHERE MC_Guid=@p0 AND tipoDocumento IN (" & sTipi & ")", m_MC_GUID)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+        For Each r As DataRow In dtDocumenti.Rows
+            ExecuteQueryParametri("DELETE FROM Documenti_Item WHERE id_doc=@p0", r("id_sys"))
+            ExecuteQueryParametri("DELETE FROM Documenti_Pagamenti WHERE id_doc=@p0", r("id_sys"))
+            ExecuteQueryParametri("DELETE FROM Scadenziario WHERE id_rif=@p0 AND Tab_rif IN (" & sScadenze & ")", r("id_sys"))
+            ExecuteQueryParametri("DELETE FROM Documenti WHERE id_sys=@p0", r("id_sys"))
         Next
     End Sub
 

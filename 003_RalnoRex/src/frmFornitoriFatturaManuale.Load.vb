@@ -26,7 +26,12 @@ Partial Public Class frmFornitoriFatturaManuale
     End Sub
 
     Private Sub CompilaFornitore(id_for As Long)
-        Dim dt As DataTable = getDataTable("SELECT * FROM Fornitori WHERE id_sys=" & id_for, "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT * FROM Fornitori WHERE id_sys=@p0", id_for)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         m_id_fornitore = id_for
         txtFornitore.Tag = id_for.ToString
@@ -41,9 +46,14 @@ Partial Public Class frmFornitoriFatturaManuale
     ''' becomes a new document (no id on the header or the rows).
     ''' </summary>
     Private Sub CompilaFattura(Optional ByVal bolNewDocument As Boolean = False)
-        Dim dt As DataTable = getDataTable("SELECT Documenti.*, Documenti_Pagamenti.CodicePagamento, Tipo_Pagamenti.Descrizione AS Pagamento FROM Documenti " &
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT Documenti.*, Documenti_Pagamenti.CodicePagamento, Tipo_Pagamenti.Descrizione AS Pagamento FROM Documenti " &
                                            "LEFT JOIN Documenti_Pagamenti ON Documenti.id_sys=Documenti_Pagamenti.id_doc " &
-                                           "LEFT JOIN Tipo_Pagamenti ON Documenti_Pagamenti.CodicePagamento=Tipo_Pagamenti.Codice WHERE Documenti.id_sys=" & Val(txtID.Text), "Table", Nothing, True)
+                                           "LEFT JOIN Tipo_Pagamenti ON Documenti_Pagamenti.CodicePagamento=Tipo_Pagamenti.Codice WHERE Documenti.id_sys=@p0", Val(txtID.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         m_Tipo = If(r("tipoDocumento").ToString = "NCA", "N", "F")
@@ -70,7 +80,13 @@ Partial Public Class frmFornitoriFatturaManuale
         m_protocollo_fattura = CLng(Val(r("protocollo").ToString))
         txtCentroDescrizione.Tag = r("IdCentroCosto").ToString
         dgArticoli.Rows.Clear()
-        For Each rArt As DataRow In getDataTable("SELECT Documenti_Item.*, Articoli.Codice, Articoli.barcode FROM Documenti_Item LEFT JOIN Articoli ON Documenti_Item.id_art=Articoli.id_sys WHERE Documenti_Item.id_rif=" & Val(txtID.Text) & " ORDER BY Documenti_Item.id_sys", "Table", Nothing, True).Rows
+        Dim dtRighe As New DataTable("Table")
+        Try
+            dtRighe = getDataTableParametri("SELECT Documenti_Item.*, Articoli.Codice, Articoli.barcode FROM Documenti_Item LEFT JOIN Articoli ON Documenti_Item.id_art=Articoli.id_sys WHERE Documenti_Item.id_rif=@p0 ORDER BY Documenti_Item.id_sys", Val(txtID.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+        For Each rArt As DataRow In dtRighe.Rows
             Dim sCodice As String = If(Val(rArt("id_art").ToString) > 0, If(rArt("Codice").ToString <> String.Empty, rArt("Codice").ToString, rArt("id_art").ToString), String.Empty)
             Dim nRiga As Integer = dgArticoli.Rows.Add(Nothing, If(bolNewDocument, 0, rArt("id_sys")), rArt("id_art").ToString, sCodice, rArt("CodiceFornitore").ToString, rArt("Articolo").ToString,
                                                        FormatNumber(DecimaleDB(rArt("Quantita")), m_Decimal), FormatNumber(DecimaleDB(rArt("Prezzo")), m_Decimal), DecimaleDB(rArt("Iva")), FormatNumber(DecimaleDB(rArt("Importo")), 2))
@@ -123,7 +139,12 @@ Partial Public Class frmFornitoriFatturaManuale
     Private Sub btnCercaArticolo_Click(sender As Object, e As EventArgs) Handles btnCercaArticolo.Click
         Dim txtId As New TextBox, txtTesto As New TextBox
         If SceltaArticolo(Me, txtId, txtTesto, "", False, False, False, False) Then
-            Dim dt As DataTable = getDataTable("SELECT * FROM Articoli WHERE id_sys=" & Val(txtId.Text), "Table", Nothing, True)
+            Dim dt As New DataTable("Table")
+            Try
+                dt = getDataTableParametri("SELECT * FROM Articoli WHERE id_sys=@p0", Val(txtId.Text))
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            End Try
             If dt.Rows.Count > 0 Then
                 Dim r As DataRow = dt.Rows(0)
                 Dim nPrezzo As Decimal = DecimaleDB(r("PrezzoA")) * If(m_Tipo = "N", -1, 1)

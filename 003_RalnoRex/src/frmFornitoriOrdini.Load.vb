@@ -25,7 +25,12 @@ Partial Public Class frmFornitoriOrdini
     ''' The supplier's data in the order's header.
     ''' </summary>
     Private Sub CompilaFornitore(id_for As Long)
-        Dim dt As DataTable = getDataTable("SELECT * FROM Fornitori WHERE id_sys=" & id_for, "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT * FROM Fornitori WHERE id_sys=@p0", id_for)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         txtDestinatario.Tag = id_for.ToString
@@ -40,7 +45,12 @@ Partial Public Class frmFornitoriOrdini
     ''' Reads the order txtID back with its rows.
     ''' </summary>
     Private Sub CompilaOrdine()
-        Dim dt As DataTable = getDataTable("SELECT * FROM Documenti WHERE id_sys=" & Val(txtID.Text), "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT * FROM Documenti WHERE id_sys=@p0", Val(txtID.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         txtNumero.Text = r("Numero").ToString
@@ -53,7 +63,13 @@ Partial Public Class frmFornitoriOrdini
         cmbIvaArticoli.SelectedIndex = If(r("IvaArticoli").ToString = "True", 1, 0)
         lblSendOrder.Visible = r("Stato_Ordine").ToString <> String.Empty
         dgArticoli.Rows.Clear()
-        For Each rArt As DataRow In getDataTable("SELECT * FROM Documenti_Item WHERE id_doc=" & Val(txtID.Text) & " ORDER BY id_sys", "Table", Nothing, True).Rows
+        Dim dtRighe As New DataTable("Table")
+        Try
+            dtRighe = getDataTableParametri("SELECT * FROM Documenti_Item WHERE id_doc=@p0 ORDER BY id_sys", Val(txtID.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+        For Each rArt As DataRow In dtRighe.Rows
             dgArticoli.Rows.Add(Nothing, rArt("id_sys"), rArt("id_art"), rArt("CodiceFornitore"), rArt("Articolo"), DecimaleDB(rArt("Quantita")),
                                 FormatNumber(DecimaleDB(rArt("prezzo")), 5), DecimaleDB(rArt("iva")), FormatNumber(DecimaleDB(rArt("importo")), 2), rArt("Note"))
         Next
@@ -65,7 +81,12 @@ Partial Public Class frmFornitoriOrdini
     ''' Fills row nRow with the item id_art at its purchase price and VAT.
     ''' </summary>
     Public Sub SelezionaArticolo(nRow As Integer, id_art As Long, nQuantita As Decimal)
-        Dim dt As DataTable = getDataTable("SELECT barcode, CodiceFornitore, Articolo, Um, ivaA, PrezzoA FROM Articoli WHERE id_sys=" & id_art, "Table", Nothing, True)
+        Dim dt As New DataTable("Table")
+        Try
+            dt = getDataTableParametri("SELECT barcode, CodiceFornitore, Articolo, Um, ivaA, PrezzoA FROM Articoli WHERE id_sys=@p0", id_art)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         With dgArticoli.Rows(nRow)
@@ -165,7 +186,7 @@ Partial Public Class frmFornitoriOrdini
             Exit Sub
         End If
         txtID.Text = oDB.sqlID
-        ExecuteQuery("DELETE FROM Documenti_Item WHERE id_doc=" & Val(txtID.Text), True, Nothing)
+        ExecuteQueryParametri("DELETE FROM Documenti_Item WHERE id_doc=@p0", Val(txtID.Text))
         For Each oRow As DataGridViewRow In dgArticoli.Rows
             If oRow.IsNewRow Then Continue For
             Dim oItem As New clsSqlDB
@@ -202,7 +223,7 @@ Partial Public Class frmFornitoriOrdini
         If txtID.Text = String.Empty Then Exit Sub
         If Not getAutorizzazioneUtente(m_Key_Fun_EliminaDocumenti, True, True) Then Exit Sub
         If recordDelete(connDB, "Documenti", "id_sys", Val(txtID.Text).ToString, True) Then
-            ExecuteQuery("DELETE FROM Documenti_Item WHERE id_doc=" & Val(txtID.Text), True, Nothing)
+            ExecuteQueryParametri("DELETE FROM Documenti_Item WHERE id_doc=@p0", Val(txtID.Text))
             btnNuovo_Click(sender, e)
         End If
     End Sub
