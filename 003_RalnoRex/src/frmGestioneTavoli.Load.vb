@@ -62,7 +62,7 @@ Partial Public Class frmGestioneTavoli
         For r As Integer = 1 To CInt(m_Sala_Row)
             tlpTavoli.RowStyles.Add(New RowStyle(SizeType.Percent, 100.0! / m_Sala_Row))
         Next
-        Dim dt As DataTable = getDataTable("SELECT * FROM Tavoli WHERE Id_Sal=" & nIdSala & " AND (Visibile IS NULL OR Visibile=1) ORDER BY id_sys", "Table", Nothing, True)
+        Dim dt As DataTable = getDataTableParametri("SELECT * FROM Tavoli WHERE Id_Sal=@p0 AND (Visibile IS NULL OR Visibile=1) ORDER BY id_sys", nIdSala)
         Dim nCella As Integer = 0
         For Each oRow As DataRow In dt.Rows
             Dim btn As New Button With {.Name = "tav_" & oRow("id_sys").ToString, .Tag = CLng(oRow("id_sys")), .Dock = DockStyle.Fill,
@@ -112,7 +112,7 @@ Partial Public Class frmGestioneTavoli
     ''' </summary>
     Public Sub AggiornaTavoli()
         If m_SalaID_Select = 0 Then Exit Sub
-        Dim dt As DataTable = getDataTable("SELECT * FROM Tavoli WHERE Id_Sal=" & m_SalaID_Select, "Table", Nothing, True)
+        Dim dt As DataTable = getDataTableParametri("SELECT * FROM Tavoli WHERE Id_Sal=@p0", m_SalaID_Select)
         For Each oRow As DataRow In dt.Rows
             Dim aTrovati() As Control = tlpTavoli.Controls.Find("tav_" & oRow("id_sys").ToString, False)
             If aTrovati.Length > 0 Then DisegnaTavolo(CType(aTrovati(0), Button), oRow)
@@ -122,7 +122,7 @@ Partial Public Class frmGestioneTavoli
 
     Private Sub SelezionaTavolo(nIdTavolo As Long)
         m_Select_TavoloID = nIdTavolo
-        Dim dt As DataTable = getDataTable("SELECT * FROM Tavoli WHERE id_sys=" & nIdTavolo, "Table", Nothing, True)
+        Dim dt As DataTable = getDataTableParametri("SELECT * FROM Tavoli WHERE id_sys=@p0", nIdTavolo)
         If dt.Rows.Count = 0 Then Exit Sub
         m_Select_TavoloCodice = dt.Rows(0)("Codice").ToString
         m_Select_TavoloStato = getStatoTavolo(nIdTavolo)
@@ -263,7 +263,7 @@ Partial Public Class frmGestioneTavoli
         If Not ControllaSelezione() Then Exit Sub
         Dim sStato As String = String.Empty
         getStatoTavoloAdv(m_Select_TavoloID, sStato)
-        Dim dt As DataTable = getDataTable("SELECT OraApertura, coperti_totali, Importo FROM Tavoli WHERE id_sys=" & m_Select_TavoloID, "Table", Nothing, True)
+        Dim dt As DataTable = getDataTableParametri("SELECT OraApertura, coperti_totali, Importo FROM Tavoli WHERE id_sys=@p0", m_Select_TavoloID)
         Dim sInfo As String = getNomeTavolo(m_Select_TavoloID).ToUpper & " " & sStato
         If dt.Rows.Count > 0 Then sInfo &= vbNewLine & "APERTO ALLE " & dt.Rows(0)("OraApertura").ToString & vbNewLine & "COPERTI " & Val(dt.Rows(0)("coperti_totali").ToString) & vbNewLine & "TOTALE " & FormatCurrency(Val(dt.Rows(0)("Importo").ToString), 2)
         Dim sPrenotazione As String = getDatiPrenotazione(m_Select_TavoloID)

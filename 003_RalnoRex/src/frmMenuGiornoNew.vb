@@ -44,7 +44,7 @@ Public Class frmMenuGiornoNew
     ''' </summary>
     Public Sub CaricaArticoli()
         Dim nListino As Integer = If(m_Listino < 1 Or m_Listino > 5, 1, m_Listino)
-        m_dtMenu = getDataTable("SELECT a.id_sys AS id_art, a.Articolo, 1 AS Quantita, ISNULL(a.Listino" & nListino & ",0) AS Prezzo, ISNULL(a.StampanteReparto, c.id_rep) AS id_rep FROM Articoli_Menu_Giorno m INNER JOIN Articoli a ON m.id_art=a.id_sys LEFT JOIN Categorie c ON a.id_sca=c.id_sys WHERE m.Id_rif=" & m_IdArticolo & " ORDER BY m.id_sys", "Table", Nothing, True)
+        m_dtMenu = getDataTableParametri("SELECT a.id_sys AS id_art, a.Articolo, 1 AS Quantita, ISNULL(a.Listino" & nListino & ",0) AS Prezzo, ISNULL(a.StampanteReparto, c.id_rep) AS id_rep FROM Articoli_Menu_Giorno m INNER JOIN Articoli a ON m.id_art=a.id_sys LEFT JOIN Categorie c ON a.id_sca=c.id_sys WHERE m.Id_rif=@p0 ORDER BY m.id_sys", m_IdArticolo)
         lstArticoli.Items.Clear()
         For Each r As DataRow In m_dtMenu.Rows
             lstArticoli.Items.Add(r("Articolo").ToString.ToUpper)
@@ -57,7 +57,11 @@ Public Class frmMenuGiornoNew
     End Sub
 
     Private Sub frmMenuGiornoNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Text = getDataTable("SELECT ISNULL(Articolo,'') FROM Articoli WHERE id_sys=" & m_IdArticolo, "Table", Nothing, False).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).FirstOrDefault
+        Try
+            Text = getDataTableParametri("SELECT ISNULL(Articolo,'') FROM Articoli WHERE id_sys=@p0", m_IdArticolo).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).FirstOrDefault
+        Catch
+            Text = Nothing
+        End Try
         CaricaArticoli()
         txtQuantita.Text = If(m_Quantita > 0, m_Quantita, 1).ToString
         txtPrezzo.Text = FormatNumber(m_MenuPrezzoCustom, 2)

@@ -23,12 +23,12 @@ Partial Public Class frmProduzioneDDT
         btnNuovo_Click(Nothing, Nothing)
         If m_IdCliente > 0 Then CompilaCliente(m_IdCliente)
         If m_NOTE <> String.Empty Then txtNote.Text = m_NOTE
-        If m_IdOrdine > 0 Then CompilaOrdini(getDataTable("SELECT id_sys FROM Documenti WHERE id_sys=" & m_IdOrdine, "Table", Nothing, True))
+        If m_IdOrdine > 0 Then CompilaOrdini(getDataTableParametri("SELECT id_sys FROM Documenti WHERE id_sys=@p0", m_IdOrdine))
         If oTableOrdini IsNot Nothing Then CompilaOrdini(oTableOrdini)
     End Sub
 
     Private Sub CompilaCliente(id_cli As Long)
-        Dim dt As DataTable = getDataTable("SELECT * FROM Clienti WHERE id_sys=" & id_cli, "Table", Nothing, True)
+        Dim dt As DataTable = getDataTableParametri("SELECT * FROM Clienti WHERE id_sys=@p0", id_cli)
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         txtDestinatario.Tag = id_cli.ToString
@@ -46,11 +46,11 @@ Partial Public Class frmProduzioneDDT
     Private Sub CompilaOrdini(dtOrdini As DataTable)
         For Each rOrdine As DataRow In dtOrdini.Rows
             Dim id_doc As Long = CLng(rOrdine("id_sys"))
-            Dim dtDoc As DataTable = getDataTable("SELECT id_cli, Numero FROM Documenti WHERE id_sys=" & id_doc, "Table", Nothing, True)
+            Dim dtDoc As DataTable = getDataTableParametri("SELECT id_cli, Numero FROM Documenti WHERE id_sys=@p0", id_doc)
             If dtDoc.Rows.Count = 0 Then Continue For
             If Val(txtDestinatario.Tag & "") = 0 Then CompilaCliente(Val(dtDoc.Rows(0)("id_cli").ToString))
             If txtRiferimento.Text = String.Empty Then txtRiferimento.Text = "ORDINE " & dtDoc.Rows(0)("Numero").ToString
-            For Each rItem As DataRow In getDataTable("SELECT * FROM Documenti_Item WHERE id_doc=" & id_doc & " AND id_art > 0 ORDER BY id_sys", "Table", Nothing, True).Rows
+            For Each rItem As DataRow In getDataTableParametri("SELECT * FROM Documenti_Item WHERE id_doc=@p0 AND id_art > 0 ORDER BY id_sys", id_doc).Rows
                 Dim nResiduo As Decimal = DecimaleDB(rItem("Quantita")) - DecimaleDB(rItem("QuantitaSpedita"))
                 If nResiduo <= 0 Then Continue For
                 Dim nRow As Integer = SelezionaArticolo(CLng(rItem("id_art")), nResiduo)
@@ -67,7 +67,7 @@ Partial Public Class frmProduzioneDDT
     ''' A new row with the item id_art and its quantity; returns the row's index.
     ''' </summary>
     Public Function SelezionaArticolo(id_art As Long, nQuantita As Decimal) As Integer
-        Dim dt As DataTable = getDataTable("SELECT barcode, Articolo, Um, iva, PrezzoA, Listino1 FROM Articoli WHERE id_sys=" & id_art, "Table", Nothing, True)
+        Dim dt As DataTable = getDataTableParametri("SELECT barcode, Articolo, Um, iva, PrezzoA, Listino1 FROM Articoli WHERE id_sys=@p0", id_art)
         If dt.Rows.Count = 0 Then Return -1
         Dim r As DataRow = dt.Rows(0)
         Return dgArticoli.Rows.Add(Nothing, Nothing, id_art, r("barcode"), (r("Articolo").ToString & " (" & r("Um").ToString & ")").ToUpper, r("iva").ToString & "%",
@@ -78,7 +78,7 @@ Partial Public Class frmProduzioneDDT
     ''' Reads the delivery note txtID_SYS back with its rows.
     ''' </summary>
     Private Sub CompilaDocumento()
-        Dim dt As DataTable = getDataTable("SELECT * FROM Magazzino_Documenti WHERE id_sys=" & Val(txtID_SYS.Text), "Table", Nothing, True)
+        Dim dt As DataTable = getDataTableParametri("SELECT * FROM Magazzino_Documenti WHERE id_sys=@p0", Val(txtID_SYS.Text))
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         dtData.Value = CDate(r("data"))
@@ -93,7 +93,7 @@ Partial Public Class frmProduzioneDDT
         cmbFattura.SelectedIndex = CInt(Val(r("fattura").ToString))
         txtNote.Text = r("Note").ToString
         dgArticoli.Rows.Clear()
-        For Each rArt As DataRow In getDataTable("SELECT Magazzino_Articoli.*, Articoli.barcode, Articoli.Articolo, Articoli.Um, Articoli.iva FROM Magazzino_Articoli LEFT JOIN Articoli ON Magazzino_Articoli.id_art=Articoli.id_sys WHERE Magazzino_Articoli.Id_rif=" & Val(txtID_SYS.Text) & " AND Magazzino_Articoli.tab_rif='" & TAB_DDT & "' AND ISNULL(Magazzino_Articoli.destinatario,'')<>'DISTINTABASE' ORDER BY Magazzino_Articoli.id_sys", "Table", Nothing, True).Rows
+        For Each rArt As DataRow In getDataTableParametri("SELECT Magazzino_Articoli.*, Articoli.barcode, Articoli.Articolo, Articoli.Um, Articoli.iva FROM Magazzino_Articoli LEFT JOIN Articoli ON Magazzino_Articoli.id_art=Articoli.id_sys WHERE Magazzino_Articoli.Id_rif=@p0 AND Magazzino_Articoli.tab_rif=@p1 AND ISNULL(Magazzino_Articoli.destinatario,'')<>'DISTINTABASE' ORDER BY Magazzino_Articoli.id_sys", Val(txtID_SYS.Text), TAB_DDT).Rows
             dgArticoli.Rows.Add(Nothing, rArt("id_sys"), rArt("id_art"), rArt("barcode"), (rArt("Articolo").ToString & " (" & rArt("Um").ToString & ")").ToUpper, rArt("iva").ToString & "%",
                                 FormatNumber(DecimaleDB(rArt("prezzoA")), 5), FormatNumber(DecimaleDB(rArt("prezzoV")), 2), Math.Abs(DecimaleDB(rArt("quantita"))),
                                 If(IsDBNull(rArt("Scadenza")), "", CDate(rArt("Scadenza")).ToShortDateString), rArt("progressivo"), 0, 0, Val(rArt("id_riga_ordine").ToString))
@@ -196,8 +196,8 @@ Partial Public Class frmProduzioneDDT
                                                                              DecimaleDB(oRow.Cells("PrezzoA").Value), DecimaleDB(oRow.Cells("PrezzoV").Value), nQnt,
                                                                              oRow.Cells("Scadenza").Value & "", oRow.Cells("Progressivo").Value & "", id_riga_ordine:=id_riga)
             If id_riga > 0 Then
-                ExecuteQuery("UPDATE Documenti_Item SET QuantitaSpedita = ISNULL(QuantitaSpedita,0) + " & Str(nQnt) & " WHERE id_sys=" & id_riga, True, Nothing)
-                ExecuteQuery("UPDATE Documenti SET id_ddt=" & Val(txtID_SYS.Text) & " WHERE id_sys IN (SELECT id_doc FROM Documenti_Item WHERE id_sys=" & id_riga & ")", True, Nothing)
+                ExecuteQueryParametri("UPDATE Documenti_Item SET QuantitaSpedita = ISNULL(QuantitaSpedita,0) + @p0 WHERE id_sys=@p1", nQnt, id_riga)
+                ExecuteQueryParametri("UPDATE Documenti SET id_ddt=@p0 WHERE id_sys IN (SELECT id_doc FROM Documenti_Item WHERE id_sys=@p1)", Val(txtID_SYS.Text), id_riga)
             End If
         Next
         m_modified = False
@@ -208,11 +208,11 @@ Partial Public Class frmProduzioneDDT
     ''' Takes away the note's movements, and the shipped quantities they gave their order rows.
     ''' </summary>
     Private Sub EliminaMovimenti()
-        For Each r As DataRow In getDataTable("SELECT id_riga_ordine, quantita FROM Magazzino_Articoli WHERE Id_rif=" & Val(txtID_SYS.Text) & " AND tab_rif='" & TAB_DDT & "' AND ISNULL(destinatario,'')<>'DISTINTABASE' AND ISNULL(id_riga_ordine,0)>0", "Table", Nothing, True).Rows
-            ExecuteQuery("UPDATE Documenti_Item SET QuantitaSpedita = ISNULL(QuantitaSpedita,0) - " & Str(Math.Abs(DecimaleDB(r("quantita")))) & " WHERE id_sys=" & CLng(r("id_riga_ordine")), True, Nothing)
+        For Each r As DataRow In getDataTableParametri("SELECT id_riga_ordine, quantita FROM Magazzino_Articoli WHERE Id_rif=@p0 AND tab_rif=@p1 AND ISNULL(destinatario,'')<>'DISTINTABASE' AND ISNULL(id_riga_ordine,0)>0", Val(txtID_SYS.Text), TAB_DDT).Rows
+            ExecuteQueryParametri("UPDATE Documenti_Item SET QuantitaSpedita = ISNULL(QuantitaSpedita,0) - @p0 WHERE id_sys=@p1", Math.Abs(DecimaleDB(r("quantita"))), CLng(r("id_riga_ordine")))
         Next
-        Dim aArticoli As DataTable = getDataTable("SELECT DISTINCT id_art FROM Magazzino_Articoli WHERE Id_rif=" & Val(txtID_SYS.Text) & " AND tab_rif='" & TAB_DDT & "'", "Table", Nothing, True)
-        ExecuteQuery("DELETE FROM Magazzino_Articoli WHERE Id_rif=" & Val(txtID_SYS.Text) & " AND tab_rif='" & TAB_DDT & "'", True, Nothing)
+        Dim aArticoli As DataTable = getDataTableParametri("SELECT DISTINCT id_art FROM Magazzino_Articoli WHERE Id_rif=@p0 AND tab_rif=@p1", Val(txtID_SYS.Text), TAB_DDT)
+        ExecuteQueryParametri("DELETE FROM Magazzino_Articoli WHERE Id_rif=@p0 AND tab_rif=@p1", Val(txtID_SYS.Text), TAB_DDT)
         For Each r As DataRow In aArticoli.Rows
             AggiornaQntArticoli(CLng(r("id_art")))
         Next
@@ -223,7 +223,7 @@ Partial Public Class frmProduzioneDDT
         If Not getAutorizzazioneUtente(m_Key_Fun_EliminaDocumenti, True, True) Then Exit Sub
         If recordDelete(connDB, "Magazzino_Documenti", "id_sys", Val(txtID_SYS.Text).ToString, True) Then
             EliminaMovimenti()
-            ExecuteQuery("UPDATE Documenti SET id_ddt=0 WHERE id_ddt=" & Val(txtID_SYS.Text), True, Nothing)
+            ExecuteQueryParametri("UPDATE Documenti SET id_ddt=0 WHERE id_ddt=@p0", Val(txtID_SYS.Text))
             btnNuovo_Click(sender, e)
         End If
     End Sub

@@ -16,6 +16,6 @@ Public Class frmReportPrenotazioni
     End Sub
 
     Private Sub frmReportPrenotazioni_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        dgDati.DataSource = getDataTable("SELECT * FROM Prenotazioni WHERE id_cli=" & m_id_cliente & " ORDER BY id_sys DESC", "Table", Nothing, True)
+        dgDati.DataSource = getDataTableParametri("SELECT * FROM Prenotazioni WHERE id_cli=@p0 ORDER BY id_sys DESC", m_id_cliente)
     End Sub
 End Class

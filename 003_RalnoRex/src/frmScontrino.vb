@@ -22,9 +22,9 @@ Public Class frmScontrino
     End Sub
 
     Private Sub frmScontrino_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim dt As DataTable = getDataTable("SELECT tipoDocumento, Numero, Data, Ora, Totale FROM Documenti WHERE id_sys=" & m_Id_DOC, "Table", Nothing, True)
+        Dim dt As DataTable = getDataTableParametri("SELECT tipoDocumento, Numero, Data, Ora, Totale FROM Documenti WHERE id_sys=@p0", m_Id_DOC)
         If dt.Rows.Count > 0 Then lblDocumento.Text = getDescrizionePagamento(dt.Rows(0)("tipoDocumento").ToString) & " N." & dt.Rows(0)("Numero").ToString & " DEL " & Format(dt.Rows(0)("Data"), "dd/MM/yyyy") & " " & dt.Rows(0)("Ora").ToString & vbCrLf & "TOTALE " & FormatCurrency(Val(dt.Rows(0)("Totale").ToString), 2)
-        dgRighe.DataSource = getDataTable("SELECT Quantita, Articolo, prezzo AS Prezzo, importo AS Importo FROM Documenti_Item WHERE id_rif=" & m_Id_DOC & " ORDER BY id_sys", "Table", Nothing, True)
+        dgRighe.DataSource = getDataTableParametri("SELECT Quantita, Articolo, prezzo AS Prezzo, importo AS Importo FROM Documenti_Item WHERE id_rif=@p0 ORDER BY id_sys", m_Id_DOC)
     End Sub
 
     Private Sub btnStampa_Click(sender As Object, e As EventArgs) Handles btnStampa.Click

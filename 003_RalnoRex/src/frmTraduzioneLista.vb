@@ -52,7 +52,7 @@ Public Class frmTraduzioneLista
         For Each oRow As DataGridViewRow In dgDati.Rows
             For Each sLingua As String In m_Lingue
                 Dim sId As String = oRow.Cells("id").Value.ToString
-                ExecuteQuery("DELETE FROM " & t(2) & " WHERE " & t(3) & "=" & Val(sId) & " AND Lingua='" & sLingua & "'", True, Nothing)
+                ExecuteQueryParametri("DELETE FROM " & t(2) & " WHERE " & t(3) & "=@p0 AND Lingua=@p1", Val(sId), sLingua)
                 If oRow.Cells(sLingua).Value & "" = String.Empty Then Continue For
                 Dim oSql As New clsSqlDB
                 oSql.sqlConnection = connDB

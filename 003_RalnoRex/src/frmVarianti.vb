@@ -48,7 +48,7 @@ Public Class frmVarianti
         Text = "Variante " & m_sottocategoria
         cmbTipo.SelectedIndex = 0
         If m_id_variante = 0 Then Exit Sub
-        Dim dt As DataTable = getDataTable("SELECT Categorie_Varianti.*, Articoli.Articolo FROM Categorie_Varianti LEFT JOIN Articoli ON Categorie_Varianti.id_dis=Articoli.id_sys WHERE Categorie_Varianti.id_sys=" & m_id_variante, "Table", Nothing, True)
+        Dim dt As DataTable = getDataTableParametri("SELECT Categorie_Varianti.*, Articoli.Articolo FROM Categorie_Varianti LEFT JOIN Articoli ON Categorie_Varianti.id_dis=Articoli.id_sys WHERE Categorie_Varianti.id_sys=@p0", m_id_variante)
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
         For i As Integer = 0 To m_Tipi.GetUpperBound(0)

@@ -318,7 +318,7 @@ Partial Module mdlGenerale
     ''' The e-invoice XML of a document, written to the e-invoice folder when bolCreateFile.
     ''' </summary>
     Public Function getXmlFatturaElettronica(sIdFattura As String, bolCreateFile As Boolean, bolShowFile As Boolean) As String
-        Dim dtDoc As DataTable = getDataTable("SELECT CUP, CIG FROM Documenti WHERE id_sys=" & Val(sIdFattura), "Table", Nothing, True)
+        Dim dtDoc As DataTable = getDataTableParametri("SELECT CUP, CIG FROM Documenti WHERE id_sys=@p0", Val(sIdFattura))
         If dtDoc.Rows.Count = 0 Then Return String.Empty
         Return New clsFatturaPA().CreaFattura(sIdFattura, dtDoc.Rows(0)("CUP").ToString, dtDoc.Rows(0)("CIG").ToString, bolCreateFile, bolShowFile)
     End Function
