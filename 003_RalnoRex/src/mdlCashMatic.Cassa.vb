@@ -30,7 +30,12 @@ Partial Module mdlCashMatic
     ''' </summary>
     Public Function IngenicoPosInitPagamento(ByVal sValue As Decimal, ByRef m_dtPagamenti As DataTable, ByVal oCodicePagamento As Object) As Boolean
         Dim sCodice As String = If(oCodicePagamento, "").ToString
-        Dim dt As DataTable = getDataTableParametri("SELECT ISNULL(DriverPosIp,'') AS Ip, ISNULL(DriverPosPort,'') AS Porta, ISNULL(DriverTerminalId,'') AS Terminale FROM Tipo_Pagamenti WHERE Codice=@p0", sCodice)
+        Dim dt As New DataTable
+        Try
+            dt = getDataTableParametri("SELECT ISNULL(DriverPosIp,'') AS Ip, ISNULL(DriverPosPort,'') AS Porta, ISNULL(DriverTerminalId,'') AS Terminale FROM Tipo_Pagamenti WHERE Codice=@p0", sCodice)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dt.Rows.Count = 0 OrElse dt.Rows(0)("Ip").ToString = String.Empty Then
             MsgBoxExt("Attenzione, indirizzo del POS non impostato nel tipo pagamento!", False, False, False, Color.FromArgb(192, 0, 0), "")
             Return False

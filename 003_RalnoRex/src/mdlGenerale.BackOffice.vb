@@ -318,7 +318,12 @@ Partial Module mdlGenerale
     ''' The e-invoice XML of a document, written to the e-invoice folder when bolCreateFile.
     ''' </summary>
     Public Function getXmlFatturaElettronica(sIdFattura As String, bolCreateFile As Boolean, bolShowFile As Boolean) As String
-        Dim dtDoc As DataTable = getDataTableParametri("SELECT CUP, CIG FROM Documenti WHERE id_sys=@p0", Val(sIdFattura))
+        Dim dtDoc As New DataTable
+        Try
+            dtDoc = getDataTableParametri("SELECT CUP, CIG FROM Documenti WHERE id_sys=@p0", Val(sIdFattura))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
         If dtDoc.Rows.Count = 0 Then Return String.Empty
         Return New clsFatturaPA().CreaFattura(sIdFattura, dtDoc.Rows(0)("CUP").ToString, dtDoc.Rows(0)("CIG").ToString, bolCreateFile, bolShowFile)
     End Function
