@@ -118,6 +118,9 @@ Public Class frmRicercaDatiTouch
         Dim sListCode As String = String.Empty
         Dim sListDescr As String = String.Empty
 
+        ' A box ticked by Space just before Enter is still being edited: its tick counts too.
+        dGrid.EndEdit()
+
         For nContr = 1 To dGrid.RowCount
             ' The 1-based counter reads row nContr - 1. Codes and descriptions are joined with
             ' CRLF in the same order, so line n of one matches line n of the other.
@@ -192,6 +195,7 @@ Public Class frmRicercaDatiTouch
             Me.dGrid.Columns("select_icon").Visible = True
             ' Multi-select needs an editable grid so the check boxes can be ticked.
             Me.dGrid.ReadOnly = False
+            Me.dGrid.Columns("select_icon").ReadOnly = False
             Me.dGrid.SelectionMode = DataGridViewSelectionMode.CellSelect
         Else
             Me.dGrid.Columns("select_icon").Visible = False

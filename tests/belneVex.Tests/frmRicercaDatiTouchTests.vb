@@ -46,6 +46,15 @@ Public Class frmRicercaDatiTouchTests
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oControl, {New KeyEventArgs(nKey)})
     End Sub
 
+    ''' <summary>A left click in the middle of a cell, as the grid receives it.</summary>
+    Private Shared Sub Clicca(ByVal dGrid As DataGridView, ByVal oCell As DataGridViewCell)
+        Dim r As Rectangle = dGrid.GetCellDisplayRectangle(oCell.ColumnIndex, oCell.RowIndex, False)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each sEvento As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(Control).GetMethod(sEvento, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dGrid, {e})
+        Next
+    End Sub
+
     Private Function Apri(ByVal sTitle As String, ByVal bMulti As Boolean) As frmRicercaDatiTouch
         Dim frm As New frmRicercaDatiTouch
         frm.m_Conn = New SqlConnection(m_Fixture.ConnectionString)
@@ -87,8 +96,11 @@ Public Class frmRicercaDatiTouchTests
     Public Sub EnterInMultiSelectReturnsTheTickedRows()
         Dim frm = Apri("Articoli multipla", True)
         Dim dGrid = Ctl(Of DataGridView)(frm, "dGrid")
-        dGrid.Rows(0).Cells("select_icon").Value = True
-        dGrid.Rows(2).Cells("select_icon").Value = True
+        ' Row 0 ticked by a click on its box, row 2 by two rows down and Space.
+        Clicca(dGrid, dGrid.Rows(0).Cells("select_icon"))
+        Premi(dGrid, Keys.Down)
+        Premi(dGrid, Keys.Down)
+        Premi(dGrid, Keys.Space)
 
         ' Enter as the form sees it with KeyPreview on.
         Premi(frm, Keys.Enter)
