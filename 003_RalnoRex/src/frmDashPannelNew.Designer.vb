@@ -62,6 +62,7 @@ Partial Class frmDashPannelNew
         '
         'pnlMenu
         '
+        Me.pnlMenu.AutoSize = True
         Me.pnlMenu.BackColor = System.Drawing.Color.White
         Me.pnlMenu.Dock = System.Windows.Forms.DockStyle.Top
         Me.pnlMenu.Name = "pnlMenu"

@@ -31,7 +31,7 @@ Public Class frmExportRalveRix
             Exit Sub
         End If
 
-        Remote_Server = "203.0.113.10,1793"
+        Remote_Server = My.Settings.Remote_Server
         Remote_Database = "CloudExportDb"
         Remote_User = "sa"
         Remote_Password = "<password>"

@@ -677,6 +677,16 @@ Namespace My
             End Set
         End Property
 
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("203.0.113.10,1793")>
+        Public Property Remote_Server() As String
+            Get
+                Return CType(Me("Remote_Server"), String)
+            End Get
+            Set(value As String)
+                Me("Remote_Server") = value
+            End Set
+        End Property
+
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")>
         Public Property RepartoNonFiscale() As String
             Get
