@@ -6,7 +6,7 @@ Imports System.Resources
 Partial Public Class frmArticoli
     Inherits System.Windows.Forms.Form
 
-    Private Sub ImportCsvArticoli()
+    Friend Sub ImportCsvArticoli()
         Me.Cursor = Cursors.WaitCursor
         Me.Refresh()
 

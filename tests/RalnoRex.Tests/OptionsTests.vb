@@ -29,6 +29,37 @@ Public Class OptionsTests
         frm.Dispose()
     End Sub
 
+    ''' <summary>Every setting's value, by name.</summary>
+    Private Shared Function Valori() As Dictionary(Of String, Object)
+        Return Impostazioni.Properties.Cast(Of Configuration.SettingsProperty).ToDictionary(Function(p) p.Name, Function(p) Impostazioni(p.Name))
+    End Function
+
+    <Fact>
+    Public Sub OpzioniMostranoESalvanoLeImpostazioni()
+        Impostazioni.NColonne = 5
+        Dim aPrima As Dictionary(Of String, Object) = Valori()
+        Try
+            Dim frm As New frmOpzioni
+            frm.Show()
+            Assert.Equal("5", frm.cmbNColonne.Text)
+            frm.cmbLinguaSoftware.SelectedItem = "EN"
+            frm.cmbAvvio.SelectedItem = "MONITOR COMANDE"
+            frm.btnChiudi.PerformClick()
+            Assert.True(frm.IsDisposed)
+            Assert.Equal("EN", Impostazioni.LinguaSoftware)
+            Assert.Equal(6, Impostazioni.FormAvvio)
+            ' Every other setting keeps the value the screen showed.
+            For Each oValore In Valori().Where(Function(v) v.Key <> "LinguaSoftware" AndAlso v.Key <> "FormAvvio")
+                Assert.Equal(oValore.Key & "=" & aPrima(oValore.Key).ToString, oValore.Key & "=" & oValore.Value.ToString)
+            Next
+        Finally
+            For Each oValore In aPrima.Where(Function(v) Not Impostazioni.Properties(v.Key).IsReadOnly)
+                Impostazioni(oValore.Key) = oValore.Value
+            Next
+            Impostazioni.Save()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Writes an .xlsx with one sheet of that name: a header row, then each row's text cells.
     ''' </summary>
