@@ -57,7 +57,6 @@ Partial Class frmOpzioni
 
     ''' <summary>Shows the current settings in the controls.</summary>
     Private Sub MostraImpostazioni()
-        CompilaStampanti()
         For Each oImpostazione In getImpostazioni()
             Dim oValore As Object = My.Settings(oImpostazione.Value)
             If TypeOf oImpostazione.Key Is CheckBox Then

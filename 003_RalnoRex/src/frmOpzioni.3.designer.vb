@@ -2,6 +2,12 @@ Partial Class frmOpzioni
     Inherits System.Windows.Forms.Form
 
     Private Sub frmOpzioni_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        CompilaStampanti()
+        MostraImpostazioni()
+    End Sub
+
+    ''' <summary>The title shows the saved settings again, as a report's title fills it again.</summary>
+    Private Sub lblTitolo_Click(sender As Object, e As EventArgs) Handles lblTitolo.Click
         MostraImpostazioni()
     End Sub
 

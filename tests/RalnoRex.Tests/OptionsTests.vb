@@ -137,6 +137,10 @@ Public Class OptionsTests
 
     <Fact>
     Public Sub SincronizzaCopiaIDocumentiNelDatabaseCloud()
+        ' The documents that other tests left count as sent already.
+        For Each sTabella As String In {"Documenti", "Documenti_Item", "Documenti_Pagamenti"}
+            Chiama("mdlGenerale", "ExecuteQuery", "UPDATE " & sTabella & " SET GuidCloud='ALTRO'", False, Nothing)
+        Next
         Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Attività", False, Nothing)
         BackOfficeTests.Inserisci("Attività", "Ragione", "Trattoria Da Gino", "KeyWaiterless", "Sync_Dn_Gino", "KeyCodiceAttivita", "7")
         Dim nDoc1 As Long = BackOfficeTests.Inserisci("Documenti", "tipoDocumento", "SCO", "Data", Today.ToString("dd/MM/yyyy"), "Numero", 1, "Totale", 12.5D)
