@@ -75,6 +75,8 @@ Public Class clsPrint80mm
     Private Sub StampaPagina(ByVal sender As Object, ByVal e As PrintPageEventArgs)
         Dim y As Single = 0
         Dim larghezza As Single = e.PageBounds.Width
+        ' Mono draws a printer page in points, while it gives the page bounds in hundredths of an inch.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then larghezza = larghezza * 72 / 100
         While m_indice_stampa < m_righe.Count
             Dim r As Riga = m_righe(m_indice_stampa)
             If r.QrCode Then
@@ -86,7 +88,7 @@ Public Class clsPrint80mm
                 y += 155
             Else
                 Using f As New Font("Courier New", r.FontSize, If(r.Grassetto, FontStyle.Bold, FontStyle.Regular))
-                    Dim sf As New StringFormat With {.Alignment = CType(r.Allineamento, StringAlignment)}
+                    Dim sf As New StringFormat With {.Alignment = CType(r.Allineamento, StringAlignment), .FormatFlags = StringFormatFlags.NoClip}
                     e.Graphics.DrawString(r.Testo, f, Brushes.Black, New RectangleF(0, y, larghezza, f.GetHeight(e.Graphics) + 1), sf)
                     y += f.GetHeight(e.Graphics)
                 End Using

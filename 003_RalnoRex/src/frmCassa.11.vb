@@ -271,6 +271,7 @@ Partial Public Class frmCassa
             dtArt.Dispose()
 
             ControllaRepartiStampaCustomize() '' POSIZIONARE QUI LA FUNZIONE E' INVECE IN StampaContoPrePagamento() 02-03-2015
+            If bolStampaReparti Then StampaReparti(id_tav)
 
             ' A pre-bill prints only when the setting is 2 and the room is a takeaway room.
             If My.Settings.AsportoStampaPreconto = 2 And m_SalaAsporto Then
@@ -310,6 +311,60 @@ Partial Public Class frmCassa
         Next
         dtRepartiCustom.Dispose()
 
+    End Sub
+
+    ''' <summary>
+    ''' The department tickets: the rows of the table's open orders not printed yet (Stampa 0), one
+    ''' ticket a department on its printer (Stampanti: an IP[:port] is an ESC/POS network printer,
+    ''' else its COM port, else its Windows printer), then marked printed (Stampa 1). The rows of a
+    ''' printer that doesn't answer stay for the next send.
+    ''' </summary>
+    Private Sub StampaReparti(ByVal id_tav As Long)
+        Dim dtRighe As DataTable = getDataTableParametri("SELECT a.id_sys, a.id_rep, a.Quantita, a.Articolo, a.Note, a.Turno, o.Progressivo_Giornaliero, s.reparto, s.com, s.stampante" &
+            " FROM Tavoli_Ordini_Articoli a INNER JOIN Tavoli_Ordini o ON a.id_ord=o.id_sys INNER JOIN Stampanti s ON a.id_rep=s.id_sys" &
+            " WHERE o.id_tav=@p0 AND o.Stato='A' AND a.Stampa=0 ORDER BY s.reparto, a.id_ord, a.Posizione", id_tav)
+        For Each oReparto As DataRow In dtRighe.DefaultView.ToTable(True, "id_rep").Rows
+            Dim aRighe() As DataRow = dtRighe.Select("id_rep=" & oReparto("id_rep").ToString)
+            Dim oStampa As New clsPrint80mm
+            oStampa.PrintRow(aRighe(0)("reparto").ToString.ToUpper, 1, 14, True)
+            oStampa.PrintRow(getNomeTavolo(id_tav).ToUpper, 1, 14, True)
+            oStampa.PrintRow("ORDINE #" & aRighe(0)("Progressivo_Giornaliero").ToString & " - " & UCase(m_Login_Name), 0, 10)
+            oStampa.PrintRow(Now.ToString("dd/MM/yyyy HH:mm"), 0, 10)
+            Dim nTurno As Integer = -1
+            For Each r As DataRow In aRighe
+                If Val(r("Turno").ToString) <> nTurno Then
+                    nTurno = CInt(Val(r("Turno").ToString))
+                    oStampa.PrintRow("--- TURNO " & nTurno & " ---", 1, 10, True)
+                End If
+                oStampa.PrintRow(CDec(Val(r("Quantita").ToString.Replace(",", "."))).ToString("0.##") & " " & r("Articolo").ToString.ToUpper, 0, 12, True)
+                If r("Note").ToString <> String.Empty Then oStampa.PrintRow("   " & r("Note").ToString.ToUpper, 0, 10)
+            Next
+            Dim sStampante As String = aRighe(0)("stampante").ToString
+            If getIpIsValid(sStampante.Split(":"c)(0)) Then
+                oStampa.m_esc_pos_ip = sStampante
+                If Not oStampa.escposSendGetStatus Then
+                    MsgBoxExt("Stampante non raggiungibile: " & aRighe(0)("reparto").ToString)
+                    Continue For
+                End If
+                oStampa.PrintEscPos(1, True)
+            ElseIf aRighe(0)("com").ToString <> String.Empty Then
+                Using oPorta As New IO.Ports.SerialPort(aRighe(0)("com").ToString)
+                    oPorta.Open()
+                    Dim dati As Byte() = oStampa.getEscPos(1, True)
+                    oPorta.Write(dati, 0, dati.Length)
+                End Using
+            Else
+                oStampa.m_printer_name = sStampante
+                If getStatusPrint(sStampante) <> String.Empty Then
+                    MsgBoxExt(getStatusPrint(sStampante))
+                    Continue For
+                End If
+                oStampa.Print(1)
+            End If
+            For Each r As DataRow In aRighe
+                ExecuteQueryParametri("UPDATE Tavoli_Ordini_Articoli SET Stampa=1 WHERE id_sys=@p0", r("id_sys"))
+            Next
+        Next
     End Sub
 
 #End Region

@@ -40,7 +40,7 @@ Partial Public Class frmCassa
                 Dim aRigaTrovata As Integer = -1
                 ' Only rows with no id_sys, no variant and no daily menu may merge; a row carrying
                 ' any of these always gets its own line.
-                If Val(dtOrdine.Item("id_sys", xCont).Value) = 0 AndAlso Val(dtOrdine.Item("variante", xCont).Value) = 0 AndAlso Val(dtOrdine.Item("menugiorno", xCont).Value) = 0 Then
+                If Val(dtOrdine.Item("id_sys", xCont).Value) = 0 AndAlso Val(dtOrdine.Item("Variante", xCont).Value) = 0 AndAlso Val(dtOrdine.Item("MenuGiorno", xCont).Value) = 0 Then
                     ' The search runs from the last row backwards, so a row merges into the most
                     ' recent matching line.
                     yCont = dtOrder.Rows.Count - 1
@@ -51,12 +51,12 @@ Partial Public Class frmCassa
                         ' because the columns of this table hold strings.
                         If Val(dtOrder.Rows(yCont)("id_sys")) = 0 AndAlso _
                         dtOrdine.Item("id_art", xCont).Value = dtOrder.Rows(yCont)("id_art") AndAlso _
-                        dtOrdine.Item("articolo", xCont).Value = dtOrder.Rows(yCont)("articolo") AndAlso _
-                        dtOrdine.Item("prezzo", xCont).Value = dtOrder.Rows(yCont)("prezzo") AndAlso _
-                        dtOrdine.Item("turno", xCont).Value = dtOrder.Rows(yCont)("turno") AndAlso _
-                        dtOrdine.Item("posto", xCont).Value.ToString() = dtOrder.Rows(yCont)("posto") AndAlso _
+                        dtOrdine.Item("Articolo", xCont).Value = dtOrder.Rows(yCont)("articolo") AndAlso _
+                        dtOrdine.Item("Prezzo", xCont).Value = dtOrder.Rows(yCont)("prezzo") AndAlso _
+                        dtOrdine.Item("Turno", xCont).Value = dtOrder.Rows(yCont)("turno") AndAlso _
+                        dtOrdine.Item("Posto", xCont).Value.ToString() = dtOrder.Rows(yCont)("posto") AndAlso _
                         Val(dtOrder.Rows(yCont)("variante").ToString) = 0 AndAlso _
-                        (Val(dtOrdine.Item("QntRichiesta", xCont).Value) = 0 And dtOrdine.Item("prezzo", xCont).Value <> 0) AndAlso _
+                        (Val(dtOrdine.Item("QntRichiesta", xCont).Value) = 0 And dtOrdine.Item("Prezzo", xCont).Value <> 0) AndAlso _
                         (CBool(dtOrder.Rows(yCont)("HasVariante").ToString()) = False And dtOrdine.Item("HasVariante", xCont).Value = False) Then
 
                             aRigaTrovata = yCont
@@ -73,21 +73,21 @@ Partial Public Class frmCassa
                     row("id_art") = dtOrdine.Item("id_art", xCont).Value
                     row("id_rep") = dtOrdine.Item("id_rep", xCont).Value
                     row("id_for") = dtOrdine.Item("id_for", xCont).Value
-                    row("articolo") = dtOrdine.Item("articolo", xCont).Value
-                    row("quantita") = dtOrdine.Item("quantita", xCont).Value
+                    row("articolo") = dtOrdine.Item("Articolo", xCont).Value
+                    row("quantita") = dtOrdine.Item("Quantita", xCont).Value
                     ' quantitaScarico falls back to quantita when QntRichiesta is not numeric; the
                     ' other branches copy QntRichiesta without this fallback.
                     If IsNumeric(dtOrdine.Item("QntRichiesta", xCont).Value) Then
                         row("quantitaScarico") = dtOrdine.Item("QntRichiesta", xCont).Value
                     Else
-                        row("quantitaScarico") = dtOrdine.Item("quantita", xCont).Value
+                        row("quantitaScarico") = dtOrdine.Item("Quantita", xCont).Value
                     End If
-                    row("prezzo") = dtOrdine.Item("prezzo", xCont).Value
-                    row("importo") = dtOrdine.Item("importo", xCont).Value
+                    row("prezzo") = dtOrdine.Item("Prezzo", xCont).Value
+                    row("importo") = dtOrdine.Item("Importo", xCont).Value
                     row("MenuGiorno") = dtOrdine.Item("MenuGiorno", xCont).Value
-                    row("turno") = dtOrdine.Item("turno", xCont).Value
-                    row("variante") = dtOrdine.Item("variante", xCont).Value
-                    row("note") = dtOrdine.Item("note", xCont).Value
+                    row("turno") = dtOrdine.Item("Turno", xCont).Value
+                    row("variante") = dtOrdine.Item("Variante", xCont).Value
+                    row("note") = dtOrdine.Item("Note", xCont).Value
                     ' A missing check box value is stored as False so the CBool test in the merge
                     ' search can read it.
                     If dtOrdine.Item("HasVariante", xCont).Value Is Nothing Then
@@ -95,15 +95,15 @@ Partial Public Class frmCassa
                     Else
                         row("HasVariante") = dtOrdine.Item("HasVariante", xCont).Value
                     End If
-                    row("posto") = dtOrdine.Item("posto", xCont).Value
+                    row("posto") = dtOrdine.Item("Posto", xCont).Value
 
                 Else
                     With dtOrder.Rows(aRigaTrovata)
                         ' Quantities add up and importo is recomputed from the new total, e.g. 1 +
                         ' 2 at 3.50 gives quantita 3 and importo 10.50.
-                        .Item("quantita") += CDec(dtOrdine.Item("quantita", xCont).Value)
-                        dtOrder.Rows(aRigaTrovata)("prezzo") = dtOrdine.Item("prezzo", xCont).Value
-                        dtOrder.Rows(aRigaTrovata)("importo") = CDec(dtOrder.Rows(aRigaTrovata)("quantita")) * CDec(dtOrdine.Item("prezzo", xCont).Value)
+                        .Item("quantita") += CDec(dtOrdine.Item("Quantita", xCont).Value)
+                        dtOrder.Rows(aRigaTrovata)("prezzo") = dtOrdine.Item("Prezzo", xCont).Value
+                        dtOrder.Rows(aRigaTrovata)("importo") = CDec(dtOrder.Rows(aRigaTrovata)("quantita")) * CDec(dtOrdine.Item("Prezzo", xCont).Value)
                     End With
                 End If
             ElseIf idArt = "0" OrElse idArt = "-1" Then 'ricevuta / associato kit
@@ -113,21 +113,21 @@ Partial Public Class frmCassa
                 row("id_art") = dtOrdine.Item("id_art", xCont).Value
                 row("id_rep") = dtOrdine.Item("id_rep", xCont).Value
                 row("id_for") = dtOrdine.Item("id_for", xCont).Value
-                row("articolo") = dtOrdine.Item("articolo", xCont).Value
-                row("quantita") = dtOrdine.Item("quantita", xCont).Value
+                row("articolo") = dtOrdine.Item("Articolo", xCont).Value
+                row("quantita") = dtOrdine.Item("Quantita", xCont).Value
                 row("quantitaScarico") = dtOrdine.Item("QntRichiesta", xCont).Value
-                row("prezzo") = dtOrdine.Item("prezzo", xCont).Value
-                row("importo") = dtOrdine.Item("importo", xCont).Value
+                row("prezzo") = dtOrdine.Item("Prezzo", xCont).Value
+                row("importo") = dtOrdine.Item("Importo", xCont).Value
                 row("MenuGiorno") = dtOrdine.Item("MenuGiorno", xCont).Value
-                row("turno") = dtOrdine.Item("turno", xCont).Value
-                row("variante") = dtOrdine.Item("variante", xCont).Value
-                row("note") = dtOrdine.Item("note", xCont).Value
+                row("turno") = dtOrdine.Item("Turno", xCont).Value
+                row("variante") = dtOrdine.Item("Variante", xCont).Value
+                row("note") = dtOrdine.Item("Note", xCont).Value
                 If dtOrdine.Item("HasVariante", xCont).Value Is Nothing Then
                     row("HasVariante") = False
                 Else
                     row("HasVariante") = dtOrdine.Item("HasVariante", xCont).Value
                 End If
-                row("posto") = dtOrdine.Item("posto", xCont).Value
+                row("posto") = dtOrdine.Item("Posto", xCont).Value
             ElseIf idArt = "-2" OrElse idArt = "-3" OrElse idArt = "-4" Then 'mezza pizza / pranzo Ristobar
                 Dim row As DataRow = dtOrder.Rows.Add()
 
@@ -135,21 +135,21 @@ Partial Public Class frmCassa
                 row("id_art") = dtOrdine.Item("id_art", xCont).Value
                 row("id_rep") = dtOrdine.Item("id_rep", xCont).Value
                 row("id_for") = dtOrdine.Item("id_for", xCont).Value
-                row("articolo") = dtOrdine.Item("articolo", xCont).Value
-                row("quantita") = dtOrdine.Item("quantita", xCont).Value
+                row("articolo") = dtOrdine.Item("Articolo", xCont).Value
+                row("quantita") = dtOrdine.Item("Quantita", xCont).Value
                 row("quantitaScarico") = dtOrdine.Item("QntRichiesta", xCont).Value
-                row("prezzo") = dtOrdine.Item("prezzo", xCont).Value
-                row("importo") = dtOrdine.Item("importo", xCont).Value
+                row("prezzo") = dtOrdine.Item("Prezzo", xCont).Value
+                row("importo") = dtOrdine.Item("Importo", xCont).Value
                 row("MenuGiorno") = dtOrdine.Item("MenuGiorno", xCont).Value
-                row("turno") = dtOrdine.Item("turno", xCont).Value
-                row("variante") = dtOrdine.Item("variante", xCont).Value
-                row("note") = dtOrdine.Item("note", xCont).Value
+                row("turno") = dtOrdine.Item("Turno", xCont).Value
+                row("variante") = dtOrdine.Item("Variante", xCont).Value
+                row("note") = dtOrdine.Item("Note", xCont).Value
                 If dtOrdine.Item("HasVariante", xCont).Value Is Nothing Then
                     row("HasVariante") = False
                 Else
                     row("HasVariante") = dtOrdine.Item("HasVariante", xCont).Value
                 End If
-                row("posto") = dtOrdine.Item("posto", xCont).Value
+                row("posto") = dtOrdine.Item("Posto", xCont).Value
             ElseIf idArt < -4 Then
                 Dim row As DataRow = dtOrder.Rows.Add()
 
@@ -157,21 +157,21 @@ Partial Public Class frmCassa
                 row("id_art") = dtOrdine.Item("id_art", xCont).Value
                 row("id_rep") = dtOrdine.Item("id_rep", xCont).Value
                 row("id_for") = dtOrdine.Item("id_for", xCont).Value
-                row("articolo") = dtOrdine.Item("articolo", xCont).Value
-                row("quantita") = dtOrdine.Item("quantita", xCont).Value
+                row("articolo") = dtOrdine.Item("Articolo", xCont).Value
+                row("quantita") = dtOrdine.Item("Quantita", xCont).Value
                 row("quantitaScarico") = dtOrdine.Item("QntRichiesta", xCont).Value
-                row("prezzo") = dtOrdine.Item("prezzo", xCont).Value
-                row("importo") = dtOrdine.Item("importo", xCont).Value
+                row("prezzo") = dtOrdine.Item("Prezzo", xCont).Value
+                row("importo") = dtOrdine.Item("Importo", xCont).Value
                 row("MenuGiorno") = dtOrdine.Item("MenuGiorno", xCont).Value
-                row("turno") = dtOrdine.Item("turno", xCont).Value
-                row("variante") = dtOrdine.Item("variante", xCont).Value
-                row("note") = dtOrdine.Item("note", xCont).Value
+                row("turno") = dtOrdine.Item("Turno", xCont).Value
+                row("variante") = dtOrdine.Item("Variante", xCont).Value
+                row("note") = dtOrdine.Item("Note", xCont).Value
                 If dtOrdine.Item("HasVariante", xCont).Value Is Nothing Then
                     row("HasVariante") = False
                 Else
                     row("HasVariante") = dtOrdine.Item("HasVariante", xCont).Value
                 End If
-                row("posto") = dtOrdine.Item("posto", xCont).Value
+                row("posto") = dtOrdine.Item("Posto", xCont).Value
             End If
         Next
 

@@ -45,10 +45,11 @@ Partial Public Class frmCassa
 
     ''' <summary>
     ''' Loads the articles of a category (and sub-category), of a search text or the favourites
-    ''' ("Preferiti") into m_dtArticoli and shows the first page, or the current one with bolRefresh.
+    ''' ("Preferiti") into m_dtArticoli, each with its sub-category's fine_turno (sending it ends
+    ''' the table's turn), and shows the first page, or the current one with bolRefresh.
     ''' </summary>
     Private Sub CompilaPage(nIdCat As Long, nIdSca As Long, sRicerca As String, sTipo As String, bolRefresh As Boolean)
-        Dim sSQL As String = "SELECT * FROM Articoli WHERE (visibile IS NULL OR visibile=1)"
+        Dim sSQL As String = "SELECT *, (SELECT fine_turno FROM Categorie WHERE Categorie.id_sys=Articoli.id_sca) AS fine_turno FROM Articoli WHERE (visibile IS NULL OR visibile=1)"
         Dim oCmd As New SqlCommand()
         If sTipo.ToUpper = "PREFERITI" Then
             sSQL &= " AND Preferiti=1"

@@ -390,6 +390,7 @@ Partial Public Class frmCassa
 
     Private Sub btnRistampaReparti_Click(sender As Object, e As EventArgs) Handles btnRistampaReparti.Click
         RistampaReparti(-1, True, False)
+        StampaReparti(m_ID_Tavolo_Selezionato)
     End Sub
 
     Private Sub btnUltimaScontrino_Click(sender As Object, e As EventArgs) Handles btnUltimaScontrino.Click, lblUltimoScontrino.Click

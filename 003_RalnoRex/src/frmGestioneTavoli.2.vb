@@ -282,25 +282,25 @@ Partial Public Class frmGestioneTavoli
 
     End Sub
 
-    Private Sub mnuWhatsAppPreparazione_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuWhatsAppPreparazione_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWhatsAppPreparazione.Click
 
         InviaWhatsApp("Il tuo ordine è in preparazione")
 
     End Sub
 
-    Private Sub mnuWhatsAppPronto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuWhatsAppPronto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWhatsAppPronto.Click
 
         InviaWhatsApp("Il tuo ordine è in pronto")
 
     End Sub
 
-    Private Sub mnuWhatsAppSpedito_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuWhatsAppSpedito_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWhatsAppSpedito.Click
 
         InviaWhatsApp("Il tuo ordine sta partendo dal punto vendita")
 
     End Sub
 
-    Private Sub mnuWhatsAppLibero_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuWhatsAppLibero_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWhatsAppLibero.Click
 
         ' An empty message leaves the text to be typed in the WhatsApp form.
         InviaWhatsApp("")
@@ -342,7 +342,7 @@ Partial Public Class frmGestioneTavoli
 
     End Sub
 
-    Private Sub mnuMonitorKicthen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuMonitorKicthen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMonitorKicthen.Click
 
         frmMonitorComande.ShowDialog()
         frmMonitorComande.Dispose()

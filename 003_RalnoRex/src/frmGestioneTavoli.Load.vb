@@ -184,7 +184,7 @@ Partial Public Class frmGestioneTavoli
         cmd.Parameters.AddWithValue("@unito", nIdUnito)
         cmd.ExecuteNonQuery()
         If getStatoTavolo(nIdTavolo) = "L" Then setStatoTavolo(nIdTavolo, "I")
-        setStatoTavolo(nIdUnito, "U", False, False)
+        setStatoTavolo(nIdUnito, "U", False, False, 0, False, "", 0, 0, CStr(nIdTavolo))
         AggiornaTavoli()
     End Sub
 
@@ -219,6 +219,15 @@ Partial Public Class frmGestioneTavoli
         mnuLiberaTavolo.Enabled = m_Select_TavoloID > 0 And Not bolLibero
         mnuSpostaTavolo.Enabled = m_Select_TavoloID > 0 And Not bolLibero
         mnuVisualizzaConti.Enabled = True
+        mnuInviaHotel5Stelle.Visible = My.Settings.Hotel5StelleCode <> String.Empty
+        mnuSepHotel5Stelle.Visible = mnuInviaHotel5Stelle.Visible
+    End Sub
+
+    ''' <summary>
+    ''' Sends the table's bill to the hotel (5 Stelle) through the till's client for it.
+    ''' </summary>
+    Private Sub mnuInviaHotel5Stelle_Click(sender As Object, e As EventArgs) Handles mnuInviaHotel5Stelle.Click
+        If ControllaSelezione() Then CinqueStelleSendComanda("5STELLE", Nothing)
     End Sub
 
     Private Sub mnuApriCassa_Click(sender As Object, e As EventArgs) Handles mnuApriCassa.Click
@@ -246,14 +255,14 @@ Partial Public Class frmGestioneTavoli
     End Sub
 
     Private Sub mnuSpostaTavolo_Click(sender As Object, e As EventArgs) Handles mnuSpostaTavolo.Click
-        Dim frm As New frmSpostaTavolo
+        Dim frm As New frmSpostaTavolo With {.m_id_tavolo_1 = m_Select_TavoloID}
         frm.ShowDialog()
         frm.Dispose()
         AggiornaTavoli()
     End Sub
 
     Private Sub btnPrenotaTavolo_Click(sender As Object, e As EventArgs) Handles btnPrenotaTavolo.Click, mnuPrenotaTavolo.Click
-        Dim frm As New frmPrenotazioni
+        Dim frm As New frmPrenotazioni With {.m_id_tav = m_Select_TavoloID}
         frm.ShowDialog()
         frm.Dispose()
         AggiornaTavoli()

@@ -109,7 +109,7 @@ Partial Class frmPrenotazioni
         'pnlTop
         '
         Me.pnlTop.Dock = System.Windows.Forms.DockStyle.Top
-        Me.pnlTop.Size = New System.Drawing.Size(1024, 130)
+        Me.pnlTop.Size = New System.Drawing.Size(1024, 190)
         Me.pnlTop.Name = "pnlTop"
         Me.pnlTop.Controls.Add(Me.lblTitolo)
         Me.pnlTop.Controls.Add(Me.lblTime)
@@ -224,49 +224,49 @@ Partial Class frmPrenotazioni
         'UcDay1
         '
         Me.UcDay1.Location = New System.Drawing.Point(10, 80)
-        Me.UcDay1.Size = New System.Drawing.Size(60, 46)
+        Me.UcDay1.Size = New System.Drawing.Size(60, 100)
         Me.UcDay1.Name = "UcDay1"
         Me.pnlTop.Controls.Add(Me.UcDay1)
         '
         'UcDay2
         '
         Me.UcDay2.Location = New System.Drawing.Point(74, 80)
-        Me.UcDay2.Size = New System.Drawing.Size(60, 46)
+        Me.UcDay2.Size = New System.Drawing.Size(60, 100)
         Me.UcDay2.Name = "UcDay2"
         Me.pnlTop.Controls.Add(Me.UcDay2)
         '
         'UcDay3
         '
         Me.UcDay3.Location = New System.Drawing.Point(138, 80)
-        Me.UcDay3.Size = New System.Drawing.Size(60, 46)
+        Me.UcDay3.Size = New System.Drawing.Size(60, 100)
         Me.UcDay3.Name = "UcDay3"
         Me.pnlTop.Controls.Add(Me.UcDay3)
         '
         'UcDay4
         '
         Me.UcDay4.Location = New System.Drawing.Point(202, 80)
-        Me.UcDay4.Size = New System.Drawing.Size(60, 46)
+        Me.UcDay4.Size = New System.Drawing.Size(60, 100)
         Me.UcDay4.Name = "UcDay4"
         Me.pnlTop.Controls.Add(Me.UcDay4)
         '
         'UcDay5
         '
         Me.UcDay5.Location = New System.Drawing.Point(266, 80)
-        Me.UcDay5.Size = New System.Drawing.Size(60, 46)
+        Me.UcDay5.Size = New System.Drawing.Size(60, 100)
         Me.UcDay5.Name = "UcDay5"
         Me.pnlTop.Controls.Add(Me.UcDay5)
         '
         'UcDay6
         '
         Me.UcDay6.Location = New System.Drawing.Point(330, 80)
-        Me.UcDay6.Size = New System.Drawing.Size(60, 46)
+        Me.UcDay6.Size = New System.Drawing.Size(60, 100)
         Me.UcDay6.Name = "UcDay6"
         Me.pnlTop.Controls.Add(Me.UcDay6)
         '
         'UcDay7
         '
         Me.UcDay7.Location = New System.Drawing.Point(394, 80)
-        Me.UcDay7.Size = New System.Drawing.Size(60, 46)
+        Me.UcDay7.Size = New System.Drawing.Size(60, 100)
         Me.UcDay7.Name = "UcDay7"
         Me.pnlTop.Controls.Add(Me.UcDay7)
         '
@@ -372,7 +372,7 @@ Partial Class frmPrenotazioni
         '
         'lblLogImport
         '
-        Me.lblLogImport.Location = New System.Drawing.Point(10, 110)
+        Me.lblLogImport.Location = New System.Drawing.Point(470, 150)
         Me.lblLogImport.Size = New System.Drawing.Size(450, 18)
         Me.lblLogImport.Name = "lblLogImport"
         Me.lblLogImport.Text = ""
@@ -380,7 +380,7 @@ Partial Class frmPrenotazioni
         '
         'lblPranzo
         '
-        Me.lblPranzo.Location = New System.Drawing.Point(5, 135)
+        Me.lblPranzo.Location = New System.Drawing.Point(5, 195)
         Me.lblPranzo.Size = New System.Drawing.Size(200, 22)
         Me.lblPranzo.Name = "lblPranzo"
         Me.lblPranzo.Text = "PRANZO"
@@ -388,7 +388,7 @@ Partial Class frmPrenotazioni
         '
         'lblPranzoRistoranteEsclusiva
         '
-        Me.lblPranzoRistoranteEsclusiva.Location = New System.Drawing.Point(210, 135)
+        Me.lblPranzoRistoranteEsclusiva.Location = New System.Drawing.Point(210, 195)
         Me.lblPranzoRistoranteEsclusiva.Size = New System.Drawing.Size(200, 22)
         Me.lblPranzoRistoranteEsclusiva.Name = "lblPranzoRistoranteEsclusiva"
         Me.lblPranzoRistoranteEsclusiva.Text = "RISTORANTE IN ESCLUSIVA"
@@ -411,8 +411,8 @@ Partial Class frmPrenotazioni
         Me.dgDatiPranzo.RowHeadersVisible = False
         Me.dgDatiPranzo.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgDatiPranzo.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.PranzoID, Me.PranzoTavolo, Me.PranzoOspiti, Me.PranzoOra, Me.PranzoNome, Me.PranzoOperatore, Me.PranzoNote, Me.PranzoCard, Me.PranzoStato})
-        Me.dgDatiPranzo.Location = New System.Drawing.Point(5, 160)
-        Me.dgDatiPranzo.Size = New System.Drawing.Size(502, 395)
+        Me.dgDatiPranzo.Location = New System.Drawing.Point(5, 220)
+        Me.dgDatiPranzo.Size = New System.Drawing.Size(502, 335)
         Me.dgDatiPranzo.Name = "dgDatiPranzo"
         Me.Controls.Add(Me.dgDatiPranzo)
         '
@@ -426,27 +426,32 @@ Partial Class frmPrenotazioni
         '
         Me.PranzoTavolo.HeaderText = "TAVOLO"
         Me.PranzoTavolo.Name = "PranzoTavolo"
+        Me.PranzoTavolo.Width = 50
         '
         'PranzoOspiti
         '
         Me.PranzoOspiti.HeaderText = "OSPITI"
         Me.PranzoOspiti.Name = "PranzoOspiti"
+        Me.PranzoOspiti.Width = 50
         '
         'PranzoOra
         '
         Me.PranzoOra.HeaderText = "ORA"
         Me.PranzoOra.Name = "PranzoOra"
+        Me.PranzoOra.Width = 50
         '
         'PranzoNome
         '
         Me.PranzoNome.HeaderText = "NOME"
         Me.PranzoNome.Name = "PranzoNome"
         Me.PranzoNome.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        Me.PranzoNome.FillWeight = 200
         '
         'PranzoOperatore
         '
         Me.PranzoOperatore.HeaderText = "OPERATORE"
         Me.PranzoOperatore.Name = "PranzoOperatore"
+        Me.PranzoOperatore.Width = 70
         '
         'PranzoNote
         '
@@ -498,7 +503,7 @@ Partial Class frmPrenotazioni
         '
         'lblCena
         '
-        Me.lblCena.Location = New System.Drawing.Point(517, 135)
+        Me.lblCena.Location = New System.Drawing.Point(517, 195)
         Me.lblCena.Size = New System.Drawing.Size(200, 22)
         Me.lblCena.Name = "lblCena"
         Me.lblCena.Text = "CENA"
@@ -506,7 +511,7 @@ Partial Class frmPrenotazioni
         '
         'lblCenaRistoranteEsclusiva
         '
-        Me.lblCenaRistoranteEsclusiva.Location = New System.Drawing.Point(722, 135)
+        Me.lblCenaRistoranteEsclusiva.Location = New System.Drawing.Point(722, 195)
         Me.lblCenaRistoranteEsclusiva.Size = New System.Drawing.Size(200, 22)
         Me.lblCenaRistoranteEsclusiva.Name = "lblCenaRistoranteEsclusiva"
         Me.lblCenaRistoranteEsclusiva.Text = "RISTORANTE IN ESCLUSIVA"
@@ -529,8 +534,8 @@ Partial Class frmPrenotazioni
         Me.dgDatiCena.RowHeadersVisible = False
         Me.dgDatiCena.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgDatiCena.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.CenaID, Me.CenaTavolo, Me.CenaOspiti, Me.CenaOra, Me.CenaNome, Me.CenaOperatore, Me.CenaNote, Me.CenaCard, Me.CenaStato})
-        Me.dgDatiCena.Location = New System.Drawing.Point(517, 160)
-        Me.dgDatiCena.Size = New System.Drawing.Size(502, 395)
+        Me.dgDatiCena.Location = New System.Drawing.Point(517, 220)
+        Me.dgDatiCena.Size = New System.Drawing.Size(502, 335)
         Me.dgDatiCena.Name = "dgDatiCena"
         Me.Controls.Add(Me.dgDatiCena)
         '
@@ -544,27 +549,32 @@ Partial Class frmPrenotazioni
         '
         Me.CenaTavolo.HeaderText = "TAVOLO"
         Me.CenaTavolo.Name = "CenaTavolo"
+        Me.CenaTavolo.Width = 50
         '
         'CenaOspiti
         '
         Me.CenaOspiti.HeaderText = "OSPITI"
         Me.CenaOspiti.Name = "CenaOspiti"
+        Me.CenaOspiti.Width = 50
         '
         'CenaOra
         '
         Me.CenaOra.HeaderText = "ORA"
         Me.CenaOra.Name = "CenaOra"
+        Me.CenaOra.Width = 50
         '
         'CenaNome
         '
         Me.CenaNome.HeaderText = "NOME"
         Me.CenaNome.Name = "CenaNome"
         Me.CenaNome.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        Me.CenaNome.FillWeight = 200
         '
         'CenaOperatore
         '
         Me.CenaOperatore.HeaderText = "OPERATORE"
         Me.CenaOperatore.Name = "CenaOperatore"
+        Me.CenaOperatore.Width = 70
         '
         'CenaNote
         '
@@ -617,21 +627,25 @@ Partial Class frmPrenotazioni
         'dgOrariAll
         '
         Me.dgOrariAll.AllowUserToAddRows = False
+        Me.dgOrariAll.ReadOnly = True
+        Me.dgOrariAll.RowHeadersVisible = False
         Me.dgOrariAll.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.calID, Me.id_cli, Me.Ora, Me.calOspiti, Me.calNome, Me.CalTelefono, Me.calNote, Me.calOperatore, Me.calTavolo, Me.calInfo, Me.calCard, Me.calStato, Me.KeyOra, Me.calSend})
-        Me.dgOrariAll.Location = New System.Drawing.Point(5, 160)
-        Me.dgOrariAll.Size = New System.Drawing.Size(1014, 395)
+        Me.dgOrariAll.Location = New System.Drawing.Point(5, 220)
+        Me.dgOrariAll.Size = New System.Drawing.Size(1014, 335)
         Me.dgOrariAll.Name = "dgOrariAll"
         Me.dgOrariAll.Visible = False
         Me.Controls.Add(Me.dgOrariAll)
         '
         'calID
         '
-        Me.calID.HeaderText = "CALID"
+        Me.calID.HeaderText = "ID"
+        Me.calID.Visible = False
         Me.calID.Name = "calID"
         '
         'id_cli
         '
         Me.id_cli.HeaderText = "ID_CLI"
+        Me.id_cli.Visible = False
         Me.id_cli.Name = "id_cli"
         '
         'Ora
@@ -641,57 +655,59 @@ Partial Class frmPrenotazioni
         '
         'calOspiti
         '
-        Me.calOspiti.HeaderText = "CALOSPITI"
+        Me.calOspiti.HeaderText = "OSPITI"
         Me.calOspiti.Name = "calOspiti"
         '
         'calNome
         '
-        Me.calNome.HeaderText = "CALNOME"
+        Me.calNome.HeaderText = "NOME"
+        Me.calNome.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
         Me.calNome.Name = "calNome"
         '
         'CalTelefono
         '
-        Me.CalTelefono.HeaderText = "CALTELEFONO"
+        Me.CalTelefono.HeaderText = "TELEFONO"
         Me.CalTelefono.Name = "CalTelefono"
         '
         'calNote
         '
-        Me.calNote.HeaderText = "CALNOTE"
+        Me.calNote.HeaderText = "NOTE"
         Me.calNote.Name = "calNote"
         '
         'calOperatore
         '
-        Me.calOperatore.HeaderText = "CALOPERATORE"
+        Me.calOperatore.HeaderText = "OPERATORE"
         Me.calOperatore.Name = "calOperatore"
         '
         'calTavolo
         '
-        Me.calTavolo.HeaderText = "CALTAVOLO"
+        Me.calTavolo.HeaderText = "TAVOLO"
         Me.calTavolo.Name = "calTavolo"
         '
         'calInfo
         '
-        Me.calInfo.HeaderText = "CALINFO"
+        Me.calInfo.HeaderText = "INFO"
         Me.calInfo.Name = "calInfo"
         '
         'calCard
         '
-        Me.calCard.HeaderText = "CALCARD"
+        Me.calCard.HeaderText = "CARD"
         Me.calCard.Name = "calCard"
         '
         'calStato
         '
-        Me.calStato.HeaderText = "CALSTATO"
+        Me.calStato.HeaderText = "STATO"
         Me.calStato.Name = "calStato"
         '
         'KeyOra
         '
         Me.KeyOra.HeaderText = "KEYORA"
+        Me.KeyOra.Visible = False
         Me.KeyOra.Name = "KeyOra"
         '
         'calSend
         '
-        Me.calSend.HeaderText = "CALSEND"
+        Me.calSend.HeaderText = "INVIO"
         Me.calSend.Name = "calSend"
         '
         'picConferma

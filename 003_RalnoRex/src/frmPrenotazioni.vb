@@ -67,6 +67,8 @@ Partial Public Class frmPrenotazioni
     Private picNothing As Bitmap = New Bitmap(1, 1)
     Private bolThreadImport As Boolean = True
     Private nOraInizioCena As Integer = 15
+    ''' <summary>The table the tables screen hands on: a new booking opens on it.</summary>
+    Public m_id_tav As Long = 0
 
     ''' <summary>
     ''' InitializeComponent creates and assigns every control field. Code added to this constructor
@@ -95,6 +97,7 @@ Partial Public Class frmPrenotazioni
         If Not bolFirst Then
             uiFormatForm(Me, True, False)
             bolFirst = True
+            If m_id_tav > 0 Then EditPrenotazione(0)
         End If
     End Sub
 
@@ -138,6 +141,7 @@ Partial Public Class frmPrenotazioni
         End Using
         dgDatiPranzo.Rows.Clear()
         dgDatiCena.Rows.Clear()
+        dgOrariAll.Rows.Clear()
         nCopertiPranzo = 0
         nCopertiCena = 0
         For Each oRow As DataRow In dt.Rows
@@ -145,6 +149,8 @@ Partial Public Class frmPrenotazioni
             Dim dg As DataGridView = If(bolCena, dgDatiCena, dgDatiPranzo)
             dg.Rows.Add(oRow("id_sys"), oRow("Tavolo").ToString, Val(oRow("Ospiti").ToString), oRow("Ora").ToString, oRow("Nome").ToString.ToUpper,
                         oRow("Utente").ToString, oRow("Note").ToString, If(oRow("TokenCard").ToString = String.Empty, picNothing, picCreditCard.Image), getImmagineStato(CInt(Val(oRow("Stato").ToString))))
+            dgOrariAll.Rows.Add(oRow("id_sys"), oRow("id_cli"), oRow("Ora").ToString, Val(oRow("Ospiti").ToString), oRow("Nome").ToString.ToUpper, oRow("Telefono").ToString, oRow("Note").ToString,
+                                oRow("Utente").ToString, oRow("Tavolo").ToString, picNothing, dg.Rows(dg.RowCount - 1).Cells(7).Value, dg.Rows(dg.RowCount - 1).Cells(8).Value, Split(oRow("Ora").ToString, ":")(0), picNothing)
             If bolCena Then nCopertiCena += CInt(Val(oRow("Ospiti").ToString)) Else nCopertiPranzo += CInt(Val(oRow("Ospiti").ToString))
         Next
         lblPranzo.Text = "PRANZO - COPERTI " & nCopertiPranzo
@@ -190,6 +196,7 @@ Partial Public Class frmPrenotazioni
             Next
             CompilaTavoli(cmbTavolo, 0, False, True)
             If r IsNot Nothing AndAlso Val(r("id_tav").ToString) > 0 Then cmbTavolo.SelectedValue = r("id_tav").ToString
+            If r Is Nothing And m_id_tav > 0 Then cmbTavolo.SelectedValue = CStr(m_id_tav)
             cmbStato.Items.AddRange({"DA CONFERMARE", "CONFERMATA", "ARRIVATI", "ANNULLATA", "NO SHOW"})
             cmbStato.SelectedIndex = If(r Is Nothing, 1, CInt(Val(r("Stato").ToString)))
             Dim btnSalva As New Button With {.Text = "SALVA", .DialogResult = DialogResult.OK, .Location = New Point(110, 325), .Size = New Size(120, 40)}
@@ -235,7 +242,7 @@ Partial Public Class frmPrenotazioni
         EditPrenotazione(0)
     End Sub
 
-    Private Sub dgDati_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgDatiPranzo.CellDoubleClick, dgDatiCena.CellDoubleClick
+    Private Sub dgDati_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgDatiPranzo.CellDoubleClick, dgDatiCena.CellDoubleClick, dgOrariAll.CellDoubleClick
         If e.RowIndex < 0 Then Exit Sub
         EditPrenotazione(CLng(CType(sender, DataGridView).Rows(e.RowIndex).Cells(0).Value))
     End Sub
@@ -301,6 +308,24 @@ Partial Public Class frmPrenotazioni
 
     Private Sub btnStampaPranzo_Click(sender As Object, e As EventArgs) Handles btnStampaPranzo.Click, btnStampa1.Click
         StampaServizio(dgDatiPranzo, "PRANZO")
+    End Sub
+
+    ''' <summary>The day's calendar: all its bookings by time in one list, in place of lunch and dinner.</summary>
+    Private Sub btnCalendario_Click(sender As Object, e As EventArgs) Handles btnCalendario.Click
+        dgOrariAll.Visible = Not dgOrariAll.Visible
+        dgOrariAll.BringToFront()
+    End Sub
+
+    Private Sub btnEsporta_Click(sender As Object, e As EventArgs) Handles btnEsportaPranzo.Click, btnEsportaCena.Click
+        Dim bolCena As Boolean = sender Is btnEsportaCena
+        ExportGridToExcel(Me, If(bolCena, dgDatiCena, dgDatiPranzo), "prenotazioni-" & If(bolCena, "cena-", "pranzo-") & dtFiltroData.Value.ToString("yyyyMMdd"), True, True)
+    End Sub
+
+    Private Sub frmPrenotazioni_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' The validator and the clock go with the form.
+        tTimer.Enabled = False
+        clsControllaCampi.Dispose()
+        clsControllaCampi = Nothing
     End Sub
 
     Private Sub btnStampaCena_Click(sender As Object, e As EventArgs) Handles btnStampaCena.Click, btnStampa2.Click

@@ -1017,14 +1017,13 @@ Partial Class frmStampanti
         '
         Me.Note.HeaderText = "Note"
         Me.Note.Name = "Note"
-        Me.Note.Width = 232
+        Me.Note.Width = 102
         '
         'Ip
         '
         Me.Ip.HeaderText = "Ip"
         Me.Ip.Name = "Ip"
-        Me.Ip.Width = 100
-        Me.Ip.Visible = False
+        Me.Ip.Width = 130
         '
         'id_mes
         '

@@ -405,7 +405,7 @@ Partial Module mdlGenerale
     ''' The number of the next bill print (pre-bills of the day + 1).
     ''' </summary>
     Public Function getNumeroTicket(oConn As SqlConnection) As Long
-        Return CLng(Val(getValorePos("SELECT COUNT(*) FROM Utenti_Log WHERE Funzione='STA-PRE' AND Data>=@p0", Today))) + 1
+        Return CLng(Val(getValorePos("SELECT COUNT(*) FROM Utenti_Log WHERE CodiceOperazione='STA-PRE' AND Data>=@p0", Today))) + 1
     End Function
 
     ''' <summary>

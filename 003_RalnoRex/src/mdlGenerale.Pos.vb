@@ -55,19 +55,21 @@ Partial Module mdlGenerale
 
     ''' <summary>
     ''' Sets a table's state. Freeing it ("L") clears its covers, amount, opening time, turn and
-    ''' tag; any other state keeps the opening time of the first one (bolOra), the covers when
-    ''' bolCoperti and nCoperti are given, the RFID tag and the amount when given.
+    ''' tag, and frees the tables joined to it (state U, their note its id); any other state keeps
+    ''' the opening time of the first one (bolOra), the covers when bolCoperti and nCoperti are
+    ''' given, the RFID tag, the amount and the note when given.
     ''' </summary>
     Public Sub setStatoTavolo(nIdTavolo As Long, sStato As String, Optional bolOra As Boolean = True, Optional bolCoperti As Boolean = True, Optional nCoperti As Integer = 0, Optional bolPrenotazione As Boolean = False, Optional sRFID As String = "", Optional nImporto As Decimal = 0, Optional nIdCliente As Long = 0, Optional sNote As String = "", Optional sTagSottoTavolo As String = "")
         If nIdTavolo <= 0 Then Exit Sub
         If sStato.ToUpper = "L" Then
-            ExecuteQueryPos("UPDATE Tavoli SET Stato='L', coperti_totali=0, Importo=0, OraApertura=NULL, TurnoCount=0, RFID=NULL WHERE id_sys=@p0", nIdTavolo)
+            ExecuteQueryPos("UPDATE Tavoli SET Stato='L', coperti_totali=0, Importo=0, OraApertura=NULL, TurnoCount=0, RFID=NULL WHERE id_sys=@p0 OR (Stato='U' AND note=@p1)", nIdTavolo, CStr(nIdTavolo))
             Exit Sub
         End If
         ExecuteQueryPos("UPDATE Tavoli SET Stato=@p1 WHERE id_sys=@p0", nIdTavolo, sStato.ToUpper)
         If bolOra Then ExecuteQueryPos("UPDATE Tavoli SET OraApertura=@p1 WHERE id_sys=@p0 AND OraApertura IS NULL", nIdTavolo, TimeOfDay.ToString("HH:mm:ss"))
         If bolCoperti And nCoperti > 0 Then ExecuteQueryPos("UPDATE Tavoli SET coperti_totali=@p1 WHERE id_sys=@p0", nIdTavolo, nCoperti)
         If sRFID <> String.Empty Then ExecuteQueryPos("UPDATE Tavoli SET RFID=@p1 WHERE id_sys=@p0", nIdTavolo, sRFID)
+        If sNote <> String.Empty Then ExecuteQueryPos("UPDATE Tavoli SET note=@p1 WHERE id_sys=@p0", nIdTavolo, sNote)
         If nImporto <> 0 Then setImportoTavolo(nIdTavolo, nImporto)
     End Sub
 
