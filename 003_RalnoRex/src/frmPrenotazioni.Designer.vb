@@ -652,11 +652,13 @@ Partial Class frmPrenotazioni
         '
         Me.Ora.HeaderText = "ORA"
         Me.Ora.Name = "Ora"
+        Me.Ora.Width = 50
         '
         'calOspiti
         '
         Me.calOspiti.HeaderText = "OSPITI"
         Me.calOspiti.Name = "calOspiti"
+        Me.calOspiti.Width = 50
         '
         'calNome
         '
@@ -668,36 +670,43 @@ Partial Class frmPrenotazioni
         '
         Me.CalTelefono.HeaderText = "TELEFONO"
         Me.CalTelefono.Name = "CalTelefono"
+        Me.CalTelefono.Width = 110
         '
         'calNote
         '
         Me.calNote.HeaderText = "NOTE"
         Me.calNote.Name = "calNote"
+        Me.calNote.Width = 200
         '
         'calOperatore
         '
         Me.calOperatore.HeaderText = "OPERATORE"
         Me.calOperatore.Name = "calOperatore"
+        Me.calOperatore.Width = 90
         '
         'calTavolo
         '
         Me.calTavolo.HeaderText = "TAVOLO"
         Me.calTavolo.Name = "calTavolo"
+        Me.calTavolo.Width = 60
         '
         'calInfo
         '
         Me.calInfo.HeaderText = "INFO"
         Me.calInfo.Name = "calInfo"
+        Me.calInfo.Width = 40
         '
         'calCard
         '
         Me.calCard.HeaderText = "CARD"
         Me.calCard.Name = "calCard"
+        Me.calCard.Width = 40
         '
         'calStato
         '
         Me.calStato.HeaderText = "STATO"
         Me.calStato.Name = "calStato"
+        Me.calStato.Width = 45
         '
         'KeyOra
         '
@@ -709,6 +718,7 @@ Partial Class frmPrenotazioni
         '
         Me.calSend.HeaderText = "INVIO"
         Me.calSend.Name = "calSend"
+        Me.calSend.Width = 45
         '
         'picConferma
         '

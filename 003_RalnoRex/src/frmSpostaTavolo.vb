@@ -20,9 +20,9 @@ Public Class frmSpostaTavolo
         cmbTavoloDestinazione.SelectedIndex = -1
         Try
             ' Ids of 0 or less leave the box empty; an error while presetting is ignored so the
-            ' form still opens.
-            If m_id_tavolo_1 > 0 Then cmbTavoloMittente.SelectedValue = m_id_tavolo_1
-            If m_id_tavolo_2 > 0 Then cmbTavoloDestinazione.SelectedValue = m_id_tavolo_2
+            ' form still opens. The lists hold the ids as text (CompilaTavoli).
+            If m_id_tavolo_1 > 0 Then cmbTavoloMittente.SelectedValue = CStr(m_id_tavolo_1)
+            If m_id_tavolo_2 > 0 Then cmbTavoloDestinazione.SelectedValue = CStr(m_id_tavolo_2)
         Catch ex As Exception
         End Try
     End Sub

@@ -567,7 +567,7 @@ CREATE TABLE Tavoli (
     id_sys                 int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Asporto                bit NULL,
     Codice                 nvarchar(255) NULL,
-    Coperti                int NULL,
+    Coperti                int NULL DEFAULT 0,
     coperti_min            int NULL,
     coperti_totali         int NULL,
     id_icon                int NULL,
