@@ -5,9 +5,12 @@ Imports FiscalPrinter
 ''' STAND-IN for the fiscal register drivers that are not in the code base (RCH, Custom, XON/XOFF,
 ''' Micrelec, Ditron WinEcr). Their devices' command languages aren't known here, so every driver
 ''' prints through the fiscal printer client of 008_FiscalPrinter (FiscalPrinterClient over TCP to
-''' m_ip:m_ip_port, e.g. the printer stand-in of stubs/FiscalPrinter): a sale row is "3/S/...", the
-''' payment "5/1/...". Non-fiscal rows, display and agency calls only go to the log. Members are
-''' the ones the program calls on the drivers (the same as clsRegEpsonPos).
+''' m_ip, "IP:PORT" or an IP with the port in m_ip_port, e.g. the printer stand-in of
+''' stubs/FiscalPrinter): a sale row is "3/S/...", a payment "5/TYPE/..." with the register's type
+''' of the payment (getPagamentoRT), the lottery code "I/CODE/0/", a line of a non-fiscal document
+''' "</1/0/TEXT/", the daily closure "Z/". The rows of the receipt's footer, display and the other
+''' agency calls only go to the log. Members are the ones the program calls on the drivers (the
+''' same as clsRegEpsonPos).
 ''' </summary>
 Public MustInherit Class clsRegFiscaleStandIn
 
@@ -37,16 +40,24 @@ Public MustInherit Class clsRegFiscaleStandIn
     End Function
 
     ''' <summary>
+    ''' The printer client connected to the register; Nothing when it doesn't answer.
+    ''' </summary>
+    Private Function Collega() As FiscalPrinterClient
+        Dim aIndirizzo() As String = m_ip.Split(":"c)
+        Dim oPrinter As New FiscalPrinterClient With {.Dest = FiscalPrinterClient.PortTypeEnum.TCP, .TCPAddress = aIndirizzo(0), .TCPPort = CInt(Val(If(aIndirizzo.Length > 1, aIndirizzo(1), m_ip_port))), .TimeoutReply = 5000}
+        Dim sRisposta As String = String.Empty
+        If oPrinter.InitCommunication(sRisposta) Then Return oPrinter
+        m_result_log &= "Connessione fallita: " & sRisposta & vbCrLf
+        Return Nothing
+    End Function
+
+    ''' <summary>
     ''' Sends the command lines to the printer as one document; True when it was printed.
     ''' </summary>
     Private Function Invia(aComandi As IEnumerable(Of String)) As Boolean
-        Dim oPrinter As New FiscalPrinterClient With {.Dest = FiscalPrinterClient.PortTypeEnum.TCP, .TCPAddress = m_ip, .TCPPort = CInt(Val(m_ip_port)), .TimeoutReply = 5000}
-        Dim sRisposta As String = String.Empty
         Try
-            If Not oPrinter.InitCommunication(sRisposta) Then
-                m_result_log &= "Connessione fallita: " & sRisposta & vbCrLf
-                Return False
-            End If
+            Dim oPrinter As FiscalPrinterClient = Collega()
+            If oPrinter Is Nothing Then Return False
             For Each sComando As String In aComandi
                 oPrinter.LoadSingleTicketCommand(sComando)
             Next
@@ -89,11 +100,11 @@ Public MustInherit Class clsRegFiscaleStandIn
         If dtPagamenti IsNot Nothing Then
             For Each oRow As DataRow In dtPagamenti.Rows
                 Dim nImporto As Decimal = CDec(Val(oRow("Totale").ToString.Replace(",", ".")))
-                aComandi.Add("5/1/" & Numero(nImporto) & "/" & Testo(oRow("Codice").ToString) & "//0/")
+                aComandi.Add("5/" & getPagamentoRT(oRow("Codice").ToString) & "/" & Numero(nImporto) & "/" & Testo(getPagamento(oRow("Codice").ToString)) & "//0/")
                 nPagato += nImporto
             Next
         End If
-        If nPagato = 0 Then aComandi.Add("5/1/" & Numero(If(nIncassato > 0, nIncassato, m_Totale)) & "/CONTANTI//0/")
+        If nPagato = 0 Then aComandi.Add("5/" & getPagamentoRT(CStr(nIDPagamento)) & "/" & Numero(If(nIncassato > 0, nIncassato, m_Totale)) & "/" & Testo(getPagamento(nIDPagamento)) & "//0/")
         m_Righe.Clear()
         Dim bolEsito As Boolean = Invia(aComandi)
         If bolEsito Then m_result_fiscal_key = Now.ToString("ddMMyyyyHHmmss")
@@ -111,7 +122,7 @@ Public MustInherit Class clsRegFiscaleStandIn
     End Function
 
     Public Function FiscalPrintRowCodiceLotteria(sCodice As String) As Boolean
-        m_result_log &= "LOTTERIA " & sCodice & vbCrLf
+        m_Righe.Add("I/" & Testo(sCodice) & "/0/")
         Return True
     End Function
 
@@ -131,25 +142,28 @@ Public MustInherit Class clsRegFiscaleStandIn
 
     Public Function NoFiscalOpen() As Boolean
         m_result_log = String.Empty
+        m_Righe.Clear()
         Return True
     End Function
 
     Public Function NoFiscalPrintRow(sText As Object, Optional nAlignment As Integer = 0, Optional nFont As Integer = 1) As Boolean
-        m_result_log &= CStr(sText) & vbCrLf
+        m_Righe.Add("</1/0/" & Testo(sText) & "/")
         Return True
     End Function
 
     Public Function NoFiscalPrintRowSell(nQnt As Object, sText As Object, nPrice As Object, Optional bolUpperCase As Boolean = True, Optional nFont As Object = 1) As Boolean
-        m_result_log &= CStr(nQnt) & " " & CStr(sText) & " " & FormatNumber(Val(CStr(nPrice).Replace(",", ".")), 2) & vbCrLf
-        Return True
+        Return NoFiscalPrintRow(CStr(nQnt) & " " & CStr(sText) & " " & FormatNumber(Val(CStr(nPrice).Replace(",", ".")), 2))
     End Function
 
     Public Sub NoFiscalPrintIntestazioneAzienda()
-        m_result_log &= mdlGenerale.m_Attivita_Nome & vbCrLf
+        NoFiscalPrintRow(mdlGenerale.m_Attivita_Nome)
     End Sub
 
+    ''' <summary>Prints the non-fiscal document; False when the register doesn't answer.</summary>
     Public Function NoFiscalClose() As Boolean
-        Return True
+        Dim aComandi As New List(Of String)(m_Righe)
+        m_Righe.Clear()
+        Return Invia(aComandi)
     End Function
 
     Public Function CashOpen() As Boolean
@@ -166,11 +180,50 @@ Public MustInherit Class clsRegFiscaleStandIn
     End Function
 
     Public Function CashFiscalClose() As Boolean
-        Return Invia(New String() {"z/1/"})
+        Return Invia(New String() {"Z/"})
     End Function
 
+    ''' <summary>
+    ''' A daily report read from the register and shown: REP the day's sales per department, IVA
+    ''' the same per VAT rate, FIN the register's counters (next closing, last receipt, last refund).
+    ''' </summary>
     Public Function ReportGiornalieri(sTipo As String) As Boolean
-        Return Invia(New String() {"X/"})
+        Dim aRighe As New List(Of String) From {"REPORT " & sTipo}
+        Dim oPrinter As FiscalPrinterClient = Nothing
+        Try
+            oPrinter = Collega()
+            Dim sRisposta As String = String.Empty
+            If oPrinter Is Nothing Then
+                Return Mostra(False, aRighe)
+            ElseIf sTipo <> "FIN" Then
+                If Not oPrinter.RefreshIVA() Then Return Mostra(False, aRighe)
+                Dim oTotali As New SortedDictionary(Of String, Decimal)
+                For n As Integer = 1 To 20
+                    Dim oReparto As DepartmentInfo = CallByName(oPrinter, "Reparto" & n, CallType.Get)
+                    If oReparto Is Nothing OrElse Val(oReparto.TotaleVenditeGiorno) = 0 Then Continue For
+                    Dim sVoce As String = If(sTipo = "REP", oReparto.Descrizione, "IVA " & CallByName(oPrinter, "AliquotaIVA" & oReparto.Aliquota & "_Info", CallType.Get) & "%")
+                    oTotali(sVoce) = If(oTotali.ContainsKey(sVoce), oTotali(sVoce), 0) + CDec(Val(oReparto.TotaleVenditeGiorno))
+                Next
+                aRighe.AddRange(oTotali.Select(Function(v) v.Key & "  " & FormatNumber(v.Value, 2)))
+            ElseIf oPrinter.PrintSingleCMD("X/", sRisposta) Then
+                Dim aCampi() As String = sRisposta.Substring(9).Split("/"c)
+                aRighe.AddRange({"PROSSIMA CHIUSURA " & aCampi(0), "ULTIMO SCONTRINO " & aCampi(1), "ULTIMO RESO " & aCampi(2)})
+            Else
+                Return Mostra(False, aRighe)
+            End If
+        Catch ex As Exception
+            m_result_log &= ex.Message & vbCrLf
+            Return Mostra(False, aRighe)
+        Finally
+            If oPrinter IsNot Nothing Then oPrinter.CloseCommunication()
+        End Try
+        Return Mostra(True, aRighe)
+    End Function
+
+    ''' <summary>Shows what the register answered, or that it didn't.</summary>
+    Private Function Mostra(bolEsito As Boolean, aRighe As IEnumerable(Of String)) As Boolean
+        MsgBoxExt(If(bolEsito, String.Join(vbCrLf, aRighe), "Registratore di cassa non raggiungibile"))
+        Return bolEsito
     End Function
 
     Public Function setDiplay(sRiga1 As String, sRiga2 As String, Optional bolUpper As Boolean = True, Optional bolShowError As Boolean = True) As Boolean
@@ -181,8 +234,12 @@ Public MustInherit Class clsRegFiscaleStandIn
         Return True
     End Function
 
+    ''' <summary>Asks the register for its state and the files it hasn't sent yet, and shows them.</summary>
     Public Function TestConnessioneAGE() As Boolean
-        Return True
+        Dim oPrinter As FiscalPrinterClient = Collega()
+        Dim bolEsito As Boolean = oPrinter IsNot Nothing AndAlso oPrinter.ReadInfo("BUFFER_TXT", "C", "")
+        If oPrinter IsNot Nothing Then oPrinter.CloseCommunication()
+        Return Mostra(bolEsito, {If(bolEsito, oPrinter.BufferInfo, "")})
     End Function
 
     Public Function InviaDatiPendentiAGE() As Boolean

@@ -78,7 +78,7 @@ Partial Public Class frmCassa
 
     End Function
 
-    Private Sub fxCassaAutomatica()
+    Friend Shared Sub fxCassaAutomatica()
 
         Dim nPagam As Long
         nPagam = 0

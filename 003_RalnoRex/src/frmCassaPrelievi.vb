@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Cash taken out of the till (a withdrawal, or a scratch card's win with mGrattaVinciCodice):
-''' saved as a PRE document of the amount, mPrelievo on OK. The shift or fiscal closing buttons
+''' saved as a PRE document of the amount, mPrelievo on OK; cash put in (a deposit) as a VER
+''' document, closing with Yes. The shift or fiscal closing buttons
 ''' set m_ChiusuraTurno / m_ChiusuraFiscale and close, and the till logs the cashier out.
 ''' </summary>
 Public Class frmCassaPrelievi
@@ -15,6 +16,7 @@ Public Class frmCassaPrelievi
     Friend WithEvents txtImporto As New TextBox With {.Width = 150, .Font = New Font("Segoe UI", 14), .Text = "0,00"}
     Friend WithEvents txtNote As New TextBox With {.Width = 300, .Text = "PRELIEVO"}
     Friend WithEvents btnOk As New Button With {.Text = "PRELIEVO", .Width = 140, .Height = 40}
+    Friend WithEvents btnVersamento As New Button With {.Text = "VERSAMENTO", .Width = 140, .Height = 40}
     Friend WithEvents btnChiusuraTurno As New Button With {.Text = "CHIUSURA TURNO", .Width = 140, .Height = 40}
     Friend WithEvents btnChiusuraFiscale As New Button With {.Text = "CHIUSURA FISCALE", .Width = 140, .Height = 40}
     Friend WithEvents btnChiudi As New Button With {.Text = "CHIUDI", .DialogResult = DialogResult.Cancel, .Width = 140, .Height = 40}
@@ -24,10 +26,10 @@ Public Class frmCassaPrelievi
         FormBorderStyle = FormBorderStyle.FixedDialog
         StartPosition = FormStartPosition.CenterParent
         Dim pnl As New FlowLayoutPanel With {.Dock = DockStyle.Fill}
-        pnl.Controls.AddRange({New Label With {.Text = "Importo", .Width = 80}, txtImporto, New Label With {.Text = "Note", .Width = 80}, txtNote, btnOk, btnChiusuraTurno, btnChiusuraFiscale, btnChiudi})
+        pnl.Controls.AddRange({New Label With {.Text = "Importo", .Width = 80}, txtImporto, New Label With {.Text = "Note", .Width = 80}, txtNote, btnOk, btnVersamento, btnChiusuraTurno, btnChiusuraFiscale, btnChiudi})
         Controls.Add(pnl)
         CancelButton = btnChiudi
-        ClientSize = New Size(470, 170)
+        ClientSize = New Size(470, 220)
     End Sub
 
     Private Sub frmCassaPrelievi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -37,19 +39,22 @@ Public Class frmCassaPrelievi
         End If
     End Sub
 
-    Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
+    Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click, btnVersamento.Click
         If Not IsNumeric(txtImporto.Text) OrElse CDec(txtImporto.Text) <= 0 Then Exit Sub
+        Dim bolVersamento As Boolean = sender Is btnVersamento
+        If bolVersamento AndAlso txtNote.Text = "PRELIEVO" Then txtNote.Text = "VERSAMENTO"
         mPrelievo = CDec(txtImporto.Text)
-        Using cmd As New SqlClient.SqlCommand("INSERT INTO Documenti (tipoDocumento, Data, Ora, Totale, Note, id_usr, id_cassa, Pagato) VALUES ('PRE', @d, @o, @t, @n, @u, @c, 1)", connDB)
+        Using cmd As New SqlClient.SqlCommand("INSERT INTO Documenti (tipoDocumento, Data, Ora, Totale, Note, id_usr, id_cassa, Pagato) VALUES (@tipo, @d, @o, @t, @n, @u, @c, 1)", connDB)
+            cmd.Parameters.AddWithValue("@tipo", If(bolVersamento, "VER", "PRE"))
             cmd.Parameters.AddWithValue("@d", Today)
             cmd.Parameters.AddWithValue("@o", TimeOfDay.ToString("HH:mm:ss"))
-            cmd.Parameters.AddWithValue("@t", -mPrelievo)
+            cmd.Parameters.AddWithValue("@t", If(bolVersamento, mPrelievo, -mPrelievo))
             cmd.Parameters.AddWithValue("@n", txtNote.Text.ToUpper)
             cmd.Parameters.AddWithValue("@u", m_Login_Id)
             cmd.Parameters.AddWithValue("@c", My.Settings.CassaID)
             cmd.ExecuteNonQuery()
         End Using
-        DialogResult = DialogResult.OK
+        DialogResult = If(bolVersamento, DialogResult.Yes, DialogResult.OK)
     End Sub
 
     Private Sub btnChiusura_Click(sender As Object, e As EventArgs) Handles btnChiusuraTurno.Click, btnChiusuraFiscale.Click

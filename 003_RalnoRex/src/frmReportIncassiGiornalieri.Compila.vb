@@ -87,7 +87,7 @@ Partial Public Class frmReportIncassiGiornalieri
         InitCompila()
     End Sub
 
-    Private Sub btnAggiorna_Click(sender As Object, e As EventArgs) Handles btnAggiorna.Click
+    Private Sub btnAggiorna_Click(sender As Object, e As EventArgs) Handles btnAggiorna.Click, lblTitolo.Click
         InitCompila()
     End Sub
 
@@ -125,7 +125,7 @@ Partial Public Class frmReportIncassiGiornalieri
     ''' <summary>The grid on the pre-bill printer (80 mm).</summary>
     Private Sub btnStampa80m_Click(sender As Object, e As EventArgs) Handles btnStampa80m.Click
         Dim oPrint As New clsPrint80mm
-        If My.Settings.StampantePreconto <> String.Empty Then oPrint.m_printer_name = My.Settings.StampantePreconto
+        If My.Settings.StampantePreconto <> "Stampante Predefinita" Then oPrint.m_printer_name = My.Settings.StampantePreconto
         oPrint.PrintIntestazioneAzienda(1, 9)
         oPrint.PrintRow(lblTitolo.Text.ToUpper, 1, 10, True)
         oPrint.PrintRow(dtData1.Text & " - " & dtData2.Text, 1, 9)

@@ -1,5 +1,6 @@
 ''' <summary>
-''' The takings screen's register buttons: the shift closing and the register (RT) functions.
+''' The takings screen's register buttons: the shift closing, the register (RT) functions, the
+''' fiscal closing and the takings of past closings, the cash machine; a row's document.
 ''' </summary>
 Partial Public Class frmReportIncassiGiornalieri
 
@@ -11,6 +12,59 @@ Partial Public Class frmReportIncassiGiornalieri
 
     Private Sub btnFunzioniRT_Click(sender As Object, e As EventArgs) Handles btnFunzioniRT.Click
         Dim frm As New frmRtFunzioni
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' The fiscal closing (Z report) on the till's register, through its driver as the fiscal
+    ''' reading goes; then the documents not yet closed take the closing's number and date.
+    ''' </summary>
+    Private Sub btnChiusuraCassa_Click(sender As Object, e As EventArgs) Handles btnChiusuraCassa.Click
+        If MsgBoxExt("Vuoi eseguire la chiusura fiscale del registratore di cassa?", False, False, False, Nothing, "") <> DialogResult.OK Then Exit Sub
+        Dim oReg As Object = getRegistratoreCassa(1)
+        If oReg IsNot Nothing AndAlso Not oReg.CashFiscalClose() Then
+            MsgBoxExt("Registratore di cassa non raggiungibile")
+            Exit Sub
+        End If
+        ExecuteQueryParametri("UPDATE Documenti SET ChiusuraCassa=@p0, ChiusuraCassaData=@p1 WHERE (ChiusuraCassa=0 OR ChiusuraCassa IS NULL)" &
+                              If(My.Settings.Multicassa > 0, " AND id_cassa=@p2", ""), getNumeroChiusuraCassa(connDB), Today, My.Settings.CassaID)
+        m_RegLastChiusuraFiscale = Today
+        InitCompila()
+    End Sub
+
+    ''' <summary>The takings of a fiscal closing, as the management report opens them.</summary>
+    Private Sub ApriChiusura(nChiusura As Integer)
+        If nChiusura <= 0 Then Exit Sub
+        Dim frm As New frmReportIncassiGiornalieri With {.nNumeroChiusuraFiscale = nChiusura, .m_data_view = getDataChiusura(nChiusura)}
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    Private Sub btnUltimaChiusura_Click(sender As Object, e As EventArgs) Handles btnUltimaChiusura.Click
+        ApriChiusura(CInt(getNumeroChiusuraCassa(connDB)) - 1)
+    End Sub
+
+    ''' <summary>The takings of the fiscal closing whose number is typed.</summary>
+    Private Sub btnLeggiAzzeramento_Click(sender As Object, e As EventArgs) Handles btnLeggiAzzeramento.Click
+        Dim frm As New frmTastieraNumerica With {.m_Title = "NUMERO CHIUSURA", .m_Decimal = 0}
+        If frm.ShowDialog() = DialogResult.OK Then ApriChiusura(CInt(frm.m_Value))
+        frm.Dispose()
+    End Sub
+
+    Private Sub btnRegistroCorrispettivi_Click(sender As Object, e As EventArgs) Handles btnRegistroCorrispettivi.Click
+        frmReportControlloGestione.ShowDialog()
+        frmReportControlloGestione.Dispose()
+    End Sub
+
+    Private Sub btnCassaAutomatica_Click(sender As Object, e As EventArgs) Handles btnCassaAutomatica.Click
+        frmCassa.fxCassaAutomatica()
+    End Sub
+
+    ''' <summary>The document of the row, as the till's last receipt opens it.</summary>
+    Private Sub dgDati_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgDati.CellDoubleClick
+        If e.RowIndex < 0 OrElse Val(If(dgDati.Rows(e.RowIndex).Cells("id_sys").Value, "").ToString) <= 0 Then Exit Sub
+        Dim frm As New frmScontrino With {.m_Id_DOC = CLng(dgDati.Rows(e.RowIndex).Cells("id_sys").Value)}
         frm.ShowDialog()
         frm.Dispose()
     End Sub

@@ -361,7 +361,8 @@ Partial Public Class frmStampanti
 
 #Region "Registratori di cassa"
     ''' <summary>
-    ''' The baud rate is for the serial models only: the network ones take their IP in the port box.
+    ''' The baud rate is for the serial models only: the network ones take their address in the port
+    ''' box as IP:PORT.
     ''' </summary>
     Private Sub cmbRegistratoreCassa_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbRegistratoreCassa.SelectedIndexChanged, cmbRegistratoreCassa2.SelectedIndexChanged
         Dim sModello As String = If(CType(sender, ComboBox).SelectedItem, String.Empty).ToString

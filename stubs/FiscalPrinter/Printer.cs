@@ -3,8 +3,10 @@
 // hex reply code, device and fiscal status) from its own state: the open document, the day,
 // the journal of printed documents and their totals. The field positions it reads from sale
 // ("3/"), payment ("5/") and refund ("-/") lines follow the shapes the client's CheckFormat
-// checks; the real device's meaning of them is not in the code base. Printed lines go to stdout
-// as "PRINT ..." so a test can read the paper.
+// checks; the real device's meaning of them is not in the code base. A receipt takes payment lines
+// until they cover its total; its lottery code is "I/code/0/". "</1/0/text/" prints a line of a
+// non-fiscal document and "Z/" is the daily closure (Z report), which resets the day's department
+// totals. Printed lines go to stdout as "PRINT ..." so a test can read the paper.
 using System;
 using System.Collections.Generic;
 using System.Globalization;
@@ -20,7 +22,7 @@ namespace FiscalPrinterStub
             public char Kind; // R receipt, C refund (credit note)
             public int Number, Z;
             public string Date;
-            public decimal Total;
+            public decimal Total, Paid;
             public bool Cancelled;
             public List<string> Lines = new List<string>();
         }
@@ -73,7 +75,7 @@ namespace FiscalPrinterStub
 
         string Execute(string cmd, string[] f)
         {
-            bool prints = f[0] == "3" || f[0] == "5" || f[0] == "-" || (f[0] == "@" && f.Length > 8 && f[8] == "1");
+            bool prints = f[0] == "3" || f[0] == "5" || f[0] == "-" || f[0] == "<" || f[0] == "Z" || (f[0] == "@" && f.Length > 8 && f[8] == "1");
             if (prints && paper == 0)
             {
                 paper = -1;
@@ -115,10 +117,28 @@ namespace FiscalPrinterStub
                     return Head("00");
                 case "5":
                     if (open == null) return Head("41");
-                    open.Lines.Add("PAGAMENTO " + Num(f, 2).ToString("0.00", Inv));
+                    open.Paid += Num(f, 2);
+                    open.Lines.Add("PAGAMENTO " + f[1] + " " + (f.Length > 3 ? f[3] + " " : "") + Num(f, 2).ToString("0.00", Inv));
                     Print(open.Lines.Last());
+                    if (open.Paid < open.Total) return Head("00");
                     open.Number = Last(open.Kind) + 1;
                     return Close(false);
+                case "I":
+                    if (open == null) return Head("41");
+                    open.Lines.Add("CODICE LOTTERIA " + f[1]);
+                    Print(open.Lines.Last());
+                    return Head("00");
+                case "<":
+                    Print(f.Length > 3 ? f[3] : "");
+                    return Head("00");
+                case "Z":
+                    if (open != null) return Head("14");
+                    var day = journal.Where(d => d.Z == zCount + 1 && !d.Cancelled).ToList();
+                    Print("CHIUSURA GIORNALIERA " + (zCount + 1) + " " + DateTime.Now.ToString("dd/MM/yy HH:mm"));
+                    Print("DOCUMENTI " + day.Count + " TOTALE " + day.Sum(d => d.Kind == 'R' ? d.Total : -d.Total).ToString("0.00", Inv));
+                    Array.Clear(deptQty, 0, deptQty.Length);
+                    Array.Clear(deptTot, 0, deptTot.Length);
+                    return Head("00") + ++zCount + "/";
                 case "+":
                     if (open == null) return Head("41");
                     return Close(true);
@@ -126,15 +146,18 @@ namespace FiscalPrinterStub
                 case "*":
                     return cursor.Count > 0 ? Head("00") + cursor.Dequeue() + "/" : Head("52");
                 case "z":
-                    if (Num(f, 1) != zCount + 1 || !DayOpen) return Head("0D");
+                    if (!Period(Num(f, 1))) return Head("0D");
                     return Head("00") + f[1] + "/0/" + xmlStatus + "/";
                 case "1":
-                    if (f.Length < 7 || f[1] != "98" || Num(f, 3) != zCount + 1 || !DayOpen) return Head("0D");
+                    if (f.Length < 7 || f[1] != "98" || !Period(Num(f, 3))) return Head("0D");
                     if (f[5] == "1") xmlStatus = 2;
                     return Head("00");
                 default: return Head("06");
             }
         }
+
+        /// <summary>True for a closed period (Z report) or the open one once it has a document.</summary>
+        bool Period(decimal n) => n >= 1 && (n <= zCount || (n == zCount + 1 && DayOpen));
 
         int Last(char kind) => journal.Where(d => d.Kind == kind && !d.Cancelled).Select(d => d.Number).DefaultIfEmpty(0).Max();
 
@@ -186,7 +209,7 @@ namespace FiscalPrinterStub
             return Head("00");
         }
 
-        /// <summary>The daily-takings XML of period z (the open one: the stand-in has no Z closure).</summary>
+        /// <summary>The daily-takings XML of period z .</summary>
         public string Xml(int z)
         {
             var docs = journal.Where(d => d.Z == z && !d.Cancelled).ToList();

@@ -1,0 +1,130 @@
+Imports System.Diagnostics
+Imports System.Net
+Imports System.Net.Sockets
+Imports RalnoRex
+
+''' <summary>
+''' The fiscal registers through the program's own drivers: the receipt's payments, the fiscal
+''' closing from the takings screen, and the Epson register over HTTPS, each against its printer
+''' stand-in (started here on a free loopback port) and the SQL Server stand-in.
+''' </summary>
+<Collection("SqlServer")>
+Public Class RegisterTests
+    Implements IDisposable
+
+    Private ReadOnly m_Utente As New Risponditore
+    Private ReadOnly m_Carta As New List(Of String)
+    Private m_Stampante As Process
+
+    Public Sub New(f As SqlServerFixture)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        m_Utente.Dispose()
+        If m_Stampante IsNot Nothing AndAlso Not m_Stampante.HasExited Then m_Stampante.Kill()
+        Imposta("m_RegCassaName", "")
+        Imposta("m_RegCassaCom", "")
+        Sql("DELETE FROM Documenti; DELETE FROM Tipo_Pagamenti")
+    End Sub
+
+    Private Shared Sub Sql(sSQL As String)
+        Chiama("mdlGenerale", "ExecuteQuery", sSQL, False, Nothing)
+    End Sub
+
+    Private Shared Function Valore(sSQL As String) As String
+        Dim dt As DataTable = Chiama("mdlGenerale", "getDataTable", sSQL, "Table", Nothing, False)
+        Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0).ToString)
+    End Function
+
+    ''' <summary>Starts a printer stand-in on a free port and points register 1 at it (IP:PORT).</summary>
+    Private Sub Stampante(sProgramma As String, sArgomenti As String)
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start() : Dim nPorta As Integer = CType(l.LocalEndpoint, IPEndPoint).Port : l.Stop()
+        Dim psi As New ProcessStartInfo(sProgramma, String.Format(sArgomenti, IO.Path.Combine(Radice(), "stubs"), nPorta)) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        m_Stampante = Process.Start(psi)
+        AddHandler m_Stampante.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then SyncLock m_Carta : m_Carta.Add(e.Data) : End SyncLock
+        m_Stampante.BeginOutputReadLine()
+        Assert.True(Threading.SpinWait.SpinUntil(Function() Carta().Contains("READY"), 30000))
+        Imposta("m_RegCassaCom", "127.0.0.1:" & nPorta)
+    End Sub
+
+    Private Function Carta() As String
+        SyncLock m_Carta
+            Return String.Join(vbLf, m_Carta)
+        End SyncLock
+    End Function
+
+    ''' <summary>
+    ''' A receipt's rows (13,00) and its document (a structure, typed so that VB doesn't copy it).
+    ''' </summary>
+    Private Shared Function Scontrino(ByRef oDoc As ValueType) As DataTable
+        Sql("INSERT INTO Documenti (tipoDocumento, Totale, ChiusuraCassa) VALUES ('SCO', 13, 0)")
+        Dim dt As New DataTable
+        For Each sColonna As String In {"id_art", "articolo", "quantita", "prezzo", "importo", "RepartoFiscale"}
+            dt.Columns.Add(sColonna)
+        Next
+        dt.Rows.Add(1, "Pizza Margherita", 2, "5", "10", 1)
+        dt.Rows.Add(2, "Acqua", 1, "3", "3", 2)
+        Dim oTipo As Type = GetType(clsSqlDB).Assembly.GetType("RalnoRex.mdlApplication+oDocumento", True)
+        oDoc = CType(Activator.CreateInstance(oTipo), ValueType)
+        oTipo.GetField("tId_Documento").SetValue(oDoc, CLng(Valore("SELECT MAX(id_sys) FROM Documenti")))
+        Return dt
+    End Function
+
+    ''' <summary>
+    ''' Paid 10,00 cash and 5,00 by card: each payment line reaches the register with the type of
+    ''' its payment, and the register closes the receipt once they cover the total.
+    ''' </summary>
+    <Fact>
+    Public Sub ScontrinoPagatoInDueVolteConIlTipoDiOgniPagamento()
+        Sql("INSERT INTO Tipo_Pagamenti (Codice, Descrizione) VALUES ('1', 'CONTANTI'); INSERT INTO Tipo_Pagamenti (Codice, Descrizione) VALUES ('2', 'CARTA DI CREDITO')")
+        Stampante("mono", """{0}/FiscalPrinter/bin/Debug/FiscalPrinterStub.exe"" --tcp {1}")
+        Dim oDoc As ValueType = Nothing
+        Dim dt As DataTable = Scontrino(oDoc)
+        Dim dtPagamenti As New DataTable
+        dtPagamenti.Columns.Add("Codice") : dtPagamenti.Columns.Add("Totale", GetType(Decimal)) : dtPagamenti.Columns.Add("Resto", GetType(Decimal))
+        dtPagamenti.Rows.Add("1", 10D, 0D)
+        dtPagamenti.Rows.Add("2", 5D, 0D)
+        Assert.True(Chiama("mdlRegCassa", "RCH_ETHScontrino", dt, 1L, 15D, "", 0L, dtPagamenti, "", oDoc, 0L, "", 1))
+        Dim sCarta As String = Carta()
+        Assert.Contains("PAGAMENTO 0 CONTANTI 10.00", sCarta)
+        Assert.Contains("PAGAMENTO 2 CARTA DI CREDITO 5.00", sCarta)
+        Assert.True(sCarta.IndexOf("DOC R 1 CHIUSO 13.00") > sCarta.IndexOf("CARTA DI CREDITO 5.00"))
+    End Sub
+
+    ''' <summary>
+    ''' The takings screen's fiscal closing prints the Z report on the register and gives the open
+    ''' documents the closing's number and date, as the management reports read them.
+    ''' </summary>
+    <Fact>
+    Public Sub ChiusuraFiscaleDalleIncassiChiudeIDocumenti()
+        Stampante("mono", """{0}/FiscalPrinter/bin/Debug/FiscalPrinterStub.exe"" --tcp {1}")
+        Imposta("m_RegCassaName", "RCH ETHERNET")
+        Imposta("m_Login_Type", "A")
+        Imposta("m_Login_User", "ADMIN")
+        Sql("INSERT INTO Documenti (tipoDocumento, Totale, ChiusuraCassa, Data) VALUES ('SCO', 7, 2, '01/03/2025')")
+        Sql("INSERT INTO Documenti (tipoDocumento, Totale, ChiusuraCassa, Data) VALUES ('SCO', 13, 0, '" & CStr(Today) & "')")
+        Using frm As New frmReportIncassiGiornalieri
+            frm.Show()
+            m_Utente.Premi("frmMsgBox", "btnOK")
+            Risponditore.Ctl(Of Button)(frm, "btnChiusuraCassa").PerformClick()
+        End Using
+        Assert.Contains("CHIUSURA GIORNALIERA 1", Carta())
+        Assert.Equal(13D, CDec(Valore("SELECT Totale FROM Documenti WHERE ChiusuraCassa=3")))
+        Assert.Equal(Today, CDate(Valore("SELECT ChiusuraCassaData FROM Documenti WHERE ChiusuraCassa=3")))
+    End Sub
+
+    ''' <summary>
+    ''' A receipt through the Epson driver to its HTTPS stand-in: printed there, and the document
+    ''' keeps the register's fiscal key (date;time;Z;number).
+    ''' </summary>
+    <Fact>
+    Public Sub ScontrinoEpsonConLaChiaveFiscale()
+        Stampante("dotnet", """{0}/EpsonPrinter/bin/Debug/EpsonPrinter.dll"" --port {1}")
+        Dim oDoc As ValueType = Nothing
+        Dim dt As DataTable = Scontrino(oDoc)
+        Assert.True(Chiama("mdlRegCassa", "EPSON_ETHScontrino", dt, 1L, 13D, "", 0L, Nothing, "", oDoc, 0L, "", 1, 0L, "", ""))
+        Assert.Contains("PIZZA MARGHERITA  2 X 5.00  REP.1  10.00", Carta())
+        Assert.Matches("^" & Today.ToString("dd/MM/yyyy") & ";\d\d:\d\d;1;1$", Valore("SELECT EcrResult FROM Documenti WHERE ChiusuraCassa=0"))
+    End Sub
+End Class
