@@ -44,7 +44,7 @@ Public Class frmCassaPrelievi
         Dim bolVersamento As Boolean = sender Is btnVersamento
         If bolVersamento AndAlso txtNote.Text = "PRELIEVO" Then txtNote.Text = "VERSAMENTO"
         mPrelievo = CDec(txtImporto.Text)
-        Using cmd As New SqlClient.SqlCommand("INSERT INTO Documenti (tipoDocumento, Data, Ora, Totale, Note, id_usr, id_cassa, Pagato) VALUES (@tipo, @d, @o, @t, @n, @u, @c, 1)", connDB)
+        Using cmd As New SqlClient.SqlCommand("INSERT INTO Documenti (tipoDocumento, Data, Ora, Totale, Note, id_usr, id_cassa, Pagato, Numero, ChiusuraCassa, ChiusuraTurno) VALUES (@tipo, @d, @o, @t, @n, @u, @c, 1, 0, 0, 0)", connDB)
             cmd.Parameters.AddWithValue("@tipo", If(bolVersamento, "VER", "PRE"))
             cmd.Parameters.AddWithValue("@d", Today)
             cmd.Parameters.AddWithValue("@o", TimeOfDay.ToString("HH:mm:ss"))

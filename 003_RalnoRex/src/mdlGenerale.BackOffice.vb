@@ -281,6 +281,8 @@ Partial Module mdlGenerale
             Case "FAQ" : Return "FATTURA ACQUISTO"
             Case "NCA" : Return "NOTA CREDITO ACQUISTO"
             Case "DIV" : Return "DIVISIONE CONTO"
+            Case "PRE" : Return "PRELIEVO"
+            Case "VER" : Return "VERSAMENTO"
         End Select
         Return sTipoDocumento.ToUpper
     End Function

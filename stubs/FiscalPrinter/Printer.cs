@@ -146,7 +146,7 @@ namespace FiscalPrinterStub
                 case "*":
                     return cursor.Count > 0 ? Head("00") + cursor.Dequeue() + "/" : Head("52");
                 case "z":
-                    if (!Period(Num(f, 1))) return Head("0D");
+                    if (!Period(Num(f, 1))) return Head("00") + "0/0/0/";
                     return Head("00") + f[1] + "/0/" + xmlStatus + "/";
                 case "1":
                     if (f.Length < 7 || f[1] != "98" || !Period(Num(f, 3))) return Head("0D");
