@@ -53,9 +53,9 @@ Public Class clsFatturaPA
             Return String.Empty
         End If
 
-        ' FAT reads from Clienti and FAC reads from Fornitori. For any other type dtCliente stays
-        ' empty, so the function returns at the next check.
-        If dtFattura.Rows(0).Item("TipoDocumento").ToString = "FAT" Then
+        ' FAT and NCV read from Clienti and FAC reads from Fornitori. For any other type dtCliente
+        ' stays empty, so the function returns at the next check.
+        If dtFattura.Rows(0).Item("TipoDocumento").ToString = "FAT" Or dtFattura.Rows(0).Item("TipoDocumento").ToString = "NCV" Then
             dtCliente = getDataTable("SELECT * FROM Clienti WHERE id_sys='" & dtFattura.Rows(0).Item("id_cli").ToString.Replace("'", "''") & "'", "Table", Nothing, True)
         ElseIf dtFattura.Rows(0).Item("TipoDocumento") = "FAC" Then
             dtCliente = getDataTable("SELECT * FROM Fornitori WHERE id_sys='" & dtFattura.Rows(0).Item("id_cli").ToString.Replace("'", "''") & "'", "Table", Nothing, True)
@@ -185,13 +185,13 @@ Public Class clsFatturaPA
                                           <SoggettoEmittente>CC</SoggettoEmittente>
                                       </FatturaElettronicaHeader>
 
-        ' Only FAT, NOT and XXX map to a type code. Any other value leaves TipoDocumento empty.
+        ' Only FAT, NCV and XXX map to a type code. Any other value leaves TipoDocumento empty.
         Dim sTipoDoc As String = String.Empty
         If dtFattura.Rows(0).Item("TipoDocumento").ToString = "FAT" Then
             sTipoDoc = "TD01"
         End If
 
-        If dtFattura.Rows(0).Item("TipoDocumento").ToString = "NOT" Then
+        If dtFattura.Rows(0).Item("TipoDocumento").ToString = "NCV" Then
             sTipoDoc = "TD04"
         End If
 

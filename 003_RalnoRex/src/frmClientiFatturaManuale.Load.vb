@@ -23,6 +23,10 @@ Partial Public Class frmClientiFatturaManuale
             txtID.Text = m_id_fatt_nota_credito.ToString
             CompilaFattura(True)
             CalcolaTotali()
+        ElseIf m_Id_DOC > 0 Then
+            txtID.Text = m_Id_DOC.ToString
+            CompilaFattura()
+            CalcolaTotali(True)
         ElseIf m_id_cliente > 0 Then
             CompilaCliente(m_id_cliente, True)
         End If

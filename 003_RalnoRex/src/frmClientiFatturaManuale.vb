@@ -64,6 +64,7 @@ Partial Public Class frmClientiFatturaManuale
     ''' </summary>
     Public m_id_cliente As Long
     Public m_id_fatt_nota_credito As Long
+    Public m_Id_DOC As Long
     Public m_Tipo As String
     Public m_tipo_fatturazione As Long
     Private m_listino_cliente As Integer

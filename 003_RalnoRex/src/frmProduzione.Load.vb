@@ -135,7 +135,7 @@ Partial Class frmProduzione
         ApriForm(frm)
     End Sub
 
-    Private Sub mnuFattureVendita_Click(sender As Object, e As EventArgs) Handles mnuFattureVendita.Click, mnuDocFatturaVendita.Click
+    Private Sub mnuFattureVendita_Click(sender As Object, e As EventArgs) Handles mnuFattureVendita.Click, mnuDocFatturaVendita.Click, mnuProFatturazione.Click
         ApriFatturaVendita("F")
     End Sub
 
@@ -178,7 +178,7 @@ Partial Class frmProduzione
         ApriForm(New frmReportArticoli)
     End Sub
 
-    Private Sub mnuPianoDeiConti_Click(sender As Object, e As EventArgs) Handles mnuPianoDeiConti.Click
+    Private Sub mnuPianoDeiConti_Click(sender As Object, e As EventArgs) Handles mnuPianoDeiConti.Click, mnuCentriDiCosto.Click
         ApriForm(New frmContabilitaPDC)
     End Sub
 
@@ -196,6 +196,99 @@ Partial Class frmProduzione
 
     Private Sub mnuRalveRix_Click(sender As Object, e As EventArgs) Handles mnuRalveRix.Click
         ApriForm(New frmExportRalveRix)
+    End Sub
+
+    Private Sub mnuAnaFornitori_Click(sender As Object, e As EventArgs) Handles mnuAnaFornitori.Click
+        If Not getAutorizzazioneUtente(m_Key_Frm_Fornitori, True, True) Then Exit Sub
+        Dim frm As New frmRicercaForm
+        frm.m_key = "TAB_FOR"
+        ApriForm(frm)
+    End Sub
+
+    Private Sub mnuProProdotti_Click(sender As Object, e As EventArgs) Handles mnuProProdotti.Click
+        If getAutorizzazioneUtente(m_Key_Frm_Prodotti, True, True) Then ApriForm(New frmArticoli)
+    End Sub
+
+    ''' <summary>
+    ''' The orders of a customer, as the production report opens them on the customer's id: the
+    ''' customer picked, or the one of the order double-clicked in the list.
+    ''' </summary>
+    Private Sub ApriOrdiniCliente(sIdCliente As String)
+        Dim frm As New frmClientiOrdine
+        frm.txtID.Text = sIdCliente
+        ApriForm(frm)
+    End Sub
+
+    Private Sub mnuCliOrdini_Click(sender As Object, e As EventArgs) Handles mnuCliOrdini.Click
+        Dim txtId As New TextBox, txtTesto As New TextBox
+        If SceltaCliente(Me, txtId, txtTesto, False, False) Then ApriOrdiniCliente(txtId.Text)
+        txtId.Dispose()
+        txtTesto.Dispose()
+    End Sub
+
+    Private Sub dgDati_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgDati.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
+        Dim sIdCliente As String = String.Empty
+        getRecord("Documenti", "id_sys", dgDati.Item("ID", e.RowIndex).Value.ToString, "id_cli", sIdCliente)
+        ApriOrdiniCliente(sIdCliente)
+    End Sub
+
+    ''' <summary>
+    ''' STAMPA DETTAGLIO: the chosen order's sheet with its rows (ODL).
+    ''' </summary>
+    Private Sub btnProduzione_Click(sender As Object, e As EventArgs) Handles btnProduzione.Click
+        If dgDati.CurrentRow IsNot Nothing Then StampaOrdineProduzionePDF(CLng(dgDati.CurrentRow.Cells("ID").Value), "", True, True)
+    End Sub
+
+    Private Sub mnuRepProduzioneDaOrdini_Click(sender As Object, e As EventArgs) Handles mnuRepProduzioneDaOrdini.Click, mnuProGestioneOrdini.Click
+        ApriForm(New frmProduzioneRepOrdini)
+    End Sub
+
+    Private Sub mnuProGestioneProduzione_Click(sender As Object, e As EventArgs) Handles mnuProGestioneProduzione.Click
+        ApriForm(New frmProduzioneRepProduzione)
+    End Sub
+
+    Private Sub mnuReportClienti_Click(sender As Object, e As EventArgs) Handles mnuReportClienti.Click
+        ApriForm(New frmReportClienti)
+    End Sub
+
+    Private Sub mnuBilancioAziendale_Click(sender As Object, e As EventArgs) Handles mnuBilancioAziendale.Click, mnuAnalisiConti.Click
+        ApriForm(New frmReportControlloGestione)
+    End Sub
+
+    ''' <summary>
+    ''' The VAT registers of the year, sales (FAT, NCV) then purchases (FAC, NCA), each closed by its
+    ''' TOTALE REGISTRO row, through the register print: one row per invoice and rate, or, for the
+    ''' liquidation, one per rate. The VAT of a row is its amount less its taxable amount. An empty
+    ''' last row stands where the print expects a grid's new row.
+    ''' </summary>
+    Private Sub mnuStampaRegistroIva_Click(sender As Object, e As EventArgs) Handles mnuStampaRegistroIva.Click, mnuStampaLiquidazioneIva.Click
+        Dim bolDettaglio As Boolean = sender Is mnuStampaRegistroIva
+        Dim sImponibile As String = "ISNULL(Documenti_Item.imponibile, Documenti_Item.importo * 100 / (100 + Documenti_Item.iva))"
+        Dim sSQL As String = "SELECT " & If(bolDettaglio, "Documenti.Data, Documenti.Numero, ISNULL(Fornitori.RagioneSociale, ISNULL(Clienti.Cognome,'') + ' ' + ISNULL(Clienti.Nome,''))", "@p0") &
+            " AS Destinatario, CAST(Documenti_Item.iva AS INT) AS CodIva, SUM(" & sImponibile & ") AS Imponibile, SUM(Documenti_Item.importo - " & sImponibile & ") AS Imposta" &
+            " FROM Documenti INNER JOIN Documenti_Item ON Documenti_Item.id_rif = Documenti.id_sys LEFT JOIN Clienti ON Documenti.id_cli = Clienti.id_sys LEFT JOIN Fornitori ON Documenti.id_for = Fornitori.id_sys" &
+            " WHERE Documenti.tipoDocumento IN (@p1, @p2) AND Documenti.Data BETWEEN @p3 AND @p4 GROUP BY " &
+            If(bolDettaglio, "Documenti.id_sys, Documenti.Data, Documenti.Numero, Fornitori.RagioneSociale, Clienti.Cognome, Clienti.Nome, ", "") & "Documenti_Item.iva ORDER BY " & If(bolDettaglio, "Documenti.Data, Documenti.Numero, ", "") & "Documenti_Item.iva"
+        Dim nAnno As Integer = CInt(Val(lblAnno.Text))
+        Dim dg As New DataGridView With {.AllowUserToAddRows = False}
+        For Each aRegistro As String() In {New String() {"VENDITE", "FAT", "NCV"}, New String() {"ACQUISTI", "FAC", "NCA"}}
+            Dim dt As DataTable = getDataTableParametri(sSQL, aRegistro(0), aRegistro(1), aRegistro(2), New Date(nAnno, 1, 1), New Date(nAnno, 12, 31, 23, 59, 59))
+            If dg.ColumnCount = 0 Then
+                For Each c As DataColumn In dt.Columns
+                    dg.Columns.Add(c.ColumnName, c.ColumnName)
+                Next
+            End If
+            For Each r As DataRow In dt.Rows
+                dg.Rows.Add(r.ItemArray)
+            Next
+            dg.Rows(dg.Rows.Add()).Cells("Destinatario").Value = "TOTALE REGISTRO " & aRegistro(0)
+        Next
+        dg.Rows.Add()
+        dg.Columns("Imponibile").DefaultCellStyle.Format = "N2"
+        dg.Columns("Imposta").DefaultCellStyle.Format = "N2"
+        StampaContabRegistriIva(dg, If(bolDettaglio, "REGISTRO IVA ", "LIQUIDAZIONE IVA ") & nAnno, "", Nothing, True)
+        dg.Dispose()
     End Sub
 #End Region
 

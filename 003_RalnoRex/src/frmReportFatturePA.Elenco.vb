@@ -3,22 +3,25 @@ Imports System.Data.SqlClient
 Partial Public Class frmReportFatturePA
 
     ''' <summary>
-    ''' The sales (FAT, NCE) or purchase (FAC) invoices of the chosen year with their e-invoice
-    ''' state (sdi_uuid, sdi_stato); m_tipo_report "A" lists the purchases.
+    ''' The sales invoices and credit notes (FAT, NCV) or purchase invoices (FAC) of the chosen year
+    ''' with their e-invoice state (sdi_uuid, sdi_stato), in the state chosen (FT, or none, all; a
+    ''' sales invoice with no state is still to be sent, FI); m_tipo_report "A" lists the purchases.
     ''' </summary>
     Private Sub CompilaElenco()
         Dim bolAcquisti As Boolean = m_tipo_report = "A"
         Dim sSQL As String = If(bolAcquisti,
             "SELECT Documenti.*, Fornitori.RagioneSociale AS Destinatario FROM Documenti LEFT JOIN Fornitori ON Documenti.id_for=Fornitori.id_sys WHERE Documenti.tipoDocumento='FAC'",
-            "SELECT Documenti.*, Clienti.Cognome AS Destinatario, Clienti.Nome AS DestinatarioNome, Clienti.CodiceUfficio FROM Documenti LEFT JOIN Clienti ON Documenti.id_cli=Clienti.id_sys WHERE Documenti.tipoDocumento IN ('FAT','NCE')")
+            "SELECT Documenti.*, Clienti.Cognome AS Destinatario, Clienti.Nome AS DestinatarioNome, Clienti.CodiceUfficio FROM Documenti LEFT JOIN Clienti ON Documenti.id_cli=Clienti.id_sys WHERE Documenti.tipoDocumento IN ('FAT','NCV')")
         sSQL &= " AND Documenti.Data BETWEEN @p0 AND @p1"
         If cmbPagate.SelectedIndex = 1 Then sSQL &= " AND NOT Documenti.Pagato=1"
         If cmbPagate.SelectedIndex = 2 Then sSQL &= " AND Documenti.Pagato=1"
+        If cmbStato.SelectedIndex >= 0 And cmbStato.SelectedIndex < 5 Then sSQL &= " AND ISNULL(NULLIF(Documenti.sdi_stato,''),'FI')=@p2"
         Dim nAnno As Integer = If(IsNumeric(cmbAnno.Text), CInt(cmbAnno.Text), Today.Year)
         Dim dt As New DataTable
         Using cn As New SqlConnection(m_ConnectionString), da As New SqlDataAdapter(sSQL & " ORDER BY Documenti.Data DESC, Documenti.Numero DESC", cn)
             da.SelectCommand.Parameters.AddWithValue("@p0", New Date(nAnno, 1, 1))
             da.SelectCommand.Parameters.AddWithValue("@p1", New Date(nAnno, 12, 31))
+            da.SelectCommand.Parameters.AddWithValue("@p2", Mid(cmbStato.Text, 1, 2))
             da.Fill(dt)
         End Using
         dgDati.Rows.Clear()
@@ -42,6 +45,8 @@ Partial Public Class frmReportFatturePA
             End With
         Next
         lblTitolo.Text = If(bolAcquisti, "FATTURE ACQUISTO ", "FATTURE VENDITA ") & nAnno
+        lblFattureScartate.Text = "SCARTATE " & dt.Select("sdi_stato='FS'").Length
+        lblFattureScartate.Visible = dt.Select("sdi_stato='FS'").Length > 0
         dgDati.ClearSelection()
     End Sub
 
@@ -61,7 +66,7 @@ Partial Public Class frmReportFatturePA
         CompilaElenco()
     End Sub
 
-    Private Sub cmbFiltri_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbAnno.SelectedIndexChanged, cmbPagate.SelectedIndexChanged
+    Private Sub cmbFiltri_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbAnno.SelectedIndexChanged, cmbPagate.SelectedIndexChanged, cmbStato.SelectedIndexChanged
         If CType(sender, Control).Focused Then CompilaElenco()
     End Sub
 
@@ -73,13 +78,102 @@ Partial Public Class frmReportFatturePA
         ExportGridToExcel(Me, dgDati, "fatture_pa_" & cmbAnno.Text, True, True)
     End Sub
 
-    ''' <summary>A purchase invoice opens in its editor, as the management report opens it.</summary>
+    ''' <summary>
+    ''' An invoice opens in its editor, as the management report opens a purchase invoice: a sales
+    ''' one as an invoice (F) or a credit note (N).
+    ''' </summary>
     Private Sub dgDati_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgDati.CellDoubleClick
-        If e.RowIndex < 0 OrElse m_tipo_report <> "A" Then Exit Sub
-        Dim frmTmp As New frmFornitoriFatturaManuale
-        frmTmp.m_Id_DOC = CLng(dgDati.Item("id_doc", e.RowIndex).Value)
-        frmTmp.ShowDialog()
-        frmTmp.Dispose()
+        If e.RowIndex < 0 Then Exit Sub
+        If m_tipo_report = "A" Then
+            Dim frmTmp As New frmFornitoriFatturaManuale
+            frmTmp.m_Id_DOC = CLng(dgDati.Item("id_doc", e.RowIndex).Value)
+            frmTmp.ShowDialog()
+            frmTmp.Dispose()
+        Else
+            Dim frmTmp As New frmClientiFatturaManuale
+            frmTmp.m_Tipo = If(dgDati.Item("TipoDocumento", e.RowIndex).Value.ToString = "NCV", "N", "F")
+            frmTmp.m_Id_DOC = CLng(dgDati.Item("id_doc", e.RowIndex).Value)
+            frmTmp.ShowDialog()
+            frmTmp.Dispose()
+        End If
+        CompilaElenco()
+    End Sub
+
+    ''' <summary>
+    ''' The export screen of the chosen sales invoice, which writes its XML file.
+    ''' </summary>
+    Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
+        If dgDati.SelectedRows.Count = 0 OrElse m_tipo_report = "A" Then Exit Sub
+        Dim frm As New frmFatturaPA
+        frm.m_id_fat = CLng(dgDati.SelectedRows(0).Cells("id_doc").Value)
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    ''' <summary>The folder of the XML files, as the export shows it.</summary>
+    Private Sub btnFileXML_Click(sender As Object, e As EventArgs) Handles btnFileXML.Click
+        Process.Start(m_Local_Dir_Fatture_Pa)
+    End Sub
+
+    ''' <summary>
+    ''' Received XML files become purchase invoices (SaveReceivingInvoice), as the management report
+    ''' imports them: a file whose name an invoice already carries as sdi_uuid is skipped.
+    ''' </summary>
+    Private Sub btnImportaXML_Click(sender As Object, e As EventArgs) Handles btnImportaXML.Click
+        Dim dlg As New OpenFileDialog With {.Title = "Importa Fattura Acquisto.xml", .Filter = "Fatture .xml|*.xml", .Multiselect = True}
+        Dim dt As New DataTable
+        For Each sColonna As String In {"sdi_xml", "sdi_guid", "partita_iva_fornitore", "data"}
+            dt.Columns.Add(sColonna)
+        Next
+        dlg.ShowDialog()
+        For Each sFile As String In dlg.FileNames
+            If getDataTableParametri("SELECT id_sys FROM Documenti WHERE sdi_uuid=@p0 AND TipoDocumento='FAC'", IO.Path.GetFileName(sFile)).Rows.Count > 0 Then
+                MsgBoxExt("Attenzione, la Fattura di Acquisto risulta già importata!" & vbNewLine & vbNewLine & IO.Path.GetFileName(sFile), False, False, False, Nothing, "")
+                Continue For
+            End If
+            dt.Rows.Clear()
+            dt.Rows.Add(IO.File.ReadAllText(sFile), IO.Path.GetFileName(sFile), String.Empty, String.Empty)
+            SaveReceivingInvoice(dt.Rows(0))
+        Next
+        dlg.Dispose()
+        m_tipo_report = "A"
+        CompilaElenco()
+    End Sub
+
+    ''' <summary>An electronic invoice file printed as a PDF (StampaPDFDaXml).</summary>
+    Private Sub btnXmlToPdf_Click(sender As Object, e As EventArgs) Handles btnXmlToPdf.Click
+        Dim dlg As New OpenFileDialog With {.Title = "Fattura Elettronica .xml", .Filter = "Fatture .xml|*.xml", .InitialDirectory = m_Local_Dir_Fatture_Pa}
+        If dlg.ShowDialog() = DialogResult.OK Then StampaPDFDaXml(IO.File.ReadAllText(dlg.FileName))
+        dlg.Dispose()
+    End Sub
+
+    Private Sub btnFilter_Click(sender As Object, e As EventArgs) Handles btnFilter.Click
+        pnlFilter.Visible = True
+        pnlFilter.BringToFront()
+    End Sub
+
+    Private Sub btnChiudiPopup_Click(sender As Object, e As EventArgs) Handles btnChiudiPopup.Click
+        pnlFilter.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' ESPORTA FATTURE: the XML file of each sales invoice and credit note of the period, with the
+    ''' popup's administration reference, customer and, when chosen, paid state.
+    ''' </summary>
+    Private Sub btnExportInit_Click(sender As Object, e As EventArgs) Handles btnExportInit.Click
+        Dim dt As DataTable = getDataTableParametri("SELECT Documenti.id_sys FROM Documenti LEFT JOIN Clienti ON Documenti.id_cli=Clienti.id_sys WHERE Documenti.tipoDocumento IN ('FAT','NCV') AND Documenti.Data BETWEEN @p0 AND @p1" &
+            " AND ISNULL(Documenti.RiferimentoAmministrazione,'') LIKE @p2 AND (ISNULL(Clienti.Cognome,'') + ' ' + ISNULL(Clienti.Nome,'')) LIKE @p3 AND (@p4 < 0 OR ISNULL(Documenti.Pagato,0)=@p4)",
+            txtDataDal.Value.Date, txtDataAl.Value.Date.AddDays(1).AddSeconds(-1), "%" & txtRiferimentoAmministrazione.Text & "%", "%" & txtRagioneSociale.Text & "%", cmbPagato.SelectedIndex)
+        For Each r As DataRow In dt.Rows
+            getXmlFatturaElettronica(r("id_sys").ToString, True, False)
+        Next
+        pnlFilter.Visible = False
+        MsgBoxExt("Fatture esportate: " & dt.Rows.Count & vbNewLine & m_Local_Dir_Fatture_Pa, False, False, False, Nothing, "")
+    End Sub
+
+    Private Sub lblFattureScartate_Click(sender As Object, e As EventArgs) Handles lblFattureScartate.Click
+        cmbStato.SelectedIndex = 4
+        CompilaElenco()
     End Sub
 
 End Class
