@@ -63,6 +63,7 @@ Partial Public Class frmCassa
             Try
                 cSerialPortBarcode.PortName = "COM" & My.Settings.LettoreBarcodeSeriale
                 cSerialPortBarcode.Open()
+                AscoltaPortaSeriale(cSerialPortBarcode)
             Catch ex As Exception
             End Try
         End If

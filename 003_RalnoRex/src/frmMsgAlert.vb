@@ -33,12 +33,13 @@ Public Class frmMsgAlert
         Me.Show()
     End Sub
 
+    ' Dispose rather than Close: Mono refuses to close a window while another screen is modal.
     Private Sub tTimer_Tick(sender As Object, e As EventArgs) Handles tTimer.Tick
         tTimer.Stop()
-        Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub lblText_Click(sender As Object, e As EventArgs) Handles lblText.Click, MyBase.Click
-        Me.Close()
+        Me.Dispose()
     End Sub
 End Class

@@ -48,6 +48,7 @@ Public Class frmScontrinoLotteria
 
             ' If the port cannot open, typed input still works.
             spBarcode.Open()
+            AscoltaPortaSeriale(spBarcode)
 
         Catch ex As Exception
             'DO NOTHING

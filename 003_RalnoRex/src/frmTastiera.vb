@@ -55,6 +55,26 @@ Public Class frmTastiera
         Return ctl
     End Function
 
+    ''' <summary>
+    ''' Run once the owner's modal loop has started: Mono disables every other window then, so the
+    ''' keyboard is enabled again; and it moves above (or below) the field it types into where it
+    ''' covers it and the screen leaves room.
+    ''' </summary>
+    Public Sub Posiziona()
+        If Me.IsDisposed Then Exit Sub
+        Me.Enabled = False : Me.Enabled = True
+        Dim ctl As Control = getControlloAttivo()
+        If ctl Is Nothing Then Exit Sub
+        Dim rCampo As Rectangle = ctl.RectangleToScreen(ctl.ClientRectangle)
+        Dim rArea As Rectangle = Screen.FromControl(ctl).WorkingArea
+        If Not rCampo.IntersectsWith(Me.Bounds) Then Exit Sub
+        If rCampo.Top - rArea.Top >= Me.Height Then
+            Me.Top = rCampo.Top - Me.Height
+        ElseIf rArea.Bottom - rCampo.Bottom >= Me.Height Then
+            Me.Top = rCampo.Bottom
+        End If
+    End Sub
+
     Public Sub Scrivi(sText As String)
         Dim ctl As Control = getControlloAttivo()
         If TypeOf ctl Is TextBoxBase Then
@@ -102,8 +122,9 @@ Public Class frmTastiera
         setMaiuscolo()
     End Sub
 
+    ' Dispose rather than Close: Mono refuses to close a window while another screen is modal.
     Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudi.Click
-        Me.Close()
+        Me.Dispose()
     End Sub
 #End Region
 

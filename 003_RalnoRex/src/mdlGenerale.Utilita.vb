@@ -205,4 +205,58 @@ Partial Module mdlGenerale
     End Function
 #End Region
 
+#Region "Apertura di file e cartelle"
+    ''' <summary>
+    ''' Mono 6.8 can't shell-open a document, a folder or an address: Process.Start with
+    ''' UseShellExecute ends in "Cannot find the specified file", as its own fallback to xdg-open is
+    ''' never reached. Set up with this module, before any screen: under Mono such a start goes to
+    ''' ShellExecute (the Windows API stand-in, which opens it with xdg-open, or lp for PRINT), so
+    ''' the program's calls stay as they are. Windows opens them itself.
+    ''' </summary>
+    Private ReadOnly m_ShellExecuteMono As Boolean = setShellExecuteMono()
+
+    Private Function setShellExecuteMono() As Boolean
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return False
+        Dim oPrefisso As New HarmonyLib.HarmonyMethod(GetType(mdlGenerale).GetMethod("ProcessStartShell", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic))
+        Call New HarmonyLib.Harmony("RalnoRex.ShellExecute").Patch(GetType(Process).GetMethod("Start", Type.EmptyTypes), prefix:=oPrefisso)
+        Return True
+    End Function
+
+    ''' <summary>Runs before Process.Start: False when ShellExecute has opened the file, folder or address.</summary>
+    Private Function ProcessStartShell(__instance As Process, ByRef __result As Boolean) As Boolean
+        Dim sFile As String = __instance.StartInfo.FileName
+        If Not __instance.StartInfo.UseShellExecute Then Return True
+        If Not sFile.Contains("://") Then sFile = sFile.Replace("\"c, "/"c)
+        If Not (Directory.Exists(sFile) OrElse File.Exists(sFile) OrElse sFile.Contains("://")) Then Return True
+        Dim nEsito As Long = ShellExecute(0, __instance.StartInfo.Verb, sFile, __instance.StartInfo.Arguments, __instance.StartInfo.WorkingDirectory, SW_SHOW)
+        If nEsito <= 32 Then Throw New ComponentModel.Win32Exception(CInt(nEsito))
+        __result = True
+        Return False
+    End Function
+#End Region
+
+#Region "Porte seriali"
+    ''' <summary>
+    ''' Mono on Linux never raises SerialPort.DataReceived. Called after a port opens: while it
+    ''' stays open, a background thread raises the event (through the port's own OnDataReceived)
+    ''' whenever bytes wait, so the form's handler reads them as on Windows, where this does nothing.
+    ''' </summary>
+    Public Sub AscoltaPortaSeriale(sp As IO.Ports.SerialPort)
+        Const Membri As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim oEvento As Reflection.MethodInfo = GetType(IO.Ports.SerialPort).GetMethod("OnDataReceived", Membri, Nothing, {GetType(IO.Ports.SerialDataReceivedEventArgs)}, Nothing)
+        If oEvento Is Nothing OrElse Not sp.IsOpen Then Exit Sub
+        Dim oArgs As Object = Activator.CreateInstance(GetType(IO.Ports.SerialDataReceivedEventArgs), Membri, Nothing, {IO.Ports.SerialData.Chars}, Nothing)
+        Dim t As New Threading.Thread(Sub()
+                                          Do While sp.IsOpen
+                                              Try
+                                                  If sp.BytesToRead > 0 Then oEvento.Invoke(sp, {oArgs})
+                                              Catch ex As Exception
+                                              End Try
+                                              Threading.Thread.Sleep(50)
+                                          Loop
+                                      End Sub) With {.IsBackground = True}
+        t.Start()
+    End Sub
+#End Region
+
 End Module

@@ -113,6 +113,7 @@ Module mdlWindowsUI
             frm.Show(frmOwner)
         End If
         frm.BringToFront()
+        frm.BeginInvoke(New MethodInvoker(AddressOf frm.Posiziona))
     End Sub
 
     ''' <summary>

@@ -575,6 +575,9 @@ namespace SqlServerStandIn
             if (!t[0].Is("SELECT")) return;
             int depth = 0, item = 0, start = 1;
             if (At(1)?.Is("DISTINCT") == true || At(1)?.Is("ALL") == true) start = 2;
+            if (At(start)?.Is("TOP") == true) start = At(start + 1)?.K == K.LP ? Match(start + 1) + 1 : start + 2;
+            if (At(start)?.Is("PERCENT") == true) start++;
+            if (At(start)?.Is("WITH") == true && At(start + 1)?.Is("TIES") == true) start += 2;
             for (int i = start; i <= t.Count; i++)
             {
                 var k = At(i);

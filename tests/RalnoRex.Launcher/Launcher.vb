@@ -37,6 +37,11 @@ Module Launcher
         Imposta("m_Local_Dir_Remote_Desktop", "RemoteDesktop")
         Imposta("m_Local_Dir_Fatture_Pa", "Fatture_Elettroniche")
 
+        ' Main's language step: LinguaSoftware, "SY" for the system's culture, IT when empty.
+        Dim sLingua As String = Impostazione("LinguaSoftware").ToString.ToUpper
+        If sLingua = "SY" Then sLingua = Mid(Globalization.CultureInfo.CurrentCulture.ToString, 1, 2).ToUpper
+        If sLingua = String.Empty Then sLingua = "IT"
+        Programma.GetType("RalnoRex.mdlGenerale", True).GetField("m_Language_System", Membri).SetValue(Nothing, sLingua)
         Programma.GetType("RalnoRex.mdlLanguage", True).GetMethod("LoadLanguage", Membri).Invoke(Nothing, Nothing)
         Chiama("setLogUtenti")
         Chiama("getImpostazioneIconeTavoli", -1, True)

@@ -1,6 +1,8 @@
 -- RalnoRex database schema (SQL Server, T-SQL): the tables and columns that the program's statements use,
 -- in their plainest working form. Every table has an id_sys IDENTITY key (clsSqlDB reads max(id_sys) after
--- each insert). Types follow how the code writes and reads each column. Run it once on a new, empty database.
+-- each insert). Types follow how the code writes and reads each column; a column that the code compares or
+-- sums but not every insert writes has the default the code expects (0, or '' for a state). Run it once on a new,
+-- empty database.
 
 CREATE TABLE Articoli (
     id_sys                   int IDENTITY(1,1) NOT NULL PRIMARY KEY,
@@ -10,8 +12,8 @@ CREATE TABLE Articoli (
     barcode                  nvarchar(255) NULL,
     Cantina                  nvarchar(255) NULL,
     Categoria                nvarchar(255) NULL,
-    CellBackColor            int NULL,
-    CellforeColor            int NULL,
+    CellBackColor            int NULL DEFAULT 0,
+    CellforeColor            int NULL DEFAULT 0,
     Codice                   nvarchar(255) NULL,
     CodiceFornitore          nvarchar(255) NULL,
     ControllaPrezzoZero      bit NULL,
@@ -22,9 +24,9 @@ CREATE TABLE Articoli (
     GestioneMagazzino        int NULL,
     GuidArticolo             nvarchar(64) NULL,
     GuidCloud                nvarchar(64) NULL,
-    id_cat                   int NULL,
-    id_for                   int NULL,
-    id_sca                   int NULL,
+    id_cat                   int NULL DEFAULT 0,
+    id_for                   int NULL DEFAULT 0,
+    id_sca                   int NULL DEFAULT 0,
     iva                      decimal(18,4) NULL,
     ivaA                     int NULL,
     Listino1                 decimal(18,4) NULL,
@@ -32,18 +34,18 @@ CREATE TABLE Articoli (
     listino3                 decimal(18,4) NULL,
     Listino4                 decimal(18,4) NULL,
     Listino5                 decimal(18,4) NULL,
-    MenuGiorno               int NULL,
+    MenuGiorno               int NULL DEFAULT 0,
     MenuGiornoPrezzoFisso    decimal(18,4) NULL,
     Note                     nvarchar(max) NULL,
     Peso                     decimal(18,4) NULL,
-    posizione                int NULL,
+    posizione                int NULL DEFAULT 0,
     Preferiti                int NULL,
     PreferitiTipo            int NULL,
-    PrezzoA                  decimal(18,4) NULL,
+    PrezzoA                  decimal(18,4) NULL DEFAULT 0,
     ProgressivoEdicola       nvarchar(255) NULL,
     QntScortaMinima          decimal(18,4) NULL,
     Regione                  nvarchar(255) NULL,
-    reparto_fiscale          int NULL,
+    reparto_fiscale          int NULL DEFAULT 0,
     richiedi_quantita        decimal(18,4) NULL,
     Sincronizza              int NULL,
     StampanteReparto         int NULL,
@@ -64,8 +66,8 @@ CREATE TABLE Articoli (
 CREATE TABLE Articoli_Barcode (
     id_sys   int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Barcode  nvarchar(255) NULL,
-    id_art   int NULL,
-    Quantita decimal(18,4) NULL
+    id_art   int NULL DEFAULT 0,
+    Quantita decimal(18,4) NULL DEFAULT 0
 );
 
 CREATE TABLE Articoli_Foto (
@@ -97,7 +99,7 @@ CREATE TABLE Articoli_Listini (
 CREATE TABLE Articoli_Menu_Giorno (
     id_sys int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     id_art int NULL,
-    Id_rif int NULL
+    Id_rif int NULL DEFAULT 0
 );
 
 CREATE TABLE Articoli_Traduzioni (
@@ -159,7 +161,7 @@ CREATE TABLE Categorie (
     gestione_magazzino   int NULL,
     GuidCloud            nvarchar(64) NULL,
     id_rep               int NULL,
-    id_rif               int NULL,
+    id_rif               int NULL DEFAULT 0,
     monitor_comande      int NULL,
     posizione            int NULL,
     qr_code              int NULL,
@@ -173,10 +175,10 @@ CREATE TABLE Categorie_Varianti (
     codice       nvarchar(255) NULL,
     descrizione  nvarchar(max) NULL,
     id_art       int NULL,
-    id_cat       int NULL,
-    id_dis       int NULL,
+    id_cat       int NULL DEFAULT 0,
+    id_dis       int NULL DEFAULT 0,
     posizione    int NULL,
-    prezzo       decimal(18,4) NULL,
+    prezzo       decimal(18,4) NULL DEFAULT 0,
     prezzo_con   decimal(18,4) NULL,
     prezzo_meno  decimal(18,4) NULL,
     prezzo_senza decimal(18,4) NULL,
@@ -203,7 +205,7 @@ CREATE TABLE Causali_Contabili (
 
 CREATE TABLE Causali_Contabili_Conti (
     id_sys    int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    id_cau    int NULL,
+    id_cau    int NULL DEFAULT 0,
     id_con    int NULL,
     Movimento nvarchar(255) NULL,
     Ordine    int NULL
@@ -243,17 +245,17 @@ CREATE TABLE Clienti (
     tag                  nvarchar(255) NULL,
     Telefono             nvarchar(255) NULL,
     Telefono2            nvarchar(255) NULL,
-    TipoFidelityCard     int NULL
+    TipoFidelityCard     int NULL DEFAULT 0
 );
 
 CREATE TABLE Clienti_Movimenti (
     id_sys        int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Data          datetime NULL,
     GuidMovimento nvarchar(64) NULL,
-    id_cli        int NULL,
+    id_cli        int NULL DEFAULT 0,
     Importo       decimal(18,4) NULL,
-    Minuti        decimal(18,4) NULL,
-    punti         decimal(18,4) NULL,
+    Minuti        decimal(18,4) NULL DEFAULT 0,
+    punti         decimal(18,4) NULL DEFAULT 0,
     tipo          nvarchar(255) NULL
 );
 
@@ -272,9 +274,9 @@ CREATE TABLE Documenti (
     autofattura                int NULL,
     Banca                      nvarchar(255) NULL,
     Canale                     nvarchar(255) NULL,
-    ChiusuraCassa              int NULL,
+    ChiusuraCassa              int NULL DEFAULT 0,
     ChiusuraCassaData          datetime NULL,
-    ChiusuraTurno              int NULL,
+    ChiusuraTurno              int NULL DEFAULT 0,
     CIG                        nvarchar(255) NULL,
     Coperti                    int NULL,
     Corrispettivo              decimal(18,4) NULL,
@@ -285,16 +287,16 @@ CREATE TABLE Documenti (
     DataRegistrazione          datetime NULL,
     GuidCloud                  nvarchar(64) NULL,
     GuidRicevutaFiscale        nvarchar(64) NULL,
-    id_cassa                   int NULL,
+    id_cassa                   int NULL DEFAULT 0,
     id_cat                     int NULL,
-    id_cli                     int NULL,
+    id_cli                     int NULL DEFAULT 0,
     id_con                     int NULL,
-    id_ddt                     int NULL,
-    id_for                     int NULL,
+    id_ddt                     int NULL DEFAULT 0,
+    id_for                     int NULL DEFAULT 0,
     id_poi                     int NULL,
-    id_pre                     int NULL,
-    id_tav                     int NULL,
-    id_usr                     int NULL,
+    id_pre                     int NULL DEFAULT 0,
+    id_tav                     int NULL DEFAULT 0,
+    id_usr                     int NULL DEFAULT 0,
     IdCausale                  nvarchar(255) NULL,
     IdCentroCosto              int NULL,
     Imponibile                 decimal(18,4) NULL,
@@ -306,13 +308,13 @@ CREATE TABLE Documenti (
     nome_ordine                nvarchar(255) NULL,
     Note                       nvarchar(max) NULL,
     NotePagamento              nvarchar(max) NULL,
-    Numero                     int NULL,
+    Numero                     int NULL DEFAULT 0,
     Ora                        nvarchar(8) NULL,
-    Pagato                     bit NULL,
-    Protocollo                 int NULL,
+    Pagato                     bit NULL DEFAULT 0,
+    Protocollo                 int NULL DEFAULT 0,
     Registro                   nvarchar(255) NULL,
     RiferimentoAmministrazione nvarchar(255) NULL,
-    Sconto                     decimal(18,4) NULL,
+    Sconto                     decimal(18,4) NULL DEFAULT 0,
     sdi_data                   datetime NULL,
     sdi_stato                  nvarchar(255) NULL,
     sdi_uuid                   nvarchar(64) NULL,
@@ -350,20 +352,20 @@ CREATE TABLE Documenti_Item (
     GuidCloud       nvarchar(64) NULL,
     GuidReparto     nvarchar(64) NULL,
     id_art          int NULL,
-    id_doc          int NULL,
-    id_iva          int NULL,
+    id_doc          int NULL DEFAULT 0,
+    id_iva          int NULL DEFAULT 0,
     id_poi          int NULL,
     id_rep          int NULL,
-    id_rif          int NULL,
+    id_rif          int NULL DEFAULT 0,
     imponibile      decimal(18,4) NULL,
     importo         decimal(18,4) NULL,
-    iva             decimal(18,4) NULL,
+    iva             decimal(18,4) NULL DEFAULT 0,
     Note            nvarchar(max) NULL,
     prezzo          decimal(18,4) NULL,
     PrezzoListino   decimal(18,4) NULL,
     progressivo     nvarchar(255) NULL,
     Quantita        decimal(18,4) NULL,
-    QuantitaSpedita decimal(18,4) NULL,
+    QuantitaSpedita decimal(18,4) NULL DEFAULT 0,
     Sconto          decimal(18,4) NULL,
     TipoSconto1     nvarchar(255) NULL,
     TipoSconto2     nvarchar(255) NULL,
@@ -375,7 +377,7 @@ CREATE TABLE Documenti_Pagamenti (
     id_sys              int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     CodicePagamento     nvarchar(255) NULL,
     GuidCloud           nvarchar(64) NULL,
-    id_doc              int NULL,
+    id_doc              int NULL DEFAULT 0,
     id_poi              int NULL,
     Importo             decimal(18,4) NULL,
     Ticket              bit NULL,
@@ -406,7 +408,7 @@ CREATE TABLE Magazzino_Articoli (
     id_art         int NULL,
     id_art_db      int NULL,
     Id_rif         int NULL,
-    id_riga_ordine int NULL,
+    id_riga_ordine int NULL DEFAULT 0,
     Note           nvarchar(max) NULL,
     prezzoA        decimal(18,4) NULL,
     prezzoV        decimal(18,4) NULL,
@@ -498,7 +500,7 @@ CREATE TABLE Preventivi_Item (
     id_art    int NULL,
     id_pre    int NULL,
     Posizione nvarchar(255) NULL,
-    Quantita  decimal(18,4) NULL
+    Quantita  decimal(18,4) NULL DEFAULT 0
 );
 
 CREATE TABLE Progressivi (
@@ -512,7 +514,7 @@ CREATE TABLE Progressivi (
 CREATE TABLE Reparti_Iva (
     id_sys      int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Descrizione nvarchar(max) NULL,
-    Iva         decimal(18,4) NULL
+    Iva         decimal(18,4) NULL DEFAULT 0
 );
 
 CREATE TABLE Sale (
@@ -565,18 +567,18 @@ CREATE TABLE Stampanti (
 
 CREATE TABLE Tavoli (
     id_sys                 int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    Asporto                bit NULL,
+    Asporto                bit NULL DEFAULT 0,
     Codice                 nvarchar(255) NULL,
-    Coperti                int NULL,
+    Coperti                int NULL DEFAULT 0,
     coperti_min            int NULL,
-    coperti_totali         int NULL,
+    coperti_totali         int NULL DEFAULT 0,
     id_icon                int NULL,
-    Id_Sal                 int NULL,
+    Id_Sal                 int NULL DEFAULT 0,
     nome                   nvarchar(255) NULL,
     note                   nvarchar(max) NULL,
     password               nvarchar(255) NULL,
-    PosX                   int NULL,
-    PosY                   int NULL,
+    PosX                   int NULL DEFAULT 0,
+    PosY                   int NULL DEFAULT 0,
     prenotazione_cap       nvarchar(255) NULL,
     prenotazione_citta     nvarchar(255) NULL,
     prenotazione_data      datetime NULL,
@@ -586,7 +588,7 @@ CREATE TABLE Tavoli (
     prenotazione_ora       nvarchar(8) NULL,
     prenotazione_provincia nvarchar(255) NULL,
     Prenotazione_Telefono  nvarchar(255) NULL,
-    prenotazione_tipo      nvarchar(255) NULL,
+    prenotazione_tipo      nvarchar(255) NULL DEFAULT '',
     Stato                  nvarchar(255) NULL,
     tag_nominativo         nvarchar(255) NULL,
     Visibile               bit NULL
@@ -604,8 +606,8 @@ CREATE TABLE Tavoli_Ordini (
     id_tav                  int NULL,
     Note                    nvarchar(max) NULL,
     Ora                     nvarchar(8) NULL,
-    progressivo_giornaliero int NULL,
-    Stato                   nvarchar(255) NULL,
+    progressivo_giornaliero int NULL DEFAULT 0,
+    Stato                   nvarchar(255) NULL DEFAULT '',
     Tag_Sottotavolo         nvarchar(255) NULL,
     tipo_asporto            nvarchar(255) NULL
 );
@@ -625,15 +627,15 @@ CREATE TABLE Tavoli_Ordini_Articoli (
     MenuGiorno        int NULL,
     Note              nvarchar(max) NULL,
     NoteMonitor       nvarchar(max) NULL,
-    Pagato            int NULL,
+    Pagato            int NULL DEFAULT 0,
     Posizione         int NULL,
-    Posto             int NULL,
+    Posto             int NULL DEFAULT 0,
     prezzo            decimal(18,4) NULL,
     Quantita          decimal(18,4) NULL,
     QuantitaScarico   decimal(18,4) NULL,
     Stampa            int NULL,
-    StatoComanda      nvarchar(255) NULL,
-    Turno             int NULL,
+    StatoComanda      nvarchar(255) NULL DEFAULT '',
+    Turno             int NULL DEFAULT 0,
     Variante          bit NULL
 );
 
@@ -642,7 +644,7 @@ CREATE TABLE tavoli_pagamenti (
     codice_rientro nvarchar(255) NULL,
     gruppo         nvarchar(255) NULL,
     guid_pagamento nvarchar(64) NULL,
-    id_tav         int NULL,
+    id_tav         int NULL DEFAULT 0,
     tipo_pagamento nvarchar(255) NULL
 );
 
@@ -708,14 +710,14 @@ CREATE TABLE Utenti_Push (
 -- Functions a user other than an administrator may use (getAutorizzazioneUtente; Funzione = m_Key_Fun_*/m_Key_Frm_*).
 CREATE TABLE Utenti_Autorizzazioni (
     id_sys   int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    id_usr   int NULL,
+    id_usr   int NULL DEFAULT 0,
     Funzione nvarchar(50) NULL
 );
 
 -- Attendance (frmDashTimbratura): one row from entry to exit, and the log of each stamp.
 CREATE TABLE Utenti_Presenze (
     id_sys  int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    id_usr  int NULL,
+    id_usr  int NULL DEFAULT 0,
     Data    datetime NULL,
     Entrata nvarchar(8) NULL,
     Uscita  nvarchar(8) NULL

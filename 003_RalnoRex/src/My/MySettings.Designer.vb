@@ -3,8 +3,8 @@ Option Explicit On
 
 Namespace My
 
-    ' The settings that the program reads through My.Settings, with their defaults (app.config
-    ' holds the same values). User-scoped settings are saved per user by My.Settings.Save().
+    ' The settings that the program reads through My.Settings, with their defaults. User-scoped
+    ' settings are saved per user by My.Settings.Save().
     Partial Friend NotInheritable Class MySettings
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("0")>

@@ -32,6 +32,17 @@ Namespace My
 #End If
 #End Region
 
+        ''' <summary>
+        ''' Mono's settings provider writes a setting that was read but never set with no value, so
+        ''' each one gets its own value again first, which Mono then serializes for the save.
+        ''' </summary>
+        Public Overrides Sub Save()
+            For Each oValore As Global.System.Configuration.SettingsPropertyValue In PropertyValues
+                oValore.PropertyValue = oValore.PropertyValue
+            Next
+            MyBase.Save()
+        End Sub
+
         Public Shared ReadOnly Property [Default]() As MySettings
             Get
 
