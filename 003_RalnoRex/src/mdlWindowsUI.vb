@@ -111,6 +111,7 @@ Module mdlWindowsUI
             frm.Owner = frmOwner
         Else
             frm.Show(frmOwner)
+            AddHandler frmOwner.Resize, Sub() frm.Posiziona()
         End If
         frm.BringToFront()
         frm.BeginInvoke(New MethodInvoker(AddressOf frm.Posiziona))
