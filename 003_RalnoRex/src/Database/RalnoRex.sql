@@ -38,14 +38,14 @@ CREATE TABLE Articoli (
     MenuGiornoPrezzoFisso    decimal(18,4) NULL,
     Note                     nvarchar(max) NULL,
     Peso                     decimal(18,4) NULL,
-    posizione                int NULL DEFAULT 0,
+    posizione                int NULL,
     Preferiti                int NULL,
     PreferitiTipo            int NULL,
     PrezzoA                  decimal(18,4) NULL DEFAULT 0,
     ProgressivoEdicola       nvarchar(255) NULL,
     QntScortaMinima          decimal(18,4) NULL,
     Regione                  nvarchar(255) NULL,
-    reparto_fiscale          int NULL DEFAULT 0,
+    reparto_fiscale          int NULL,
     richiedi_quantita        decimal(18,4) NULL,
     Sincronizza              int NULL,
     StampanteReparto         int NULL,
@@ -245,7 +245,7 @@ CREATE TABLE Clienti (
     tag                  nvarchar(255) NULL,
     Telefono             nvarchar(255) NULL,
     Telefono2            nvarchar(255) NULL,
-    TipoFidelityCard     int NULL DEFAULT 0
+    TipoFidelityCard     int NULL
 );
 
 CREATE TABLE Clienti_Movimenti (
@@ -310,8 +310,8 @@ CREATE TABLE Documenti (
     NotePagamento              nvarchar(max) NULL,
     Numero                     int NULL DEFAULT 0,
     Ora                        nvarchar(8) NULL,
-    Pagato                     bit NULL DEFAULT 0,
-    Protocollo                 int NULL DEFAULT 0,
+    Pagato                     bit NULL DEFAULT 1,
+    Protocollo                 int NULL,
     Registro                   nvarchar(255) NULL,
     RiferimentoAmministrazione nvarchar(255) NULL,
     Sconto                     decimal(18,4) NULL DEFAULT 0,
@@ -359,7 +359,7 @@ CREATE TABLE Documenti_Item (
     id_rif          int NULL DEFAULT 0,
     imponibile      decimal(18,4) NULL,
     importo         decimal(18,4) NULL,
-    iva             decimal(18,4) NULL DEFAULT 0,
+    iva             decimal(18,4) NULL,
     Note            nvarchar(max) NULL,
     prezzo          decimal(18,4) NULL,
     PrezzoListino   decimal(18,4) NULL,
@@ -514,7 +514,7 @@ CREATE TABLE Progressivi (
 CREATE TABLE Reparti_Iva (
     id_sys      int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Descrizione nvarchar(max) NULL,
-    Iva         decimal(18,4) NULL DEFAULT 0
+    Iva         decimal(18,4) NULL
 );
 
 CREATE TABLE Sale (
@@ -569,7 +569,7 @@ CREATE TABLE Tavoli (
     id_sys                 int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Asporto                bit NULL DEFAULT 0,
     Codice                 nvarchar(255) NULL,
-    Coperti                int NULL DEFAULT 0,
+    Coperti                int NULL,
     coperti_min            int NULL,
     coperti_totali         int NULL DEFAULT 0,
     id_icon                int NULL,
@@ -577,8 +577,8 @@ CREATE TABLE Tavoli (
     nome                   nvarchar(255) NULL,
     note                   nvarchar(max) NULL,
     password               nvarchar(255) NULL,
-    PosX                   int NULL DEFAULT 0,
-    PosY                   int NULL DEFAULT 0,
+    PosX                   int NULL,
+    PosY                   int NULL,
     prenotazione_cap       nvarchar(255) NULL,
     prenotazione_citta     nvarchar(255) NULL,
     prenotazione_data      datetime NULL,
@@ -629,7 +629,7 @@ CREATE TABLE Tavoli_Ordini_Articoli (
     NoteMonitor       nvarchar(max) NULL,
     Pagato            int NULL DEFAULT 0,
     Posizione         int NULL,
-    Posto             int NULL DEFAULT 0,
+    Posto             int NULL,
     prezzo            decimal(18,4) NULL,
     Quantita          decimal(18,4) NULL,
     QuantitaScarico   decimal(18,4) NULL,
