@@ -111,8 +111,10 @@ Module mdlWindowsUI
             frm.Owner = frmOwner
         Else
             frm.Show(frmOwner)
+            AddHandler frmOwner.Resize, Sub() frm.Posiziona()
         End If
         frm.BringToFront()
+        frm.BeginInvoke(New MethodInvoker(AddressOf frm.Posiziona))
     End Sub
 
     ''' <summary>
