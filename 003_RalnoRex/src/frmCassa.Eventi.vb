@@ -290,9 +290,21 @@ Partial Public Class frmCassa
         fxStampaTraining()
     End Sub
 
+    ''' <summary>
+    ''' The order goes to the invoice screen; once it has saved the invoice, the order is closed.
+    ''' </summary>
     Private Sub btnStampaFattura_Click(sender As Object, e As EventArgs) Handles btnStampaFattura.Click
         If dgArticoliOrdinati.RowCount = 0 Or Not CheckTotaleDocumento() Then Exit Sub
-        If StampaFatturaFiscale(False, CDec(lblTotale.Text), Nothing, Val(cmbTipoPagamento.SelectedValue)) Then ValoriDeafult()
+        Dim frm As New frmClientiFatture With {.mDataTableOrdine = RaggruppaArticoliStampa(dgArticoliOrdinati), .m_TavoloID = m_ID_Tavolo_Selezionato, .m_TavoloAsporto = m_SalaAsporto,
+                                               .m_FidelityIDCliente = m_FidelityClienteID, .m_TipoPagamento = CInt(Val(cmbTipoPagamento.SelectedValue)), .m_dtPagamenti = m_dtPagamenti}
+        frm.ShowDialog()
+        If frm.m_ResultIDFattura > 0 Then
+            setStatoTavolo(m_ID_Tavolo_Selezionato, "L")
+            setStatoOrdineDisattiva(m_ID_Tavolo_Selezionato, frm.m_ResultIDFattura, m_TAG_SottoTavolo)
+            m_TavoloStato = "L"
+            ValoriDeafult()
+        End If
+        frm.Dispose()
     End Sub
 
     Private Sub btnStampaPreconto_Click(sender As Object, e As EventArgs) Handles btnStampaPreconto.Click

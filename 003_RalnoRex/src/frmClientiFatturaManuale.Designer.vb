@@ -149,7 +149,7 @@ Partial Class frmClientiFatturaManuale
         Me.dgArticoli.Location = New System.Drawing.Point(12, 261)
         Me.dgArticoli.MultiSelect = False
         Me.dgArticoli.Name = "dgArticoli"
-        Me.dgArticoli.ReadOnly = True
+        Me.dgArticoli.ReadOnly = False
         Me.dgArticoli.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
         Me.dgArticoli.RowHeadersVisible = False
         Me.dgArticoli.RowHeadersWidth = 32
@@ -214,7 +214,7 @@ Partial Class frmClientiFatturaManuale
         Me.Quantita.DefaultCellStyle = DataGridViewCellStyle5
         Me.Quantita.HeaderText = "Quantità"
         Me.Quantita.Name = "Quantita"
-        Me.Quantita.ReadOnly = True
+        Me.Quantita.ReadOnly = False
         Me.Quantita.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '
         'UM
@@ -232,7 +232,7 @@ Partial Class frmClientiFatturaManuale
         Me.PrezzoV.DefaultCellStyle = DataGridViewCellStyle6
         Me.PrezzoV.HeaderText = "Prezzo"
         Me.PrezzoV.Name = "PrezzoV"
-        Me.PrezzoV.ReadOnly = True
+        Me.PrezzoV.ReadOnly = False
         Me.PrezzoV.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.PrezzoV.Width = 120
         '
@@ -242,7 +242,7 @@ Partial Class frmClientiFatturaManuale
         Me.Iva.DefaultCellStyle = DataGridViewCellStyle7
         Me.Iva.HeaderText = "Iva%"
         Me.Iva.Name = "Iva"
-        Me.Iva.ReadOnly = True
+        Me.Iva.ReadOnly = False
         Me.Iva.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.Iva.Width = 60
         '

@@ -10,6 +10,13 @@ Partial Public Class frmClientiFatturaManuale
         clsControllaCampi.addControl(txtDestinatario, "Destinatario", clsValidateDati.tipoControlli.testo)
         If MSQL_Name <> String.Empty Then lblConnection.Text = MSQL_Name
         CompilaComboPagamenti(cmbTipoPagamento)
+        If My.Settings.LettoreBarcodeSeriale > 0 Then
+            Try
+                cSerialPortBarcode.PortName = "COM" & My.Settings.LettoreBarcodeSeriale
+                cSerialPortBarcode.Open()
+            Catch ex As Exception
+            End Try
+        End If
         If m_Tipo = "N" Then
             lblTitolo.Text = "NOTA DI CREDITO"
         ElseIf m_Tipo = "D" Then
@@ -145,6 +152,12 @@ Partial Public Class frmClientiFatturaManuale
         DeletePagamenti()
         ExecuteQueryParametri("DELETE FROM Documenti_Item WHERE id_rif=@p0", Val(txtID.Text))
         ExecuteQueryParametri("DELETE FROM Documenti WHERE id_sys=@p0", Val(txtID.Text))
+        ' The stock movements its save wrote go too, and their items' stock is counted again.
+        Dim aArticoli As DataTable = getDataTableParametri("SELECT DISTINCT id_art FROM Magazzino_Articoli WHERE Id_rif=@p0 AND tab_rif='FATTURA'", Val(txtID.Text))
+        ExecuteQueryParametri("DELETE FROM Magazzino_Articoli WHERE Id_rif=@p0 AND tab_rif='FATTURA'", Val(txtID.Text))
+        For Each r As DataRow In aArticoli.Rows
+            AggiornaQntArticoli(CLng(r("id_art")))
+        Next
         btnNuovo_Click(Nothing, Nothing)
     End Sub
 
@@ -193,6 +206,31 @@ Partial Public Class frmClientiFatturaManuale
 
     Private Sub txtNumero_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtNumero.Validating
         e.Cancel = ValidateControl(ValidateTipoDati.Numerico, txtNumero, 0)
+    End Sub
+
+    Private Sub dgArticoli_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgArticoli.CellClick
+        If e.RowIndex < 0 OrElse e.ColumnIndex <> dgArticoli.Columns("imgScelta").Index Then Exit Sub
+        dgArticoli_UserDeletingRow(dgArticoli, New DataGridViewRowCancelEventArgs(dgArticoli.Rows(e.RowIndex)))
+        dgArticoli.Rows.RemoveAt(e.RowIndex)
+        CalcolaTotali()
+        BoolModifica = True
+    End Sub
+
+    Private Sub dgArticoli_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgArticoli.RowsAdded
+        BoolModifica = True
+    End Sub
+
+    ' The number is given on saving; a double click unlocks it, with the next free one to change.
+    Private Sub txtNumero_DoubleClick(sender As Object, e As EventArgs) Handles txtNumero.DoubleClick
+        txtNumero.ReadOnly = False
+        txtNumero.BackColor = Color.LightYellow
+        If txtNumero.Text = String.Empty Then txtNumero.Text = getNumeroDocumento(connDB, "Documenti", "numero", "data", dtData.Value.Year, If(m_Tipo = "N", "NCV", If(m_Tipo = "D", "NDV", "FAT")), cmbRegistro.Text)
+    End Sub
+
+    ' A code read by the serial barcode reader adds its item as a row.
+    Private Sub cSerialPortBarcode_DataReceived(sender As Object, e As IO.Ports.SerialDataReceivedEventArgs) Handles cSerialPortBarcode.DataReceived
+        Dim sBarcode As String = cSerialPortBarcode.ReadExisting.Trim
+        If sBarcode <> String.Empty Then Me.BeginInvoke(Sub() AggiungiArticolo(getArticoloByBarcode(sBarcode), 1D))
     End Sub
 
     Private Sub dgArticoli_KeyDown(sender As Object, e As KeyEventArgs) Handles dgArticoli.KeyDown

@@ -59,7 +59,7 @@ Partial Public Class frmClientiFatture
         If Val(txtIdCliente.Text) > 0 Then CompilaCliente(CLng(Val(txtIdCliente.Text)))
     End Sub
 
-    Private Sub txtTipoPagamento_Click(sender As Object, e As EventArgs) Handles txtTipoPagamento.Click, btnPagamenti.Click
+    Private Sub txtTipoPagamento_Click(sender As Object, e As EventArgs) Handles txtTipoPagamento.Click, btnPagamenti.Click, btnTextDown.Click
         Dim txtId As New TextBox, txtTesto As New TextBox
         If SceltaPagamenti(Me, txtId, txtTesto, "") Then setTextBoxPagamento(txtTipoPagamento, txtId.Text)
         txtId.Dispose()
@@ -79,6 +79,29 @@ Partial Public Class frmClientiFatture
             CalcolaTotali()
         End If
         frm.Dispose()
+    End Sub
+
+    ' A register chosen for a new invoice shows that register's next number.
+    Private Sub cmbRegistro_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbRegistro.SelectedIndexChanged
+        If cmbRegistro.Focused AndAlso txtID.Text = String.Empty Then lblNumero.Text = lblNumero.Text.Split("("c)(0).TrimEnd & " (" & getNumeroDocumento(connDB, "Documenti", "numero", "data", Year(txtData.Text), "FAT", cmbRegistro.Text) & ")"
+    End Sub
+
+    ' The amount paid is the total, or the taxable alone with split payment (the VAT is not cashed).
+    Private Sub cmbSplitPayment_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbSplitPayment.SelectedIndexChanged, gbDatiFattura.Enter
+        txtCorrispettivo.Text = If(cmbSplitPayment.Text = "SI", txtImponibile.Text, txtTotale.Text)
+    End Sub
+
+    Private Sub cmbTipoFattura_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbTipoFattura.SelectedIndexChanged
+        If cmbTipoFattura.Focused Then cmbSplitPayment.Text = If(cmbTipoFattura.SelectedIndex = 1, "SI", "NO")
+    End Sub
+
+    ' A company's tax code is its VAT number.
+    Private Sub txtCodFiscale_DoubleClick(sender As Object, e As EventArgs) Handles txtCodFiscale.DoubleClick
+        If txtCodFiscale.Text = String.Empty Then txtCodFiscale.Text = txtPartitaIva.Text
+    End Sub
+
+    Private Sub txtCodiceDestinatario_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCodiceDestinatario.KeyDown
+        If e.KeyCode = Keys.Enter Then SelectNextControl(txtCodiceDestinatario, True, True, True, True)
     End Sub
 
     Private Sub btnTastiera_Click(sender As Object, e As EventArgs) Handles btnTastiera.Click

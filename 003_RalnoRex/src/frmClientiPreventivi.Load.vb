@@ -125,7 +125,7 @@ Partial Public Class frmClientiPreventivi
         Next
         txtAcconto.Text = FormatNumber(0, 2)
         cmbStato.SelectedIndex = 0
-        cmbIvaArticoli.SelectedIndex = 0
+        cmbIvaArticoli.SelectedIndex = 1
         dgPreventivo.Rows.Clear()
         CalcolaTotali()
         tabPreventivo.SelectedIndex = 0
@@ -133,12 +133,12 @@ Partial Public Class frmClientiPreventivi
     End Sub
 
     Private Sub btnRicerca_Click(sender As Object, e As EventArgs) Handles btnRicerca.Click, tsbApri.Click, txtNumero.DoubleClick
-        Dim txtId As New TextBox, txtTesto As New TextBox
-        If SceltaPreventivo(Me, txtId, txtTesto, Val(txtCliente.Tag & "")) Then
-            txtID.Text = txtId.Text
+        Dim txtScelto As New TextBox, txtTesto As New TextBox
+        If SceltaPreventivo(Me, txtScelto, txtTesto, Val(txtCliente.Tag & "")) Then
+            txtID.Text = txtScelto.Text
             CompilaPreventivo()
         End If
-        txtId.Dispose()
+        txtScelto.Dispose()
         txtTesto.Dispose()
     End Sub
 
@@ -366,6 +366,14 @@ Partial Public Class frmClientiPreventivi
 
     Private Sub txtImporti_Validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles txtAcconto.Validating, txtImponibile.Validating, txtIva.Validating, txtTotale.Validating, txtNumero.Validating
         e.Cancel = ValidateControl(ValidateTipoDati.Numerico, sender, 2)
+    End Sub
+
+    Private Sub btnStampa_Click(sender As Object, e As EventArgs) Handles btnStampa.Click, tsbStampa.Click
+        If txtID.Text = String.Empty Then
+            MsgAlert("Attenzione, selezionare o salvare il preventivo.", "info")
+            Exit Sub
+        End If
+        StampaPreventivoClientePDF(CLng(txtID.Text), "", True)
     End Sub
 
     Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudi.Click

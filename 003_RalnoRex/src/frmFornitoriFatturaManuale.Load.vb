@@ -69,7 +69,7 @@ Partial Public Class frmFornitoriFatturaManuale
         CompilaFornitore(CLng(Val(r("id_for").ToString)))
         txtTipoPagamento.Tag = r("CodicePagamento").ToString
         txtTipoPagamento.Text = r("Pagamento").ToString
-        cmbIvaArticoli.SelectedIndex = CInt(Val(r("IvaArticoli").ToString))
+        cmbIvaArticoli.SelectedIndex = If(r("IvaArticoli").ToString = "True" OrElse r("IvaArticoli").ToString = "1", 1, 0)
         cmbPagato.SelectedIndex = If(r("Pagato").ToString = "True" OrElse r("Pagato").ToString = "1", 1, 0)
         cmbNaturaIva.Text = r("natura_iva").ToString
         txtAcconto.Text = FormatNumber(DecimaleDB(r("Acconto")), 2)
@@ -89,7 +89,7 @@ Partial Public Class frmFornitoriFatturaManuale
         For Each rArt As DataRow In dtRighe.Rows
             Dim sCodice As String = If(Val(rArt("id_art").ToString) > 0, If(rArt("Codice").ToString <> String.Empty, rArt("Codice").ToString, rArt("id_art").ToString), String.Empty)
             Dim nRiga As Integer = dgArticoli.Rows.Add(Nothing, If(bolNewDocument, 0, rArt("id_sys")), rArt("id_art").ToString, sCodice, rArt("CodiceFornitore").ToString, rArt("Articolo").ToString,
-                                                       FormatNumber(DecimaleDB(rArt("Quantita")), m_Decimal), FormatNumber(DecimaleDB(rArt("Prezzo")), m_Decimal), DecimaleDB(rArt("Iva")), FormatNumber(DecimaleDB(rArt("Importo")), 2))
+                                                       FormatNumber(DecimaleDB(rArt("Quantita")), m_Decimal), FormatNumber(If(cmbIvaArticoli.SelectedIndex = 0, ScorporaIva(DecimaleDB(rArt("Prezzo")), DecimaleDB(rArt("Iva")), m_Decimal), DecimaleDB(rArt("Prezzo"))), m_Decimal), DecimaleDB(rArt("Iva")), FormatNumber(DecimaleDB(rArt("Importo")), 2))
             If sCodice <> String.Empty Then dgArticoli.Rows(nRiga).DefaultCellStyle.BackColor = Color.LightGreen
         Next
         If bolNewDocument Then
@@ -222,6 +222,15 @@ Partial Public Class frmFornitoriFatturaManuale
             CalcolaTotali(False)
             e.Handled = True
         End If
+    End Sub
+
+    Private Sub dgArticoli_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgArticoli.RowsAdded
+        BoolModifica = True
+    End Sub
+
+    ' A self-invoice takes the next number of its own series; a supplier's invoice keeps the one typed.
+    Private Sub txtNumero_DoubleClick(sender As Object, e As EventArgs) Handles txtNumero.DoubleClick
+        If cmbAutofattura.SelectedIndex > 0 Then txtNumero.Text = getNumeroDocumento(connDB, "Documenti", "numero", "data", dtData.Value.Year, If(m_Tipo = "N", "NCA", "FAC"), "/AUT")
     End Sub
 
     Private Sub dgArticoli_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles dgArticoli.CellValidating

@@ -71,7 +71,7 @@ Partial Public Class frmFornitoriOrdini
         End Try
         For Each rArt As DataRow In dtRighe.Rows
             dgArticoli.Rows.Add(Nothing, rArt("id_sys"), rArt("id_art"), rArt("CodiceFornitore"), rArt("Articolo"), DecimaleDB(rArt("Quantita")),
-                                FormatNumber(DecimaleDB(rArt("prezzo")), 5), DecimaleDB(rArt("iva")), FormatNumber(DecimaleDB(rArt("importo")), 2), rArt("Note"))
+                                FormatNumber(If(cmbIvaArticoli.SelectedIndex = 0, ScorporaIva(DecimaleDB(rArt("prezzo")), DecimaleDB(rArt("iva")), 5), DecimaleDB(rArt("prezzo"))), 5), DecimaleDB(rArt("iva")), FormatNumber(DecimaleDB(rArt("importo")), 2), rArt("Note"))
         Next
         CalcolaTotali()
         boolModifica = False
@@ -139,12 +139,12 @@ Partial Public Class frmFornitoriOrdini
     End Sub
 
     Private Sub btnRicerca_Click(sender As Object, e As EventArgs) Handles btnRicerca.Click, tsbApri.Click, txtNumero.DoubleClick
-        Dim txtId As New TextBox, txtTesto As New TextBox
-        If SceltaFatturaAcquisto(Me, txtId, txtTesto, "ODA", Val(txtDestinatario.Tag & "")) Then
-            txtID.Text = txtId.Text
+        Dim txtScelto As New TextBox, txtTesto As New TextBox
+        If SceltaFatturaAcquisto(Me, txtScelto, txtTesto, "ODA", Val(txtDestinatario.Tag & "")) Then
+            txtID.Text = txtScelto.Text
             CompilaOrdine()
         End If
-        txtId.Dispose()
+        txtScelto.Dispose()
         txtTesto.Dispose()
     End Sub
 
@@ -193,13 +193,16 @@ Partial Public Class frmFornitoriOrdini
             oItem.sqlConnection = connDB
             oItem.sqlTable = "Documenti_Item"
             oItem.sqlSetField("id_doc", txtID.Text, clsSqlDB.sqlTipoDati.Numerico)
+            oItem.sqlSetField("id_rif", txtID.Text, clsSqlDB.sqlTipoDati.Numerico)
             oItem.sqlSetField("id_art", Val(oRow.Cells("id_art").Value & ""), clsSqlDB.sqlTipoDati.Numerico)
             oItem.sqlSetField("CodiceFornitore", oRow.Cells("Codice").Value & "", clsSqlDB.sqlTipoDati.Testo)
             oItem.sqlSetField("Articolo", oRow.Cells("Descrizione").Value & "", clsSqlDB.sqlTipoDati.Testo)
             oItem.sqlSetField("Quantita", DecimaleDB(oRow.Cells("Quantita").Value), clsSqlDB.sqlTipoDati.Numerico)
-            oItem.sqlSetField("prezzo", DecimaleDB(oRow.Cells("PrezzoA").Value), clsSqlDB.sqlTipoDati.Numerico)
+            ' Prices are stored with their VAT, as a supplier invoice stores them.
+            Dim nAliquota As Decimal = If(cmbIvaArticoli.SelectedIndex = 0, DecimaleDB(oRow.Cells("Iva").Value), 0)
+            oItem.sqlSetField("prezzo", PrezzoIvato(DecimaleDB(oRow.Cells("PrezzoA").Value), nAliquota, 5), clsSqlDB.sqlTipoDati.Numerico)
             oItem.sqlSetField("iva", DecimaleDB(oRow.Cells("Iva").Value), clsSqlDB.sqlTipoDati.Numerico)
-            oItem.sqlSetField("importo", DecimaleDB(oRow.Cells("Importo").Value), clsSqlDB.sqlTipoDati.Numerico)
+            oItem.sqlSetField("importo", PrezzoIvato(DecimaleDB(oRow.Cells("Importo").Value), nAliquota, 2), clsSqlDB.sqlTipoDati.Numerico)
             oItem.sqlSetField("Note", oRow.Cells("Note").Value & "", clsSqlDB.sqlTipoDati.Testo)
             oItem.sqlInsert(False)
             oRow.Cells("id_sys").Value = oItem.sqlID
@@ -331,6 +334,37 @@ Partial Public Class frmFornitoriOrdini
 
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
         ExportGridToExcel(Me, dgArticoli, "ordine_" & txtNumero.Text, True, True)
+    End Sub
+
+    Private Sub btnStampa_Click(sender As Object, e As EventArgs) Handles btnStampa.Click, tsbStampa.Click
+        If txtID.Text = String.Empty Then
+            MsgAlert("Attenzione, selezionare o salvare l'ordine.", "info")
+            Exit Sub
+        End If
+        StampaFatturaAcquistoPDF(CLng(txtID.Text), "", True, True)
+    End Sub
+
+    Private Sub btnAnagraficaFornitori_Click(sender As Object, e As EventArgs) Handles btnAnagraficaFornitori.Click
+        frmRicercaForm.m_key = "TAB_FOR"
+        frmRicercaForm.ShowDialog()
+        frmRicercaForm.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' The order, one line an item, sent to the supplier's phone through WhatsApp.
+    ''' </summary>
+    Private Sub btnWhatsApp_Click(sender As Object, e As EventArgs) Handles btnWhatsApp.Click
+        Dim sTelefono As String = String.Empty
+        getRecord("Fornitori", "id_sys", Val(txtDestinatario.Tag & ""), "Telefono", sTelefono)
+        frmMarketingWhatsApp.w_cliente = txtDestinatario.Text
+        frmMarketingWhatsApp.w_numero = FormatTelefonoText(sTelefono)
+        frmMarketingWhatsApp.w_messaggio = "ORDINE N." & txtNumero.Text & vbCrLf & String.Join(vbCrLf, dgArticoli.Rows.Cast(Of DataGridViewRow).Where(Function(o) Not o.IsNewRow).Select(Function(o) o.Cells("Quantita").Value & " x " & o.Cells("Descrizione").Value))
+        frmMarketingWhatsApp.ShowDialog()
+        frmMarketingWhatsApp.Dispose()
+    End Sub
+
+    Private Sub btnCaricoMagazzino_MouseMove(sender As Object, e As MouseEventArgs) Handles btnCaricoMagazzino.MouseMove
+        btnCaricoMagazzino.Cursor = Cursors.Hand
     End Sub
 
     Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudi.Click

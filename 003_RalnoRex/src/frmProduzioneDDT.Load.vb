@@ -20,6 +20,13 @@ Partial Public Class frmProduzioneDDT
         clsControllaCampi = New clsValidateDati
         clsControllaCampi.addControl(txtDestinatario, "Destinatario", clsValidateDati.tipoControlli.testo)
         If MSQL_Name <> String.Empty Then lblConnection.Text = MSQL_Name
+        If My.Settings.LettoreBarcodeSeriale > 0 Then
+            Try
+                cSerialPortBarcode.PortName = "COM" & My.Settings.LettoreBarcodeSeriale
+                cSerialPortBarcode.Open()
+            Catch ex As Exception
+            End Try
+        End If
         btnNuovo_Click(Nothing, Nothing)
         If m_IdCliente > 0 Then CompilaCliente(m_IdCliente)
         If m_NOTE <> String.Empty Then txtNote.Text = m_NOTE
@@ -272,6 +279,53 @@ Partial Public Class frmProduzioneDDT
 
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
         ExportGridToExcel(Me, dgArticoli, "ddt_" & txtNumero.Text, True, True)
+    End Sub
+
+    ''' <summary>
+    ''' The note's rows (quantity, item, price, amount) printed to PDF for its recipient.
+    ''' </summary>
+    Private Sub btnStampa_Click(sender As Object, e As EventArgs) Handles btnStampa.Click, tsbStampa.Click
+        Dim dt As New DataTable("Table")
+        For Each sColonna As String In {"Quantita", "Articolo", "Prezzo", "Importo"}
+            dt.Columns.Add(sColonna)
+        Next
+        For Each oRow As DataGridViewRow In dgArticoli.Rows
+            If oRow.IsNewRow OrElse Val(oRow.Cells("id_art").Value & "") = 0 Then Continue For
+            dt.Rows.Add(DecimaleDB(oRow.Cells("Quantita").Value), oRow.Cells("Descrizione").Value, DecimaleDB(oRow.Cells("PrezzoV").Value), Math.Round(DecimaleDB(oRow.Cells("PrezzoV").Value) * DecimaleDB(oRow.Cells("Quantita").Value), 2))
+        Next
+        StampaAnteprimaFatturaDDTFormatoPDF(CLng(Val(txtDestinatario.Tag & "")), dt)
+    End Sub
+
+    Private Sub btnScadenze_Click(sender As Object, e As EventArgs) Handles btnScadenze.Click
+        frmReportScadenze.ShowDialog()
+        frmReportScadenze.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Rows from an Excel sheet of barcodes and quantities, read as the goods-out screen reads it.
+    ''' </summary>
+    Private Sub btnImport_Click(sender As Object, e As EventArgs) Handles btnImport.Click
+        Dim dt As DataTable
+        Using frm As New frmArticoliCaricoScarico
+            dt = frm.getArticoliFromFileExcel()
+        End Using
+        If dt Is Nothing Then Exit Sub
+        For Each r As DataRow In dt.Rows
+            Dim id_art As Long = getArticoloByBarcode(r("Barcode").ToString, False)
+            If id_art > 0 Then SelezionaArticolo(id_art, DecimaleDB(r("Quantita")))
+        Next
+        CalcolaTotali()
+    End Sub
+
+    ' A code read by the serial barcode reader adds its item as a row.
+    Private Sub cSerialPortBarcode_DataReceived(sender As Object, e As IO.Ports.SerialDataReceivedEventArgs) Handles cSerialPortBarcode.DataReceived
+        Dim sBarcode As String = cSerialPortBarcode.ReadExisting.Trim
+        If sBarcode = String.Empty Then Exit Sub
+        Me.BeginInvoke(Sub()
+                           Dim id_art As Long = getArticoloByBarcode(sBarcode)
+                           If id_art > 0 Then SelezionaArticolo(id_art, 1)
+                           CalcolaTotali()
+                       End Sub)
     End Sub
 
     Private Sub btnTastiera_Click(sender As Object, e As EventArgs) Handles btnTastiera.Click

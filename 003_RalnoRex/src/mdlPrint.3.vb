@@ -30,7 +30,7 @@ Partial Module mdlPrint
         End If
         sNomeFatturaAttuale = getIntestatarioAttivita()
         ' Dots are removed from the business name because it becomes part of the file name.
-        sNomeFatturaAttuale = Replace(sNomeFatturaAttuale, ".", "")
+        sNomeFatturaAttuale = sNomeFatturaAttuale.Replace(".", "")
         ' The document number is padded to five digits, for example 42 gives "00042".
         sNumeroDoc = Format(CInt(rsTestataDoc.Rows(0)("numero").ToString), "00000")
         bolSplitPayment = CBool(rsTestataDoc.Rows(0)("SplitPayment").ToString)

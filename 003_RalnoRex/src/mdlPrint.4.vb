@@ -38,7 +38,7 @@ Partial Module mdlPrint
         sIntestatario = getIntestatarioAttivita()
         ' Dots are removed before the name goes into the file name, so "ABC S.r.l." becomes "ABC
         ' Srl" and then "abc srl".
-        sIntestatario = Replace(sIntestatario, ".", "")
+        sIntestatario = sIntestatario.Replace(".", "")
 
         ' The number is zero-padded to five digits so file names sort in order, e.g. 42 gives
         ' "00042".

@@ -36,7 +36,7 @@ Partial Module mdlPrint
         'recupero intestatario
         sIntestazione = getIntestatarioAttivita()
         ' Dots are removed from the business name because it becomes part of the file name.
-        sIntestazione = Replace(sIntestazione, ".", "")
+        sIntestazione = sIntestazione.Replace(".", "")
 
         ' The document id is padded to five digits: 42 becomes "00042".
         sCodClifor = Format(CInt(dtb.Rows(0).Item("id_sys").ToString()), "00000")
@@ -67,9 +67,10 @@ Partial Module mdlPrint
         End If
 
         ' A slash in the number, such as the "/AUT" suffix, would be read as a folder separator,
-        ' so every slash in the whole path becomes a dash: "15/AUT" ends up as "15-AUT".
-        ' Backslashes are kept.
-        sDir = Replace(sDir, "/", "-") 'per evitare errori nel nome del documento
+        ' so every slash of the file name, after the folder, becomes a dash: "15/AUT" ends up as
+        ' "15-AUT".
+        Dim nCartella As Integer = Len(If(sPath = String.Empty, mdlGenerale.m_Local_Dir_Temp, sPath))
+        sDir = Left(sDir, nCartella) & Replace(Mid(sDir, nCartella + 1), "/", "-") 'per evitare errori nel nome del documento
 
         '**************'
         '*** newPDF ***'
@@ -480,7 +481,7 @@ Partial Module mdlPrint
         Dim dtbImposta As Decimal = 0 'sommatoria di tutte le iva
         ' The VAT summary is built from every item row plus the discount, not only from the rows
         ' printed above.
-        Dim dtbIvaFattura As DataTable = getDataTableIvaFatturaPrimaNota(dtbItem, dSconto)
+        Dim dtbIvaFattura As DataTable = getDataTableIvaFatturaPrimaNota(getDataTableParametri("SELECT ISNULL(iva,0) AS aliquota, ROUND(importo*100.0/(100+ISNULL(iva,0)),2) AS importo FROM Documenti_Item WHERE id_rif=@p0", nIdFattura), dSconto)
         Dim contariga As Integer = 0
 
         For Each r As DataRow In dtbIvaFattura.Rows

@@ -33,7 +33,7 @@ Partial Module mdlPrint
         m_numero_descrizione = getIntestatarioAttivita()
 
         'tolgo gli eventuali punti dai termini sociale e commediale
-        m_numero_descrizione = Replace(m_numero_descrizione, ".", "")
+        m_numero_descrizione = m_numero_descrizione.Replace(".", "")
 
         ' The number is padded to five digits, e.g. 42 becomes "00042". The file name is then
         ' "pre_", the lowercased holder without dots, "_", the year of data, "_", that number and

@@ -32,7 +32,7 @@ Partial Module mdlPrint
 
 		nomeattivita = getIntestatarioAttivita()
 		' Dots are removed because the business name goes into the file name.
-		nomeattivita = Replace(nomeattivita, ".", "")
+		nomeattivita = nomeattivita.Replace(".", "")
 
 		' The day of the month padded to five digits, for example day 7 gives "00007". It is used
 		' both in the file name and as the document number.

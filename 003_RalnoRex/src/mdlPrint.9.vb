@@ -28,7 +28,7 @@ Partial Module mdlPrint
         sAzienda = getIntestatarioAttivita()
         ' Dots are removed and, below, spaces become underscores because the company name goes
         ' into the file name.
-        sAzienda = Replace(sAzienda, ".", "")
+        sAzienda = sAzienda.Replace(".", "")
         sNumFattura = xPathBody.<DatiGenerali>.<DatiGeneraliDocumento>.<Numero>.Value
 
 
