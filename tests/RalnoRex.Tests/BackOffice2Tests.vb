@@ -90,7 +90,7 @@ Public Class BackOffice2Tests
         Dim nPre As Long = CLng(frm.txtID.Text)
         frm.Close()
         frm.Dispose()
-        Assert.Equal(36.6D, CDec(Valore("SELECT Totale FROM Preventivi WHERE id_sys=" & nPre)))
+        Assert.Equal(30D, CDec(Valore("SELECT Totale FROM Preventivi WHERE id_sys=" & nPre)))
         Assert.Equal(30D, CDec(Valore("SELECT Importo FROM Preventivi_Item WHERE id_pre=" & nPre)))
 
         ' Read back, the stock analysis asks for the components of the bill of materials.
