@@ -4,6 +4,7 @@
 set -u
 cd "$(dirname "$0")"
 export LANG=it_IT.UTF-8 MONO_IOMAP=all
+export BROWSER=true   # a folder or file the program opens (xdg-open) opens nothing during the tests
 for mk in stubs/*/Makefile; do [ -f "$mk" ] && { make -s -C "$(dirname "$mk")" || exit 1; }; done
 dotnet build Enterprise.sln -nologo -v q -c Debug || exit 1
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)

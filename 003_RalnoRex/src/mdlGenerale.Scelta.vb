@@ -128,10 +128,10 @@ Partial Module mdlGenerale
 
     ''' <summary>
     ''' Purchase documents of type sTipoDocumento (FAC, NCA, ODA); nIdFornitore above zero keeps
-    ''' that supplier's only. A received invoice has its supplier's number in Note, and no Numero.
+    ''' that supplier's only. A received invoice has its supplier's number in Note, and Numero 0.
     ''' </summary>
     Public Function SceltaFatturaAcquisto(frmOwner As Form, ctlId As Object, ctlText As Object, sTipoDocumento As String, nIdFornitore As Long) As Boolean
-        Dim sSQL As String = "SELECT Documenti.id_sys, ISNULL(Documenti.Numero, Documenti.Note) AS Numero, Documenti.Data, Fornitori.RagioneSociale AS Fornitore, Documenti.Totale " &
+        Dim sSQL As String = "SELECT Documenti.id_sys, ISNULL(CAST(NULLIF(Documenti.Numero, 0) AS nvarchar(20)), Documenti.Note) AS Numero, Documenti.Data, Fornitori.RagioneSociale AS Fornitore, Documenti.Totale " &
                              "FROM Documenti LEFT JOIN Fornitori ON Documenti.id_for = Fornitori.id_sys WHERE Documenti.tipoDocumento = " & SqlTesto(sTipoDocumento)
         If nIdFornitore > 0 Then sSQL &= " AND Documenti.id_for = " & CLng(nIdFornitore)
         Return SceltaDati(frmOwner, ctlId, ctlText, "Documenti di Acquisto", sSQL & " ORDER BY Documenti.Data DESC", "id_sys", "Numero")

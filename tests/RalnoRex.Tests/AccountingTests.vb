@@ -103,10 +103,7 @@ Public Class AccountingTests
         AddHandler t.Tick, Sub()
                                For Each f As frmFatturaPA In Application.OpenForms.OfType(Of frmFatturaPA).ToList
                                    t.Stop()
-                                   Try
-                                       CType(f.Controls.Find("btnGeneraFatturaPA", True)(0), Button).PerformClick()
-                                   Catch ex As ComponentModel.Win32Exception
-                                   End Try
+                                   CType(f.Controls.Find("btnGeneraFatturaPA", True)(0), Button).PerformClick()
                                    f.Close()
                                Next
                            End Sub
