@@ -445,11 +445,11 @@ CREATE TABLE Messaggi_Predefiniti (
 CREATE TABLE Movimenti_Contabili (
     id_sys         int IDENTITY(1,1) NOT NULL PRIMARY KEY,
     Apertura       int NULL,
-    Avere          int NULL,
+    Avere          decimal(18,4) NULL,
     Cod_Causale    nvarchar(255) NULL,
     Conto          nvarchar(255) NULL,
     Conto_Tipo     nvarchar(255) NULL,
-    Dare           int NULL,
+    Dare           decimal(18,4) NULL,
     Desc_Causale   nvarchar(255) NULL,
     Descrizione    nvarchar(max) NULL,
     Doc_Anno       int NULL,
@@ -513,6 +513,7 @@ CREATE TABLE Progressivi (
 
 CREATE TABLE Reparti_Iva (
     id_sys      int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    Codice      nvarchar(255) NULL,
     Descrizione nvarchar(max) NULL,
     Iva         decimal(18,4) NULL
 );
