@@ -145,6 +145,7 @@ Partial Public Class frmArticoli
         ' Both grids read the item id from txtID, so they must run after it is filled.
         CompilaGridMenuGiorno()
         CompilaDistintaBase()
+        CompilaSchede()
 
         CaricaImmagine("")
 

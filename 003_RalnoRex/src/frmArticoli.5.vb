@@ -8,23 +8,31 @@ Partial Public Class frmArticoli
         CompilaCombo()
         AzzeraForm()
         If Val(txtID.Text) > 0 Then CompilaArticolo()
+        ' The serial barcode reader, as on the goods-in screen: "COM" and the setting's number.
+        If My.Settings.LettoreBarcodeSeriale > 0 Then
+            Try
+                cSerialPortBarcode.PortName = "COM" & My.Settings.LettoreBarcodeSeriale
+                cSerialPortBarcode.Open()
+            Catch ex As Exception
+            End Try
+        End If
     End Sub
 
     ''' <summary>
     ''' Categories (Categorie rows with no parent) and the kitchen printers; printer 0 is "Come da
-    ''' categoria", the category's own printer.
+    ''' categoria", the category's own printer. Printer ids are text, as CompilaArticolo selects them.
     ''' </summary>
     Private Sub CompilaCombo()
         cmbCategoria.DisplayMember = "Descrizione"
         cmbCategoria.ValueMember = "id_sys"
         cmbCategoria.DataSource = getDataTable("SELECT id_sys, Descrizione FROM Categorie WHERE ISNULL(id_rif,0)=0 ORDER BY Descrizione", "Table", Nothing, True)
-        Dim dtStampanti As DataTable = getDataTable("SELECT id_sys, reparto FROM Stampanti ORDER BY Reparto", "Table", Nothing, True)
-        dtStampanti.Rows.Add(0, "Come da categoria")
+        Dim dtStampanti As DataTable = getDataTable("SELECT CAST(id_sys AS nvarchar(10)) AS id_sys, reparto FROM Stampanti ORDER BY Reparto", "Table", Nothing, True)
+        dtStampanti.Rows.Add("0", "Come da categoria")
         For Each cmb As ComboBox In New ComboBox() {cmbStampanteReparto1, cmbStampanteReparto2, cmbStampanteReparto3}
             cmb.DisplayMember = "reparto"
             cmb.ValueMember = "id_sys"
             cmb.DataSource = dtStampanti.Copy
-            cmb.SelectedValue = 0
+            cmb.SelectedValue = "0"
         Next
     End Sub
 
@@ -63,8 +71,9 @@ Partial Public Class frmArticoli
         cmbSincroDeliveryTakeAway.SelectedIndex = 1
         cmbRepartoFiscale.SelectedIndex = 1
         gbDatiArticolo.Text = "Dati Articolo"
-        dgMenuGiorno.Rows.Clear()
-        dgDistintaBase.Rows.Clear()
+        For Each dg As DataGridView In {dgMenuGiorno, dgDistintaBase, dgBarcode, dgVarianti, dgMagazzino, dgFornitori}
+            dg.Rows.Clear()
+        Next
         picFotoArticolo.Image = Nothing
         m_modified = False
     End Sub
@@ -177,6 +186,25 @@ Partial Public Class frmArticoli
     End Sub
 
     ''' <summary>
+    ''' The bill of materials (Articoli_Legami_Scarico) and the daily menu (Articoli_Menu_Giorno)
+    ''' of the item, in place of those saved before, in the grids' order.
+    ''' </summary>
+    Private Sub SalvaGrigliaDistintaMenu()
+        ExecuteQueryParametri("DELETE FROM Articoli_Legami_Scarico WHERE id_rif=@p0", Val(txtID.Text))
+        For Each R As DataGridViewRow In dgDistintaBase.Rows
+            If R.IsNewRow OrElse Val(R.Cells("id_art").Value & "") = 0 Then Continue For
+            ExecuteQueryParametri("INSERT INTO Articoli_Legami_Scarico (id_rif, id_art, Descrizione, Um, Prezzo_Meno, Prezzo, Cassa, Quantita) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7)",
+                                  Val(txtID.Text), Val(R.Cells("id_art").Value & ""), R.Cells("Descrizione").Value & "", R.Cells("Um").Value & "", DecimaleDB(R.Cells("PrezzoMeno").Value),
+                                  DecimaleDB(R.Cells("Prezzo").Value), R.Cells("Cassa").Value & "" = "True", DecimaleDB(R.Cells("Quantita").Value))
+        Next
+        ExecuteQueryParametri("DELETE FROM Articoli_Menu_Giorno WHERE Id_rif=@p0", Val(txtID.Text))
+        For Each R As DataGridViewRow In dgMenuGiorno.Rows
+            If R.IsNewRow OrElse Val(R.Cells("MenuId_art").Value & "") = 0 Then Continue For
+            ExecuteQueryParametri("INSERT INTO Articoli_Menu_Giorno (id_art, Id_rif) VALUES (@p0, @p1)", Val(R.Cells("MenuId_art").Value & ""), Val(txtID.Text))
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Writes the card to Articoli, the columns CompilaArticolo reads: a new row when txtID is
     ''' empty (its id goes into txtID), else that row.
     ''' </summary>
@@ -246,6 +274,7 @@ Partial Public Class frmArticoli
         If bolOk Then
             m_save_last_id = Val(txtID.Text)
             m_modified = False
+            SalvaGrigliaDistintaMenu()
         End If
         Return bolOk
     End Function

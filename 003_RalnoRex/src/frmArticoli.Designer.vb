@@ -372,7 +372,7 @@ Partial Class frmArticoli
         'btnDuplica
         '
         Me.btnDuplica.Name = "btnDuplica"
-        Me.btnDuplica.Location = New System.Drawing.Point(148, 55)
+        Me.btnDuplica.Location = New System.Drawing.Point(728, 90)
         Me.btnDuplica.Size = New System.Drawing.Size(130, 28)
         Me.btnDuplica.Text = "Duplica"
         Me.pnlTop.Controls.Add(Me.btnDuplica)
@@ -1417,7 +1417,7 @@ Partial Class frmArticoli
         Me.dgMenuGiorno.Name = "dgMenuGiorno"
         Me.dgMenuGiorno.Location = New System.Drawing.Point(8, 80)
         Me.dgMenuGiorno.Size = New System.Drawing.Size(900, 220)
-        Me.dgMenuGiorno.AllowUserToAddRows = False
+        Me.dgMenuGiorno.AllowUserToAddRows = True
         Me.dgMenuGiorno.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.MenuImgScelta, Me.MenuImgEdit, Me.MenuId_sys, Me.MenuId_art, Me.MenuGruppo, Me.MenuCategoria, Me.MenuArticolo, Me.MenuDescrizione, Me.MenuPrezzoArticolo, Me.MenuPrezzo, Me.MenuTurno, Me.MenuTurnoStampa, Me.MenuFacoltativo, Me.MenuNota})
         Me.tabMenuDelGiorno.Controls.Add(Me.dgMenuGiorno)
         '
@@ -1565,7 +1565,7 @@ Partial Class frmArticoli
         Me.dgDistintaBase.Name = "dgDistintaBase"
         Me.dgDistintaBase.Location = New System.Drawing.Point(8, 50)
         Me.dgDistintaBase.Size = New System.Drawing.Size(900, 220)
-        Me.dgDistintaBase.AllowUserToAddRows = False
+        Me.dgDistintaBase.AllowUserToAddRows = True
         Me.dgDistintaBase.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.imgScelta, Me.id_sys, Me.id_art, Me.Descrizione, Me.Um, Me.PrezzoMeno, Me.Prezzo, Me.Cassa, Me.Quantita})
         Me.tabDistintaBase.Controls.Add(Me.dgDistintaBase)
         '
@@ -1646,7 +1646,7 @@ Partial Class frmArticoli
         Me.dgBarcode.Name = "dgBarcode"
         Me.dgBarcode.Location = New System.Drawing.Point(8, 438)
         Me.dgBarcode.Size = New System.Drawing.Size(900, 220)
-        Me.dgBarcode.AllowUserToAddRows = False
+        Me.dgBarcode.AllowUserToAddRows = True
         Me.dgBarcode.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.bar_id, Me.bar_barcode, Me.bar_quantita, Me.bar_data})
         Me.tabFornitori.Controls.Add(Me.dgBarcode)
         '
@@ -1786,6 +1786,7 @@ Partial Class frmArticoli
         Me.Codice.Name = "Codice"
         Me.Codice.HeaderText = "Codice"
         Me.TipoVariante.Name = "TipoVariante"
+        Me.TipoVariante.Items.AddRange(New Object() {"", "+/-", "+", "-", "Nota", "Formato"})
         Me.TipoVariante.HeaderText = "TipoVariante"
         Me.Variante.Name = "Variante"
         Me.Variante.HeaderText = "Variante"
@@ -1839,6 +1840,7 @@ Partial Class frmArticoli
         Me.KeyPreview = True
         Me.Name = "frmArticoli"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.Text = "Articoli"
         Me.ResumeLayout(False)
     End Sub

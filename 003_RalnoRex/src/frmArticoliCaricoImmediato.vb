@@ -84,7 +84,7 @@ Public Class frmArticoliCaricoImmediato
 
         On Error Resume Next
         '--- controllo della QUANTITA inserita
-        If IsNumeric(txtQuantita.Text) = False Then
+        If IsNumeric(txtQuantita.Text) = False OrElse CDec(txtQuantita.Text) = 0 Then
             strMsg = "Attenzione inserire una quantità valida!"
 
             MsgBoxExt(strMsg, False, False, False, Nothing, "")
@@ -203,7 +203,7 @@ Public Class frmArticoliCaricoImmediato
 
     Private Sub btnNumber_Click(sender As Object, e As System.EventArgs) Handles Button9.Click, Button8.Click, Button7.Click, Button6.Click, Button5.Click, Button4.Click, Button3.Click, Button2.Click, Button1.Click, Button10.Click
         '--- se il testo contiene lo zero, allora lo azzero inizialmente
-        If Me.txtQuantita.Text = "0" Then Me.txtQuantita.Clear()
+        If Me.txtQuantita.Text = "0" Or Me.txtQuantita.Text = FormatNumber(0, 2) Then Me.txtQuantita.Clear()
 
         '--- recupero lo stato del controllo testo
         If Me.txtQuantita.Text = String.Empty And sender.text = "0" Then

@@ -66,8 +66,9 @@ Partial Public Class frmArticoliCaricoScarico
         ' and S replaces the translated one from this call.
         setLanguage()
 
-        ' Called with Nothing for sender and args, so the reset handler must not depend on them.
-        btnNuovo_Click(Nothing, Nothing)
+        ' Called with Nothing for sender and args, so the reset handler must not depend on them. A
+        ' document the caller named in txtID_SYS is kept, so that it loads below.
+        If txtID_SYS.Text = String.Empty Then btnNuovo_Click(Nothing, Nothing)
 
         ' stato connessione
         If MSQL_Name <> String.Empty Then

@@ -371,7 +371,7 @@ Partial Public Class frmArticoliCaricoScarico
         clsSqlDocs = Nothing
 
         m_modified = False
-        sMsg = "Salvataggio effettuato con successo /n/n Vuoi rimanere su questa registrazione?"
+        sMsg = "Salvataggio effettuato con successo" & vbCrLf & vbCrLf & "Vuoi rimanere su questa registrazione?"
         getLanguage("key_message_rimanere_sulla_registrazione", sMsg, sMsg, False)
         ' Any answer other than OK clears the form; OK reloads the saved document from the
         ' database.

@@ -246,4 +246,103 @@ Partial Public Class frmArticoliCaricoScarico
                            CalcolaTotali(False)
                        End Sub)
     End Sub
+
+    ''' <summary>
+    ''' The recipient's own card: a new customer (goods-out, returns) or the suppliers' list.
+    ''' </summary>
+    Private Sub btnNuovoDestinatario_Click(sender As Object, e As EventArgs) Handles btnNuovoDestinatario.Click
+        If UCase(m_TIPO) = "C" Then
+            Dim frmLista As New frmRicercaForm
+            frmLista.m_key = "TAB_FOR"
+            frmLista.ShowDialog()
+            frmLista.Dispose()
+            Exit Sub
+        End If
+        Dim frm As New frmClienti
+        If frm.ShowDialog() = DialogResult.OK Then
+            txtDestinatario.Tag = frm.txtID.Text
+            txtDestinatario.Text = (frm.txtCognome.Text & " " & frm.txtNome.Text).Trim
+        End If
+        frm.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' The items of the goods-in's supplier, one row each, but for those already listed.
+    ''' </summary>
+    Private Sub btnArticoloFornitore_Click(sender As Object, e As EventArgs) Handles btnArticoloFornitore.Click
+        For Each r As DataRow In getDataTableParametri("SELECT id_sys FROM Articoli WHERE id_for=@p0 ORDER BY Articolo", Val(txtDestinatario.Tag & "")).Rows
+            If Not ControllaInserimentoArticolo(CLng(r("id_sys"))) Then SelezionaArticolo(dgArticoli.Rows.Add(), CInt(r("id_sys")), False, 1)
+        Next
+        CalcolaTotali(False)
+    End Sub
+
+    ''' <summary>
+    ''' A CSV list of read barcodes (a header row, then the barcode and optionally the quantity).
+    ''' </summary>
+    Private Sub btnbImportQRCode_Click(sender As Object, e As EventArgs) Handles btnbImportQRCode.Click
+        Dim dt As DataTable = getDataTableByCsv(vbCrLf, ";")
+        If dt Is Nothing Then Exit Sub
+        For Each r As DataRow In dt.Rows
+            Dim nId As Long = getArticoloByBarcode(r(0).ToString.Trim, False)
+            If nId > 0 Then SelezionaArticolo(dgArticoli.Rows.Add(), CInt(nId), False, If(dt.Columns.Count > 1 AndAlso IsNumeric(r(1)), CDec(r(1)), 1D))
+        Next
+        CalcolaTotali(False)
+    End Sub
+
+    Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
+        ExportGridToExcel(Me, dgArticoli, "magazzino_" & txtNumero.Text, True, True)
+    End Sub
+
+    Private Sub btnStampa_Click(sender As Object, e As EventArgs) Handles btnStampa.Click
+        StampaGrid(dgArticoli, lblTitolo.Text.Trim & " N. " & txtNumero.Text & " - " & txtDestinatario.Text, dtData.Text, Nothing, False, True, True, 0, False, False, True)
+    End Sub
+
+    Private Sub btnScadenze_Click(sender As Object, e As EventArgs) Handles btnScadenze.Click
+        frmReportScadenze.ShowDialog()
+        frmReportScadenze.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' The card of the row's item.
+    ''' </summary>
+    Private Sub dgArticoli_DoubleClick(sender As Object, e As EventArgs) Handles dgArticoli.DoubleClick
+        If dgArticoli.CurrentRow Is Nothing OrElse Val(dgArticoli.CurrentRow.Cells("id_art").Value & "") = 0 Then Exit Sub
+        Dim frm As New frmArticoli
+        frm.txtID.Text = dgArticoli.CurrentRow.Cells("id_art").Value.ToString
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' The picture column of the returns picks the returned item, as in the items' grid.
+    ''' </summary>
+    Private Sub dgReso_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgReso.CellClick
+        If e.RowIndex < 0 OrElse e.ColumnIndex <> dgReso.Columns("imgScelta2").Index Then Exit Sub
+        Dim txtId As New TextBox, txtDescr As New TextBox
+        If SceltaArticoloMagazzino(Me, txtId, txtDescr, "") Then
+            If e.RowIndex = dgReso.RowCount - 1 Then dgReso.Rows.Add()
+            SelezionaArticoloReso(e.RowIndex, CInt(txtId.Text), True)
+        End If
+        txtId.Dispose()
+        txtDescr.Dispose()
+    End Sub
+
+    Private Sub dgReso_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles dgReso.CellValidating
+        If dgReso.Columns(e.ColumnIndex).Name = "Quantita2" OrElse dgReso.Columns(e.ColumnIndex).Name.StartsWith("Prezzo") Then
+            If e.FormattedValue.ToString <> String.Empty AndAlso Not IsNumeric(e.FormattedValue) Then e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub dgReso_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgReso.RowsAdded
+        dgReso.Item(0, e.RowIndex).Value = Nothing
+    End Sub
+
+    Private Sub dgReso_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgReso.UserDeletingRow
+        If Val(e.Row.Cells("id_sys2").Value & "") = 0 Then Exit Sub
+        e.Cancel = Not recordDelete(connDB, "Magazzino_Articoli", "id_sys", e.Row.Cells("id_sys2").Value.ToString, True)
+    End Sub
+
+    Private Sub txtTotale_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtTotale.Validating, txtImponibile.Validating, txtPezzi.Validating
+        e.Cancel = ValidateControl(ValidateTipoDati.Numerico, sender, 2)
+    End Sub
 End Class

@@ -82,9 +82,9 @@ Public Class frmCategorieEdit
     End Sub
 
     ''' <summary>
-    ''' Loads the row with id_sys = m_ID and sets m_Tipo from it, so the panel choice in Load
-    ''' follows the stored row, not the caller's value. A non-empty Tag is what turns the save
-    ''' buttons from insert into update.
+    ''' Loads the row with id_sys = m_ID, the same columns the save buttons write, and sets m_Tipo
+    ''' from it, so the panel choice in Load follows the stored row, not the caller's value. A
+    ''' non-empty Tag is what turns the save buttons from insert into update.
     ''' </summary>
     Private Sub Compila()
         Dim dtbTable As DataTable
@@ -99,11 +99,28 @@ Public Class frmCategorieEdit
                 m_Tipo = "C"
                 txtCategoria.Tag = dtRow("id_sys").ToString
                 txtCategoria.Text = dtRow("descrizione").ToString
+                txtPosizioneCategoria.Text = Val(dtRow("posizione").ToString)
+                cmbCategoriaVisibile.SelectedIndex = If(dtRow("visibile").ToString = "True", 1, 0)
+                txtMonitorComandeCategorie.Text = Val(dtRow("monitor_comande").ToString)
+                cmbCategoriaEcr.Text = dtRow("ecr").ToString
             Else
                 m_Tipo = "S"
                 txtCategoria.Tag = dtRow("id_rif").ToString
+                getRecord("Categorie", "id_sys", dtRow("id_rif").ToString, "Descrizione", txtCategoria.Text)
                 txtSottocategoria.Tag = dtRow("id_sys").ToString
                 txtSottocategoria.Text = dtRow("descrizione").ToString
+                txtPosizioneSottoCategoria.Text = Val(dtRow("posizione").ToString)
+                CompilaComboCategorie(cmbReparto)
+                cmbReparto.SelectedValue = CInt(Val(dtRow("id_rep").ToString))
+                cmbSottocategoriaVisibile.SelectedIndex = If(dtRow("visibile").ToString = "True", 1, 0)
+                txtMonitorComandeSottocategorie.Text = Val(dtRow("monitor_comande").ToString)
+                cmbSottocategoriaEcr.Text = dtRow("ecr").ToString
+                cmbQrCode.SelectedIndex = Val(dtRow("qr_code").ToString)
+                cmbGestioneMagazzino.SelectedIndex = Val(dtRow("gestione_magazzino").ToString)
+                txtCentroCosto.Text = dtRow("centro_costo").ToString
+                cmbFineTurno.SelectedIndex = Val(dtRow("fine_turno").ToString)
+                txtYouCanEatCountPranzo.Text = Val(dtRow("YouCanEatCountPranzo").ToString)
+                txtYouCanEatCount.Text = Val(dtRow("YouCanEatCount").ToString)
             End If
         Next
         dtbTable.Dispose()

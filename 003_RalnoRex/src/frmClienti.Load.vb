@@ -133,7 +133,7 @@ Partial Public Class frmClienti
     ''' </summary>
     Private Sub StampaRicaricaFidelityCard(sCard As String, sCognome As String, sNome As String, sRiferimento As String, nEuro As Decimal, nMinuti As Decimal, sDescrizione As String)
         Dim oClsPrint80mm As New clsPrint80mm
-        If My.Settings.StampantePreconto <> String.Empty Then oClsPrint80mm.m_printer_name = My.Settings.StampantePreconto
+        If My.Settings.StampantePreconto <> "Stampante Predefinita" Then oClsPrint80mm.m_printer_name = My.Settings.StampantePreconto
         oClsPrint80mm.PrintIntestazioneAzienda(1, 9, False, 0, False, False, False)
         oClsPrint80mm.PrintRow("", 0, 10, False, 0, False, "")
         oClsPrint80mm.PrintRow("RICARICA FIDELITY CARD N. " & sCard, 1, 10, True, 0, False, "")
@@ -208,4 +208,114 @@ Partial Public Class frmClienti
         e.Cancel = ValidateControl(ValidateTipoDati.Numerico, sender, 2)
     End Sub
 
+    Private Sub frmClienti_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        clsControllaCampi.Dispose()
+        clsControllaCampi = Nothing
+    End Sub
+
+    Private Sub frmClienti_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then btnChiudi_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Enter in these boxes goes on to the next field.
+    ''' </summary>
+    Private Sub txtFidelityCard_KeyDown(sender As Object, e As KeyEventArgs) Handles txtFidelityCard.KeyDown, txtFidelityCardPassword.KeyDown, txtCodiceDestinatarioSDI.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        e.SuppressKeyPress = True
+        SelectNextControl(sender, True, True, True, True)
+    End Sub
+
+    ''' <summary>
+    ''' A card number is refused when another customer holds it.
+    ''' </summary>
+    Private Sub txtFidelityCard_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtFidelityCard.Validating
+        Dim sId As String = String.Empty
+        If txtFidelityCard.Text <> String.Empty Then getRecord("Clienti", "NTessera", txtFidelityCard.Text, "id_sys", sId)
+        If Val(sId) = 0 OrElse sId = txtID.Text Then Exit Sub
+        MsgBoxExt("Attenzione, la fidelity card " & txtFidelityCard.Text & " è già associata ad un altro cliente!", True)
+        e.Cancel = True
+    End Sub
+
+    Private Sub txtFidelityCardPassword_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtFidelityCardPassword.Validating
+        e.Cancel = ValidateControl(ValidateTipoDati.PasswordNumerica, sender, 0)
+    End Sub
+
+    Private Sub btnEliminaFidelity_Click(sender As Object, e As EventArgs) Handles btnEliminaFidelity.Click
+        If txtFidelityCard.Text = String.Empty OrElse MsgBoxExt("Vuoi togliere la fidelity card " & txtFidelityCard.Text & " al cliente?", False, False, True) <> DialogResult.OK Then Exit Sub
+        For Each txt As TextBox In {txtFidelityCard, txtFidelityCardPassword, txtFidelityCardScadenza}
+            txt.Clear()
+        Next
+        cmbTipoFidelityCard.SelectedIndex = -1
+        m_modified = True
+    End Sub
+
+    ''' <summary>
+    ''' The card's credit and state, in the fidelity card window the till opens.
+    ''' </summary>
+    Private Sub btnFidelityCard_Click(sender As Object, e As EventArgs) Handles btnFidelityCard.Click
+        If Val(txtID.Text) = 0 OrElse txtFidelityCard.Text = String.Empty Then Exit Sub
+        Dim frm As New frmClientiFidelityCard
+        frm.m_id_cliente = Val(txtID.Text)
+        frm.ShowDialog()
+        frm.Dispose()
+        CompilaMovimentiFidelity()
+    End Sub
+
+    Private Sub btnFidelityPagamento_Click(sender As Object, e As EventArgs) Handles btnFidelityPagamento.Click
+        FidelityCaricaEuroPagamenti()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the customer that has the VAT number typed, as the invoice screen does.
+    ''' </summary>
+    Private Sub btnFindPiva_Click(sender As Object, e As EventArgs) Handles btnFindPiva.Click
+        Dim sId As String = String.Empty
+        If txtPartitaIva.Text.Trim = String.Empty Then Exit Sub
+        getRecord("Clienti", "PartitaIva", txtPartitaIva.Text.Trim, "id_sys", sId)
+        If Val(sId) > 0 Then CompilaCliente(CLng(Val(sId))) Else MsgBoxExt("Cliente non trovato!", True, True, False, Nothing, "")
+    End Sub
+
+    Private Sub btnImportExcel_Click(sender As Object, e As EventArgs) Handles btnImportExcel.Click
+        ImportAnagraficaClientiSeldeDex()
+    End Sub
+
+    Private Sub btnReportRicariche_Click(sender As Object, e As EventArgs) Handles btnReportRicariche.Click
+        frmReportRicaricheCard.bolWebAppFilter = True
+        frmReportRicaricheCard.ShowDialog()
+        frmReportRicaricheCard.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' The customer's unpaid documents (mdlPrint's summary of the open account).
+    ''' </summary>
+    Private Sub btnStampa_Click(sender As Object, e As EventArgs) Handles btnStampa.Click
+        If Val(txtID.Text) = 0 Then Exit Sub
+        StampaAnteprimaFatturaFormatoPDF(Val(txtID.Text), getDataTableParametri("SELECT Documenti.id_sys AS id_doc, Documenti.Totale, Documenti.Numero, Documenti.Data, Clienti.NTessera AS Card FROM Documenti INNER JOIN Clienti ON Documenti.id_cli=Clienti.id_sys WHERE Documenti.id_cli=@p0 AND ISNULL(Documenti.Pagato,0)=0 AND Documenti.Totale<>0 AND Documenti.tipoDocumento<>'DEL' ORDER BY Documenti.Data", Val(txtID.Text)))
+    End Sub
+
+    Private Sub btnWhatsApp_Click(sender As Object, e As EventArgs) Handles btnWhatsApp.Click
+        frmMarketingWhatsApp.w_cliente = (txtCognome.Text & " " & txtNome.Text).Trim
+        frmMarketingWhatsApp.w_numero = FormatTelefonoText(If(txtTelefono.Text <> String.Empty, txtTelefono.Text, txtTelefono2.Text))
+        frmMarketingWhatsApp.ShowDialog()
+        frmMarketingWhatsApp.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' WhatsApp needs a phone number.
+    ''' </summary>
+    Private Sub txtTelefono_TextChanged(sender As Object, e As EventArgs) Handles txtTelefono.TextChanged, txtTelefono2.TextChanged
+        btnWhatsApp.Enabled = txtTelefono.Text <> String.Empty OrElse txtTelefono2.Text <> String.Empty
+    End Sub
+
+    ''' <summary>
+    ''' The document of the row, with its lines.
+    ''' </summary>
+    Private Sub dgMovimentoContabile_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgMovimentoContabile.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
+        Dim frm As New frmScontrino
+        frm.m_Id_DOC = Val(dgMovimentoContabile("id_doc", e.RowIndex).Value & "")
+        frm.ShowDialog()
+        frm.Dispose()
+    End Sub
 End Class

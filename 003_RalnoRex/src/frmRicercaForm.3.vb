@@ -18,7 +18,7 @@ Partial Public Class frmRicercaForm
         If m_key.ToUpper = "TAB_CAS" Then
             ' Unlike the narrow-window block below, these lookups are not guarded by Contains. A
             ' TAB_CAS grid must have both an ID and a Stock column, or this line fails.
-            Me.dgView.Columns("ID").Visible = False
+            Me.dgView.Columns("id").Visible = False
             ' This runs before the loop, and the loop's "stock" case sets only width, alignment
             ' and null display, never Visible. The hide from the permission check therefore
             ' survives the loop.

@@ -59,6 +59,8 @@ Partial Public Class frmRicercaForm
         dgView.DataSource = getDataTable(m_sql, "Table", Nothing, True)
         setRisezeColumns()
         FilterApply()
+        picProgress.Visible = False
+        dgView.Visible = True
     End Sub
 
     Private Sub txtFilter_TextChanged(sender As Object, e As EventArgs) Handles txtFilter1.TextChanged, txtFilter2.TextChanged, txtFilter3.TextChanged, txtFilter4.TextChanged, txtFilter5.TextChanged, txtFilter6.TextChanged
@@ -87,11 +89,30 @@ Partial Public Class frmRicercaForm
                 Dim frm As New frmCategorieEdit
                 frm.m_ID = Val(sId)
                 If sId <> String.Empty Then frm.m_Tipo = dgView("Tipo", dgView.CurrentCell.RowIndex).Value.ToString
+                ' NUOVO on a category row offers a new subcategory of it (m_Tipo "S" with its parent).
+                If sId = String.Empty AndAlso dgView.CurrentCell IsNot Nothing AndAlso dgView("Tipo", dgView.CurrentCell.RowIndex).Value.ToString = "C" AndAlso
+                    MsgBoxExt("Nuova sottocategoria di " & dgView("Descrizione", dgView.CurrentCell.RowIndex).Value.ToString & "?", False, False, True) = DialogResult.OK Then
+                    frm.m_Tipo = "S"
+                    frm.txtCategoria.Tag = dgView("id", dgView.CurrentCell.RowIndex).Value.ToString
+                    frm.txtCategoria.Text = dgView("Descrizione", dgView.CurrentCell.RowIndex).Value.ToString
+                End If
+                frm.ShowDialog()
+                frm.Dispose()
+            Case "TAB_FOR"
+                ' No supplier card: a supplier is made and kept by the supplier invoice.
+                Dim frm As New frmFornitoriFatturaManuale
+                frm.m_Tipo = "F"
+                frm.m_id_fornitore = Val(sId)
                 frm.ShowDialog()
                 frm.Dispose()
             Case "TAB_CAU"
                 Dim frm As New frmCausaliEdit
                 frm.m_ID = Val(sId)
+                frm.ShowDialog()
+                frm.Dispose()
+            Case "TAB_CAS"
+                Dim frm As New frmArticoli
+                frm.txtID.Text = sId
                 frm.ShowDialog()
                 frm.Dispose()
             Case Else
@@ -102,7 +123,8 @@ Partial Public Class frmRicercaForm
 
     Private Sub setEditRecord(nRow As Integer)
         If nRow < 0 Then Exit Sub
-        If m_key.ToUpper = "TAB_CAS" Then
+        ' From the till a till article goes on the order; from the back office it opens its card.
+        If m_key.ToUpper = "TAB_CAS" AndAlso Application.OpenForms.OfType(Of frmCassa).Any Then
             SelezionaArticoloCassa(dgView("id", nRow).Value.ToString)
         Else
             setNewRecord(dgView("id", nRow).Value.ToString)

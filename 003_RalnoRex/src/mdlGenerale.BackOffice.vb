@@ -110,12 +110,15 @@ Partial Module mdlGenerale
     End Function
 
     ''' <summary>
-    ''' Fills the department printer combo: value the printer id, text its department.
+    ''' Fills the department printer combo: value the printer id, text its department; a printer
+    ''' already chosen stays chosen.
     ''' </summary>
     Public Sub CompilaComboCategorie(cmb As ComboBox)
+        Dim oScelta As Object = cmb.SelectedValue
         cmb.DataSource = getDataTable("SELECT id_sys, reparto FROM Stampanti ORDER BY reparto", "Table", Nothing, True)
         cmb.ValueMember = "id_sys"
         cmb.DisplayMember = "reparto"
+        If oScelta IsNot Nothing Then cmb.SelectedValue = oScelta
     End Sub
 
     ''' <summary>Purchase price of an article (Articoli.PrezzoA), 0 when it has none.</summary>
