@@ -186,10 +186,11 @@ Partial Public Class frmArticoli
     End Sub
 
     ''' <summary>
-    ''' The bill of materials (Articoli_Legami_Scarico) and the daily menu (Articoli_Menu_Giorno)
-    ''' of the item, in place of those saved before, in the grids' order.
+    ''' The bill of materials (Articoli_Legami_Scarico), the daily menu (Articoli_Menu_Giorno) and
+    ''' the barcodes (Articoli_Barcode) of the item, in place of those saved before, in the grids'
+    ''' order.
     ''' </summary>
-    Private Sub SalvaGrigliaDistintaMenu()
+    Private Sub SalvaGriglie()
         ExecuteQueryParametri("DELETE FROM Articoli_Legami_Scarico WHERE id_rif=@p0", Val(txtID.Text))
         For Each R As DataGridViewRow In dgDistintaBase.Rows
             If R.IsNewRow OrElse Val(R.Cells("id_art").Value & "") = 0 Then Continue For
@@ -201,6 +202,11 @@ Partial Public Class frmArticoli
         For Each R As DataGridViewRow In dgMenuGiorno.Rows
             If R.IsNewRow OrElse Val(R.Cells("MenuId_art").Value & "") = 0 Then Continue For
             ExecuteQueryParametri("INSERT INTO Articoli_Menu_Giorno (id_art, Id_rif) VALUES (@p0, @p1)", Val(R.Cells("MenuId_art").Value & ""), Val(txtID.Text))
+        Next
+        ExecuteQueryParametri("DELETE FROM Articoli_Barcode WHERE id_art=@p0", Val(txtID.Text))
+        For Each R As DataGridViewRow In dgBarcode.Rows
+            If R.IsNewRow OrElse R.Cells("bar_barcode").Value & "" = String.Empty Then Continue For
+            ExecuteQueryParametri("INSERT INTO Articoli_Barcode (id_art, Barcode, Quantita) VALUES (@p0, @p1, @p2)", Val(txtID.Text), R.Cells("bar_barcode").Value.ToString, If(IsNumeric(R.Cells("bar_quantita").Value), CDec(R.Cells("bar_quantita").Value), 1D))
         Next
     End Sub
 
@@ -274,7 +280,7 @@ Partial Public Class frmArticoli
         If bolOk Then
             m_save_last_id = Val(txtID.Text)
             m_modified = False
-            SalvaGrigliaDistintaMenu()
+            SalvaGriglie()
         End If
         Return bolOk
     End Function

@@ -68,7 +68,7 @@ Partial Public Class frmArticoli
     End Sub
 
     Private Sub frmArticoli_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Escape Then Me.Close()
+        If e.KeyCode = Keys.Escape AndAlso Not {dgDistintaBase, dgMenuGiorno, dgBarcode, dgVarianti}.Any(Function(o) o.IsCurrentCellInEditMode) Then Me.Close()
     End Sub
 
     Private Sub btnTastiera_Click(sender As Object, e As EventArgs) Handles btnTastiera.Click
@@ -96,46 +96,24 @@ Partial Public Class frmArticoli
     End Sub
 
     ''' <summary>
-    ''' A further barcode for the item, in its barcode list (Articoli_Barcode).
+    ''' A further barcode for the item in its barcode list, written with the card.
     ''' </summary>
     Private Sub btnCreaBarcode_Click(sender As Object, e As EventArgs) Handles btnCreaBarcode.Click
         If Val(txtID.Text) = 0 Then
             MsgBoxExt("Attenzione, salvare prima l'articolo!", True)
             Exit Sub
         End If
-        ExecuteQueryParametri("INSERT INTO Articoli_Barcode (id_art, Barcode, Quantita) VALUES (@p0, @p1, 1)", Val(txtID.Text), getBarcodeInterno(dgBarcode.Rows.Count))
-        CompilaSchede()
+        dgBarcode.Rows.Add(Nothing, getBarcodeInterno(dgBarcode.Rows.Count), 1D)
     End Sub
 
     ''' <summary>
-    ''' A barcode row typed in the list is written to Articoli_Barcode as soon as it is left.
+    ''' A barcode of the list is refused when another item carries it.
     ''' </summary>
     Private Sub dgBarcode_RowValidating(sender As Object, e As DataGridViewCellCancelEventArgs) Handles dgBarcode.RowValidating
-        If Not dgBarcode.IsCurrentRowDirty OrElse dgBarcode("bar_barcode", e.RowIndex).Value & "" = String.Empty Then Exit Sub
-        If Val(txtID.Text) = 0 Then
-            MsgBoxExt("Attenzione, salvare prima l'articolo!", True)
-            e.Cancel = True
-            Exit Sub
-        End If
-        dgBarcode.EndEdit()
-        Dim sql As New clsSqlDB
-        sql.sqlConnection = connDB
-        sql.sqlTable = "Articoli_Barcode"
-        sql.sqlSetField("id_art", Val(txtID.Text), clsSqlDB.sqlTipoDati.Numerico)
-        sql.sqlSetField("Barcode", dgBarcode("bar_barcode", e.RowIndex).Value.ToString, clsSqlDB.sqlTipoDati.Testo)
-        sql.sqlSetField("Quantita", If(IsNumeric(dgBarcode("bar_quantita", e.RowIndex).Value), dgBarcode("bar_quantita", e.RowIndex).Value, 1), clsSqlDB.sqlTipoDati.Numerico)
-        If Val(dgBarcode("bar_id", e.RowIndex).Value & "") = 0 Then
-            sql.sqlInsert()
-            dgBarcode("bar_id", e.RowIndex).Value = sql.sqlID
-        Else
-            sql.sqlSetWhere("id_sys", dgBarcode("bar_id", e.RowIndex).Value, clsSqlDB.sqlTipoDati.Numerico)
-            sql.sqlUpdate()
-        End If
-    End Sub
-
-    Private Sub dgBarcode_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgBarcode.UserDeletingRow
-        If Val(e.Row.Cells("bar_id").Value & "") = 0 Then Exit Sub
-        e.Cancel = Not recordDelete(connDB, "Articoli_Barcode", "id_sys", e.Row.Cells("bar_id").Value.ToString, True)
+        Dim nId As Long = getArticoloByBarcode(dgBarcode("bar_barcode", e.RowIndex).Value & "", False)
+        If nId = 0 OrElse nId = Val(txtID.Text) Then Exit Sub
+        MsgBoxExt("Attenzione, il barcode " & dgBarcode("bar_barcode", e.RowIndex).Value & " è già associato ad un altro articolo!", True)
+        e.Cancel = True
     End Sub
 
     ''' <summary>
@@ -266,7 +244,7 @@ Partial Public Class frmArticoli
     End Sub
 
     Private Sub dgVarianti_RowValidating(sender As Object, e As DataGridViewCellCancelEventArgs) Handles dgVarianti.RowValidating
-        If Not dgVarianti.IsCurrentRowDirty OrElse Val(dgVarianti("id_var", e.RowIndex).Value & "") = 0 Then Exit Sub
+        If Val(dgVarianti("id_var", e.RowIndex).Value & "") = 0 Then Exit Sub
         dgVarianti.EndEdit()
         ExecuteQueryParametri("UPDATE Categorie_Varianti SET tipo=@p0, descrizione=@p1, prezzo=@p2, prezzo_meno=@p3 WHERE id_sys=@p4", m_TipiVariante(Math.Max(0, TipoVariante.Items.IndexOf(dgVarianti("TipoVariante", e.RowIndex).Value & ""))),
                               (dgVarianti("Variante", e.RowIndex).Value & "").ToUpper, DecimaleDB(dgVarianti("PrezzoVariante", e.RowIndex).Value), DecimaleDB(dgVarianti("Prezzo_meno", e.RowIndex).Value), Val(dgVarianti("id_var", e.RowIndex).Value & ""))
@@ -331,7 +309,7 @@ Partial Public Class frmArticoli
         Dim dg As DataGridView = sender
         If e.RowIndex < 0 OrElse e.ColumnIndex <> 0 Then Exit Sub
         Dim txtId As New TextBox, txtTesto As New TextBox
-        If SceltaArticolo(Me, txtId, txtTesto, "", False, dg Is dgDistintaBase, False, False) Then
+        If SceltaArticoloMagazzino(Me, txtId, txtTesto, "") Then
             If e.RowIndex = dg.RowCount - 1 Then dg.Rows.Add()
             Dim R As DataRow = getDataTableParametri("SELECT Articoli.Articolo, Articoli.Descrizione, Articoli.Um, Articoli.PrezzoA, Articoli.Listino1, Categorie.Descrizione AS Sottocategoria FROM Articoli LEFT JOIN Categorie ON Articoli.id_sca=Categorie.id_sys WHERE Articoli.id_sys=@p0", Val(txtId.Text)).Rows(0)
             With dg.Rows(e.RowIndex)
@@ -339,10 +317,10 @@ Partial Public Class frmArticoli
                     .Cells("id_art").Value = Val(txtId.Text)
                     .Cells("Descrizione").Value = R("Articolo").ToString.ToUpper
                     .Cells("Um").Value = R("Um").ToString.ToUpper
-                    .Cells("PrezzoMeno").Value = 0
+                    .Cells("PrezzoMeno").Value = 0D
                     .Cells("Prezzo").Value = DecimaleDB(R("PrezzoA"))
                     .Cells("Cassa").Value = False
-                    .Cells("Quantita").Value = 1
+                    .Cells("Quantita").Value = 1D
                     CalcolaCostoProduzione(False)
                 Else
                     .Cells("MenuId_art").Value = Val(txtId.Text)
@@ -396,7 +374,7 @@ Partial Public Class frmArticoli
     ''' <summary>
     ''' The rows are written again at each save, so a deleted one goes with the next save.
     ''' </summary>
-    Private Sub dgDistintaBase_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgDistintaBase.UserDeletingRow, dgMenuGiorno.UserDeletingRow
+    Private Sub dgDistintaBase_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgDistintaBase.UserDeletingRow, dgMenuGiorno.UserDeletingRow, dgBarcode.UserDeletingRow
         e.Cancel = MsgBoxExt("Attenzione, eliminare la riga selezionata?", False, False, True) <> DialogResult.OK
     End Sub
 

@@ -8,7 +8,7 @@ Imports System.Data.SqlClient
 Partial Public Class frmArticoliCaricoScarico
 
     ''' <summary>
-    ''' Reads the document txtID_SYS and its rows of movement type sTipo.
+    ''' Reads the document txtID_SYS and its rows of movement type sTipo, with their totals.
     ''' </summary>
     Private Sub CompilaDocumento(sTipo As String)
         Dim dt As New DataTable("Table")
@@ -51,6 +51,7 @@ Partial Public Class frmArticoliCaricoScarico
                                     If(IsDBNull(rArt("Scadenza")), "", CDate(rArt("Scadenza")).ToShortDateString), rArt("progressivo"))
             End If
         Next
+        CalcolaTotali(False)
         m_modified = False
     End Sub
 

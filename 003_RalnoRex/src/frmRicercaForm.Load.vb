@@ -56,11 +56,11 @@ Partial Public Class frmRicercaForm
     End Sub
 
     Private Sub CompilaGriglia()
+        picProgress.Visible = False
+        dgView.Visible = True
         dgView.DataSource = getDataTable(m_sql, "Table", Nothing, True)
         setRisezeColumns()
         FilterApply()
-        picProgress.Visible = False
-        dgView.Visible = True
     End Sub
 
     Private Sub txtFilter_TextChanged(sender As Object, e As EventArgs) Handles txtFilter1.TextChanged, txtFilter2.TextChanged, txtFilter3.TextChanged, txtFilter4.TextChanged, txtFilter5.TextChanged, txtFilter6.TextChanged

@@ -7,7 +7,8 @@ Module mdlLanguage
 
     ''' <summary>
     ''' Loads the dictionary of m_Language_System from Launguage\&lt;lingua&gt;.txt, one "key=text"
-    ''' line a key. It runs before the database is open; an absent file leaves it empty.
+    ''' line a key, where "/n" stands for a line break. It runs before the database is open; an
+    ''' absent file leaves it empty.
     ''' </summary>
     Public Sub LoadLanguage()
         m_Dizionario.Clear()
@@ -15,7 +16,7 @@ Module mdlLanguage
         If Not IO.File.Exists(sFile) Then Exit Sub
         For Each sRiga As String In IO.File.ReadAllLines(sFile, System.Text.Encoding.UTF8)
             Dim n As Integer = sRiga.IndexOf("=")
-            If n > 0 Then m_Dizionario(sRiga.Substring(0, n).Trim) = sRiga.Substring(n + 1)
+            If n > 0 Then m_Dizionario(sRiga.Substring(0, n).Trim) = sRiga.Substring(n + 1).Replace("/n", vbCrLf)
         Next
     End Sub
 
