@@ -96,8 +96,13 @@ Partial Public Class frmCassa
         txtBarcode.Text = String.Empty
     End Sub
 
+    ''' <summary>
+    ''' The box's text ("ATTESA BARCODE...", or the last code) is selected, so a code typed or read
+    ''' replaces it.
+    ''' </summary>
     Private Sub txtBarcode_Enter(sender As Object, e As EventArgs) Handles txtBarcode.Enter, txtBarcode.Click
         txtBarcode.BackColor = Color.LightYellow
+        txtBarcode.SelectAll()
     End Sub
 
     Private Sub txtBarcode_Leave(sender As Object, e As EventArgs) Handles txtBarcode.Leave
@@ -143,12 +148,20 @@ Partial Public Class frmCassa
         txtBarcode.Focus()
     End Sub
 
+    ' Mono raises CellClick before the selection moves: the clicked cell is made current and
+    ' selected first.
     Private Sub dgArticoli_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgArticoli.CellClick
-        If e.RowIndex >= 0 Then GridCellClick()
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
+        dgArticoli.CurrentCell = dgArticoli(e.ColumnIndex, e.RowIndex)
+        dgArticoli.CurrentCell.Selected = True
+        GridCellClick()
     End Sub
 
     Private Sub dgArticoliOrdinati_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgArticoliOrdinati.CellClick
-        If e.RowIndex >= 0 And Not bolCassaDoppioClick Then ClickCellaArticoli(e)
+        If e.RowIndex < 0 Or e.ColumnIndex < 0 Or bolCassaDoppioClick Then Exit Sub
+        dgArticoliOrdinati.CurrentCell = dgArticoliOrdinati(e.ColumnIndex, e.RowIndex)
+        dgArticoliOrdinati.CurrentRow.Selected = True
+        ClickCellaArticoli(e)
     End Sub
 
     Private Sub dgArticoliOrdinati_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgArticoliOrdinati.CellDoubleClick
