@@ -145,13 +145,13 @@ Partial Public Class frmCassa
                     m_TipoStampaNonFiscale = "P"
                     ' The payment type is set before printing, because it is read from the combo
                     ' rather than passed. R and F get nIdPagamento as an argument instead.
-                    Me.cmbTipoPagamento.SelectedValue = nIdPagamento
+                    Me.cmbTipoPagamento.SelectedValue = nIdPagamento.ToString
                     'lo stampo
                     bolSalva = StampaPreConto(False, True, (dImporto + dMancia), dtDescrizione, "IT", False, True, "")
 
                 Case "T"
                     m_TipoStampaNonFiscale = "T"
-                    Me.cmbTipoPagamento.SelectedValue = nIdPagamento
+                    Me.cmbTipoPagamento.SelectedValue = nIdPagamento.ToString
                     'lo stampo
                     bolSalva = StampaTraining(False, True, (dImporto + dMancia), dtDescrizione)
 
@@ -164,7 +164,7 @@ Partial Public Class frmCassa
                     bolSalva = StampaFatturaFiscale(True, (dImporto + dMancia), dtDescrizione, nIdPagamento)
 
                 Case "S"
-                    Me.cmbTipoPagamento.SelectedValue = nIdPagamento
+                    Me.cmbTipoPagamento.SelectedValue = nIdPagamento.ToString
                     bolSalva = StampaScontrino(True, (dImporto + dMancia), dtDescrizione, 0L)
 
             End Select

@@ -402,8 +402,8 @@ Partial Public Class frmCassa
                             If idArticolo = -4 Then Exit For
 
                             If idArticolo = dgArticoliOrdinati.Item("id_art", n).Value Then
-                                dgArticoliOrdinati.Item("quantita", n).Value += 1
-                                dgArticoliOrdinati.Item("importo", n).Value = FormatNumber((dgArticoliOrdinati.Item("quantita", n).Value * dgArticoliOrdinati.Item("prezzo", n).Value), 2)
+                                dgArticoliOrdinati.Item("Quantita", n).Value += 1
+                                dgArticoliOrdinati.Item("Importo", n).Value = FormatNumber((dgArticoliOrdinati.Item("Quantita", n).Value * dgArticoliOrdinati.Item("Prezzo", n).Value), 2)
                                 dgArticoliOrdinati.Rows.Item(n).Selected = True
 
                                 CalcolaTotale()
@@ -544,12 +544,12 @@ Partial Public Class frmCassa
                             dgArticoliOrdinati.Rows.Insert(pPosizioneCurrent + 1, "0", idArticolo, pQta, stack(1).Trim.ToUpper, stack(2), FormatNumber((pQta * CDbl(stack(2))), 2), True, pIdArticoloModificato, "0", idWooCommerce, stack(5), pMenuDay, pTurno, Now, "", False, bmpImageNull, "", pPosto)
 
                             'colorazione grid e integrazione ordine
-                            If CDec(dgArticoliOrdinati("importo", pPosizioneCurrent + 1).Value) = 0 Then
-                                dgArticoliOrdinati("importo", pPosizioneCurrent + 1).Style.ForeColor = Color.Transparent
+                            If CDec(dgArticoliOrdinati("Importo", pPosizioneCurrent + 1).Value) = 0 Then
+                                dgArticoliOrdinati("Importo", pPosizioneCurrent + 1).Style.ForeColor = Color.Transparent
                             End If
                             ' The variant's quantity is hidden by a transparent colour because it
                             ' repeats the parent's. A zero amount is hidden the same way.
-                            dgArticoliOrdinati("quantita", pPosizioneCurrent + 1).Style.ForeColor = Color.Transparent
+                            dgArticoliOrdinati("Quantita", pPosizioneCurrent + 1).Style.ForeColor = Color.Transparent
 
                         End If
 
@@ -561,8 +561,8 @@ Partial Public Class frmCassa
                         new_row_index = dgArticoliOrdinati.Rows.Add("0", idArticolo, "", stack(1).Trim.ToUpper, stack(2), stack(2), True, "", "0", stack(4), stack(5), 0, m_current_turno, Now, "", False, bmpImageNull, "", m_current_posto)
 
                         'controlli
-                        If CDec(dgArticoliOrdinati("importo", new_row_index).Value) = 0 Then
-                            dgArticoliOrdinati("importo", new_row_index).Style.ForeColor = Color.Transparent
+                        If CDec(dgArticoliOrdinati("Importo", new_row_index).Value) = 0 Then
+                            dgArticoliOrdinati("Importo", new_row_index).Style.ForeColor = Color.Transparent
                         End If
 
                     End If
@@ -593,8 +593,8 @@ Partial Public Class frmCassa
 
                     'controlli
 
-                    If CDec(dgArticoliOrdinati("importo", new_row_index).Value) = 0 Then
-                        dgArticoliOrdinati("importo", new_row_index).Style.ForeColor = Color.Transparent
+                    If CDec(dgArticoliOrdinati("Importo", new_row_index).Value) = 0 Then
+                        dgArticoliOrdinati("Importo", new_row_index).Style.ForeColor = Color.Transparent
                     End If
 
                     If QuantitaNeed = 2 Then

@@ -111,21 +111,21 @@ Partial Public Class frmCassa
                 Dim frmMGN As New frmMenuGiornoNew()
                 frmMGN.m_RowIndex = nRowIndex
 
-                frmMGN.m_TurnoMenuDay = Val(dgArticoliOrdinati.Item("turno", nRowIndex).Value.ToString)
+                frmMGN.m_TurnoMenuDay = Val(dgArticoliOrdinati.Item("Turno", nRowIndex).Value.ToString)
 
                 frmMGN.m_IdOrdArticolo = nIDORDART
                 frmMGN.m_IdArticolo = lIDART
-                frmMGN.m_Posto = Val(dgArticoliOrdinati.Item("posto", nRowIndex).Value.ToString)
-                If Val(dgArticoliOrdinati.Item("quantita", nRowIndex).Value.ToString) > 0 Then
-                    frmMGN.m_Quantita = Val(dgArticoliOrdinati.Item("quantita", nRowIndex).Value.ToString)
+                frmMGN.m_Posto = Val(dgArticoliOrdinati.Item("Posto", nRowIndex).Value.ToString)
+                If Val(dgArticoliOrdinati.Item("Quantita", nRowIndex).Value.ToString) > 0 Then
+                    frmMGN.m_Quantita = Val(dgArticoliOrdinati.Item("Quantita", nRowIndex).Value.ToString)
                 Else
                     nQuantita = frmMGN.m_Quantita
                 End If
                 If IsNumeric(dgArticoliOrdinati.Item("QntRichiesta", nRowIndex).Value) Then
                     frmMGN.m_PesoKG = dgArticoliOrdinati.Item("QntRichiesta", nRowIndex).Value
                 End If
-                frmMGN.m_MenuPrezzoCustom = dgArticoliOrdinati.Item("prezzo", nRowIndex).Value.ToString
-                frmMGN.m_Allergeni = dgArticoliOrdinati.Item("note", nRowIndex).Value.ToString
+                frmMGN.m_MenuPrezzoCustom = dgArticoliOrdinati.Item("Prezzo", nRowIndex).Value.ToString
+                frmMGN.m_Allergeni = dgArticoliOrdinati.Item("Note", nRowIndex).Value.ToString
                 dlgResult = frmMGN.ShowDialog()
                 dtMenuGiorno = frmMGN.m_ArticoliSelezionati
                 nQuantita = frmMGN.m_Quantita
@@ -145,7 +145,7 @@ Partial Public Class frmCassa
                 Dim nTipoArticolo As Integer = getArticoloMenuGiorno(nIdArticolo)
                 ' Type 2 articles are all-you-can-eat and go through their own dialog.
                 If nTipoArticolo = 2 Then 'All You Can Eat
-                    Dim nQta As Long = Val(dgArticoliOrdinati.Item("quantita", nRowIndex).Value)
+                    Dim nQta As Long = Val(dgArticoliOrdinati.Item("Quantita", nRowIndex).Value)
                     Call getMenuAllYouCanEat(nIdArticolo, nQta, False, nRowIndex, nIdOrdArticolo)
                     txtBarcode.Focus()
                 Else
@@ -222,7 +222,7 @@ Partial Public Class frmCassa
                         Threading.Thread.Sleep(500)
                         ' The note is cleared only after the reprint call, so the row's note is
                         ' still there when RistampaReparti runs.
-                        dgArticoliOrdinati.Item("note", nRowIndex).Value = String.Empty
+                        dgArticoliOrdinati.Item("Note", nRowIndex).Value = String.Empty
                         ' The table total is taken from lblTotale, so CalcolaTotale must run
                         ' first.
                         Call setImportoTavolo(m_ID_Tavolo_Selezionato, CDec(lblTotale.Text), -1)

@@ -200,6 +200,7 @@ Partial Public Class frmCassa
         m_dtPagamenti = New DataTable
         m_dtTicket = New DataTable
         m_Sconto = 0 : m_PER = 1 : m_CodiceLotteria = String.Empty
+        lblCodiceLotteria.Text = "LOTTERIA DEGLI SCONTRINI"
         m_FidelityClienteID = 0 : m_FidelityCardNumero = String.Empty
         m_current_turno = "1T" : m_current_posto = "1P"
         txtDisplay.Text = FormatNumber(0, 2)
@@ -328,13 +329,15 @@ Partial Public Class frmCassa
         setLabelValoreRowsSelect()
     End Sub
 
+    ''' <summary>
+    ''' Clears the selected quantities; lblTotaleIncassato keeps what a split bill has collected.
+    ''' </summary>
     Private Sub GridClearSelection()
         For Each oRiga As DataGridViewRow In dgArticoliOrdinati.Rows
             oRiga.Cells("QuantitaSelezionate").Value = String.Empty
             If oRiga.Tag IsNot Nothing Then oRiga.DefaultCellStyle.BackColor = oRiga.Tag
         Next
         dgArticoliOrdinati.ClearSelection()
-        setLabelValoreRowsSelect()
     End Sub
 
     ''' <summary>
@@ -497,8 +500,9 @@ Partial Public Class frmCassa
 #Region "Pagamenti"
 
     ''' <summary>
-    ''' Opens the payments window for the amount due; on OK its payments, vouchers and discount
-    ''' become the document's and the payment type is the first one taken.
+    ''' Opens the payments window for the amount due (with the till's fidelity card); on OK its
+    ''' payments, vouchers and discount become the document's and the payment type is the first
+    ''' one taken.
     ''' </summary>
     Private Function ViewPagamenti(bolScontrino As Boolean, sTitolo As String, nTotale As Decimal) As Boolean
         If nTotale = 0 Then nTotale = getTotaleArticoliSelezionati()
@@ -507,6 +511,7 @@ Partial Public Class frmCassa
             frm.txtTotale.Text = FormatNumber(nTotale, 2)
             frm.txtDisplay.Text = FormatNumber(nTotale, 2)
             frm.m_ValoreNonFiscale = getValoreNonFiscale()
+            frm.txtFidelityCard.Text = m_FidelityCardNumero
             If frm.ShowDialog() <> DialogResult.OK Then
                 txtBarcode.Focus()
                 Return False
@@ -514,7 +519,8 @@ Partial Public Class frmCassa
             m_dtPagamenti = frm.m_dtPagamenti
             m_dtTicket = frm.m_dtTicket
             m_Sconto = frm.m_Sconto
-            If m_dtPagamenti IsNot Nothing AndAlso m_dtPagamenti.Rows.Count > 0 Then cmbTipoPagamento.SelectedValue = m_dtPagamenti.Rows(0)("Codice").ToString
+            Dim dtPrimo As DataTable = If(m_dtPagamenti.Rows.Count > 0, m_dtPagamenti, m_dtTicket)
+            If dtPrimo.Rows.Count > 0 Then cmbTipoPagamento.SelectedValue = dtPrimo.Rows(0)("Codice").ToString
             If m_Sconto <> 0 Then CalcolaSconto("SCONTO", Math.Abs(m_Sconto), False, -4, False)
             lblTotaleIncassato.Text = FormatNumber(frm.m_Resto, 2)
         End Using

@@ -23,9 +23,18 @@ Partial Public Class frmCassa
         If m_dtArticoli IsNot Nothing Then CompilaArticoli(m_PageCurrent)
     End Sub
 
-    Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudiUp.Click
-        Me.Close()
+    ''' <summary>
+    ''' Closing drops the rows not yet sent: as ANNULLA COMANDA, only once the user confirms; the
+    ''' table then keeps the total of the sent rows.
+    ''' </summary>
+    Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudiUp.Click, btnTavoli.Click
+        If RigheNonInviate() Then btnAnnullaComanda_Click(Nothing, Nothing)
+        If Not RigheNonInviate() Then Me.Close()
     End Sub
+
+    Private Function RigheNonInviate() As Boolean
+        Return dgArticoliOrdinati.Rows.Cast(Of DataGridViewRow).Any(Function(r) Val(r.Cells("id_sys").Value) = 0)
+    End Function
 
     Private Sub tTimerFirstOpen_Tick(sender As Object, e As EventArgs) Handles tTimerFirstOpen.Tick
         tTimerFirstOpen.Enabled = False
@@ -125,12 +134,14 @@ Partial Public Class frmCassa
         txtDisplay.Text = lblTotale.Text
     End Sub
 
+    ''' <summary>
+    ''' The lottery (or tax) code of the next receipt, typed or read in frmScontrinoLotteria.
+    ''' </summary>
     Private Sub lblCodiceLotteria_Click(sender As Object, e As EventArgs) Handles lblCodiceLotteria.Click
-        frmNotaLibera.m_Titolo = "CODICE LOTTERIA"
-        frmNotaLibera.m_Nota_Libera = m_CodiceLotteria
-        If frmNotaLibera.ShowDialog = DialogResult.OK Then m_CodiceLotteria = frmNotaLibera.m_Nota_Libera.Trim.ToUpper
-        frmNotaLibera.Dispose()
-        lblCodiceLotteria.Text = If(m_CodiceLotteria = String.Empty, "LOTTERIA", m_CodiceLotteria)
+        Dim frm As New frmScontrinoLotteria
+        If frm.ShowDialog() = DialogResult.OK Then m_CodiceLotteria = frm.m_barcode
+        frm.Dispose()
+        lblCodiceLotteria.Text = If(m_CodiceLotteria = String.Empty, "LOTTERIA DEGLI SCONTRINI", m_CodiceLotteria)
     End Sub
 
 #End Region
@@ -223,37 +234,31 @@ Partial Public Class frmCassa
     End Sub
 
     ''' <summary>
-    ''' Adds (+) or takes away (-) a variant of the sub-category of the selected article.
+    ''' The tiles show the variants of the selected row's category (Categorie_Varianti, type +/-
+    ''' with + or -), at the price V+ or V-: a tile picked goes under the row as GridCellClick adds
+    ''' a variant (id -1, or minus the article it unloads). A category click brings back the articles.
     ''' </summary>
     Private Sub btnVarianti_Click(sender As Object, e As EventArgs) Handles btnVariantiPiu.Click, btnVariantiMeno.Click
-        If dgArticoliOrdinati.RowCount = 0 Then Exit Sub
+        If dgArticoliOrdinati.RowCount = 0 Or m_dtArticoli Is Nothing Then Exit Sub
         Dim nRow As Integer = getPosizioneVariante()
-        Dim frm As New frmVarianti
-        Dim sSottocategoria As String = Nothing
-        Try
-            sSottocategoria = getDataTableParametri("SELECT ISNULL(id_sca,0) FROM Articoli WHERE id_sys=@p0", CLng(Val(dgArticoliOrdinati.Item("id_art", nRow).Value))).Select().Select(Function(r) r(0).ToString).FirstOrDefault
-        Catch ex As Exception
-        End Try
-        frm.m_id_sottocategoria = CLng(Val(sSottocategoria))
-        If frm.ShowDialog() = DialogResult.OK And frm.m_id_variante > 0 Then
-            Dim dt As New DataTable("Table")
-            Try
-                dt = getDataTableParametri("SELECT Descrizione, ISNULL(Prezzo,0) AS Prezzo FROM Categorie_Varianti WHERE id_sys=@p0", frm.m_id_variante)
-            Catch ex As Exception
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
-            End Try
-            If dt.Rows.Count > 0 Then
-                Dim bolPiu As Boolean = (sender Is btnVariantiPiu)
-                Dim nPrezzo As Decimal = If(bolPiu, 1, 0) * CDec(dt.Rows(0)("Prezzo"))
-                Dim nQuantita As Decimal = Val(dgArticoliOrdinati.Item("Quantita", nRow).Value)
-                dgArticoliOrdinati.Rows.Insert(nRow + 1, "0", -1, nQuantita, If(bolPiu, "+ ", "- ") & dt.Rows(0)("Descrizione").ToString.ToUpper, FormatNumber(nPrezzo, 2), FormatNumber(nPrezzo * nQuantita, 2),
-                                               True, "", "0", dgArticoliOrdinati.Item("id_rep", nRow).Value, dgArticoliOrdinati.Item("RepartoFiscale", nRow).Value, dgArticoliOrdinati.Item("MenuGiorno", nRow).Value,
-                                               dgArticoliOrdinati.Item("Turno", nRow).Value, Now, "", False, bmpImageNull, "", dgArticoliOrdinati.Item("Posto", nRow).Value)
-                dgArticoliOrdinati.Item("HasVariante", nRow).Value = True
-                CalcolaTotale()
-            End If
-        End If
-        frm.Dispose()
+        Dim bolPiu As Boolean = (sender Is btnVariantiPiu)
+        Dim dtVarianti As DataTable = m_dtArticoli.Clone
+        For Each v As DataRow In getDataTableParametri("SELECT v.* FROM Categorie_Varianti v, Articoli a WHERE a.id_sys=@p0 AND v.id_cat>0 AND (v.id_cat=a.id_sca OR v.id_cat=a.id_cat) AND (v.tipo='A' OR v.tipo=@p1) ORDER BY v.posizione, v.descrizione",
+                                                       CLng(Val(dgArticoliOrdinati.Item("id_art", nRow).Value)), If(bolPiu, "+", "-")).Rows
+            Dim r As DataRow = dtVarianti.NewRow
+            r("id_sys") = If(Val(v("id_dis").ToString) > 4, -CLng(v("id_dis")), -1)
+            r("Articolo") = If(bolPiu, "+ ", "- ") & v("descrizione").ToString
+            For i As Integer = 1 To 5
+                r("Listino" & i) = DecimaleDB(v(If(bolPiu, "prezzo", "prezzo_meno")))
+            Next
+            r("StampanteReparto") = Val(dgArticoliOrdinati.Item("id_rep", nRow).Value)
+            r("reparto_fiscale") = Val(dgArticoliOrdinati.Item("RepartoFiscale", nRow).Value)
+            dtVarianti.Rows.Add(r)
+        Next
+        If dtVarianti.Rows.Count = 0 Then Exit Sub
+        m_dtArticoli = dtVarianti
+        m_PageCurrent = 1 : m_PageCount = 1
+        CompilaArticoli(1)
         txtBarcode.Focus()
     End Sub
 
@@ -415,10 +420,6 @@ Partial Public Class frmCassa
         frm.ShowDialog()
         frm.Dispose()
         m_RegCassaCountDoppia -= 1
-    End Sub
-
-    Private Sub btnTavoli_Click(sender As Object, e As EventArgs) Handles btnTavoli.Click
-        Me.Close()
     End Sub
 
     Private Sub btnViewOrder_Click(sender As Object, e As EventArgs) Handles btnViewOrder.Click, lblTavolo.Click

@@ -7,8 +7,20 @@
 ''' </summary>
 Partial Public Class frmCassaPagamenti
 
+    Private m_FidelityCliente As Long = 0
+    Private m_FidelityPunti As Decimal = 0
+
     Private Function Valore(sTesto As String) As Decimal
         Return If(IsNumeric(sTesto), CDec(sTesto), 0)
+    End Function
+
+    ''' <summary>
+    ''' The code of the payment type of that description (or driver), as Tipo_Pagamenti holds it;
+    ''' the button's own code when there is none.
+    ''' </summary>
+    Private Function CodicePagamento(sNome As String, oCodice As Object) As String
+        Dim dt As DataTable = getDataTableParametri("SELECT TOP 1 Codice FROM Tipo_Pagamenti WHERE UPPER(Descrizione)=@p0 OR UPPER(Driver)=@p0", sNome.ToUpper)
+        Return If(dt.Rows.Count > 0, dt.Rows(0)(0).ToString, oCodice.ToString)
     End Function
 
     Private Sub frmCassaPagamenti_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -46,8 +58,7 @@ Partial Public Class frmCassaPagamenti
     Private Sub btnPagamento_Click(sender As Object, e As EventArgs) Handles btnPagamento1.Click, btnPagamento2.Click, btnPagamento3.Click, btnPagamento4.Click
         Dim btn As Button = CType(sender, Button)
         If Valore(txtDisplay.Text) <= 0 OrElse Not checkPagamentoAdd(btn.Text) Then Exit Sub
-        Dim nCodice As Integer = getPagamentoByCodice(btn.Text, False)
-        dgPagamenti.Rows.Add("PAGAMENTO", If(nCodice > 0, nCodice.ToString, btn.Tag.ToString), 1, btn.Text.ToUpper, FormatCurrency(Valore(txtDisplay.Text), 2), String.Empty, Guid.NewGuid.ToString)
+        dgPagamenti.Rows.Add("PAGAMENTO", CodicePagamento(btn.Text, btn.Tag), 1, btn.Text.ToUpper, FormatCurrency(Valore(txtDisplay.Text), 2), String.Empty, Guid.NewGuid.ToString)
         m_AzzeraTagli = True
         CalcolaTotali()
     End Sub
@@ -61,31 +72,30 @@ Partial Public Class frmCassaPagamenti
         Dim btn As Button = CType(sender, Button)
         Dim nValore As Decimal = If(btn Is btnPagamentoTicket, Valore(txtDisplay.Text), Valore(btn.Tag.ToString))
         If nValore <= 0 Then Exit Sub
-        Dim nCodice As Integer = getPagamentoByCodice("TICKET", False)
-        dgPagamenti.Rows.Add("TICKET", If(nCodice > 0, nCodice.ToString, btnPagamentoTicket.Tag.ToString), 1, "TICKET " & FormatNumber(nValore, 2), FormatCurrency(nValore, 2), String.Empty, Guid.NewGuid.ToString)
+        dgPagamenti.Rows.Add("TICKET", CodicePagamento("TICKET", btnPagamentoTicket.Tag), 1, "TICKET " & FormatNumber(nValore, 2), FormatCurrency(nValore, 2), String.Empty, Guid.NewGuid.ToString)
         CalcolaTotali()
     End Sub
 
     ''' <summary>
-    ''' Paid by the fidelity card's credit (its top-ups less its payments).
+    ''' The amount due, paid by the till's fidelity card (txtFidelityCard): frmClientiFidelityCard
+    ''' refuses a card without enough credit and gives the points and the cash-back, which becomes
+    ''' a discount. CONFERMA spends the card (a movement of the customer).
     ''' </summary>
     Private Sub btnFidelityCard_Click(sender As Object, e As EventArgs) Handles btnFidelityCard.Click
-        Dim dt As New DataTable("Table")
-        Try
-            dt = getDataTableParametri("SELECT TOP 1 id_sys FROM Clienti WHERE NTessera=@p0", txtFidelityCard.Text.Trim)
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
-        End Try
-        If dt.Rows.Count = 0 Then
+        Dim nDovuto As Decimal = Valore(txtTotale.Text) - Math.Abs(Valore(txtSconto.Text)) - Valore(txtIncassato.Text)
+        m_FidelityCliente = If(txtFidelityCard.Text.Trim = String.Empty, 0, getClienteByFidelityCard(txtFidelityCard.Text.Trim))
+        If m_FidelityCliente = 0 Then
             lblFidelityCardInfo.Text = "CARD NON TROVATA"
             Exit Sub
         End If
-        Dim nCredito As Decimal = Valore(getDataTableParametri("SELECT ISNULL(SUM(Importo),0) FROM Clienti_Movimenti WHERE id_cli=@p0", dt.Rows(0)(0)).Rows(0)(0).ToString)
-        Dim nImporto As Decimal = Math.Min(nCredito, Math.Max(0, Valore(txtTotale.Text) - Math.Abs(Valore(txtSconto.Text)) - Valore(txtIncassato.Text)))
-        lblFidelityCardInfo.Text = "CREDITO " & FormatCurrency(nCredito, 2)
-        If nImporto <= 0 Then Exit Sub
-        Dim nCodice As Integer = getPagamentoByCodice("FIDELITY CARD", False)
-        dgPagamenti.Rows.Add("FIDELITY", nCodice.ToString, 1, "FIDELITY CARD", FormatCurrency(nImporto, 2), txtFidelityCard.Text.Trim, Guid.NewGuid.ToString)
+        If nDovuto <= 0 Then Exit Sub
+        Using frm As New frmClientiFidelityCard With {.m_id_cliente = m_FidelityCliente, .m_totale_documento = nDovuto}
+            If frm.ShowDialog() <> DialogResult.OK Then Exit Sub
+            m_FidelityPunti = frm.m_result_fidelity_punti - frm.m_result_fidelity_scarico_punti
+            txtSconto.Text = FormatNumber(Math.Abs(Valore(txtSconto.Text)) + frm.m_result_fidelity_credito_euro, 2)
+            lblFidelityCardInfo.Text = frm.txtCliente.Text
+            dgPagamenti.Rows.Add("FIDELITY", CodicePagamento("FIDELITY CARD", btnFidelityCard.Tag), 1, "FIDELITY CARD", FormatCurrency(nDovuto - frm.m_result_fidelity_credito_euro, 2), txtFidelityCard.Text.Trim, Guid.NewGuid.ToString)
+        End Using
         CalcolaTotali()
     End Sub
 
@@ -126,16 +136,20 @@ Partial Public Class frmCassaPagamenti
         For Each sColonna As String In {"Codice", "Quantita", "Importo", "CodiceRientro"}
             m_dtTicket.Columns.Add(sColonna)
         Next
+        ' The change comes off the cash, then off the meal vouchers, the last taken first; the
+        ' fidelity card is spent.
         Dim nResto As Decimal = m_Resto
-        For Each oRiga As DataGridViewRow In dgPagamenti.Rows
+        For Each oRiga As DataGridViewRow In dgPagamenti.Rows.Cast(Of DataGridViewRow).Reverse.OrderBy(Function(r) r.Cells("Gruppo").Value.ToString = "TICKET")
             Dim nImporto As Decimal = Valore(oRiga.Cells("Importo").Value.ToString.Replace("€", "").Trim)
-            If oRiga.Cells("Gruppo").Value.ToString = "TICKET" Then
-                m_dtTicket.Rows.Add(oRiga.Cells("Codice").Value, oRiga.Cells("Quantita").Value, nImporto, oRiga.Cells("CodiceRientro").Value)
-            Else
-                Dim nRestoRiga As Decimal = If(oRiga.Cells("Tipo").Value.ToString.Contains("CONTANT"), Math.Min(nResto, nImporto), 0)
-                nResto -= nRestoRiga
+            Dim bolTicket As Boolean = oRiga.Cells("Gruppo").Value.ToString = "TICKET"
+            Dim nRestoRiga As Decimal = If(bolTicket Or oRiga.Cells("Tipo").Value.ToString.Contains("CONTANT"), Math.Min(nResto, nImporto), 0)
+            nResto -= nRestoRiga
+            If bolTicket And nImporto > nRestoRiga Then
+                m_dtTicket.Rows.Add(oRiga.Cells("Codice").Value, oRiga.Cells("Quantita").Value, nImporto - nRestoRiga, oRiga.Cells("CodiceRientro").Value)
+            ElseIf Not bolTicket Then
                 m_dtPagamenti.Rows.Add(oRiga.Cells("Codice").Value.ToString, nImporto, nRestoRiga)
             End If
+            If oRiga.Cells("Gruppo").Value.ToString = "FIDELITY" AndAlso setClienteFidelityCardRicarica(m_FidelityCliente, -nImporto, 0, 0) AndAlso m_FidelityPunti <> 0 Then setClienteFidelityCardRicarica(m_FidelityCliente, 0, m_FidelityPunti, 0)
         Next
         m_Sconto = Math.Abs(Valore(txtSconto.Text))
         DialogResult = DialogResult.OK

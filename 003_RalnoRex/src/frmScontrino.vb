@@ -23,7 +23,7 @@ Public Class frmScontrino
 
     Private Sub frmScontrino_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim dt As DataTable = getDataTableParametri("SELECT tipoDocumento, Numero, Data, Ora, Totale FROM Documenti WHERE id_sys=@p0", m_Id_DOC)
-        If dt.Rows.Count > 0 Then lblDocumento.Text = getDescrizionePagamento(dt.Rows(0)("tipoDocumento").ToString) & " N." & dt.Rows(0)("Numero").ToString & " DEL " & Format(dt.Rows(0)("Data"), "dd/MM/yyyy") & " " & dt.Rows(0)("Ora").ToString & vbCrLf & "TOTALE " & FormatCurrency(Val(dt.Rows(0)("Totale").ToString), 2)
+        If dt.Rows.Count > 0 Then lblDocumento.Text = getDescrizionePagamento(dt.Rows(0)("tipoDocumento").ToString) & " N." & dt.Rows(0)("Numero").ToString & " DEL " & Format(dt.Rows(0)("Data"), "dd/MM/yyyy") & " " & dt.Rows(0)("Ora").ToString & vbCrLf & "TOTALE " & FormatCurrency(Val(dt.Rows(0)("Totale").ToString.Replace(",", ".")), 2)
         dgRighe.DataSource = getDataTableParametri("SELECT Quantita, Articolo, prezzo AS Prezzo, importo AS Importo FROM Documenti_Item WHERE id_rif=@p0 ORDER BY id_sys", m_Id_DOC)
     End Sub
 
@@ -33,7 +33,7 @@ Public Class frmScontrino
         oStampa.PrintIntestazioneAzienda(1, 9)
         oStampa.PrintRow(lblDocumento.Text, 0, 9, True)
         For Each r As DataRow In CType(dgRighe.DataSource, DataTable).Rows
-            oStampa.PrintRowVendita(CDec(Val(r("Quantita").ToString)), r("Articolo").ToString, CDec(Val(r("Prezzo").ToString)), CDec(Val(r("Importo").ToString)), 0, 9)
+            oStampa.PrintRowVendita(CDec(Val(r("Quantita").ToString.Replace(",", "."))), r("Articolo").ToString, CDec(Val(r("Prezzo").ToString.Replace(",", "."))), CDec(Val(r("Importo").ToString.Replace(",", "."))), 0, 9)
         Next
         oStampa.Print()
     End Sub

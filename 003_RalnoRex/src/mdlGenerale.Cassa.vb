@@ -133,10 +133,11 @@ Partial Module mdlGenerale
 
     ''' <summary>
     ''' Writes the payments of a document (Documenti_Pagamenti): each row of dtPagamenti (Codice,
-    ''' Totale, Resto) less its change, or the whole total under the combo's type when there are none.
+    ''' Totale, Resto) less its change, or the whole total under the combo's type when there is no
+    ''' such table (a payments window paid by meal vouchers alone hands back one without rows).
     ''' </summary>
     Public Sub SalvaPagamenti(nIdDocumento As Long, dtPagamenti As DataTable, oCodicePagamento As Object, nTotale As Decimal)
-        Dim bolRighe As Boolean = dtPagamenti IsNot Nothing AndAlso dtPagamenti.Columns.Contains("Codice") AndAlso dtPagamenti.Rows.Count > 0
+        Dim bolRighe As Boolean = dtPagamenti IsNot Nothing AndAlso dtPagamenti.Columns.Contains("Codice")
         If Not bolRighe Then
             ExecuteQueryPos("INSERT INTO Documenti_Pagamenti (id_doc, CodicePagamento, Importo, Ticket) VALUES (@p0, @p1, @p2, 0)", nIdDocumento, If(oCodicePagamento, "").ToString, nTotale)
             Exit Sub
