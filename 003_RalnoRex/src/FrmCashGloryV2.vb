@@ -84,7 +84,11 @@ Public Class frmCashGloryV2
         request.Amount = CLng(CDbl(Format(Convert.ToDouble(m_ValoreDaPagare), "##0.#0")) * 100)
 
         Try
+            ' The change waits for the customer's money: Mono, unlike .NET, applies Timeout to an
+            ' asynchronous call too, so this one is sent without it.
+            clsBrueBoxService.Timeout = System.Threading.Timeout.Infinite
             clsBrueBoxService.ChangeOperationAsync(request)
+            clsBrueBoxService.Timeout = 5000
             Me.tTimerPay.Enabled = True
 
         Catch ex As Exception
