@@ -1,0 +1,145 @@
+Imports System.Reflection
+Imports RalnoRex
+
+''' <summary>
+''' The till (frmCassa) as the cashier uses it: a tile clicked, the payments window with cash,
+''' meal vouchers and the fidelity card, against the SQL Server stand-in, with no fiscal register.
+''' </summary>
+<Collection("SqlServer")>
+Public Class TillTests
+    Implements IDisposable
+
+    Private ReadOnly m_Utente As New Risponditore
+
+    Public Sub New(f As SqlServerFixture)
+        Imposta("m_Login_Type", "A")
+        Imposta("m_Login_Name", "Mario Rossi")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        m_Utente.Dispose()
+        Sql("DELETE FROM Documenti; DELETE FROM Documenti_Item; DELETE FROM Documenti_Pagamenti; DELETE FROM Articoli; DELETE FROM Categorie; DELETE FROM Tipo_Pagamenti; DELETE FROM Clienti; DELETE FROM Clienti_Movimenti")
+    End Sub
+
+    Private Shared Sub Sql(sSQL As String)
+        Chiama("mdlGenerale", "ExecuteQuery", sSQL, False, Nothing)
+    End Sub
+
+    Private Shared Function Valore(sSQL As String) As String
+        Dim dt As DataTable = Chiama("mdlGenerale", "getDataTable", sSQL, "Table", Nothing, False)
+        Return If(dt.Rows.Count = 0, "", dt.Rows(0)(0).ToString)
+    End Function
+
+    ''' <summary>
+    ''' A click on a cell as Mono raises it: CellClick comes before the selection moves.
+    ''' </summary>
+    Private Shared Sub ClickCella(dg As DataGridView, oCella As DataGridViewCell)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dg, {New DataGridViewCellEventArgs(oCella.ColumnIndex, oCella.RowIndex)})
+    End Sub
+
+    ''' <summary>A button that opens a dialog, pressed once the step that found its form is over.</summary>
+    Private Sub Poi(sForm As String, sTasto As String)
+        m_Utente.Quando(sForm, Sub(f) f.BeginInvoke(New Action(Sub() Risponditore.Ctl(Of Button)(f, sTasto).PerformClick())))
+    End Sub
+
+    Private Shared Function Tile(f As frmCassa, sArticolo As String) As DataGridViewCell
+        Return Risponditore.Ctl(Of DataGridView)(f, "dgArticoli").Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).
+            First(Function(c) c.Tag IsNot Nothing AndAlso c.Tag.ToString.Split("|"c)(1) = sArticolo)
+    End Function
+
+    ''' <summary>
+    ''' The till open on the category PIZZE (MARGHERITA 6,50, DIAVOLA 8,00), past its first-open pause.
+    ''' </summary>
+    Private Shared Function Cassa() As frmCassa
+        Sql("INSERT INTO Categorie (Descrizione, visibile, id_rif) VALUES ('PIZZE', 1, 0)")
+        Dim sCat As String = Valore("SELECT MAX(id_sys) FROM Categorie")
+        Sql("INSERT INTO Articoli (Articolo, id_cat, id_sca, Listino1, visibile, reparto_fiscale, posizione) VALUES ('MARGHERITA', " & sCat & ", " & sCat & ", 6.5, 1, 1, 1), ('DIAVOLA', " & sCat & ", " & sCat & ", 8, 1, 1, 2)")
+        Dim f As New frmCassa
+        f.Show()
+        Application.DoEvents()
+        CType(GetType(frmCassa).GetProperty("tTimerFirstOpen", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), Timer).Enabled = False
+        Imposta("m_RegCassaName", "NESSUNO")
+        Dim dgCategorie As DataGridView = Risponditore.Ctl(Of DataGridView)(f, "dgCategorie")
+        ClickCella(dgCategorie, dgCategorie.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Descrizione").Value.ToString = "PIZZE").Cells("Descrizione"))
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' The tile clicked is the one added, though another was selected; clicked again, its row counts two.
+    ''' </summary>
+    <Fact>
+    Public Sub TileCliccatoAggiungeQuellArticolo()
+        Using f As frmCassa = Cassa()
+            Risponditore.Ctl(Of DataGridView)(f, "dgArticoli").CurrentCell = Tile(f, "MARGHERITA")
+            ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
+            ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
+            Dim dgOrdine As DataGridView = Risponditore.Ctl(Of DataGridView)(f, "dgArticoliOrdinati")
+            Assert.Equal(1, dgOrdine.RowCount)
+            Assert.Equal("DIAVOLA", dgOrdine.Rows(0).Cells("Articolo").Value)
+            Assert.Equal(FormatNumber(16, 2), Risponditore.Ctl(Of Label)(f, "lblTotale").Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Paid in the payments window, the receipt is saved with the payments the window took (codes as
+    ''' Tipo_Pagamenti holds them), the change off the cash, then off the meal vouchers.
+    ''' </summary>
+    Private Sub Paga(sTipi As String, ParamArray sTasti() As String)
+        Sql("INSERT INTO Tipo_Pagamenti (Codice, Descrizione, Tipo) VALUES " & sTipi)
+        Using f As frmCassa = Cassa()
+            ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
+            m_Utente.Premi("frmCassaPagamenti", sTasti.Concat({"btnConferma"}).ToArray)
+            Risponditore.Clicca(Risponditore.Ctl(Of Button)(f, "btnPagamenti"))
+            Assert.True(m_Utente.Finito)
+            Risponditore.Clicca(Risponditore.Ctl(Of Button)(f, "btnStampaScontrino"))
+        End Using
+    End Sub
+
+    Private Shared Function Pagamenti() As String
+        Dim dt As DataTable = Chiama("mdlGenerale", "getDataTable", "SELECT CodicePagamento, Importo, Ticket FROM Documenti_Pagamenti ORDER BY Ticket, CodicePagamento, Importo", "Table", Nothing, False)
+        Return String.Join(" ", dt.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & "=" & FormatNumber(r(1), 2) & If(CBool(r(2)), "T", "")))
+    End Function
+
+    <Fact>
+    Public Sub PagamentoInContantiSalvatoColSuoTipo()
+        Paga("('CAR', 'CARTA DI CREDITO', 'P'), ('CON', 'CONTANTI', 'P')", "btnEuro10E", "btnPagamento1")
+        Assert.Equal("CON=" & FormatNumber(8, 2), Pagamenti())
+    End Sub
+
+    <Fact>
+    Public Sub BuoniPastoEContantiSommanoIlConto()
+        Paga("('CON', 'CONTANTI', 'P'), ('BUO', 'TICKET', 'P')", "btnTicket01", "btnTicket02", "btnEuro5E", "btnPagamento1")
+        Assert.Equal("CON=" & FormatNumber(1, 2) & " BUO=" & FormatNumber(3, 2) & "T BUO=" & FormatNumber(4, 2) & "T", Pagamenti())
+    End Sub
+
+    ''' <summary>
+    ''' The till's fidelity card pays a bill within its credit: the credit goes down by the bill and
+    ''' the points of FidelityCardPunti come in; a bill over the credit left is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub FidelityCardPagaNelCreditoERifiutaOltre()
+        Sql("INSERT INTO Tipo_Pagamenti (Codice, Descrizione, Tipo) VALUES ('6', 'FIDELITY CARD', 'P')")
+        Sql("INSERT INTO Clienti (Cognome, Nome, NTessera, TipoFidelityCard) VALUES ('BIANCHI', 'LUCA', 'FC1001', 0)")
+        Dim sCliente As String = Valore("SELECT MAX(id_sys) FROM Clienti")
+        Sql("INSERT INTO Clienti_Movimenti (id_cli, Importo, punti, Minuti, tipo) VALUES (" & sCliente & ", 10, 0, 0, 'R')")
+        Using f As frmCassa = Cassa()
+            f.m_FidelityCardNumero = "FC1001"
+            ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
+            Poi("frmCassaPagamenti", "btnFidelityCard")
+            m_Utente.Premi("frmClientiFidelityCard", "btnScontrino")
+            m_Utente.Premi("frmCassaPagamenti", "btnConferma")
+            Risponditore.Clicca(Risponditore.Ctl(Of Button)(f, "btnPagamenti"))
+            Assert.Equal(2D, CDec(Valore("SELECT SUM(Importo) FROM Clienti_Movimenti WHERE id_cli=" & sCliente)))
+            Assert.Equal(Fix(8 * Global.RalnoRex.My.MySettings.Default.FidelityCardPunti), CDec(Valore("SELECT SUM(punti) FROM Clienti_Movimenti WHERE id_cli=" & sCliente)))
+
+            Poi("frmCassaPagamenti", "btnFidelityCard")
+            Poi("frmClientiFidelityCard", "btnScontrino")
+            m_Utente.Premi("frmMsgBox", "btnOK")
+            m_Utente.Premi("frmClientiFidelityCard", "btnChiudi")
+            m_Utente.Premi("frmCassaPagamenti", "btnChiudi")
+            Risponditore.Clicca(Risponditore.Ctl(Of Button)(f, "btnPagamenti"))
+            Assert.True(m_Utente.Finito)
+            Assert.Equal(2D, CDec(Valore("SELECT SUM(Importo) FROM Clienti_Movimenti WHERE id_cli=" & sCliente)))
+        End Using
+    End Sub
+End Class
