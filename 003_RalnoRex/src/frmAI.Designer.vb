@@ -158,7 +158,7 @@ Partial Class frmAI
         Me.txtAiPrompt.BackColor = System.Drawing.Color.White
         Me.txtAiPrompt.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtAiPrompt.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtAiPrompt.ForeColor = System.Drawing.Color.White
+        Me.txtAiPrompt.ForeColor = System.Drawing.Color.Black
         Me.txtAiPrompt.Location = New System.Drawing.Point(4, 5)
         Me.txtAiPrompt.Name = "txtAiPrompt"
         Me.txtAiPrompt.Size = New System.Drawing.Size(397, 18)

@@ -114,8 +114,9 @@ Partial Public Class frmCassa
                 End Try
                 If oRep IsNot Nothing Then oCella.Tag = ImpostaCampoTag(oCella.Tag, 4, CType(oRep, DataRow)(0).ToString)
             End If
-            If oArt("CellBackColor") IsNot DBNull.Value Then oCella.Style.BackColor = Color.FromArgb(CInt(oArt("CellBackColor")))
-            If oArt("CellforeColor") IsNot DBNull.Value Then oCella.Style.ForeColor = Color.FromArgb(CInt(oArt("CellforeColor")))
+            ' 0 is no colour: the till writes it to take an article's colour off.
+            If Val(oArt("CellBackColor").ToString) <> 0 Then oCella.Style.BackColor = Color.FromArgb(CInt(oArt("CellBackColor")))
+            If Val(oArt("CellforeColor").ToString) <> 0 Then oCella.Style.ForeColor = Color.FromArgb(CInt(oArt("CellforeColor")))
         Next
         lblPage.Text = Math.Max(1, nPage) & "/" & m_PageCount
         dgArticoli.ClearSelection()

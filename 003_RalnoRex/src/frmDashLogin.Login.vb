@@ -52,6 +52,8 @@ Partial Public Class frmDashLogin
         frmDashPannelNew.ShowDialog()
         frmDashPannelNew.Dispose()
         Me.Show()
+        ' Shown again, the window comes back at its designer size under Mono: maximised as at its start.
+        Me.WindowState = FormWindowState.Maximized
     End Sub
 
     ''' <summary>Digits, Enter, Backspace and Esc of a keyboard or a badge reader work as the keypad.</summary>

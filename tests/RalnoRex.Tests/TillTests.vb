@@ -77,6 +77,7 @@ Public Class TillTests
             Assert.Equal(1, dgOrdine.RowCount)
             Assert.Equal("DIAVOLA", dgOrdine.Rows(0).Cells("Articolo").Value)
             Assert.Equal(FormatNumber(16, 2), Risponditore.Ctl(Of Label)(f, "lblTotale").Text)
+            Assert.Equal(Drawing.Color.Black, Tile(f, "DIAVOLA").InheritedStyle.ForeColor)
         End Using
     End Sub
 
