@@ -127,6 +127,7 @@ Partial Public Class frmArticoliCaricoScarico
             .Cells("Progressivo").Value = r("ProgressivoEdicola").ToString
             If bSelezionaQuantita Then .Cells("Quantita").Selected = True
         End With
+        CalcolaTotali(False)
     End Sub
 
     ''' <summary>

@@ -108,7 +108,7 @@ Partial Public Class frmFornitoriFatturaManuale
         Dim nImponibile As Decimal = 0, nIva As Decimal = 0, nTotale As Decimal = 0
         For Each oRow As DataGridViewRow In dgArticoli.Rows
             If oRow.IsNewRow Then Continue For
-            Dim nImporto As Decimal = CDec(Val(oRow.Cells("Quantita").Value & "")) * DecimaleDB(oRow.Cells("PrezzoA").Value)
+            Dim nImporto As Decimal = DecimaleDB(oRow.Cells("Quantita").Value) * DecimaleDB(oRow.Cells("PrezzoA").Value)
             Dim nAliquota As Decimal = DecimaleDB(oRow.Cells("Iva").Value)
             oRow.Cells("Importo").Value = FormatNumber(nImporto, 2)
             If cmbIvaArticoli.SelectedIndex = 0 Then

@@ -264,7 +264,7 @@ Partial Class frmProduzione
     ''' </summary>
     Private Sub mnuStampaRegistroIva_Click(sender As Object, e As EventArgs) Handles mnuStampaRegistroIva.Click, mnuStampaLiquidazioneIva.Click
         Dim bolDettaglio As Boolean = sender Is mnuStampaRegistroIva
-        Dim sImponibile As String = "ISNULL(Documenti_Item.imponibile, Documenti_Item.importo * 100 / (100 + Documenti_Item.iva))"
+        Dim sImponibile As String = "ISNULL(Documenti_Item.imponibile, Documenti_Item.importo * 100.0 / (100 + Documenti_Item.iva))"
         Dim sSQL As String = "SELECT " & If(bolDettaglio, "Documenti.Data, Documenti.Numero, ISNULL(Fornitori.RagioneSociale, ISNULL(Clienti.Cognome,'') + ' ' + ISNULL(Clienti.Nome,''))", "@p0") &
             " AS Destinatario, CAST(Documenti_Item.iva AS INT) AS CodIva, SUM(" & sImponibile & ") AS Imponibile, SUM(Documenti_Item.importo - " & sImponibile & ") AS Imposta" &
             " FROM Documenti INNER JOIN Documenti_Item ON Documenti_Item.id_rif = Documenti.id_sys LEFT JOIN Clienti ON Documenti.id_cli = Clienti.id_sys LEFT JOIN Fornitori ON Documenti.id_for = Fornitori.id_sys" &

@@ -34,7 +34,7 @@ Partial Public Class frmReportFatturePA
                 .Cells("uuid").Value = r("sdi_uuid").ToString
                 .Cells("TipoDocumento").Value = r("tipoDocumento").ToString
                 .Cells("Data").Value = If(IsDBNull(r("Data")), "", CDate(r("Data")).ToShortDateString)
-                .Cells("Numero").Value = r("Numero").ToString
+                .Cells("Numero").Value = If(bolAcquisti AndAlso Val(r("Numero").ToString) = 0, r("Note"), r("Numero")).ToString
                 .Cells("id_des").Value = If(bolAcquisti, r("id_for"), r("id_cli"))
                 .Cells("Destinatario").Value = sDestinatario.ToUpper
                 .Cells("Codice").Value = If(dt.Columns.Contains("CodiceUfficio"), r("CodiceUfficio").ToString, "")

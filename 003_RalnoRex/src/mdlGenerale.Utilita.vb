@@ -35,7 +35,7 @@ Partial Module mdlGenerale
                 bolValid = sText = String.Empty OrElse IsDate(sText)
                 If bolValid And sText <> String.Empty Then oControl.Text = Format(CDate(sText), "HH:mm")
             Case ValidateTipoDati.CoficeFiscale
-                bolValid = sText = String.Empty OrElse CheckCodiceFiscale(sText, True)
+                bolValid = sText = String.Empty OrElse CheckCodiceFiscale(sText, True) OrElse CheckPartitaIVA(sText, False, False)
             Case ValidateTipoDati.PartitaIva
                 bolValid = CheckPartitaIVA(sText, False, False)
             Case ValidateTipoDati.PasswordNumerica

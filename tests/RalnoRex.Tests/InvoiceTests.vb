@@ -80,7 +80,7 @@ Public Class InvoiceTests
         frm.txtNumero.Text = "77/B"
         frm.txtTipoPagamento.Text = "BONIFICO"
         frm.txtTipoPagamento.Tag = "2"
-        frm.dgArticoli.Rows.Add(Nothing, 0, 0, "", "F-01", "FARINA 00", "10", "0,80", 4D, Nothing)
+        frm.dgArticoli.Rows.Add(Nothing, 0, 0, "", "F-01", "FARINA 00", "12,5", "0,80", 4D, Nothing)
         ' Choosing prices without VAT recalculates the totals.
         frm.cmbIvaArticoli.SelectedIndex = 0
         BackOfficeTests.Premi(frm, "btnSalva_Click")
@@ -89,10 +89,10 @@ Public Class InvoiceTests
         frm.Dispose()
 
         Assert.True(nId > 0)
-        ' Prices without VAT: 10 × 0.80 = 8.00 taxable, 4% VAT 0.32, total 8.32.
+        ' Prices without VAT: 12,5 × 0.80 = 10.00 taxable, 4% VAT 0.40, total 10.40.
         Assert.Equal("FAC", BackOfficeTests.Valore("SELECT tipoDocumento FROM Documenti WHERE id_sys=" & nId).ToString)
         Assert.Equal("77/B", BackOfficeTests.Valore("SELECT Note FROM Documenti WHERE id_sys=" & nId).ToString)
-        Assert.Equal(8D, CDec(BackOfficeTests.Valore("SELECT Imponibile FROM Documenti WHERE id_sys=" & nId)))
-        Assert.Equal(8.32D, CDec(BackOfficeTests.Valore("SELECT Totale FROM Documenti WHERE id_sys=" & nId)))
+        Assert.Equal(10D, CDec(BackOfficeTests.Valore("SELECT Imponibile FROM Documenti WHERE id_sys=" & nId)))
+        Assert.Equal(10.4D, CDec(BackOfficeTests.Valore("SELECT Totale FROM Documenti WHERE id_sys=" & nId)))
     End Sub
 End Class

@@ -131,6 +131,7 @@ Public Class OptionsTests
         Dim Riga = Function(n As Integer) {frm.dgArticoli.Rows(n).Cells("id_art").Value.ToString, frm.dgArticoli.Rows(n).Cells("Quantita").Value.ToString}
         Assert.Equal({nArt1.ToString, "12"}, Riga(0))
         Assert.Equal({nArt2.ToString, "3"}, Riga(1))
+        Assert.Equal(FormatCurrency(12 * 0.8D + 3 * 6D, 2), frm.txtTotale.Text)
         frm.Close()
         frm.Dispose()
     End Sub
