@@ -114,8 +114,8 @@ Partial Public Class frmCassa
                 End Try
                 If oRep IsNot Nothing Then oCella.Tag = ImpostaCampoTag(oCella.Tag, 4, CType(oRep, DataRow)(0).ToString)
             End If
-            If oArt("CellBackColor") IsNot DBNull.Value Then oCella.Style.BackColor = Color.FromArgb(CInt(oArt("CellBackColor")))
-            If oArt("CellforeColor") IsNot DBNull.Value Then oCella.Style.ForeColor = Color.FromArgb(CInt(oArt("CellforeColor")))
+            If Val(oArt("CellBackColor").ToString) <> 0 Then oCella.Style.BackColor = Color.FromArgb(CInt(oArt("CellBackColor")))
+            If Val(oArt("CellforeColor").ToString) <> 0 Then oCella.Style.ForeColor = Color.FromArgb(CInt(oArt("CellforeColor")))
         Next
         lblPage.Text = Math.Max(1, nPage) & "/" & m_PageCount
         dgArticoli.ClearSelection()
@@ -206,6 +206,7 @@ Partial Public Class frmCassa
         m_current_turno = "1T" : m_current_posto = "1P"
         txtDisplay.Text = FormatNumber(0, 2)
         lblTotaleIncassato.Text = String.Empty
+        btnStampaScontrino.Enabled = True
         If cmbTipoPagamento.Items.Count > 0 Then cmbTipoPagamento.SelectedIndex = 0
         CalcolaTotale()
     End Sub

@@ -99,19 +99,26 @@ Partial Public Class frmCassa
         Dim nIdPagamento As Long = CLng(Val(cmbTipoPagamento.SelectedValue))
         Dim nIncassato As Decimal = getTotaleDataTable(dtRighe)
         Dim sTavolo As String = If(m_ID_Tavolo_Selezionato > 0, getNomeTavolo(m_ID_Tavolo_Selezionato), String.Empty)
+        ' The register takes the meal vouchers as payments of their type too (the drivers' type 3).
+        Dim dtPagamenti As DataTable = If(m_dtPagamenti Is Nothing, Nothing, m_dtPagamenti.Copy)
+        If dtPagamenti IsNot Nothing AndAlso dtPagamenti.Columns.Contains("Codice") AndAlso m_dtTicket IsNot Nothing AndAlso m_dtTicket.Columns.Contains("Importo") Then
+            For Each r As DataRow In m_dtTicket.Rows
+                dtPagamenti.Rows.Add(r("Codice").ToString, CDec(Val(r("Importo").ToString.Replace(",", "."))), 0D)
+            Next
+        End If
         Select Case m_RegCassaName.ToUpper
             Case "RCH ETHERNET"
-                Return RCH_ETHScontrino(dtRighe, nIdPagamento, nIncassato, sTavolo, nProgressivoGiornaliero, m_dtPagamenti, m_FidelityCardSaldoPrint, myDoc, nIdCliente, m_CodiceLotteria)
+                Return RCH_ETHScontrino(dtRighe, nIdPagamento, nIncassato, sTavolo, nProgressivoGiornaliero, dtPagamenti, m_FidelityCardSaldoPrint, myDoc, nIdCliente, m_CodiceLotteria)
             Case "EPSON ETHERNET"
-                Return EPSON_ETHScontrino(dtRighe, nIdPagamento, nIncassato, sTavolo, nProgressivoGiornaliero, m_dtPagamenti, m_FidelityCardSaldoPrint, myDoc, nIdCliente, m_CodiceLotteria)
+                Return EPSON_ETHScontrino(dtRighe, nIdPagamento, nIncassato, sTavolo, nProgressivoGiornaliero, dtPagamenti, m_FidelityCardSaldoPrint, myDoc, nIdCliente, m_CodiceLotteria)
             Case "CUSTOM ETHERNET"
-                Return CUSTOM_ETHScontrino(dtRighe, nIdPagamento, nIncassato, sTavolo, nProgressivoGiornaliero, m_dtPagamenti, m_FidelityCardSaldoPrint, myDoc, nIdCliente, m_CodiceLotteria)
+                Return CUSTOM_ETHScontrino(dtRighe, nIdPagamento, nIncassato, sTavolo, nProgressivoGiornaliero, dtPagamenti, m_FidelityCardSaldoPrint, myDoc, nIdCliente, m_CodiceLotteria)
             Case "MICRELEC ETHERNET", "MICRELEC ETHERNET 2.0"
-                Return MICRELEC_ETHScontrino(dtRighe, nIdPagamento, nIncassato, sTavolo, nProgressivoGiornaliero, m_dtPagamenti, m_FidelityCardSaldoPrint, myDoc, nIdCliente, m_CodiceLotteria)
+                Return MICRELEC_ETHScontrino(dtRighe, nIdPagamento, nIncassato, sTavolo, nProgressivoGiornaliero, dtPagamenti, m_FidelityCardSaldoPrint, myDoc, nIdCliente, m_CodiceLotteria)
             Case "XON/XOFF ETHERNET"
-                Return XONXOFF_ETHScontrino(dtRighe, nIdPagamento, nIncassato, sTavolo, nProgressivoGiornaliero, m_dtPagamenti, m_FidelityCardSaldoPrint, myDoc, nIdCliente, m_CodiceLotteria)
+                Return XONXOFF_ETHScontrino(dtRighe, nIdPagamento, nIncassato, sTavolo, nProgressivoGiornaliero, dtPagamenti, m_FidelityCardSaldoPrint, myDoc, nIdCliente, m_CodiceLotteria)
             Case "DITRON WINECR"
-                Return DITRON_WINECRScontrino(dtRighe, nIdPagamento, nIncassato, sTavolo, nProgressivoGiornaliero, m_dtPagamenti, m_FidelityCardSaldoPrint, myDoc, nIdCliente, m_CodiceLotteria)
+                Return DITRON_WINECRScontrino(dtRighe, nIdPagamento, nIncassato, sTavolo, nProgressivoGiornaliero, dtPagamenti, m_FidelityCardSaldoPrint, myDoc, nIdCliente, m_CodiceLotteria)
         End Select
         Return True
     End Function

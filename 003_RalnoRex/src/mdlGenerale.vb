@@ -138,10 +138,10 @@ Partial Module mdlGenerale
     Public m_DemoVersion As Boolean = False
 
     ' Setting of application not changable under form
-    Public m_RegCassaName As String = ""
-    Public m_RegCassaCom As String = ""
-    Public m_RegBaundRate As Integer = 9600
-    Public m_RegUser As String = String.Empty
+    Public m_RegCassaName As String = My.Settings.RegistratoreCassa
+    Public m_RegCassaCom As String = My.Settings.ComCassa
+    Public m_RegBaundRate As Integer = Val(My.Settings.ComBaundRate)
+    Public m_RegUser As String = My.Settings.CassaCredenziali
     Public m_RegBaund2Rate As Integer = 9600
     Public m_RegUser2 As String = String.Empty
     Public m_RegCassaCountDoppia As Integer = 1

@@ -24,7 +24,7 @@ Public Class RegisterTests
         If m_Stampante IsNot Nothing AndAlso Not m_Stampante.HasExited Then m_Stampante.Kill()
         Imposta("m_RegCassaName", "")
         Imposta("m_RegCassaCom", "")
-        Sql("DELETE FROM Documenti; DELETE FROM Tipo_Pagamenti")
+        Sql("DELETE FROM Documenti; DELETE FROM Tipo_Pagamenti; DELETE FROM Documenti_Pagamenti; DELETE FROM Documenti_Item")
     End Sub
 
     Private Shared Sub Sql(sSQL As String)
@@ -112,6 +112,30 @@ Public Class RegisterTests
         Assert.Contains("CHIUSURA GIORNALIERA 1", Carta())
         Assert.Equal(13D, CDec(Valore("SELECT Totale FROM Documenti WHERE ChiusuraCassa=3")))
         Assert.Equal(Today, CDate(Valore("SELECT ChiusuraCassaData FROM Documenti WHERE ChiusuraCassa=3")))
+    End Sub
+
+    ''' <summary>
+    ''' Paid at the till with two meal vouchers and cash: the vouchers reach the register as payments
+    ''' of their type (3) with the cash, so the register closes the receipt.
+    ''' </summary>
+    <Fact>
+    Public Sub BuoniPastoDellaCassaArrivanoAlRegistratore()
+        Sql("INSERT INTO Tipo_Pagamenti (Codice, Descrizione) VALUES ('1', 'CONTANTI'); INSERT INTO Tipo_Pagamenti (Codice, Descrizione) VALUES ('5', 'TICKET')")
+        Imposta("m_Login_Type", "A")
+        Imposta("m_Login_Name", "Mario Rossi")
+        Using f As New frmCassa
+            f.Show()
+            Application.DoEvents()
+            CType(GetType(frmCassa).GetProperty("tTimerFirstOpen", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), Timer).Enabled = False
+            Stampante("mono", """{0}/FiscalPrinter/bin/Debug/FiscalPrinterStub.exe"" --tcp {1}")
+            Imposta("m_RegCassaName", "RCH ETHERNET")
+            GetType(frmCassa).GetMethod("AggiungiRiga", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {0L, "MARGHERITA", 1D, 6.5D, ""})
+            m_Utente.Premi("frmCassaPagamenti", "btnTicket01", "btnTicket01", "btnEuro1E", "btnPagamento1", "btnConferma")
+            Risponditore.Clicca(Risponditore.Ctl(Of Button)(f, "btnPagamenti"))
+            Risponditore.Clicca(Risponditore.Ctl(Of Button)(f, "btnStampaScontrino"))
+        End Using
+        Assert.Contains("PAGAMENTO 3 TICKET 3.00", Carta())
+        Assert.Contains("DOC R 1 CHIUSO 6.50", Carta())
     End Sub
 
     ''' <summary>
