@@ -203,6 +203,7 @@ Partial Public Class frmCassa
         m_Sconto = 0 : m_PER = 1 : m_CodiceLotteria = String.Empty
         lblCodiceLotteria.Text = "LOTTERIA DEGLI SCONTRINI"
         m_FidelityClienteID = 0 : m_FidelityCardNumero = String.Empty
+        btnFidelityCard.BackColor = Color.White
         m_current_turno = "1T" : m_current_posto = "1P"
         txtDisplay.Text = FormatNumber(0, 2)
         lblTotaleIncassato.Text = String.Empty

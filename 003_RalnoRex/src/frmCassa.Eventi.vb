@@ -595,7 +595,7 @@ Partial Public Class frmCassa
         Dim oStampa As New clsPrint80mm
         oStampa.PrintRow("MENU DEL GIORNO", 1, 12, True)
         For Each r As DataRow In getDataTable("SELECT Articolo, Listino1 FROM Articoli WHERE MenuGiorno>0 AND (visibile IS NULL OR visibile=1) ORDER BY Articolo", "Table", Nothing, True).Rows
-            oStampa.PrintRow(r("Articolo").ToString & "  " & FormatCurrency(Val(r("Listino1").ToString), 2), 0, 9)
+            oStampa.PrintRow(r("Articolo").ToString & "  " & FormatCurrency(Val(r("Listino1").ToString.Replace(",", ".")), 2), 0, 9)
         Next
         oStampa.Print()
     End Sub

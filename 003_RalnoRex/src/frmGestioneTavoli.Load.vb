@@ -284,7 +284,7 @@ Partial Public Class frmGestioneTavoli
         Dim dt As DataTable = getDataTable("SELECT id_sys, Importo FROM Tavoli WHERE Stato IS NOT NULL AND Stato<>'L' AND Stato<>'U' ORDER BY id_sys", "Table", Nothing, True)
         Dim sConti As String = String.Empty
         For Each oRow As DataRow In dt.Rows
-            sConti &= getNomeTavolo(CLng(oRow("id_sys"))).ToUpper & "  " & FormatCurrency(Val(oRow("Importo").ToString), 2) & vbNewLine
+            sConti &= getNomeTavolo(CLng(oRow("id_sys"))).ToUpper & "  " & FormatCurrency(Val(oRow("Importo").ToString.Replace(",", ".")), 2) & vbNewLine
         Next
         MsgBoxExt(If(sConti = String.Empty, "Nessun conto aperto.", sConti), True, True, False, Nothing, "")
     End Sub

@@ -160,6 +160,25 @@ Public Class KitchenTests
     End Sub
 
     ''' <summary>
+    ''' CONTI APERTI lists each open table with its amount, cents included.
+    ''' </summary>
+    <Fact>
+    Public Sub ContiApertiConIlLoroImporto()
+        Sql("INSERT INTO Tavoli (Codice, nome, Stato, Visibile, Importo) VALUES ('T11', 'T11', 'O', 1, 6.5)")
+        Dim sTesto As String = Nothing
+        m_Utente.Quando("frmMsgBox", Sub(d)
+                                         sTesto = Risponditore.Ctl(Of Label)(d, "lblText").Text
+                                         Risponditore.Ctl(Of Button)(d, "btnOK").PerformClick()
+                                     End Sub)
+        Using f As New frmGestioneTavoli
+            f.Show()
+            Application.DoEvents()
+            Risponditore.Ctl(Of Button)(f, "btnContiAperti").PerformClick()
+        End Using
+        Assert.Contains("T11  " & FormatCurrency(6.5, 2), sTesto)
+    End Sub
+
+    ''' <summary>
     ''' A table joined onto another (UNISCI, then a click on it) stays joined (U) until the first is
     ''' freed: LIBERA frees both.
     ''' </summary>
