@@ -82,6 +82,32 @@ Public Class TillTests
     End Sub
 
     ''' <summary>
+    ''' DIVIDI CONTO in two shares: each share is a receipt with the payment type chosen for it, the
+    ''' second settles the bill, and the till takes the next receipt.
+    ''' </summary>
+    <Fact>
+    Public Sub DivisioneContoInDueQuoteSaldaIlConto()
+        Sql("INSERT INTO Tipo_Pagamenti (Codice, Descrizione, Tipo) VALUES ('1', 'CONTANTI', 'P'), ('2', 'CARTA DI CREDITO', 'P')")
+        Using f As frmCassa = Cassa()
+            ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
+            ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
+            Dim Campo = Function(d As Form, sNome As String) GetType(frmCassaDivisioneConti).GetProperty(sNome, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(d)
+            m_Utente.Quando("frmCassaDivisioneConti", Sub(d)
+                                                          CType(Campo(d, "txtPersone"), TextBox).Text = "2"
+                                                          CType(Campo(d, "btnOk"), Button).PerformClick()
+                                                      End Sub)
+            m_Utente.Quando("frmCassaDivisioneConti", Sub(d)
+                                                          CType(Campo(d, "cmbTipoPagamento"), ComboBox).SelectedIndex = 1
+                                                          CType(Campo(d, "btnOk"), Button).PerformClick()
+                                                      End Sub)
+            Risponditore.Clicca(Risponditore.Ctl(Of Button)(f, "btnDivisioneConti"))
+            Assert.True(m_Utente.Finito)
+            Assert.Equal("1=" & FormatNumber(8, 2) & " 2=" & FormatNumber(8, 2), Pagamenti())
+            Assert.True(Risponditore.Ctl(Of Button)(f, "btnStampaScontrino").Enabled)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Paid in the payments window, the receipt is saved with the payments the window took (codes as
     ''' Tipo_Pagamenti holds them), the change off the cash, then off the meal vouchers.
     ''' </summary>
