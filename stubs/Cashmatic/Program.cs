@@ -38,37 +38,43 @@ static class Program
         while (true)
         {
             HttpListenerContext context = listener.GetContext();
-            string text = new StreamReader(context.Request.InputStream, Encoding.UTF8).ReadToEnd();
-            var request = text.Trim().StartsWith("{") ? json.Deserialize<Dictionary<string, object>>(text) : new Dictionary<string, object>();
-            string path = context.Request.Url.AbsolutePath, auth = context.Request.Headers["Authorization"] ?? "";
-            var answer = new Dictionary<string, object> { { "code", 0 }, { "message", "OK" } };
-            if (path == "/api/user/Login")
-            {
-                if (string.IsNullOrEmpty(request["username"] as string) || string.IsNullOrEmpty(request["password"] as string)) answer["code"] = 401;
-                else { string token = Guid.NewGuid().ToString("N"); Tokens.Add(token); answer["data"] = new Dictionary<string, object> { { "token", token }, { "refreshToken", token }, { "type", 0 } }; }
-            }
-            else if (path == "/insert") Insert(int.Parse(context.Request.QueryString["value"]));
-            else if (!auth.StartsWith("Bearer ") || !Tokens.Contains(auth.Substring(7))) answer["code"] = 401;
-            else if (path == "/api/transaction/StartPayment")
-            {
-                if ((string)Payment.GetValueOrDefault("status") == "running") answer["code"] = 1;
-                else Payment = new Dictionary<string, object> { { "id", (int)Payment["id"] + 1 }, { "operation", "payment" }, { "requested", Convert.ToInt32(request["amount"]) },
-                    { "inserted", 0 }, { "dispensed", 0 }, { "notDispensed", 0 }, { "currency", "EUR" }, { "status", "running" } };
-            }
-            else if (path == "/api/transaction/CancelPayment")
-            {
-                if ((string)Payment.GetValueOrDefault("status") == "running") { Payment["status"] = "cancelled"; PayOut((int)Payment["inserted"]); }
-            }
-            else if (path == "/api/device/ActiveTransaction") answer["data"] = Payment;
-            else if (path == "/api/device/AllLevels")
-                answer["data"] = Values.Select(v => Level(v, Recycler[v], "recycle")).Concat(Values.Select(v => Level(v, Cashbox[v], "cashbox"))).ToArray();
-            else if (path != "/api/door/Open" && path != "/api/utility/Reboot") { answer["code"] = 404; context.Response.StatusCode = 404; }
-            byte[] body = Encoding.UTF8.GetBytes(json.Serialize(answer));
-            context.Response.ContentType = "application/json";
-            context.Response.ContentLength64 = body.Length;
-            context.Response.OutputStream.Write(body, 0, body.Length);
-            context.Response.Close();
+            try { Answer(context, json); }
+            catch (Exception e) { Console.WriteLine(e.Message); }   // e.g. a POST without a body, which the listener has answered 411
         }
+    }
+
+    static void Answer(HttpListenerContext context, JavaScriptSerializer json)
+    {
+        string text = new StreamReader(context.Request.InputStream, Encoding.UTF8).ReadToEnd();
+        var request = text.Trim().StartsWith("{") ? json.Deserialize<Dictionary<string, object>>(text) : new Dictionary<string, object>();
+        string path = context.Request.Url.AbsolutePath, auth = context.Request.Headers["Authorization"] ?? "";
+        var answer = new Dictionary<string, object> { { "code", 0 }, { "message", "OK" } };
+        if (path == "/api/user/Login")
+        {
+            if (string.IsNullOrEmpty(request["username"] as string) || string.IsNullOrEmpty(request["password"] as string)) answer["code"] = 401;
+            else { string token = Guid.NewGuid().ToString("N"); Tokens.Add(token); answer["data"] = new Dictionary<string, object> { { "token", token }, { "refreshToken", token }, { "type", 0 } }; }
+        }
+        else if (path == "/insert") Insert(int.Parse(context.Request.QueryString["value"]));
+        else if (!auth.StartsWith("Bearer ") || !Tokens.Contains(auth.Substring(7))) answer["code"] = 401;
+        else if (path == "/api/transaction/StartPayment")
+        {
+            if ((string)Payment.GetValueOrDefault("status") == "running") answer["code"] = 1;
+            else Payment = new Dictionary<string, object> { { "id", (int)Payment["id"] + 1 }, { "operation", "payment" }, { "requested", Convert.ToInt32(request["amount"]) },
+                { "inserted", 0 }, { "dispensed", 0 }, { "notDispensed", 0 }, { "currency", "EUR" }, { "status", "running" } };
+        }
+        else if (path == "/api/transaction/CancelPayment")
+        {
+            if ((string)Payment.GetValueOrDefault("status") == "running") { Payment["status"] = "cancelled"; PayOut((int)Payment["inserted"]); }
+        }
+        else if (path == "/api/device/ActiveTransaction") answer["data"] = Payment;
+        else if (path == "/api/device/AllLevels")
+            answer["data"] = Values.Select(v => Level(v, Recycler[v], "recycle")).Concat(Values.Select(v => Level(v, Cashbox[v], "cashbox"))).ToArray();
+        else if (path != "/api/door/Open" && path != "/api/utility/Reboot") { answer["code"] = 404; context.Response.StatusCode = 404; }
+        byte[] body = Encoding.UTF8.GetBytes(json.Serialize(answer));
+        context.Response.ContentType = "application/json";
+        context.Response.ContentLength64 = body.Length;
+        context.Response.OutputStream.Write(body, 0, body.Length);
+        context.Response.Close();
     }
 
     static Dictionary<string, object> Level(int value, int level, string routing)
