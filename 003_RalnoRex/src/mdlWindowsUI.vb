@@ -78,12 +78,14 @@ Module mdlWindowsUI
     End Sub
 
     ''' <summary>
-    ''' Plays a WAV resource. A machine with no sound device stays silent.
+    ''' Plays a WAV resource through the PlaySound declaration of mdlGenerale, without waiting.
+    ''' A machine with no sound device stays silent.
     ''' </summary>
     Public Sub PlayWaveResource(oStream As IO.Stream)
         Try
-            Dim oPlayer As New Media.SoundPlayer(oStream)
-            oPlayer.Play()
+            Dim bWave(CInt(oStream.Length) - 1) As Byte
+            oStream.Read(bWave, 0, bWave.Length)
+            PlaySound(bWave, 0, SND_MEMORY Or SND_ASYNC)
         Catch ex As Exception
         End Try
     End Sub

@@ -15,6 +15,8 @@ Public Class SqlServerFixture
 
     Public Sub New()
         IO.Directory.CreateDirectory(Cartella)
+        ' Mono's file dialogs open on the Desktop folder and stop at a message where it is missing.
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Cartella)
         Dim l As New TcpListener(IPAddress.Loopback, 0)
         l.Start() : Porta = CType(l.LocalEndpoint, IPEndPoint).Port : l.Stop()
 
