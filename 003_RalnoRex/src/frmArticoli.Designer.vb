@@ -301,7 +301,7 @@ Partial Class frmArticoli
         'lblTitolo
         '
         Me.lblTitolo.Name = "lblTitolo"
-        Me.lblTitolo.Location = New System.Drawing.Point(8, 20)
+        Me.lblTitolo.Location = New System.Drawing.Point(8, 8)
         Me.lblTitolo.Size = New System.Drawing.Size(130, 20)
         Me.lblTitolo.Text = "Titolo"
         Me.pnlTop.Controls.Add(Me.lblTitolo)
@@ -309,22 +309,22 @@ Partial Class frmArticoli
         'picLogo
         '
         Me.picLogo.Name = "picLogo"
-        Me.picLogo.Location = New System.Drawing.Point(148, 20)
-        Me.picLogo.Size = New System.Drawing.Size(130, 100)
+        Me.picLogo.Location = New System.Drawing.Point(148, 8)
+        Me.picLogo.Size = New System.Drawing.Size(130, 28)
         Me.picLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.pnlTop.Controls.Add(Me.picLogo)
         '
         'txtID
         '
         Me.txtID.Name = "txtID"
-        Me.txtID.Location = New System.Drawing.Point(288, 20)
-        Me.txtID.Size = New System.Drawing.Size(150, 22)
+        Me.txtID.Location = New System.Drawing.Point(288, 8)
+        Me.txtID.Size = New System.Drawing.Size(130, 22)
         Me.pnlTop.Controls.Add(Me.txtID)
         '
         'lblConnection
         '
         Me.lblConnection.Name = "lblConnection"
-        Me.lblConnection.Location = New System.Drawing.Point(428, 20)
+        Me.lblConnection.Location = New System.Drawing.Point(428, 8)
         Me.lblConnection.Size = New System.Drawing.Size(130, 20)
         Me.lblConnection.Text = "Connection"
         Me.pnlTop.Controls.Add(Me.lblConnection)
@@ -332,7 +332,7 @@ Partial Class frmArticoli
         'btnChiudi
         '
         Me.btnChiudi.Name = "btnChiudi"
-        Me.btnChiudi.Location = New System.Drawing.Point(568, 20)
+        Me.btnChiudi.Location = New System.Drawing.Point(568, 8)
         Me.btnChiudi.Size = New System.Drawing.Size(130, 28)
         Me.btnChiudi.Text = "Chiudi"
         Me.pnlTop.Controls.Add(Me.btnChiudi)
@@ -340,7 +340,7 @@ Partial Class frmArticoli
         'btnSalvaNuovo
         '
         Me.btnSalvaNuovo.Name = "btnSalvaNuovo"
-        Me.btnSalvaNuovo.Location = New System.Drawing.Point(708, 20)
+        Me.btnSalvaNuovo.Location = New System.Drawing.Point(708, 8)
         Me.btnSalvaNuovo.Size = New System.Drawing.Size(130, 28)
         Me.btnSalvaNuovo.Text = "SalvaNuovo"
         Me.pnlTop.Controls.Add(Me.btnSalvaNuovo)
@@ -348,7 +348,7 @@ Partial Class frmArticoli
         'btnSalvaEsci
         '
         Me.btnSalvaEsci.Name = "btnSalvaEsci"
-        Me.btnSalvaEsci.Location = New System.Drawing.Point(848, 20)
+        Me.btnSalvaEsci.Location = New System.Drawing.Point(848, 8)
         Me.btnSalvaEsci.Size = New System.Drawing.Size(130, 28)
         Me.btnSalvaEsci.Text = "SalvaEsci"
         Me.pnlTop.Controls.Add(Me.btnSalvaEsci)
@@ -356,7 +356,7 @@ Partial Class frmArticoli
         'btnTastiera
         '
         Me.btnTastiera.Name = "btnTastiera"
-        Me.btnTastiera.Location = New System.Drawing.Point(988, 20)
+        Me.btnTastiera.Location = New System.Drawing.Point(8, 43)
         Me.btnTastiera.Size = New System.Drawing.Size(130, 28)
         Me.btnTastiera.Text = "Tastiera"
         Me.pnlTop.Controls.Add(Me.btnTastiera)
@@ -364,7 +364,7 @@ Partial Class frmArticoli
         'btnDeleteArticolo
         '
         Me.btnDeleteArticolo.Name = "btnDeleteArticolo"
-        Me.btnDeleteArticolo.Location = New System.Drawing.Point(8, 55)
+        Me.btnDeleteArticolo.Location = New System.Drawing.Point(148, 43)
         Me.btnDeleteArticolo.Size = New System.Drawing.Size(130, 28)
         Me.btnDeleteArticolo.Text = "DeleteArticolo"
         Me.pnlTop.Controls.Add(Me.btnDeleteArticolo)
@@ -372,7 +372,7 @@ Partial Class frmArticoli
         'btnDuplica
         '
         Me.btnDuplica.Name = "btnDuplica"
-        Me.btnDuplica.Location = New System.Drawing.Point(728, 90)
+        Me.btnDuplica.Location = New System.Drawing.Point(288, 43)
         Me.btnDuplica.Size = New System.Drawing.Size(130, 28)
         Me.btnDuplica.Text = "Duplica"
         Me.pnlTop.Controls.Add(Me.btnDuplica)
@@ -380,7 +380,7 @@ Partial Class frmArticoli
         'btnNuovoProdotto
         '
         Me.btnNuovoProdotto.Name = "btnNuovoProdotto"
-        Me.btnNuovoProdotto.Location = New System.Drawing.Point(288, 55)
+        Me.btnNuovoProdotto.Location = New System.Drawing.Point(428, 43)
         Me.btnNuovoProdotto.Size = New System.Drawing.Size(130, 28)
         Me.btnNuovoProdotto.Text = "NuovoProdotto"
         Me.pnlTop.Controls.Add(Me.btnNuovoProdotto)
@@ -388,7 +388,7 @@ Partial Class frmArticoli
         'btnImportZentador
         '
         Me.btnImportZentador.Name = "btnImportZentador"
-        Me.btnImportZentador.Location = New System.Drawing.Point(428, 55)
+        Me.btnImportZentador.Location = New System.Drawing.Point(568, 43)
         Me.btnImportZentador.Size = New System.Drawing.Size(130, 28)
         Me.btnImportZentador.Text = "ImportZentador"
         Me.pnlTop.Controls.Add(Me.btnImportZentador)
@@ -396,7 +396,7 @@ Partial Class frmArticoli
         'btnCaricoImmediato
         '
         Me.btnCaricoImmediato.Name = "btnCaricoImmediato"
-        Me.btnCaricoImmediato.Location = New System.Drawing.Point(568, 55)
+        Me.btnCaricoImmediato.Location = New System.Drawing.Point(708, 43)
         Me.btnCaricoImmediato.Size = New System.Drawing.Size(130, 28)
         Me.btnCaricoImmediato.Text = "CaricoImmediato"
         Me.pnlTop.Controls.Add(Me.btnCaricoImmediato)
@@ -404,7 +404,7 @@ Partial Class frmArticoli
         'btnFatture
         '
         Me.btnFatture.Name = "btnFatture"
-        Me.btnFatture.Location = New System.Drawing.Point(708, 55)
+        Me.btnFatture.Location = New System.Drawing.Point(848, 43)
         Me.btnFatture.Size = New System.Drawing.Size(130, 28)
         Me.btnFatture.Text = "Fatture"
         Me.pnlTop.Controls.Add(Me.btnFatture)
@@ -412,7 +412,7 @@ Partial Class frmArticoli
         'btnListino
         '
         Me.btnListino.Name = "btnListino"
-        Me.btnListino.Location = New System.Drawing.Point(848, 55)
+        Me.btnListino.Location = New System.Drawing.Point(8, 78)
         Me.btnListino.Size = New System.Drawing.Size(130, 28)
         Me.btnListino.Text = "Listino"
         Me.pnlTop.Controls.Add(Me.btnListino)
@@ -420,7 +420,7 @@ Partial Class frmArticoli
         'btnStampaEtichette
         '
         Me.btnStampaEtichette.Name = "btnStampaEtichette"
-        Me.btnStampaEtichette.Location = New System.Drawing.Point(988, 55)
+        Me.btnStampaEtichette.Location = New System.Drawing.Point(148, 78)
         Me.btnStampaEtichette.Size = New System.Drawing.Size(130, 28)
         Me.btnStampaEtichette.Text = "StampaEtichette"
         Me.pnlTop.Controls.Add(Me.btnStampaEtichette)
@@ -428,7 +428,7 @@ Partial Class frmArticoli
         'btnValoriNutrizionali
         '
         Me.btnValoriNutrizionali.Name = "btnValoriNutrizionali"
-        Me.btnValoriNutrizionali.Location = New System.Drawing.Point(8, 90)
+        Me.btnValoriNutrizionali.Location = New System.Drawing.Point(288, 78)
         Me.btnValoriNutrizionali.Size = New System.Drawing.Size(130, 28)
         Me.btnValoriNutrizionali.Text = "ValoriNutrizionali"
         Me.pnlTop.Controls.Add(Me.btnValoriNutrizionali)
@@ -436,7 +436,7 @@ Partial Class frmArticoli
         'btnSincronizza
         '
         Me.btnSincronizza.Name = "btnSincronizza"
-        Me.btnSincronizza.Location = New System.Drawing.Point(148, 90)
+        Me.btnSincronizza.Location = New System.Drawing.Point(428, 78)
         Me.btnSincronizza.Size = New System.Drawing.Size(130, 28)
         Me.btnSincronizza.Text = "Sincronizza"
         Me.pnlTop.Controls.Add(Me.btnSincronizza)
@@ -444,7 +444,7 @@ Partial Class frmArticoli
         'btnInviaNewsLetterClienti
         '
         Me.btnInviaNewsLetterClienti.Name = "btnInviaNewsLetterClienti"
-        Me.btnInviaNewsLetterClienti.Location = New System.Drawing.Point(288, 90)
+        Me.btnInviaNewsLetterClienti.Location = New System.Drawing.Point(568, 78)
         Me.btnInviaNewsLetterClienti.Size = New System.Drawing.Size(130, 28)
         Me.btnInviaNewsLetterClienti.Text = "InviaNewsLetterClienti"
         Me.pnlTop.Controls.Add(Me.btnInviaNewsLetterClienti)
@@ -452,7 +452,7 @@ Partial Class frmArticoli
         'lblLogNewsletter
         '
         Me.lblLogNewsletter.Name = "lblLogNewsletter"
-        Me.lblLogNewsletter.Location = New System.Drawing.Point(428, 90)
+        Me.lblLogNewsletter.Location = New System.Drawing.Point(708, 78)
         Me.lblLogNewsletter.Size = New System.Drawing.Size(130, 20)
         Me.lblLogNewsletter.Text = "LogNewsletter"
         Me.pnlTop.Controls.Add(Me.lblLogNewsletter)
@@ -460,15 +460,15 @@ Partial Class frmArticoli
         'pBar
         '
         Me.pBar.Name = "pBar"
-        Me.pBar.Location = New System.Drawing.Point(568, 90)
-        Me.pBar.Size = New System.Drawing.Size(150, 20)
+        Me.pBar.Location = New System.Drawing.Point(848, 78)
+        Me.pBar.Size = New System.Drawing.Size(130, 20)
         Me.pnlTop.Controls.Add(Me.pBar)
         '
         'gbDatiArticolo
         '
         Me.gbDatiArticolo.Name = "gbDatiArticolo"
         Me.gbDatiArticolo.Location = New System.Drawing.Point(8, 20)
-        Me.gbDatiArticolo.Size = New System.Drawing.Size(1150, 330)
+        Me.gbDatiArticolo.Size = New System.Drawing.Size(970, 330)
         Me.gbDatiArticolo.Text = "DatiArticolo"
         Me.tabAnagrafica.Controls.Add(Me.gbDatiArticolo)
         '
@@ -476,7 +476,7 @@ Partial Class frmArticoli
         '
         Me.gbCategorie.Name = "gbCategorie"
         Me.gbCategorie.Location = New System.Drawing.Point(8, 358)
-        Me.gbCategorie.Size = New System.Drawing.Size(1150, 60)
+        Me.gbCategorie.Size = New System.Drawing.Size(970, 60)
         Me.gbCategorie.Text = "Categorie"
         Me.tabAnagrafica.Controls.Add(Me.gbCategorie)
         '
@@ -484,63 +484,63 @@ Partial Class frmArticoli
         '
         Me.gbListini.Name = "gbListini"
         Me.gbListini.Location = New System.Drawing.Point(8, 426)
-        Me.gbListini.Size = New System.Drawing.Size(1150, 180)
+        Me.gbListini.Size = New System.Drawing.Size(970, 210)
         Me.gbListini.Text = "Listini"
         Me.tabAnagrafica.Controls.Add(Me.gbListini)
         '
         'gbQuantita
         '
         Me.gbQuantita.Name = "gbQuantita"
-        Me.gbQuantita.Location = New System.Drawing.Point(8, 614)
-        Me.gbQuantita.Size = New System.Drawing.Size(1150, 120)
+        Me.gbQuantita.Location = New System.Drawing.Point(8, 644)
+        Me.gbQuantita.Size = New System.Drawing.Size(970, 120)
         Me.gbQuantita.Text = "Quantita"
         Me.tabAnagrafica.Controls.Add(Me.gbQuantita)
         '
         'gbNote
         '
         Me.gbNote.Name = "gbNote"
-        Me.gbNote.Location = New System.Drawing.Point(8, 742)
-        Me.gbNote.Size = New System.Drawing.Size(1150, 60)
+        Me.gbNote.Location = New System.Drawing.Point(8, 772)
+        Me.gbNote.Size = New System.Drawing.Size(970, 60)
         Me.gbNote.Text = "Note"
         Me.tabAnagrafica.Controls.Add(Me.gbNote)
         '
         'gbDescDettagliata
         '
         Me.gbDescDettagliata.Name = "gbDescDettagliata"
-        Me.gbDescDettagliata.Location = New System.Drawing.Point(8, 810)
-        Me.gbDescDettagliata.Size = New System.Drawing.Size(1150, 90)
+        Me.gbDescDettagliata.Location = New System.Drawing.Point(8, 840)
+        Me.gbDescDettagliata.Size = New System.Drawing.Size(970, 90)
         Me.gbDescDettagliata.Text = "DescDettagliata"
         Me.tabAnagrafica.Controls.Add(Me.gbDescDettagliata)
         '
         'gbFotoArticolo
         '
         Me.gbFotoArticolo.Name = "gbFotoArticolo"
-        Me.gbFotoArticolo.Location = New System.Drawing.Point(8, 908)
-        Me.gbFotoArticolo.Size = New System.Drawing.Size(1150, 60)
+        Me.gbFotoArticolo.Location = New System.Drawing.Point(8, 938)
+        Me.gbFotoArticolo.Size = New System.Drawing.Size(970, 166)
         Me.gbFotoArticolo.Text = "FotoArticolo"
         Me.tabAnagrafica.Controls.Add(Me.gbFotoArticolo)
         '
         'gbVini
         '
         Me.gbVini.Name = "gbVini"
-        Me.gbVini.Location = New System.Drawing.Point(8, 976)
-        Me.gbVini.Size = New System.Drawing.Size(1150, 90)
+        Me.gbVini.Location = New System.Drawing.Point(8, 1112)
+        Me.gbVini.Size = New System.Drawing.Size(970, 90)
         Me.gbVini.Text = "Vini"
         Me.tabAnagrafica.Controls.Add(Me.gbVini)
         '
         'gbAltriDati
         '
         Me.gbAltriDati.Name = "gbAltriDati"
-        Me.gbAltriDati.Location = New System.Drawing.Point(8, 1074)
-        Me.gbAltriDati.Size = New System.Drawing.Size(1150, 60)
+        Me.gbAltriDati.Location = New System.Drawing.Point(8, 1210)
+        Me.gbAltriDati.Size = New System.Drawing.Size(970, 60)
         Me.gbAltriDati.Text = "AltriDati"
         Me.tabAnagrafica.Controls.Add(Me.gbAltriDati)
         '
         'GroupBox2
         '
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Location = New System.Drawing.Point(8, 1142)
-        Me.GroupBox2.Size = New System.Drawing.Size(1150, 360)
+        Me.GroupBox2.Location = New System.Drawing.Point(8, 1278)
+        Me.GroupBox2.Size = New System.Drawing.Size(970, 360)
         Me.GroupBox2.Text = "GroupBox2"
         Me.tabAnagrafica.Controls.Add(Me.GroupBox2)
         '
@@ -548,29 +548,29 @@ Partial Class frmArticoli
         '
         Me.lblNomeArticolo.Name = "lblNomeArticolo"
         Me.lblNomeArticolo.Location = New System.Drawing.Point(8, 20)
-        Me.lblNomeArticolo.Size = New System.Drawing.Size(130, 20)
-        Me.lblNomeArticolo.Text = "NomeArticolo"
+        Me.lblNomeArticolo.Size = New System.Drawing.Size(240, 20)
+        Me.lblNomeArticolo.Text = "Nome Articolo"
         Me.gbDatiArticolo.Controls.Add(Me.lblNomeArticolo)
         '
         'txtArticolo
         '
         Me.txtArticolo.Name = "txtArticolo"
-        Me.txtArticolo.Location = New System.Drawing.Point(288, 20)
+        Me.txtArticolo.Location = New System.Drawing.Point(258, 20)
         Me.txtArticolo.Size = New System.Drawing.Size(150, 22)
         Me.gbDatiArticolo.Controls.Add(Me.txtArticolo)
         '
         'lblBarcode
         '
         Me.lblBarcode.Name = "lblBarcode"
-        Me.lblBarcode.Location = New System.Drawing.Point(568, 20)
-        Me.lblBarcode.Size = New System.Drawing.Size(130, 20)
+        Me.lblBarcode.Location = New System.Drawing.Point(508, 20)
+        Me.lblBarcode.Size = New System.Drawing.Size(240, 20)
         Me.lblBarcode.Text = "Barcode"
         Me.gbDatiArticolo.Controls.Add(Me.lblBarcode)
         '
         'txtBarcode
         '
         Me.txtBarcode.Name = "txtBarcode"
-        Me.txtBarcode.Location = New System.Drawing.Point(848, 20)
+        Me.txtBarcode.Location = New System.Drawing.Point(758, 20)
         Me.txtBarcode.Size = New System.Drawing.Size(150, 22)
         Me.gbDatiArticolo.Controls.Add(Me.txtBarcode)
         '
@@ -585,30 +585,30 @@ Partial Class frmArticoli
         'lblPosizione
         '
         Me.lblPosizione.Name = "lblPosizione"
-        Me.lblPosizione.Location = New System.Drawing.Point(288, 50)
-        Me.lblPosizione.Size = New System.Drawing.Size(130, 20)
-        Me.lblPosizione.Text = "Posizione"
+        Me.lblPosizione.Location = New System.Drawing.Point(508, 50)
+        Me.lblPosizione.Size = New System.Drawing.Size(240, 20)
+        Me.lblPosizione.Text = "Posizione Grid"
         Me.gbDatiArticolo.Controls.Add(Me.lblPosizione)
         '
         'txtPosizione
         '
         Me.txtPosizione.Name = "txtPosizione"
-        Me.txtPosizione.Location = New System.Drawing.Point(568, 50)
+        Me.txtPosizione.Location = New System.Drawing.Point(758, 50)
         Me.txtPosizione.Size = New System.Drawing.Size(150, 22)
         Me.gbDatiArticolo.Controls.Add(Me.txtPosizione)
         '
         'lblUnitàMisura
         '
         Me.lblUnitàMisura.Name = "lblUnitàMisura"
-        Me.lblUnitàMisura.Location = New System.Drawing.Point(848, 50)
-        Me.lblUnitàMisura.Size = New System.Drawing.Size(130, 20)
+        Me.lblUnitàMisura.Location = New System.Drawing.Point(8, 80)
+        Me.lblUnitàMisura.Size = New System.Drawing.Size(240, 20)
         Me.lblUnitàMisura.Text = "UnitàMisura"
         Me.gbDatiArticolo.Controls.Add(Me.lblUnitàMisura)
         '
         'cmbUM
         '
         Me.cmbUM.Name = "cmbUM"
-        Me.cmbUM.Location = New System.Drawing.Point(8, 80)
+        Me.cmbUM.Location = New System.Drawing.Point(258, 80)
         Me.cmbUM.Size = New System.Drawing.Size(150, 24)
         Me.cmbUM.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cmbUM.Items.AddRange(New Object() {"PZ", "KG", "LT", "GR", "CL", "ML"})
@@ -617,15 +617,15 @@ Partial Class frmArticoli
         'lblTipoVisualizzazione
         '
         Me.lblTipoVisualizzazione.Name = "lblTipoVisualizzazione"
-        Me.lblTipoVisualizzazione.Location = New System.Drawing.Point(288, 80)
-        Me.lblTipoVisualizzazione.Size = New System.Drawing.Size(130, 20)
+        Me.lblTipoVisualizzazione.Location = New System.Drawing.Point(508, 80)
+        Me.lblTipoVisualizzazione.Size = New System.Drawing.Size(240, 20)
         Me.lblTipoVisualizzazione.Text = "TipoVisualizzazione"
         Me.gbDatiArticolo.Controls.Add(Me.lblTipoVisualizzazione)
         '
         'cmbTipoArticolo
         '
         Me.cmbTipoArticolo.Name = "cmbTipoArticolo"
-        Me.cmbTipoArticolo.Location = New System.Drawing.Point(568, 80)
+        Me.cmbTipoArticolo.Location = New System.Drawing.Point(758, 80)
         Me.cmbTipoArticolo.Size = New System.Drawing.Size(150, 24)
         Me.cmbTipoArticolo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbTipoArticolo.Items.AddRange(New Object() {"Normale", "Richiedi quantità"})
@@ -634,15 +634,15 @@ Partial Class frmArticoli
         'lblVisibileCassa
         '
         Me.lblVisibileCassa.Name = "lblVisibileCassa"
-        Me.lblVisibileCassa.Location = New System.Drawing.Point(848, 80)
-        Me.lblVisibileCassa.Size = New System.Drawing.Size(130, 20)
+        Me.lblVisibileCassa.Location = New System.Drawing.Point(8, 110)
+        Me.lblVisibileCassa.Size = New System.Drawing.Size(240, 20)
         Me.lblVisibileCassa.Text = "VisibileCassa"
         Me.gbDatiArticolo.Controls.Add(Me.lblVisibileCassa)
         '
         'cmbVisibileCassa
         '
         Me.cmbVisibileCassa.Name = "cmbVisibileCassa"
-        Me.cmbVisibileCassa.Location = New System.Drawing.Point(8, 110)
+        Me.cmbVisibileCassa.Location = New System.Drawing.Point(258, 110)
         Me.cmbVisibileCassa.Size = New System.Drawing.Size(150, 24)
         Me.cmbVisibileCassa.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbVisibileCassa.Items.AddRange(New Object() {"No", "Si"})
@@ -651,15 +651,15 @@ Partial Class frmArticoli
         'lblVisibileCliente
         '
         Me.lblVisibileCliente.Name = "lblVisibileCliente"
-        Me.lblVisibileCliente.Location = New System.Drawing.Point(288, 110)
-        Me.lblVisibileCliente.Size = New System.Drawing.Size(130, 20)
-        Me.lblVisibileCliente.Text = "VisibileCliente"
+        Me.lblVisibileCliente.Location = New System.Drawing.Point(508, 110)
+        Me.lblVisibileCliente.Size = New System.Drawing.Size(240, 20)
+        Me.lblVisibileCliente.Text = "Visibile Menu / Kiosk"
         Me.gbDatiArticolo.Controls.Add(Me.lblVisibileCliente)
         '
         'cmbSincroMenuKiosk
         '
         Me.cmbSincroMenuKiosk.Name = "cmbSincroMenuKiosk"
-        Me.cmbSincroMenuKiosk.Location = New System.Drawing.Point(568, 110)
+        Me.cmbSincroMenuKiosk.Location = New System.Drawing.Point(758, 110)
         Me.cmbSincroMenuKiosk.Size = New System.Drawing.Size(150, 24)
         Me.cmbSincroMenuKiosk.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbSincroMenuKiosk.Items.AddRange(New Object() {"No", "Si"})
@@ -668,15 +668,15 @@ Partial Class frmArticoli
         'lblSincronizza
         '
         Me.lblSincronizza.Name = "lblSincronizza"
-        Me.lblSincronizza.Location = New System.Drawing.Point(848, 110)
-        Me.lblSincronizza.Size = New System.Drawing.Size(130, 20)
+        Me.lblSincronizza.Location = New System.Drawing.Point(8, 140)
+        Me.lblSincronizza.Size = New System.Drawing.Size(240, 20)
         Me.lblSincronizza.Text = "Sincronizza"
         Me.gbDatiArticolo.Controls.Add(Me.lblSincronizza)
         '
         'cmbSincroDeliveryTakeAway
         '
         Me.cmbSincroDeliveryTakeAway.Name = "cmbSincroDeliveryTakeAway"
-        Me.cmbSincroDeliveryTakeAway.Location = New System.Drawing.Point(8, 140)
+        Me.cmbSincroDeliveryTakeAway.Location = New System.Drawing.Point(258, 140)
         Me.cmbSincroDeliveryTakeAway.Size = New System.Drawing.Size(150, 24)
         Me.cmbSincroDeliveryTakeAway.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbSincroDeliveryTakeAway.Items.AddRange(New Object() {"No", "Si"})
@@ -685,15 +685,15 @@ Partial Class frmArticoli
         'lblIvaVendita
         '
         Me.lblIvaVendita.Name = "lblIvaVendita"
-        Me.lblIvaVendita.Location = New System.Drawing.Point(288, 140)
-        Me.lblIvaVendita.Size = New System.Drawing.Size(130, 20)
+        Me.lblIvaVendita.Location = New System.Drawing.Point(508, 140)
+        Me.lblIvaVendita.Size = New System.Drawing.Size(240, 20)
         Me.lblIvaVendita.Text = "IvaVendita"
         Me.gbDatiArticolo.Controls.Add(Me.lblIvaVendita)
         '
         'cmbIvaV
         '
         Me.cmbIvaV.Name = "cmbIvaV"
-        Me.cmbIvaV.Location = New System.Drawing.Point(568, 140)
+        Me.cmbIvaV.Location = New System.Drawing.Point(758, 140)
         Me.cmbIvaV.Size = New System.Drawing.Size(150, 24)
         Me.cmbIvaV.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cmbIvaV.Items.AddRange(New Object() {"4", "5", "10", "22", "0"})
@@ -702,15 +702,15 @@ Partial Class frmArticoli
         'Label6
         '
         Me.Label6.Name = "Label6"
-        Me.Label6.Location = New System.Drawing.Point(848, 140)
-        Me.Label6.Size = New System.Drawing.Size(130, 20)
-        Me.Label6.Text = "Label6"
+        Me.Label6.Location = New System.Drawing.Point(8, 170)
+        Me.Label6.Size = New System.Drawing.Size(240, 20)
+        Me.Label6.Text = "IvaA"
         Me.gbDatiArticolo.Controls.Add(Me.Label6)
         '
         'cmbIvaA
         '
         Me.cmbIvaA.Name = "cmbIvaA"
-        Me.cmbIvaA.Location = New System.Drawing.Point(8, 170)
+        Me.cmbIvaA.Location = New System.Drawing.Point(258, 170)
         Me.cmbIvaA.Size = New System.Drawing.Size(150, 24)
         Me.cmbIvaA.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDown
         Me.cmbIvaA.Items.AddRange(New Object() {"4", "5", "10", "22", "0"})
@@ -719,15 +719,15 @@ Partial Class frmArticoli
         'lblRepartoFiscale
         '
         Me.lblRepartoFiscale.Name = "lblRepartoFiscale"
-        Me.lblRepartoFiscale.Location = New System.Drawing.Point(288, 170)
-        Me.lblRepartoFiscale.Size = New System.Drawing.Size(130, 20)
+        Me.lblRepartoFiscale.Location = New System.Drawing.Point(508, 170)
+        Me.lblRepartoFiscale.Size = New System.Drawing.Size(240, 20)
         Me.lblRepartoFiscale.Text = "RepartoFiscale"
         Me.gbDatiArticolo.Controls.Add(Me.lblRepartoFiscale)
         '
         'cmbRepartoFiscale
         '
         Me.cmbRepartoFiscale.Name = "cmbRepartoFiscale"
-        Me.cmbRepartoFiscale.Location = New System.Drawing.Point(568, 170)
+        Me.cmbRepartoFiscale.Location = New System.Drawing.Point(758, 170)
         Me.cmbRepartoFiscale.Size = New System.Drawing.Size(150, 24)
         Me.cmbRepartoFiscale.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbRepartoFiscale.Items.AddRange(New Object() {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "10"})
@@ -736,15 +736,15 @@ Partial Class frmArticoli
         'Label2
         '
         Me.Label2.Name = "Label2"
-        Me.Label2.Location = New System.Drawing.Point(848, 170)
-        Me.Label2.Size = New System.Drawing.Size(130, 20)
-        Me.Label2.Text = "Label2"
+        Me.Label2.Location = New System.Drawing.Point(8, 200)
+        Me.Label2.Size = New System.Drawing.Size(240, 20)
+        Me.Label2.Text = "Preferiti"
         Me.gbDatiArticolo.Controls.Add(Me.Label2)
         '
         'cmbPreferiti
         '
         Me.cmbPreferiti.Name = "cmbPreferiti"
-        Me.cmbPreferiti.Location = New System.Drawing.Point(8, 200)
+        Me.cmbPreferiti.Location = New System.Drawing.Point(258, 200)
         Me.cmbPreferiti.Size = New System.Drawing.Size(150, 24)
         Me.cmbPreferiti.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbPreferiti.Items.AddRange(New Object() {"Nessuno", "Preferito"})
@@ -753,30 +753,30 @@ Partial Class frmArticoli
         'lblPosizionePreferiti
         '
         Me.lblPosizionePreferiti.Name = "lblPosizionePreferiti"
-        Me.lblPosizionePreferiti.Location = New System.Drawing.Point(288, 200)
-        Me.lblPosizionePreferiti.Size = New System.Drawing.Size(130, 20)
+        Me.lblPosizionePreferiti.Location = New System.Drawing.Point(508, 200)
+        Me.lblPosizionePreferiti.Size = New System.Drawing.Size(240, 20)
         Me.lblPosizionePreferiti.Text = "PosizionePreferiti"
         Me.gbDatiArticolo.Controls.Add(Me.lblPosizionePreferiti)
         '
         'txtPreferitiPosizione
         '
         Me.txtPreferitiPosizione.Name = "txtPreferitiPosizione"
-        Me.txtPreferitiPosizione.Location = New System.Drawing.Point(568, 200)
+        Me.txtPreferitiPosizione.Location = New System.Drawing.Point(758, 200)
         Me.txtPreferitiPosizione.Size = New System.Drawing.Size(150, 22)
         Me.gbDatiArticolo.Controls.Add(Me.txtPreferitiPosizione)
         '
         'lblControllaPrezzo
         '
         Me.lblControllaPrezzo.Name = "lblControllaPrezzo"
-        Me.lblControllaPrezzo.Location = New System.Drawing.Point(848, 200)
-        Me.lblControllaPrezzo.Size = New System.Drawing.Size(130, 20)
+        Me.lblControllaPrezzo.Location = New System.Drawing.Point(8, 230)
+        Me.lblControllaPrezzo.Size = New System.Drawing.Size(240, 20)
         Me.lblControllaPrezzo.Text = "ControllaPrezzo"
         Me.gbDatiArticolo.Controls.Add(Me.lblControllaPrezzo)
         '
         'cmbControllaPrezzo
         '
         Me.cmbControllaPrezzo.Name = "cmbControllaPrezzo"
-        Me.cmbControllaPrezzo.Location = New System.Drawing.Point(8, 230)
+        Me.cmbControllaPrezzo.Location = New System.Drawing.Point(258, 230)
         Me.cmbControllaPrezzo.Size = New System.Drawing.Size(150, 24)
         Me.cmbControllaPrezzo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbControllaPrezzo.Items.AddRange(New Object() {"No", "Si"})
@@ -785,15 +785,15 @@ Partial Class frmArticoli
         'lblStampaReparto
         '
         Me.lblStampaReparto.Name = "lblStampaReparto"
-        Me.lblStampaReparto.Location = New System.Drawing.Point(288, 230)
-        Me.lblStampaReparto.Size = New System.Drawing.Size(130, 20)
-        Me.lblStampaReparto.Text = "StampaReparto"
+        Me.lblStampaReparto.Location = New System.Drawing.Point(508, 230)
+        Me.lblStampaReparto.Size = New System.Drawing.Size(240, 20)
+        Me.lblStampaReparto.Text = "Stampante di Reparto"
         Me.gbDatiArticolo.Controls.Add(Me.lblStampaReparto)
         '
         'cmbStampanteReparto1
         '
         Me.cmbStampanteReparto1.Name = "cmbStampanteReparto1"
-        Me.cmbStampanteReparto1.Location = New System.Drawing.Point(568, 230)
+        Me.cmbStampanteReparto1.Location = New System.Drawing.Point(758, 230)
         Me.cmbStampanteReparto1.Size = New System.Drawing.Size(150, 24)
         Me.cmbStampanteReparto1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.gbDatiArticolo.Controls.Add(Me.cmbStampanteReparto1)
@@ -801,15 +801,15 @@ Partial Class frmArticoli
         'lblStampaReparto2
         '
         Me.lblStampaReparto2.Name = "lblStampaReparto2"
-        Me.lblStampaReparto2.Location = New System.Drawing.Point(848, 230)
-        Me.lblStampaReparto2.Size = New System.Drawing.Size(130, 20)
+        Me.lblStampaReparto2.Location = New System.Drawing.Point(8, 260)
+        Me.lblStampaReparto2.Size = New System.Drawing.Size(240, 20)
         Me.lblStampaReparto2.Text = "StampaReparto2"
         Me.gbDatiArticolo.Controls.Add(Me.lblStampaReparto2)
         '
         'cmbStampanteReparto2
         '
         Me.cmbStampanteReparto2.Name = "cmbStampanteReparto2"
-        Me.cmbStampanteReparto2.Location = New System.Drawing.Point(8, 260)
+        Me.cmbStampanteReparto2.Location = New System.Drawing.Point(258, 260)
         Me.cmbStampanteReparto2.Size = New System.Drawing.Size(150, 24)
         Me.cmbStampanteReparto2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.gbDatiArticolo.Controls.Add(Me.cmbStampanteReparto2)
@@ -817,15 +817,15 @@ Partial Class frmArticoli
         'lblStampaReparto3
         '
         Me.lblStampaReparto3.Name = "lblStampaReparto3"
-        Me.lblStampaReparto3.Location = New System.Drawing.Point(288, 260)
-        Me.lblStampaReparto3.Size = New System.Drawing.Size(130, 20)
+        Me.lblStampaReparto3.Location = New System.Drawing.Point(508, 260)
+        Me.lblStampaReparto3.Size = New System.Drawing.Size(240, 20)
         Me.lblStampaReparto3.Text = "StampaReparto3"
         Me.gbDatiArticolo.Controls.Add(Me.lblStampaReparto3)
         '
         'cmbStampanteReparto3
         '
         Me.cmbStampanteReparto3.Name = "cmbStampanteReparto3"
-        Me.cmbStampanteReparto3.Location = New System.Drawing.Point(568, 260)
+        Me.cmbStampanteReparto3.Location = New System.Drawing.Point(758, 260)
         Me.cmbStampanteReparto3.Size = New System.Drawing.Size(150, 24)
         Me.cmbStampanteReparto3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.gbDatiArticolo.Controls.Add(Me.cmbStampanteReparto3)
@@ -833,15 +833,15 @@ Partial Class frmArticoli
         'lblMenuGiorno
         '
         Me.lblMenuGiorno.Name = "lblMenuGiorno"
-        Me.lblMenuGiorno.Location = New System.Drawing.Point(848, 260)
-        Me.lblMenuGiorno.Size = New System.Drawing.Size(130, 20)
+        Me.lblMenuGiorno.Location = New System.Drawing.Point(8, 290)
+        Me.lblMenuGiorno.Size = New System.Drawing.Size(240, 20)
         Me.lblMenuGiorno.Text = "MenuGiorno"
         Me.gbDatiArticolo.Controls.Add(Me.lblMenuGiorno)
         '
         'cmbMenuGiorno
         '
         Me.cmbMenuGiorno.Name = "cmbMenuGiorno"
-        Me.cmbMenuGiorno.Location = New System.Drawing.Point(8, 290)
+        Me.cmbMenuGiorno.Location = New System.Drawing.Point(258, 290)
         Me.cmbMenuGiorno.Size = New System.Drawing.Size(150, 24)
         Me.cmbMenuGiorno.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbMenuGiorno.Items.AddRange(New Object() {"No", "Si"})
@@ -850,15 +850,15 @@ Partial Class frmArticoli
         'lblMenuPrezzoFisso
         '
         Me.lblMenuPrezzoFisso.Name = "lblMenuPrezzoFisso"
-        Me.lblMenuPrezzoFisso.Location = New System.Drawing.Point(288, 290)
-        Me.lblMenuPrezzoFisso.Size = New System.Drawing.Size(130, 20)
+        Me.lblMenuPrezzoFisso.Location = New System.Drawing.Point(508, 290)
+        Me.lblMenuPrezzoFisso.Size = New System.Drawing.Size(240, 20)
         Me.lblMenuPrezzoFisso.Text = "MenuPrezzoFisso"
         Me.gbDatiArticolo.Controls.Add(Me.lblMenuPrezzoFisso)
         '
         'cmbMenuPrezzoFisso
         '
         Me.cmbMenuPrezzoFisso.Name = "cmbMenuPrezzoFisso"
-        Me.cmbMenuPrezzoFisso.Location = New System.Drawing.Point(568, 290)
+        Me.cmbMenuPrezzoFisso.Location = New System.Drawing.Point(758, 290)
         Me.cmbMenuPrezzoFisso.Size = New System.Drawing.Size(150, 24)
         Me.cmbMenuPrezzoFisso.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbMenuPrezzoFisso.Items.AddRange(New Object() {"No", "Si"})
@@ -868,14 +868,14 @@ Partial Class frmArticoli
         '
         Me.lblCategoria.Name = "lblCategoria"
         Me.lblCategoria.Location = New System.Drawing.Point(8, 20)
-        Me.lblCategoria.Size = New System.Drawing.Size(130, 20)
+        Me.lblCategoria.Size = New System.Drawing.Size(240, 20)
         Me.lblCategoria.Text = "Categoria"
         Me.gbCategorie.Controls.Add(Me.lblCategoria)
         '
         'cmbCategoria
         '
         Me.cmbCategoria.Name = "cmbCategoria"
-        Me.cmbCategoria.Location = New System.Drawing.Point(288, 20)
+        Me.cmbCategoria.Location = New System.Drawing.Point(258, 20)
         Me.cmbCategoria.Size = New System.Drawing.Size(150, 24)
         Me.cmbCategoria.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.gbCategorie.Controls.Add(Me.cmbCategoria)
@@ -883,15 +883,15 @@ Partial Class frmArticoli
         'lblSC
         '
         Me.lblSC.Name = "lblSC"
-        Me.lblSC.Location = New System.Drawing.Point(568, 20)
-        Me.lblSC.Size = New System.Drawing.Size(130, 20)
+        Me.lblSC.Location = New System.Drawing.Point(508, 20)
+        Me.lblSC.Size = New System.Drawing.Size(240, 20)
         Me.lblSC.Text = "SC"
         Me.gbCategorie.Controls.Add(Me.lblSC)
         '
         'cmbSottocategoria
         '
         Me.cmbSottocategoria.Name = "cmbSottocategoria"
-        Me.cmbSottocategoria.Location = New System.Drawing.Point(848, 20)
+        Me.cmbSottocategoria.Location = New System.Drawing.Point(758, 20)
         Me.cmbSottocategoria.Size = New System.Drawing.Size(150, 24)
         Me.cmbSottocategoria.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.gbCategorie.Controls.Add(Me.cmbSottocategoria)
@@ -900,21 +900,21 @@ Partial Class frmArticoli
         '
         Me.lblPrezzoAcquisto.Name = "lblPrezzoAcquisto"
         Me.lblPrezzoAcquisto.Location = New System.Drawing.Point(8, 20)
-        Me.lblPrezzoAcquisto.Size = New System.Drawing.Size(130, 20)
+        Me.lblPrezzoAcquisto.Size = New System.Drawing.Size(240, 20)
         Me.lblPrezzoAcquisto.Text = "PrezzoAcquisto"
         Me.gbListini.Controls.Add(Me.lblPrezzoAcquisto)
         '
         'txtPrezzoA
         '
         Me.txtPrezzoA.Name = "txtPrezzoA"
-        Me.txtPrezzoA.Location = New System.Drawing.Point(288, 20)
+        Me.txtPrezzoA.Location = New System.Drawing.Point(258, 20)
         Me.txtPrezzoA.Size = New System.Drawing.Size(150, 22)
         Me.gbListini.Controls.Add(Me.txtPrezzoA)
         '
         'btnRicalcolaPrezzoA
         '
         Me.btnRicalcolaPrezzoA.Name = "btnRicalcolaPrezzoA"
-        Me.btnRicalcolaPrezzoA.Location = New System.Drawing.Point(568, 20)
+        Me.btnRicalcolaPrezzoA.Location = New System.Drawing.Point(508, 20)
         Me.btnRicalcolaPrezzoA.Size = New System.Drawing.Size(130, 28)
         Me.btnRicalcolaPrezzoA.Text = "RicalcolaPrezzoA"
         Me.gbListini.Controls.Add(Me.btnRicalcolaPrezzoA)
@@ -922,127 +922,127 @@ Partial Class frmArticoli
         'lblCosto
         '
         Me.lblCosto.Name = "lblCosto"
-        Me.lblCosto.Location = New System.Drawing.Point(848, 20)
-        Me.lblCosto.Size = New System.Drawing.Size(130, 20)
+        Me.lblCosto.Location = New System.Drawing.Point(8, 50)
+        Me.lblCosto.Size = New System.Drawing.Size(240, 20)
         Me.lblCosto.Text = "Costo"
         Me.gbListini.Controls.Add(Me.lblCosto)
         '
         'txtFoodCost
         '
         Me.txtFoodCost.Name = "txtFoodCost"
-        Me.txtFoodCost.Location = New System.Drawing.Point(8, 50)
+        Me.txtFoodCost.Location = New System.Drawing.Point(258, 50)
         Me.txtFoodCost.Size = New System.Drawing.Size(150, 22)
         Me.gbListini.Controls.Add(Me.txtFoodCost)
         '
         'Label12
         '
         Me.Label12.Name = "Label12"
-        Me.Label12.Location = New System.Drawing.Point(288, 50)
-        Me.Label12.Size = New System.Drawing.Size(130, 20)
-        Me.Label12.Text = "Label12"
+        Me.Label12.Location = New System.Drawing.Point(508, 50)
+        Me.Label12.Size = New System.Drawing.Size(240, 20)
+        Me.Label12.Text = "FoodCostPer"
         Me.gbListini.Controls.Add(Me.Label12)
         '
         'txtFoodCostPer
         '
         Me.txtFoodCostPer.Name = "txtFoodCostPer"
-        Me.txtFoodCostPer.Location = New System.Drawing.Point(568, 50)
+        Me.txtFoodCostPer.Location = New System.Drawing.Point(758, 50)
         Me.txtFoodCostPer.Size = New System.Drawing.Size(150, 22)
         Me.gbListini.Controls.Add(Me.txtFoodCostPer)
         '
         'Label13
         '
         Me.Label13.Name = "Label13"
-        Me.Label13.Location = New System.Drawing.Point(848, 50)
-        Me.Label13.Size = New System.Drawing.Size(130, 20)
-        Me.Label13.Text = "Label13"
+        Me.Label13.Location = New System.Drawing.Point(8, 80)
+        Me.Label13.Size = New System.Drawing.Size(240, 20)
+        Me.Label13.Text = "FoodCostMargine"
         Me.gbListini.Controls.Add(Me.Label13)
         '
         'txtFoodCostMargine
         '
         Me.txtFoodCostMargine.Name = "txtFoodCostMargine"
-        Me.txtFoodCostMargine.Location = New System.Drawing.Point(8, 80)
+        Me.txtFoodCostMargine.Location = New System.Drawing.Point(258, 80)
         Me.txtFoodCostMargine.Size = New System.Drawing.Size(150, 22)
         Me.gbListini.Controls.Add(Me.txtFoodCostMargine)
         '
         'lblListinoPranzo
         '
         Me.lblListinoPranzo.Name = "lblListinoPranzo"
-        Me.lblListinoPranzo.Location = New System.Drawing.Point(288, 80)
-        Me.lblListinoPranzo.Size = New System.Drawing.Size(130, 20)
-        Me.lblListinoPranzo.Text = "ListinoPranzo"
+        Me.lblListinoPranzo.Location = New System.Drawing.Point(508, 80)
+        Me.lblListinoPranzo.Size = New System.Drawing.Size(240, 20)
+        Me.lblListinoPranzo.Text = "Listino Pranzo"
         Me.gbListini.Controls.Add(Me.lblListinoPranzo)
         '
         'txtListino1
         '
         Me.txtListino1.Name = "txtListino1"
-        Me.txtListino1.Location = New System.Drawing.Point(568, 80)
+        Me.txtListino1.Location = New System.Drawing.Point(758, 80)
         Me.txtListino1.Size = New System.Drawing.Size(150, 22)
         Me.gbListini.Controls.Add(Me.txtListino1)
         '
         'lblListinoCena
         '
         Me.lblListinoCena.Name = "lblListinoCena"
-        Me.lblListinoCena.Location = New System.Drawing.Point(848, 80)
-        Me.lblListinoCena.Size = New System.Drawing.Size(130, 20)
-        Me.lblListinoCena.Text = "ListinoCena"
+        Me.lblListinoCena.Location = New System.Drawing.Point(8, 110)
+        Me.lblListinoCena.Size = New System.Drawing.Size(240, 20)
+        Me.lblListinoCena.Text = "Listino Cena"
         Me.gbListini.Controls.Add(Me.lblListinoCena)
         '
         'txtListino2
         '
         Me.txtListino2.Name = "txtListino2"
-        Me.txtListino2.Location = New System.Drawing.Point(8, 110)
+        Me.txtListino2.Location = New System.Drawing.Point(258, 110)
         Me.txtListino2.Size = New System.Drawing.Size(150, 22)
         Me.gbListini.Controls.Add(Me.txtListino2)
         '
         'lblListinoAsporto
         '
         Me.lblListinoAsporto.Name = "lblListinoAsporto"
-        Me.lblListinoAsporto.Location = New System.Drawing.Point(288, 110)
-        Me.lblListinoAsporto.Size = New System.Drawing.Size(130, 20)
-        Me.lblListinoAsporto.Text = "ListinoAsporto"
+        Me.lblListinoAsporto.Location = New System.Drawing.Point(508, 110)
+        Me.lblListinoAsporto.Size = New System.Drawing.Size(240, 20)
+        Me.lblListinoAsporto.Text = "Listino Asporto"
         Me.gbListini.Controls.Add(Me.lblListinoAsporto)
         '
         'txtListino3
         '
         Me.txtListino3.Name = "txtListino3"
-        Me.txtListino3.Location = New System.Drawing.Point(568, 110)
+        Me.txtListino3.Location = New System.Drawing.Point(758, 110)
         Me.txtListino3.Size = New System.Drawing.Size(150, 22)
         Me.gbListini.Controls.Add(Me.txtListino3)
         '
         'lblListinoDelivery
         '
         Me.lblListinoDelivery.Name = "lblListinoDelivery"
-        Me.lblListinoDelivery.Location = New System.Drawing.Point(848, 110)
-        Me.lblListinoDelivery.Size = New System.Drawing.Size(130, 20)
-        Me.lblListinoDelivery.Text = "ListinoDelivery"
+        Me.lblListinoDelivery.Location = New System.Drawing.Point(8, 140)
+        Me.lblListinoDelivery.Size = New System.Drawing.Size(240, 20)
+        Me.lblListinoDelivery.Text = "Listino Delivery"
         Me.gbListini.Controls.Add(Me.lblListinoDelivery)
         '
         'txtListino4
         '
         Me.txtListino4.Name = "txtListino4"
-        Me.txtListino4.Location = New System.Drawing.Point(8, 140)
+        Me.txtListino4.Location = New System.Drawing.Point(258, 140)
         Me.txtListino4.Size = New System.Drawing.Size(150, 22)
         Me.gbListini.Controls.Add(Me.txtListino4)
         '
         'lblListinoCassa
         '
         Me.lblListinoCassa.Name = "lblListinoCassa"
-        Me.lblListinoCassa.Location = New System.Drawing.Point(288, 140)
-        Me.lblListinoCassa.Size = New System.Drawing.Size(130, 20)
+        Me.lblListinoCassa.Location = New System.Drawing.Point(508, 140)
+        Me.lblListinoCassa.Size = New System.Drawing.Size(240, 20)
         Me.lblListinoCassa.Text = "ListinoCassa"
         Me.gbListini.Controls.Add(Me.lblListinoCassa)
         '
         'txtListino5
         '
         Me.txtListino5.Name = "txtListino5"
-        Me.txtListino5.Location = New System.Drawing.Point(568, 140)
+        Me.txtListino5.Location = New System.Drawing.Point(758, 140)
         Me.txtListino5.Size = New System.Drawing.Size(150, 22)
         Me.gbListini.Controls.Add(Me.txtListino5)
         '
         'btnRicalcolaPrezzi
         '
         Me.btnRicalcolaPrezzi.Name = "btnRicalcolaPrezzi"
-        Me.btnRicalcolaPrezzi.Location = New System.Drawing.Point(848, 140)
+        Me.btnRicalcolaPrezzi.Location = New System.Drawing.Point(8, 170)
         Me.btnRicalcolaPrezzi.Size = New System.Drawing.Size(130, 28)
         Me.btnRicalcolaPrezzi.Text = "RicalcolaPrezzi"
         Me.gbListini.Controls.Add(Me.btnRicalcolaPrezzi)
@@ -1051,29 +1051,29 @@ Partial Class frmArticoli
         '
         Me.lblDisponibilita.Name = "lblDisponibilita"
         Me.lblDisponibilita.Location = New System.Drawing.Point(8, 20)
-        Me.lblDisponibilita.Size = New System.Drawing.Size(130, 20)
+        Me.lblDisponibilita.Size = New System.Drawing.Size(240, 20)
         Me.lblDisponibilita.Text = "Disponibilita"
         Me.gbQuantita.Controls.Add(Me.lblDisponibilita)
         '
         'txtDisponibilità
         '
         Me.txtDisponibilità.Name = "txtDisponibilità"
-        Me.txtDisponibilità.Location = New System.Drawing.Point(288, 20)
+        Me.txtDisponibilità.Location = New System.Drawing.Point(258, 20)
         Me.txtDisponibilità.Size = New System.Drawing.Size(150, 22)
         Me.gbQuantita.Controls.Add(Me.txtDisponibilità)
         '
         'lblScortaMinima
         '
         Me.lblScortaMinima.Name = "lblScortaMinima"
-        Me.lblScortaMinima.Location = New System.Drawing.Point(568, 20)
-        Me.lblScortaMinima.Size = New System.Drawing.Size(130, 20)
+        Me.lblScortaMinima.Location = New System.Drawing.Point(508, 20)
+        Me.lblScortaMinima.Size = New System.Drawing.Size(240, 20)
         Me.lblScortaMinima.Text = "ScortaMinima"
         Me.gbQuantita.Controls.Add(Me.lblScortaMinima)
         '
         'txtQntScortaMin
         '
         Me.txtQntScortaMin.Name = "txtQntScortaMin"
-        Me.txtQntScortaMin.Location = New System.Drawing.Point(848, 20)
+        Me.txtQntScortaMin.Location = New System.Drawing.Point(758, 20)
         Me.txtQntScortaMin.Size = New System.Drawing.Size(150, 22)
         Me.gbQuantita.Controls.Add(Me.txtQntScortaMin)
         '
@@ -1081,29 +1081,29 @@ Partial Class frmArticoli
         '
         Me.Label14.Name = "Label14"
         Me.Label14.Location = New System.Drawing.Point(8, 50)
-        Me.Label14.Size = New System.Drawing.Size(130, 20)
-        Me.Label14.Text = "Label14"
+        Me.Label14.Size = New System.Drawing.Size(240, 20)
+        Me.Label14.Text = "DisponibilitàGiornaliera"
         Me.gbQuantita.Controls.Add(Me.Label14)
         '
         'txtDisponibilitàGiornaliera
         '
         Me.txtDisponibilitàGiornaliera.Name = "txtDisponibilitàGiornaliera"
-        Me.txtDisponibilitàGiornaliera.Location = New System.Drawing.Point(288, 50)
+        Me.txtDisponibilitàGiornaliera.Location = New System.Drawing.Point(258, 50)
         Me.txtDisponibilitàGiornaliera.Size = New System.Drawing.Size(150, 22)
         Me.gbQuantita.Controls.Add(Me.txtDisponibilitàGiornaliera)
         '
         'lblGestioneMagazzino
         '
         Me.lblGestioneMagazzino.Name = "lblGestioneMagazzino"
-        Me.lblGestioneMagazzino.Location = New System.Drawing.Point(568, 50)
-        Me.lblGestioneMagazzino.Size = New System.Drawing.Size(130, 20)
+        Me.lblGestioneMagazzino.Location = New System.Drawing.Point(508, 50)
+        Me.lblGestioneMagazzino.Size = New System.Drawing.Size(240, 20)
         Me.lblGestioneMagazzino.Text = "GestioneMagazzino"
         Me.gbQuantita.Controls.Add(Me.lblGestioneMagazzino)
         '
         'cmbGestioneMagazzino
         '
         Me.cmbGestioneMagazzino.Name = "cmbGestioneMagazzino"
-        Me.cmbGestioneMagazzino.Location = New System.Drawing.Point(848, 50)
+        Me.cmbGestioneMagazzino.Location = New System.Drawing.Point(758, 50)
         Me.cmbGestioneMagazzino.Size = New System.Drawing.Size(150, 24)
         Me.cmbGestioneMagazzino.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbGestioneMagazzino.Items.AddRange(New Object() {"No", "Si"})
@@ -1113,29 +1113,29 @@ Partial Class frmArticoli
         '
         Me.lblPeso.Name = "lblPeso"
         Me.lblPeso.Location = New System.Drawing.Point(8, 80)
-        Me.lblPeso.Size = New System.Drawing.Size(130, 20)
+        Me.lblPeso.Size = New System.Drawing.Size(240, 20)
         Me.lblPeso.Text = "Peso"
         Me.gbQuantita.Controls.Add(Me.lblPeso)
         '
         'txtPeso
         '
         Me.txtPeso.Name = "txtPeso"
-        Me.txtPeso.Location = New System.Drawing.Point(288, 80)
+        Me.txtPeso.Location = New System.Drawing.Point(258, 80)
         Me.txtPeso.Size = New System.Drawing.Size(150, 22)
         Me.gbQuantita.Controls.Add(Me.txtPeso)
         '
         'Label15
         '
         Me.Label15.Name = "Label15"
-        Me.Label15.Location = New System.Drawing.Point(568, 80)
+        Me.Label15.Location = New System.Drawing.Point(508, 80)
         Me.Label15.Size = New System.Drawing.Size(130, 20)
-        Me.Label15.Text = "Label15"
+        Me.Label15.Text = "Tara"
         Me.gbQuantita.Controls.Add(Me.Label15)
         '
         'txtTara
         '
         Me.txtTara.Name = "txtTara"
-        Me.txtTara.Location = New System.Drawing.Point(848, 80)
+        Me.txtTara.Location = New System.Drawing.Point(758, 80)
         Me.txtTara.Size = New System.Drawing.Size(150, 22)
         Me.gbQuantita.Controls.Add(Me.txtTara)
         '
@@ -1143,14 +1143,14 @@ Partial Class frmArticoli
         '
         Me.lblAnnotazioni.Name = "lblAnnotazioni"
         Me.lblAnnotazioni.Location = New System.Drawing.Point(8, 20)
-        Me.lblAnnotazioni.Size = New System.Drawing.Size(130, 20)
-        Me.lblAnnotazioni.Text = "Annotazioni"
+        Me.lblAnnotazioni.Size = New System.Drawing.Size(240, 20)
+        Me.lblAnnotazioni.Text = "Descrizione per le stampanti di Reparto *"
         Me.gbNote.Controls.Add(Me.lblAnnotazioni)
         '
         'txtNote
         '
         Me.txtNote.Name = "txtNote"
-        Me.txtNote.Location = New System.Drawing.Point(288, 20)
+        Me.txtNote.Location = New System.Drawing.Point(258, 20)
         Me.txtNote.Size = New System.Drawing.Size(150, 22)
         Me.gbNote.Controls.Add(Me.txtNote)
         '
@@ -1158,29 +1158,29 @@ Partial Class frmArticoli
         '
         Me.lblDescrizioneArt.Name = "lblDescrizioneArt"
         Me.lblDescrizioneArt.Location = New System.Drawing.Point(8, 20)
-        Me.lblDescrizioneArt.Size = New System.Drawing.Size(130, 20)
-        Me.lblDescrizioneArt.Text = "DescrizioneArt"
+        Me.lblDescrizioneArt.Size = New System.Drawing.Size(240, 20)
+        Me.lblDescrizioneArt.Text = "Descrizione Dettagliata"
         Me.gbDescDettagliata.Controls.Add(Me.lblDescrizioneArt)
         '
         'txtDescrizioneArticoloFull
         '
         Me.txtDescrizioneArticoloFull.Name = "txtDescrizioneArticoloFull"
-        Me.txtDescrizioneArticoloFull.Location = New System.Drawing.Point(288, 20)
+        Me.txtDescrizioneArticoloFull.Location = New System.Drawing.Point(258, 20)
         Me.txtDescrizioneArticoloFull.Size = New System.Drawing.Size(150, 22)
         Me.gbDescDettagliata.Controls.Add(Me.txtDescrizioneArticoloFull)
         '
         'lblAllergeni
         '
         Me.lblAllergeni.Name = "lblAllergeni"
-        Me.lblAllergeni.Location = New System.Drawing.Point(568, 20)
-        Me.lblAllergeni.Size = New System.Drawing.Size(130, 20)
+        Me.lblAllergeni.Location = New System.Drawing.Point(508, 20)
+        Me.lblAllergeni.Size = New System.Drawing.Size(240, 20)
         Me.lblAllergeni.Text = "Allergeni"
         Me.gbDescDettagliata.Controls.Add(Me.lblAllergeni)
         '
         'txtAllergeni
         '
         Me.txtAllergeni.Name = "txtAllergeni"
-        Me.txtAllergeni.Location = New System.Drawing.Point(848, 20)
+        Me.txtAllergeni.Location = New System.Drawing.Point(758, 20)
         Me.txtAllergeni.Size = New System.Drawing.Size(150, 22)
         Me.gbDescDettagliata.Controls.Add(Me.txtAllergeni)
         '
@@ -1203,7 +1203,7 @@ Partial Class frmArticoli
         'btnCaricaLogo
         '
         Me.btnCaricaLogo.Name = "btnCaricaLogo"
-        Me.btnCaricaLogo.Location = New System.Drawing.Point(288, 20)
+        Me.btnCaricaLogo.Location = New System.Drawing.Point(8, 128)
         Me.btnCaricaLogo.Size = New System.Drawing.Size(130, 28)
         Me.btnCaricaLogo.Text = "CaricaLogo"
         Me.gbFotoArticolo.Controls.Add(Me.btnCaricaLogo)
@@ -1212,29 +1212,29 @@ Partial Class frmArticoli
         '
         Me.lblCantina.Name = "lblCantina"
         Me.lblCantina.Location = New System.Drawing.Point(8, 20)
-        Me.lblCantina.Size = New System.Drawing.Size(130, 20)
+        Me.lblCantina.Size = New System.Drawing.Size(240, 20)
         Me.lblCantina.Text = "Cantina"
         Me.gbVini.Controls.Add(Me.lblCantina)
         '
         'txtCantina
         '
         Me.txtCantina.Name = "txtCantina"
-        Me.txtCantina.Location = New System.Drawing.Point(288, 20)
+        Me.txtCantina.Location = New System.Drawing.Point(258, 20)
         Me.txtCantina.Size = New System.Drawing.Size(150, 22)
         Me.gbVini.Controls.Add(Me.txtCantina)
         '
         'lblRegione
         '
         Me.lblRegione.Name = "lblRegione"
-        Me.lblRegione.Location = New System.Drawing.Point(568, 20)
-        Me.lblRegione.Size = New System.Drawing.Size(130, 20)
+        Me.lblRegione.Location = New System.Drawing.Point(508, 20)
+        Me.lblRegione.Size = New System.Drawing.Size(240, 20)
         Me.lblRegione.Text = "Regione"
         Me.gbVini.Controls.Add(Me.lblRegione)
         '
         'txtRegione
         '
         Me.txtRegione.Name = "txtRegione"
-        Me.txtRegione.Location = New System.Drawing.Point(848, 20)
+        Me.txtRegione.Location = New System.Drawing.Point(758, 20)
         Me.txtRegione.Size = New System.Drawing.Size(150, 22)
         Me.gbVini.Controls.Add(Me.txtRegione)
         '
@@ -1242,14 +1242,14 @@ Partial Class frmArticoli
         '
         Me.lblAnnata.Name = "lblAnnata"
         Me.lblAnnata.Location = New System.Drawing.Point(8, 50)
-        Me.lblAnnata.Size = New System.Drawing.Size(130, 20)
+        Me.lblAnnata.Size = New System.Drawing.Size(240, 20)
         Me.lblAnnata.Text = "Annata"
         Me.gbVini.Controls.Add(Me.lblAnnata)
         '
         'txtAnnata
         '
         Me.txtAnnata.Name = "txtAnnata"
-        Me.txtAnnata.Location = New System.Drawing.Point(288, 50)
+        Me.txtAnnata.Location = New System.Drawing.Point(258, 50)
         Me.txtAnnata.Size = New System.Drawing.Size(150, 22)
         Me.gbVini.Controls.Add(Me.txtAnnata)
         '
@@ -1257,29 +1257,29 @@ Partial Class frmArticoli
         '
         Me.lblProgressivo.Name = "lblProgressivo"
         Me.lblProgressivo.Location = New System.Drawing.Point(8, 20)
-        Me.lblProgressivo.Size = New System.Drawing.Size(130, 20)
+        Me.lblProgressivo.Size = New System.Drawing.Size(240, 20)
         Me.lblProgressivo.Text = "Progressivo"
         Me.gbAltriDati.Controls.Add(Me.lblProgressivo)
         '
         'txtProgressivoEdicola
         '
         Me.txtProgressivoEdicola.Name = "txtProgressivoEdicola"
-        Me.txtProgressivoEdicola.Location = New System.Drawing.Point(288, 20)
+        Me.txtProgressivoEdicola.Location = New System.Drawing.Point(258, 20)
         Me.txtProgressivoEdicola.Size = New System.Drawing.Size(150, 22)
         Me.gbAltriDati.Controls.Add(Me.txtProgressivoEdicola)
         '
         'Label9
         '
         Me.Label9.Name = "Label9"
-        Me.Label9.Location = New System.Drawing.Point(568, 20)
-        Me.Label9.Size = New System.Drawing.Size(130, 20)
-        Me.Label9.Text = "Label9"
+        Me.Label9.Location = New System.Drawing.Point(508, 20)
+        Me.Label9.Size = New System.Drawing.Size(240, 20)
+        Me.Label9.Text = "TipoScadenzaEdicola"
         Me.gbAltriDati.Controls.Add(Me.Label9)
         '
         'cmbTipoScadenzaEdicola
         '
         Me.cmbTipoScadenzaEdicola.Name = "cmbTipoScadenzaEdicola"
-        Me.cmbTipoScadenzaEdicola.Location = New System.Drawing.Point(848, 20)
+        Me.cmbTipoScadenzaEdicola.Location = New System.Drawing.Point(758, 20)
         Me.cmbTipoScadenzaEdicola.Size = New System.Drawing.Size(150, 24)
         Me.cmbTipoScadenzaEdicola.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbTipoScadenzaEdicola.Items.AddRange(New Object() {"Nessuna", "Giornaliera", "Settimanale", "Mensile"})
@@ -1289,14 +1289,14 @@ Partial Class frmArticoli
         '
         Me.Label1.Name = "Label1"
         Me.Label1.Location = New System.Drawing.Point(8, 20)
-        Me.Label1.Size = New System.Drawing.Size(130, 20)
-        Me.Label1.Text = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(240, 20)
+        Me.Label1.Text = "YouCanEat"
         Me.GroupBox2.Controls.Add(Me.Label1)
         '
         'cmbYouCanEat
         '
         Me.cmbYouCanEat.Name = "cmbYouCanEat"
-        Me.cmbYouCanEat.Location = New System.Drawing.Point(288, 20)
+        Me.cmbYouCanEat.Location = New System.Drawing.Point(258, 20)
         Me.cmbYouCanEat.Size = New System.Drawing.Size(150, 24)
         Me.cmbYouCanEat.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbYouCanEat.Items.AddRange(New Object() {"No", "Si"})
@@ -1305,15 +1305,15 @@ Partial Class frmArticoli
         'Label5
         '
         Me.Label5.Name = "Label5"
-        Me.Label5.Location = New System.Drawing.Point(568, 20)
-        Me.Label5.Size = New System.Drawing.Size(130, 20)
-        Me.Label5.Text = "Label5"
+        Me.Label5.Location = New System.Drawing.Point(508, 20)
+        Me.Label5.Size = New System.Drawing.Size(240, 20)
+        Me.Label5.Text = "TempoProduzione"
         Me.GroupBox2.Controls.Add(Me.Label5)
         '
         'txtTempoProduzione
         '
         Me.txtTempoProduzione.Name = "txtTempoProduzione"
-        Me.txtTempoProduzione.Location = New System.Drawing.Point(848, 20)
+        Me.txtTempoProduzione.Location = New System.Drawing.Point(758, 20)
         Me.txtTempoProduzione.Size = New System.Drawing.Size(150, 22)
         Me.GroupBox2.Controls.Add(Me.txtTempoProduzione)
         '
@@ -1321,29 +1321,29 @@ Partial Class frmArticoli
         '
         Me.lblYouCanEatCountPranzo.Name = "lblYouCanEatCountPranzo"
         Me.lblYouCanEatCountPranzo.Location = New System.Drawing.Point(8, 50)
-        Me.lblYouCanEatCountPranzo.Size = New System.Drawing.Size(130, 20)
+        Me.lblYouCanEatCountPranzo.Size = New System.Drawing.Size(240, 20)
         Me.lblYouCanEatCountPranzo.Text = "YouCanEatCountPranzo"
         Me.GroupBox2.Controls.Add(Me.lblYouCanEatCountPranzo)
         '
         'txtYouCanEatCountPranzo
         '
         Me.txtYouCanEatCountPranzo.Name = "txtYouCanEatCountPranzo"
-        Me.txtYouCanEatCountPranzo.Location = New System.Drawing.Point(288, 50)
+        Me.txtYouCanEatCountPranzo.Location = New System.Drawing.Point(258, 50)
         Me.txtYouCanEatCountPranzo.Size = New System.Drawing.Size(150, 22)
         Me.GroupBox2.Controls.Add(Me.txtYouCanEatCountPranzo)
         '
         'lblYouCanEatCountCena
         '
         Me.lblYouCanEatCountCena.Name = "lblYouCanEatCountCena"
-        Me.lblYouCanEatCountCena.Location = New System.Drawing.Point(568, 50)
-        Me.lblYouCanEatCountCena.Size = New System.Drawing.Size(130, 20)
+        Me.lblYouCanEatCountCena.Location = New System.Drawing.Point(508, 50)
+        Me.lblYouCanEatCountCena.Size = New System.Drawing.Size(240, 20)
         Me.lblYouCanEatCountCena.Text = "YouCanEatCountCena"
         Me.GroupBox2.Controls.Add(Me.lblYouCanEatCountCena)
         '
         'txtYouCanEatCountCena
         '
         Me.txtYouCanEatCountCena.Name = "txtYouCanEatCountCena"
-        Me.txtYouCanEatCountCena.Location = New System.Drawing.Point(848, 50)
+        Me.txtYouCanEatCountCena.Location = New System.Drawing.Point(758, 50)
         Me.txtYouCanEatCountCena.Size = New System.Drawing.Size(150, 22)
         Me.GroupBox2.Controls.Add(Me.txtYouCanEatCountCena)
         '
@@ -1351,14 +1351,14 @@ Partial Class frmArticoli
         '
         Me.Label3.Name = "Label3"
         Me.Label3.Location = New System.Drawing.Point(8, 80)
-        Me.Label3.Size = New System.Drawing.Size(130, 20)
-        Me.Label3.Text = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(240, 20)
+        Me.Label3.Text = "Varianti"
         Me.GroupBox2.Controls.Add(Me.Label3)
         '
         'btnAddVariante
         '
         Me.btnAddVariante.Name = "btnAddVariante"
-        Me.btnAddVariante.Location = New System.Drawing.Point(288, 80)
+        Me.btnAddVariante.Location = New System.Drawing.Point(258, 80)
         Me.btnAddVariante.Size = New System.Drawing.Size(130, 28)
         Me.btnAddVariante.Text = "AddVariante"
         Me.GroupBox2.Controls.Add(Me.btnAddVariante)
@@ -1376,14 +1376,14 @@ Partial Class frmArticoli
         '
         Me.lblMenuDelGiorno.Name = "lblMenuDelGiorno"
         Me.lblMenuDelGiorno.Location = New System.Drawing.Point(8, 20)
-        Me.lblMenuDelGiorno.Size = New System.Drawing.Size(130, 20)
+        Me.lblMenuDelGiorno.Size = New System.Drawing.Size(240, 20)
         Me.lblMenuDelGiorno.Text = "MenuDelGiorno"
         Me.tabMenuDelGiorno.Controls.Add(Me.lblMenuDelGiorno)
         '
         'btnMenuRowUp
         '
         Me.btnMenuRowUp.Name = "btnMenuRowUp"
-        Me.btnMenuRowUp.Location = New System.Drawing.Point(288, 20)
+        Me.btnMenuRowUp.Location = New System.Drawing.Point(258, 20)
         Me.btnMenuRowUp.Size = New System.Drawing.Size(130, 28)
         Me.btnMenuRowUp.Text = "MenuRowUp"
         Me.tabMenuDelGiorno.Controls.Add(Me.btnMenuRowUp)
@@ -1391,7 +1391,7 @@ Partial Class frmArticoli
         'btnMenuRowDown
         '
         Me.btnMenuRowDown.Name = "btnMenuRowDown"
-        Me.btnMenuRowDown.Location = New System.Drawing.Point(568, 20)
+        Me.btnMenuRowDown.Location = New System.Drawing.Point(508, 20)
         Me.btnMenuRowDown.Size = New System.Drawing.Size(130, 28)
         Me.btnMenuRowDown.Text = "MenuRowDown"
         Me.tabMenuDelGiorno.Controls.Add(Me.btnMenuRowDown)
@@ -1399,7 +1399,7 @@ Partial Class frmArticoli
         'btnStampaMenu
         '
         Me.btnStampaMenu.Name = "btnStampaMenu"
-        Me.btnStampaMenu.Location = New System.Drawing.Point(848, 20)
+        Me.btnStampaMenu.Location = New System.Drawing.Point(758, 20)
         Me.btnStampaMenu.Size = New System.Drawing.Size(130, 28)
         Me.btnStampaMenu.Text = "StampaMenu"
         Me.tabMenuDelGiorno.Controls.Add(Me.btnStampaMenu)
@@ -1425,14 +1425,14 @@ Partial Class frmArticoli
         '
         Me.lblMovimentiArticolo.Name = "lblMovimentiArticolo"
         Me.lblMovimentiArticolo.Location = New System.Drawing.Point(8, 20)
-        Me.lblMovimentiArticolo.Size = New System.Drawing.Size(130, 20)
+        Me.lblMovimentiArticolo.Size = New System.Drawing.Size(240, 20)
         Me.lblMovimentiArticolo.Text = "MovimentiArticolo"
         Me.tabMovimentiArticolo.Controls.Add(Me.lblMovimentiArticolo)
         '
         'btnStampaMovimentiArticoli
         '
         Me.btnStampaMovimentiArticoli.Name = "btnStampaMovimentiArticoli"
-        Me.btnStampaMovimentiArticoli.Location = New System.Drawing.Point(288, 20)
+        Me.btnStampaMovimentiArticoli.Location = New System.Drawing.Point(258, 20)
         Me.btnStampaMovimentiArticoli.Size = New System.Drawing.Size(130, 28)
         Me.btnStampaMovimentiArticoli.Text = "StampaMovimentiArticoli"
         Me.tabMovimentiArticolo.Controls.Add(Me.btnStampaMovimentiArticoli)
@@ -1441,7 +1441,7 @@ Partial Class frmArticoli
         '
         Me.gbStatistiche.Name = "gbStatistiche"
         Me.gbStatistiche.Location = New System.Drawing.Point(8, 50)
-        Me.gbStatistiche.Size = New System.Drawing.Size(1150, 120)
+        Me.gbStatistiche.Size = New System.Drawing.Size(970, 120)
         Me.gbStatistiche.Text = "Statistiche"
         Me.tabMovimentiArticolo.Controls.Add(Me.gbStatistiche)
         '
@@ -1458,29 +1458,29 @@ Partial Class frmArticoli
         '
         Me.lblUltimoPrezzoAcquisto.Name = "lblUltimoPrezzoAcquisto"
         Me.lblUltimoPrezzoAcquisto.Location = New System.Drawing.Point(8, 20)
-        Me.lblUltimoPrezzoAcquisto.Size = New System.Drawing.Size(130, 20)
+        Me.lblUltimoPrezzoAcquisto.Size = New System.Drawing.Size(240, 20)
         Me.lblUltimoPrezzoAcquisto.Text = "UltimoPrezzoAcquisto"
         Me.gbStatistiche.Controls.Add(Me.lblUltimoPrezzoAcquisto)
         '
         'txtUltimoPrezzoAcquisto
         '
         Me.txtUltimoPrezzoAcquisto.Name = "txtUltimoPrezzoAcquisto"
-        Me.txtUltimoPrezzoAcquisto.Location = New System.Drawing.Point(288, 20)
+        Me.txtUltimoPrezzoAcquisto.Location = New System.Drawing.Point(258, 20)
         Me.txtUltimoPrezzoAcquisto.Size = New System.Drawing.Size(150, 22)
         Me.gbStatistiche.Controls.Add(Me.txtUltimoPrezzoAcquisto)
         '
         'lblPrezzoMedioAcquisto
         '
         Me.lblPrezzoMedioAcquisto.Name = "lblPrezzoMedioAcquisto"
-        Me.lblPrezzoMedioAcquisto.Location = New System.Drawing.Point(568, 20)
-        Me.lblPrezzoMedioAcquisto.Size = New System.Drawing.Size(130, 20)
+        Me.lblPrezzoMedioAcquisto.Location = New System.Drawing.Point(508, 20)
+        Me.lblPrezzoMedioAcquisto.Size = New System.Drawing.Size(240, 20)
         Me.lblPrezzoMedioAcquisto.Text = "PrezzoMedioAcquisto"
         Me.gbStatistiche.Controls.Add(Me.lblPrezzoMedioAcquisto)
         '
         'txtPrezzoMedioAcquisto
         '
         Me.txtPrezzoMedioAcquisto.Name = "txtPrezzoMedioAcquisto"
-        Me.txtPrezzoMedioAcquisto.Location = New System.Drawing.Point(848, 20)
+        Me.txtPrezzoMedioAcquisto.Location = New System.Drawing.Point(758, 20)
         Me.txtPrezzoMedioAcquisto.Size = New System.Drawing.Size(150, 22)
         Me.gbStatistiche.Controls.Add(Me.txtPrezzoMedioAcquisto)
         '
@@ -1488,29 +1488,29 @@ Partial Class frmArticoli
         '
         Me.lblUltimoPrezzoVendita.Name = "lblUltimoPrezzoVendita"
         Me.lblUltimoPrezzoVendita.Location = New System.Drawing.Point(8, 50)
-        Me.lblUltimoPrezzoVendita.Size = New System.Drawing.Size(130, 20)
+        Me.lblUltimoPrezzoVendita.Size = New System.Drawing.Size(240, 20)
         Me.lblUltimoPrezzoVendita.Text = "UltimoPrezzoVendita"
         Me.gbStatistiche.Controls.Add(Me.lblUltimoPrezzoVendita)
         '
         'txtUltimoPrezzoVendita
         '
         Me.txtUltimoPrezzoVendita.Name = "txtUltimoPrezzoVendita"
-        Me.txtUltimoPrezzoVendita.Location = New System.Drawing.Point(288, 50)
+        Me.txtUltimoPrezzoVendita.Location = New System.Drawing.Point(258, 50)
         Me.txtUltimoPrezzoVendita.Size = New System.Drawing.Size(150, 22)
         Me.gbStatistiche.Controls.Add(Me.txtUltimoPrezzoVendita)
         '
         'lblPrezzoMedioVendita
         '
         Me.lblPrezzoMedioVendita.Name = "lblPrezzoMedioVendita"
-        Me.lblPrezzoMedioVendita.Location = New System.Drawing.Point(568, 50)
-        Me.lblPrezzoMedioVendita.Size = New System.Drawing.Size(130, 20)
+        Me.lblPrezzoMedioVendita.Location = New System.Drawing.Point(508, 50)
+        Me.lblPrezzoMedioVendita.Size = New System.Drawing.Size(240, 20)
         Me.lblPrezzoMedioVendita.Text = "PrezzoMedioVendita"
         Me.gbStatistiche.Controls.Add(Me.lblPrezzoMedioVendita)
         '
         'txtPrezzoMediaVendita
         '
         Me.txtPrezzoMediaVendita.Name = "txtPrezzoMediaVendita"
-        Me.txtPrezzoMediaVendita.Location = New System.Drawing.Point(848, 50)
+        Me.txtPrezzoMediaVendita.Location = New System.Drawing.Point(758, 50)
         Me.txtPrezzoMediaVendita.Size = New System.Drawing.Size(150, 22)
         Me.gbStatistiche.Controls.Add(Me.txtPrezzoMediaVendita)
         '
@@ -1518,29 +1518,29 @@ Partial Class frmArticoli
         '
         Me.lblQuantitaEntrate.Name = "lblQuantitaEntrate"
         Me.lblQuantitaEntrate.Location = New System.Drawing.Point(8, 80)
-        Me.lblQuantitaEntrate.Size = New System.Drawing.Size(130, 20)
+        Me.lblQuantitaEntrate.Size = New System.Drawing.Size(240, 20)
         Me.lblQuantitaEntrate.Text = "QuantitaEntrate"
         Me.gbStatistiche.Controls.Add(Me.lblQuantitaEntrate)
         '
         'txtQuantitaEntrate
         '
         Me.txtQuantitaEntrate.Name = "txtQuantitaEntrate"
-        Me.txtQuantitaEntrate.Location = New System.Drawing.Point(288, 80)
+        Me.txtQuantitaEntrate.Location = New System.Drawing.Point(258, 80)
         Me.txtQuantitaEntrate.Size = New System.Drawing.Size(150, 22)
         Me.gbStatistiche.Controls.Add(Me.txtQuantitaEntrate)
         '
         'lblQuantitaUscite
         '
         Me.lblQuantitaUscite.Name = "lblQuantitaUscite"
-        Me.lblQuantitaUscite.Location = New System.Drawing.Point(568, 80)
-        Me.lblQuantitaUscite.Size = New System.Drawing.Size(130, 20)
+        Me.lblQuantitaUscite.Location = New System.Drawing.Point(508, 80)
+        Me.lblQuantitaUscite.Size = New System.Drawing.Size(240, 20)
         Me.lblQuantitaUscite.Text = "QuantitaUscite"
         Me.gbStatistiche.Controls.Add(Me.lblQuantitaUscite)
         '
         'txtQuantitaUscite
         '
         Me.txtQuantitaUscite.Name = "txtQuantitaUscite"
-        Me.txtQuantitaUscite.Location = New System.Drawing.Point(848, 80)
+        Me.txtQuantitaUscite.Location = New System.Drawing.Point(758, 80)
         Me.txtQuantitaUscite.Size = New System.Drawing.Size(150, 22)
         Me.gbStatistiche.Controls.Add(Me.txtQuantitaUscite)
         '
@@ -1548,14 +1548,14 @@ Partial Class frmArticoli
         '
         Me.lblDistintaBase.Name = "lblDistintaBase"
         Me.lblDistintaBase.Location = New System.Drawing.Point(8, 20)
-        Me.lblDistintaBase.Size = New System.Drawing.Size(130, 20)
+        Me.lblDistintaBase.Size = New System.Drawing.Size(240, 20)
         Me.lblDistintaBase.Text = "DistintaBase"
         Me.tabDistintaBase.Controls.Add(Me.lblDistintaBase)
         '
         'btnStampaDistintaBase
         '
         Me.btnStampaDistintaBase.Name = "btnStampaDistintaBase"
-        Me.btnStampaDistintaBase.Location = New System.Drawing.Point(288, 20)
+        Me.btnStampaDistintaBase.Location = New System.Drawing.Point(258, 20)
         Me.btnStampaDistintaBase.Size = New System.Drawing.Size(130, 28)
         Me.btnStampaDistintaBase.Text = "StampaDistintaBase"
         Me.tabDistintaBase.Controls.Add(Me.btnStampaDistintaBase)
@@ -1573,7 +1573,7 @@ Partial Class frmArticoli
         '
         Me.gbFornitore.Name = "gbFornitore"
         Me.gbFornitore.Location = New System.Drawing.Point(8, 20)
-        Me.gbFornitore.Size = New System.Drawing.Size(1150, 90)
+        Me.gbFornitore.Size = New System.Drawing.Size(970, 90)
         Me.gbFornitore.Text = "Fornitore"
         Me.tabFornitori.Controls.Add(Me.gbFornitore)
         '
@@ -1581,14 +1581,14 @@ Partial Class frmArticoli
         '
         Me.Label4.Name = "Label4"
         Me.Label4.Location = New System.Drawing.Point(8, 118)
-        Me.Label4.Size = New System.Drawing.Size(130, 20)
-        Me.Label4.Text = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(240, 20)
+        Me.Label4.Text = "Fornitori"
         Me.tabFornitori.Controls.Add(Me.Label4)
         '
         'btnAggiungiFornitore
         '
         Me.btnAggiungiFornitore.Name = "btnAggiungiFornitore"
-        Me.btnAggiungiFornitore.Location = New System.Drawing.Point(288, 118)
+        Me.btnAggiungiFornitore.Location = New System.Drawing.Point(258, 118)
         Me.btnAggiungiFornitore.Size = New System.Drawing.Size(130, 28)
         Me.btnAggiungiFornitore.Text = "AggiungiFornitore"
         Me.tabFornitori.Controls.Add(Me.btnAggiungiFornitore)
@@ -1596,15 +1596,15 @@ Partial Class frmArticoli
         'Label11
         '
         Me.Label11.Name = "Label11"
-        Me.Label11.Location = New System.Drawing.Point(568, 118)
-        Me.Label11.Size = New System.Drawing.Size(130, 20)
-        Me.Label11.Text = "Label11"
+        Me.Label11.Location = New System.Drawing.Point(508, 118)
+        Me.Label11.Size = New System.Drawing.Size(240, 20)
+        Me.Label11.Text = "QuantitaF"
         Me.tabFornitori.Controls.Add(Me.Label11)
         '
         'txtQuantitaF
         '
         Me.txtQuantitaF.Name = "txtQuantitaF"
-        Me.txtQuantitaF.Location = New System.Drawing.Point(848, 118)
+        Me.txtQuantitaF.Location = New System.Drawing.Point(758, 118)
         Me.txtQuantitaF.Size = New System.Drawing.Size(150, 22)
         Me.tabFornitori.Controls.Add(Me.txtQuantitaF)
         '
@@ -1628,15 +1628,15 @@ Partial Class frmArticoli
         'Label10
         '
         Me.Label10.Name = "Label10"
-        Me.Label10.Location = New System.Drawing.Point(8, 408)
-        Me.Label10.Size = New System.Drawing.Size(130, 20)
-        Me.Label10.Text = "Label10"
+        Me.Label10.Location = New System.Drawing.Point(8, 406)
+        Me.Label10.Size = New System.Drawing.Size(240, 20)
+        Me.Label10.Text = "Barcode"
         Me.tabFornitori.Controls.Add(Me.Label10)
         '
         'btnCreaBarcode
         '
         Me.btnCreaBarcode.Name = "btnCreaBarcode"
-        Me.btnCreaBarcode.Location = New System.Drawing.Point(288, 408)
+        Me.btnCreaBarcode.Location = New System.Drawing.Point(258, 406)
         Me.btnCreaBarcode.Size = New System.Drawing.Size(130, 28)
         Me.btnCreaBarcode.Text = "CreaBarcode"
         Me.tabFornitori.Controls.Add(Me.btnCreaBarcode)
@@ -1644,7 +1644,7 @@ Partial Class frmArticoli
         'dgBarcode
         '
         Me.dgBarcode.Name = "dgBarcode"
-        Me.dgBarcode.Location = New System.Drawing.Point(8, 438)
+        Me.dgBarcode.Location = New System.Drawing.Point(8, 436)
         Me.dgBarcode.Size = New System.Drawing.Size(900, 220)
         Me.dgBarcode.AllowUserToAddRows = True
         Me.dgBarcode.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.bar_id, Me.bar_barcode, Me.bar_quantita, Me.bar_data})
@@ -1654,21 +1654,21 @@ Partial Class frmArticoli
         '
         Me.Label7.Name = "Label7"
         Me.Label7.Location = New System.Drawing.Point(8, 20)
-        Me.Label7.Size = New System.Drawing.Size(130, 20)
-        Me.Label7.Text = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(240, 20)
+        Me.Label7.Text = "Fornitore"
         Me.gbFornitore.Controls.Add(Me.Label7)
         '
         'txtFornitore
         '
         Me.txtFornitore.Name = "txtFornitore"
-        Me.txtFornitore.Location = New System.Drawing.Point(288, 20)
+        Me.txtFornitore.Location = New System.Drawing.Point(258, 20)
         Me.txtFornitore.Size = New System.Drawing.Size(150, 22)
         Me.gbFornitore.Controls.Add(Me.txtFornitore)
         '
         'btnCercafornitore
         '
         Me.btnCercafornitore.Name = "btnCercafornitore"
-        Me.btnCercafornitore.Location = New System.Drawing.Point(568, 20)
+        Me.btnCercafornitore.Location = New System.Drawing.Point(508, 20)
         Me.btnCercafornitore.Size = New System.Drawing.Size(130, 28)
         Me.btnCercafornitore.Text = "Cercafornitore"
         Me.gbFornitore.Controls.Add(Me.btnCercafornitore)
@@ -1676,15 +1676,15 @@ Partial Class frmArticoli
         'Label8
         '
         Me.Label8.Name = "Label8"
-        Me.Label8.Location = New System.Drawing.Point(848, 20)
-        Me.Label8.Size = New System.Drawing.Size(130, 20)
-        Me.Label8.Text = "Label8"
+        Me.Label8.Location = New System.Drawing.Point(8, 50)
+        Me.Label8.Size = New System.Drawing.Size(240, 20)
+        Me.Label8.Text = "CodiceFornitore"
         Me.gbFornitore.Controls.Add(Me.Label8)
         '
         'txtCodiceFornitore
         '
         Me.txtCodiceFornitore.Name = "txtCodiceFornitore"
-        Me.txtCodiceFornitore.Location = New System.Drawing.Point(8, 50)
+        Me.txtCodiceFornitore.Location = New System.Drawing.Point(258, 50)
         Me.txtCodiceFornitore.Size = New System.Drawing.Size(150, 22)
         Me.gbFornitore.Controls.Add(Me.txtCodiceFornitore)
         '
@@ -1733,7 +1733,7 @@ Partial Class frmArticoli
         '
         Me.pnlTop.Name = "pnlTop"
         Me.pnlTop.Dock = System.Windows.Forms.DockStyle.Top
-        Me.pnlTop.Size = New System.Drawing.Size(1200, 110)
+        Me.pnlTop.Size = New System.Drawing.Size(1000, 110)
         Me.Controls.Add(Me.pnlTop)
         Me.MenuImgScelta.Name = "MenuImgScelta"
         Me.MenuImgScelta.HeaderText = "MenuImgScelta"
@@ -1836,7 +1836,7 @@ Partial Class frmArticoli
         Me.QuantitaMagazzino.HeaderText = "QuantitaMagazzino"
         Me.tTimer.Interval = 1000
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1200, 800)
+        Me.ClientSize = New System.Drawing.Size(1000, 760)
         Me.KeyPreview = True
         Me.Name = "frmArticoli"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
