@@ -48,7 +48,9 @@ Partial Public Class frmContabilitaPrimaNota
         dgIVA.Rows.Clear()
         For Each r In getDataTableParametri("SELECT Documenti_Item.* FROM Documenti_Item INNER JOIN Documenti ON Documenti_Item.id_rif=Documenti.id_sys WHERE Documenti.MC_Guid=@p0 ORDER BY Documenti_Item.id_sys", sGuid).Rows
             Dim nImponibile As Decimal = If(IsDBNull(r("imponibile")), DecimaleDB(r("importo")) * 100 / (100 + DecimaleDB(r("iva"))), DecimaleDB(r("imponibile")))
-            dgIVA.Rows.Add(Nothing, r("id_iva"), "", r("Articolo"), DecimaleDB(r("iva")), FormatNumber(nImponibile, 2), FormatNumber(DecimaleDB(r("importo")) - nImponibile, 2), FormatNumber(DecimaleDB(r("importo")), 2))
+            Dim sCodiceIva As String = String.Empty
+            getRecord("Reparti_Iva", "id_sys", r("id_iva").ToString, "Codice", sCodiceIva)
+            dgIVA.Rows.Add(Nothing, r("id_iva"), sCodiceIva, r("Articolo"), DecimaleDB(r("iva")), FormatNumber(nImponibile, 2), FormatNumber(DecimaleDB(r("importo")) - nImponibile, 2), FormatNumber(DecimaleDB(r("importo")), 2))
         Next
     End Sub
 

@@ -60,7 +60,8 @@ Public Class AccountingTests
         Next
         Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Movimenti_Contabili SET Reg_Data='" & Today.ToString("dd/MM/yyyy") & "' WHERE Reg_Guid='" & sGuid & "'", False, Nothing)
         Dim nDoc As Long = Inserisci("Documenti", "tipoDocumento", "FAT", "MC_Guid", sGuid, "id_cli", nCli)
-        Inserisci("Documenti_Item", "id_rif", nDoc, "Articolo", "IVA 10%", "iva", 10D, "imponibile", 100D, "importo", 110D)
+        Dim nIva As Long = Inserisci("Reparti_Iva", "Codice", "10R", "Descrizione", "IVA 10%", "Iva", 10D)
+        Inserisci("Documenti_Item", "id_rif", nDoc, "id_iva", nIva, "Articolo", "IVA 10%", "iva", 10D, "imponibile", 100D, "importo", 110D)
 
         Dim frm As New frmContabilitaPrimaNota
         frm.m_MC_GUID = sGuid
@@ -71,6 +72,7 @@ Public Class AccountingTests
         Assert.Equal(3, frm.dgMC.Rows.Cast(Of DataGridViewRow).Count(Function(o) Not o.IsNewRow))
         Assert.Equal("Avere", frm.dgMC.Rows(1).Cells("Tipo2").Value)
         Assert.Equal(100D, CDec(frm.dgMC.Rows(1).Cells("Avere").Value))
+        Assert.Equal("10R", frm.dgIVA.Rows(0).Cells("CodiceIva").Value)
         Assert.Equal(10D, CDec(frm.dgIVA.Rows(0).Cells("Iva").Value))
         Assert.Equal(110D, CDec(frm.dgIVA.Rows(0).Cells("Importo").Value))
         frm.Close()
