@@ -54,10 +54,9 @@ Partial Public Class frmArticoli
     End Sub
 
     Private Sub frmArticoli_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        Static bFormatted As Boolean = False
-        If Not bFormatted Then
+        If Not mFirstOpen Then
             uiFormatForm(Me, True, False)
-            bFormatted = True
+            mFirstOpen = True
         End If
     End Sub
 

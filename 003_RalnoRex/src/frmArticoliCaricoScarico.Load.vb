@@ -275,7 +275,6 @@ Partial Public Class frmArticoliCaricoScarico
         For Each r As DataRow In getDataTableParametri("SELECT id_sys FROM Articoli WHERE id_for=@p0 ORDER BY Articolo", Val(txtDestinatario.Tag & "")).Rows
             If Not ControllaInserimentoArticolo(CLng(r("id_sys"))) Then SelezionaArticolo(dgArticoli.Rows.Add(), CInt(r("id_sys")), False, 1)
         Next
-        CalcolaTotali(False)
     End Sub
 
     ''' <summary>
@@ -288,7 +287,6 @@ Partial Public Class frmArticoliCaricoScarico
             Dim nId As Long = getArticoloByBarcode(r(0).ToString.Trim, False)
             If nId > 0 Then SelezionaArticolo(dgArticoli.Rows.Add(), CInt(nId), False, If(dt.Columns.Count > 1 AndAlso IsNumeric(r(1)), CDec(r(1)), 1D))
         Next
-        CalcolaTotali(False)
     End Sub
 
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click

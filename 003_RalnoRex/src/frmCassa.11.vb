@@ -355,8 +355,9 @@ Partial Public Class frmCassa
                 End Using
             Else
                 oStampa.m_printer_name = sStampante
-                If getStatusPrint(sStampante) <> String.Empty Then
-                    MsgBoxExt(getStatusPrint(sStampante))
+                Dim sStato As String = getStatusPrint(sStampante)
+                If sStato <> String.Empty Then
+                    MsgBoxExt(sStato)
                     Continue For
                 End If
                 oStampa.Print(1)

@@ -226,8 +226,8 @@ Partial Public Class frmCassa
                 da.Fill(dt)
             End Using
             For Each r As DataRow In dt.Rows
-                dgArticoliOrdinati.Rows.Add(r("id_sys").ToString, r("id_art").ToString, FormatNumber(CDec(If(IsDBNull(r("Quantita")), 0, r("Quantita"))), 0), r("Articolo").ToString,
-                    FormatNumber(CDec(If(IsDBNull(r("prezzo")), 0, r("prezzo"))), 2), FormatNumber(CDec(If(IsDBNull(r("importo")), 0, r("importo"))), 2), CBool(If(r("Variante") Is DBNull.Value, False, r("Variante"))),
+                dgArticoliOrdinati.Rows.Add(r("id_sys").ToString, r("id_art").ToString, FormatNumber(DecimaleDB(r("Quantita")), 0), r("Articolo").ToString,
+                    FormatNumber(DecimaleDB(r("prezzo")), 2), FormatNumber(DecimaleDB(r("importo")), 2), CBool(If(r("Variante") Is DBNull.Value, False, r("Variante"))),
                     r("Note").ToString, r("QuantitaScarico").ToString, r("id_rep").ToString, "", r("MenuGiorno").ToString, CInt(Val(r("Turno").ToString)) & "T",
                     r("DataComanda"), "", False, bmpImageNull, r("id_for").ToString, CInt(Val(r("Posto").ToString)) & "P")
             Next
@@ -246,8 +246,8 @@ Partial Public Class frmCassa
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
         For Each r As DataRow In dt.Rows
-            dgArticoliOrdinati.Rows.Add("0", r("id_art").ToString, FormatNumber(CDec(If(IsDBNull(r("Quantita")), 0, r("Quantita"))), 0), r("Articolo").ToString,
-                FormatNumber(CDec(If(IsDBNull(r("prezzo")), 0, r("prezzo"))), 2), FormatNumber(CDec(If(IsDBNull(r("importo")), 0, r("importo"))), 2), False, r("Note").ToString, "0",
+            dgArticoliOrdinati.Rows.Add("0", r("id_art").ToString, FormatNumber(DecimaleDB(r("Quantita")), 0), r("Articolo").ToString,
+                FormatNumber(DecimaleDB(r("prezzo")), 2), FormatNumber(DecimaleDB(r("importo")), 2), False, r("Note").ToString, "0",
                 r("id_rep").ToString, "", r("MenuGiorno").ToString, m_current_turno, Now, "", False, bmpImageNull, "", m_current_posto)
         Next
         CalcolaTotale()
@@ -264,8 +264,8 @@ Partial Public Class frmCassa
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
         For Each r As DataRow In dt.Rows
-            dgArticoliOrdinati.Rows.Add("0", r("id_art").ToString, FormatNumber(CDec(If(IsDBNull(r("Quantita")), 0, r("Quantita"))), 0), r("Articolo").ToString,
-                FormatNumber(CDec(If(IsDBNull(r("prezzo")), 0, r("prezzo"))), 2), FormatNumber(CDec(If(IsDBNull(r("importo")), 0, r("importo"))), 2), False, r("Note").ToString, "0",
+            dgArticoliOrdinati.Rows.Add("0", r("id_art").ToString, FormatNumber(DecimaleDB(r("Quantita")), 0), r("Articolo").ToString,
+                FormatNumber(DecimaleDB(r("prezzo")), 2), FormatNumber(DecimaleDB(r("importo")), 2), False, r("Note").ToString, "0",
                 r("id_rep").ToString, "", "0", m_current_turno, Now, "", False, bmpImageNull, "", m_current_posto)
         Next
         CalcolaTotale()
@@ -277,8 +277,8 @@ Partial Public Class frmCassa
     Private Sub CompilaSospesi()
         If Not m_dtSospesi.Columns.Contains("id_art") Then Exit Sub
         For Each r As DataRow In m_dtSospesi.Rows
-            dgArticoliOrdinati.Rows.Add("0", r("id_art").ToString, r("Quantita").ToString, r("Articolo").ToString, FormatNumber(CDec(If(IsDBNull(r("Prezzo")), 0, r("Prezzo"))), 2),
-                FormatNumber(CDec(If(IsDBNull(r("Importo")), 0, r("Importo"))), 2), False, "", "0", "0", "", "0", m_current_turno, Now, "", False, bmpImageNull, "", m_current_posto)
+            dgArticoliOrdinati.Rows.Add("0", r("id_art").ToString, r("Quantita").ToString, r("Articolo").ToString, FormatNumber(DecimaleDB(r("Prezzo")), 2),
+                FormatNumber(DecimaleDB(r("Importo")), 2), False, "", "0", "0", "", "0", m_current_turno, Now, "", False, bmpImageNull, "", m_current_posto)
         Next
         CalcolaTotale()
     End Sub

@@ -45,8 +45,9 @@ Partial Public Class frmReportFatturePA
             End With
         Next
         lblTitolo.Text = If(bolAcquisti, "FATTURE ACQUISTO ", "FATTURE VENDITA ") & nAnno
-        lblFattureScartate.Text = "SCARTATE " & dt.Select("sdi_stato='FS'").Length
-        lblFattureScartate.Visible = dt.Select("sdi_stato='FS'").Length > 0
+        Dim nScartate As Integer = dt.Select("sdi_stato='FS'").Length
+        lblFattureScartate.Text = "SCARTATE " & nScartate
+        lblFattureScartate.Visible = nScartate > 0
         dgDati.ClearSelection()
     End Sub
 
@@ -136,8 +137,7 @@ Partial Public Class frmReportFatturePA
             SaveReceivingInvoice(dt.Rows(0))
         Next
         dlg.Dispose()
-        m_tipo_report = "A"
-        CompilaElenco()
+        btnFatture_Click(btnFattureAcquisto, EventArgs.Empty)
     End Sub
 
     ''' <summary>An electronic invoice file printed as a PDF (StampaPDFDaXml).</summary>

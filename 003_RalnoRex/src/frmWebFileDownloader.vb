@@ -30,7 +30,7 @@ Public Class frmWebFileDownloader
         lblStato.Text = "Download in corso ..." : lblStato.Refresh()
         Try
             Using wc As New Net.WebClient
-                wc.DownloadFile((Configuration.ConfigurationManager.AppSettings("RalveRixServer") & String.Empty).TrimEnd("/"c) & "/RalveRixSetup.exe", sFile)
+                wc.DownloadFile(Configuration.ConfigurationManager.AppSettings("RalveRixServer").TrimEnd("/"c) & "/RalveRixSetup.exe", sFile)
             End Using
             Process.Start(sFile)
             Me.Close()

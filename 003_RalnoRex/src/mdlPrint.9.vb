@@ -36,9 +36,9 @@ Partial Module mdlPrint
             ' The name has the form fat_<company>_<year>_<number>.pdf, for example number "12/A"
             ' becoming "12_A", since "/" is a path separator. The folder is concatenated directly,
             ' so it must end with a separator.
-            sNome = m_Local_Dir_Temp & "fat_" & Replace(sAzienda, " ", "_").ToLower & "_" & Year(CDate(xPathBody.<DatiGenerali>.<DatiGeneraliDocumento>.<Data>.Value)) & "_" & sNumFattura.Replace("/", "_") & ".pdf"
+            sNome = m_Local_Dir_Temp & "fat_" & sAzienda.Replace(" ", "_").ToLower & "_" & Year(CDate(xPathBody.<DatiGenerali>.<DatiGeneraliDocumento>.<Data>.Value)) & "_" & sNumFattura.Replace("/", "_") & ".pdf"
         Else
-            sNome = sPath & "fat_" & Replace(sAzienda, " ", "_").ToLower & "_" & Year(CDate(xPathBody.<DatiGenerali>.<DatiGeneraliDocumento>.<Data>.Value)) & "_" & sNumFattura.Replace("/", "_") & ".pdf"
+            sNome = sPath & "fat_" & sAzienda.Replace(" ", "_").ToLower & "_" & Year(CDate(xPathBody.<DatiGenerali>.<DatiGeneraliDocumento>.<Data>.Value)) & "_" & sNumFattura.Replace("/", "_") & ".pdf"
         End If
 
         Dim myProcess As New Process()
