@@ -13,9 +13,7 @@ Partial Public Class frmContabilitaPrimaNota
     End Sub
 
     Private Sub frmContabilitaPrimaNota_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim sGuid As String = m_MC_GUID
         CancellaDati(True)
-        If sGuid <> String.Empty Then CompilaMovimento(sGuid)
     End Sub
 
     ''' <summary>

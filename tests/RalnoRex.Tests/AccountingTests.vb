@@ -7,10 +7,17 @@ Imports RalnoRex
 ''' </summary>
 <Collection("SqlServer")>
 Public Class AccountingTests
+    Implements IDisposable
+
     Private ReadOnly Fixture As SqlServerFixture
+    Private ReadOnly m_Utente As New Risponditore
 
     Public Sub New(f As SqlServerFixture)
         Fixture = f
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        m_Utente.Dispose()
     End Sub
 
     Private Shared Function Valore(sSQL As String) As Object
@@ -59,13 +66,22 @@ Public Class AccountingTests
                       "Conto", r(0), "Dare", r(1), "Avere", r(2), "Id_Cliente", nCli, "Doc_Numero", 12, "Descrizione", "VENDITA BANCO")
         Next
         Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Movimenti_Contabili SET Reg_Data='" & Today.ToString("dd/MM/yyyy") & "' WHERE Reg_Guid='" & sGuid & "'", False, Nothing)
-        Dim nDoc As Long = Inserisci("Documenti", "tipoDocumento", "FAT", "MC_Guid", sGuid, "id_cli", nCli)
+        Dim nDoc As Long = Inserisci("Documenti", "tipoDocumento", "FAT", "MC_Guid", sGuid, "id_cli", nCli, "Numero", 12)
         Dim nIva As Long = Inserisci("Reparti_Iva", "Codice", "10R", "Descrizione", "IVA 10%", "Iva", 10D)
         Inserisci("Documenti_Item", "id_rif", nDoc, "id_iva", nIva, "Articolo", "IVA 10%", "iva", 10D, "imponibile", 100D, "importo", 110D)
 
+        ' F2 on the document number: the customer's invoices, the chosen one's registration reopens.
         Dim frm As New frmContabilitaPrimaNota
-        frm.m_MC_GUID = sGuid
         frm.Show()
+        frm.txtCodiceDestinatario.Tag = nCli
+        m_Utente.Premi("frmAbout", "btnOK")
+        m_Utente.Quando("frmRicercaDatiTouch", Sub(f)
+                                                   Dim dGrid As DataGridView = Risponditore.Ctl(Of DataGridView)(f, "dGrid")
+                                                   dGrid.CurrentCell = dGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Numero").Value.ToString = "12").Cells("Numero")
+                                                   Risponditore.Ctl(Of Button)(f, "btnSeleziona").PerformClick()
+                                               End Sub)
+        frm.GetType.GetMethod("Campi_KeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm.txtNumero, New KeyEventArgs(Keys.F2)})
+        Assert.True(m_Utente.Finito)
         Assert.Equal("FVE88", frm.txtCausaleCodice.Text)
         Assert.Equal("BAR SOLE", frm.txtRagioneSociale.Text)
         Assert.Equal("12", frm.txtNumero.Text)
