@@ -128,7 +128,6 @@ Partial Public Class frmArticoliCaricoScarico
             Try
                 cSerialPortBarcode.PortName = "COM" & My.Settings.LettoreBarcodeSeriale
                 cSerialPortBarcode.Open()
-                AscoltaPortaSeriale(cSerialPortBarcode)
             Catch ex As Exception
             End Try
         End If

@@ -63,7 +63,6 @@ Partial Public Class frmCassa
             Try
                 cSerialPortBarcode.PortName = "COM" & My.Settings.LettoreBarcodeSeriale
                 cSerialPortBarcode.Open()
-                AscoltaPortaSeriale(cSerialPortBarcode)
             Catch ex As Exception
             End Try
         End If

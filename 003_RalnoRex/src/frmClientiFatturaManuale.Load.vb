@@ -14,7 +14,6 @@ Partial Public Class frmClientiFatturaManuale
             Try
                 cSerialPortBarcode.PortName = "COM" & My.Settings.LettoreBarcodeSeriale
                 cSerialPortBarcode.Open()
-                AscoltaPortaSeriale(cSerialPortBarcode)
             Catch ex As Exception
             End Try
         End If

@@ -24,7 +24,6 @@ Partial Public Class frmProduzioneDDT
             Try
                 cSerialPortBarcode.PortName = "COM" & My.Settings.LettoreBarcodeSeriale
                 cSerialPortBarcode.Open()
-                AscoltaPortaSeriale(cSerialPortBarcode)
             Catch ex As Exception
             End Try
         End If

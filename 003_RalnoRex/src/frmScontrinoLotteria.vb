@@ -48,7 +48,6 @@ Public Class frmScontrinoLotteria
 
             ' If the port cannot open, typed input still works.
             spBarcode.Open()
-            AscoltaPortaSeriale(spBarcode)
 
         Catch ex As Exception
             'DO NOTHING

@@ -237,11 +237,26 @@ Partial Module mdlGenerale
 
 #Region "Porte seriali"
     ''' <summary>
-    ''' Mono on Linux never raises SerialPort.DataReceived. Called after a port opens: while it
-    ''' stays open, a background thread raises the event (through the port's own OnDataReceived)
-    ''' whenever bytes wait, so the form's handler reads them as on Windows, where this does nothing.
+    ''' Mono on Linux never raises SerialPort.DataReceived. Set up with this module, before any
+    ''' screen: under Mono, AscoltaPortaSeriale runs after every SerialPort.Open, so the program's
+    ''' calls stay as they are. Windows raises the event itself.
     ''' </summary>
-    Public Sub AscoltaPortaSeriale(sp As IO.Ports.SerialPort)
+    Private ReadOnly m_AscoltoSerialeMono As Boolean = setAscoltoSerialeMono()
+
+    Private Function setAscoltoSerialeMono() As Boolean
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return False
+        Dim oDopo As New HarmonyLib.HarmonyMethod(GetType(mdlGenerale).GetMethod("AscoltaPortaSeriale", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic))
+        Call New HarmonyLib.Harmony("RalnoRex.SerialPort").Patch(GetType(IO.Ports.SerialPort).GetMethod("Open", Type.EmptyTypes), postfix:=oDopo)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Runs after SerialPort.Open: while the port stays open, a background thread raises the
+    ''' event (through the port's own OnDataReceived) whenever bytes wait, so the form's handler
+    ''' reads them as on Windows.
+    ''' </summary>
+    Private Sub AscoltaPortaSeriale(__instance As IO.Ports.SerialPort)
+        Dim sp As IO.Ports.SerialPort = __instance
         Const Membri As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
         Dim oEvento As Reflection.MethodInfo = GetType(IO.Ports.SerialPort).GetMethod("OnDataReceived", Membri, Nothing, {GetType(IO.Ports.SerialDataReceivedEventArgs)}, Nothing)
         If oEvento Is Nothing OrElse Not sp.IsOpen Then Exit Sub
