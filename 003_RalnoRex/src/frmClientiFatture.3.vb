@@ -44,7 +44,8 @@ Partial Public Class frmClientiFatture
         fontdef5 = FontFactory.GetFont("Helvetica", 6)
 
         'Creo il documento a mia volta.
-        PdfWriter.GetInstance(pdfDoc, New FileStream(myFile, FileMode.Create))
+        Dim fsPdf As New FileStream(myFile, FileMode.Create)
+        PdfWriter.GetInstance(pdfDoc, fsPdf)
 
 
         ' Passing True makes the footer append the page number after the text. It is assigned
@@ -406,6 +407,7 @@ Partial Public Class frmClientiFatture
             ' The document is closed before starting the viewer, so the file is complete when it
             ' opens.
             pdfDoc.Close()
+            fsPdf.Close()
 
             p1.StartInfo.FileName = myFile
             ' The "OPEN" verb starts whatever program Windows associates with .pdf files.

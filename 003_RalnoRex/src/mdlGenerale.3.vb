@@ -54,7 +54,8 @@ Partial Module mdlGenerale
 
         ' FileMode.Create replaces any existing file of the same name, so each call overwrites the
         ' previous report with that name.
-        PdfWriter.GetInstance(objDocument, New FileStream(StrFilePdf, FileMode.Create))
+        Dim fsPdf As New FileStream(StrFilePdf, FileMode.Create)
+        PdfWriter.GetInstance(objDocument, fsPdf)
 
         '=========================================================
         'Setting della proprietà Footer
@@ -158,6 +159,7 @@ Partial Module mdlGenerale
 
         'Close del file
         objDocument.Close()
+        fsPdf.Close()
 
         ' The path is opened through the Windows shell, so the PDF opens in whatever viewer is
         ' associated with the extension.
@@ -217,7 +219,8 @@ Partial Module mdlGenerale
             objDocument = New Document(PageSize.A4, 20, 20, 20, 20)
         End If
 
-        PdfWriter.GetInstance(objDocument, New FileStream(StrFilePdf, FileMode.Create))
+        Dim fsPdf As New FileStream(StrFilePdf, FileMode.Create)
+        PdfWriter.GetInstance(objDocument, fsPdf)
 
         '=========================================================
         'Setting della proprietà Header
@@ -379,6 +382,7 @@ Partial Module mdlGenerale
 
         'Close del file
         objDocument.Close()
+        fsPdf.Close()
 
         If bolOpenFile Then
 
@@ -432,7 +436,8 @@ Partial Module mdlGenerale
             objDocument = New Document(PageSize.A4, 20, 20, 20, 20)
         End If
 
-        PdfWriter.GetInstance(objDocument, New FileStream(StrFilePdf, FileMode.Create))
+        Dim fsPdf As New FileStream(StrFilePdf, FileMode.Create)
+        PdfWriter.GetInstance(objDocument, fsPdf)
 
         '=========================================================
         'Setting della proprietà Header
@@ -540,6 +545,7 @@ Partial Module mdlGenerale
 
         'Close del file
         objDocument.Close()
+        fsPdf.Close()
 
         If bolOpenFile Then
             'Lancio associazione per farlo aprire col Reader, che sarà quello associato di Windows

@@ -73,7 +73,8 @@ Partial Module mdlGenerale
         End If
 
         'settiamo il writer
-        PdfWriter.GetInstance(myDoc, New FileStream(filename, FileMode.Create))
+        Dim fsPdf As New FileStream(filename, FileMode.Create)
+        PdfWriter.GetInstance(myDoc, fsPdf)
         'settiamo intestazione e pié di pagina
 
         'inseriamo qui la grafica e il suffisso.
@@ -464,6 +465,7 @@ Partial Module mdlGenerale
         myDoc.Add(myTable)
         'chiudiamo e salviamo il documento
         myDoc.Close()
+        fsPdf.Close()
 
         'se è specificato di open
         If bolOpenFile Then
@@ -508,7 +510,8 @@ Partial Module mdlGenerale
         'definiamo il doc come pdf
         myDoc = New Document(PageSize.A4, 30, 30, 30, 30)
         'settiamo il writer
-        PdfWriter.GetInstance(myDoc, New FileStream(filename, FileMode.Create))
+        Dim fsPdf As New FileStream(filename, FileMode.Create)
+        PdfWriter.GetInstance(myDoc, fsPdf)
 
         'recuperiamo le informazioni dell'azienda sul database
         Dim dt As DataTable = getDataTable("Select * FROM Attività", "Table", Nothing, True)
@@ -591,6 +594,7 @@ Partial Module mdlGenerale
 
         'chiudiamo e salviamo il documento
         myDoc.Close()
+        fsPdf.Close()
 
         'apriamo il pdf con il terminale
         MyProcess.StartInfo.FileName = filename

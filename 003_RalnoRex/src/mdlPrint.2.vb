@@ -27,7 +27,8 @@ Module mdlPrint
         Dim oDoc As New iTextSharp.text.Document(PageSize.A4, 20, 20, 10, 10)
         ' The file is created before On Error Resume Next, so a bad path or a locked file raises
         ' to the caller and no later step runs.
-        PdfWriter.GetInstance(oDoc, New FileStream(sPathFile, FileMode.Create))
+        Dim fsPdf As New FileStream(sPathFile, FileMode.Create)
+        PdfWriter.GetInstance(oDoc, fsPdf)
         Dim PDFTable As iTextSharp.text.Table
         Dim oCelle As New iTextSharp.text.Cell
         Dim nCounter As Integer = 0
@@ -405,6 +406,7 @@ Module mdlPrint
         ' The document must be closed before the file is opened, otherwise the viewer would get an
         ' incomplete PDF.
         oDoc.Close()
+        fsPdf.Close()
 
         ' The OPEN verb hands the file to the default PDF viewer through the shell.
         oProcess.StartInfo.FileName = sPathFile

@@ -48,7 +48,8 @@ Partial Module mdlPrint
         Dim documento As Document = New Document(PageSize.A4, 20, 20, 10, 0)
         ' FileMode.Create overwrites an existing file of the same name, so printing the same order
         ' again replaces the earlier PDF.
-        Dim writer As PdfWriter = PdfWriter.GetInstance(documento, New FileStream(sNomePDF, FileMode.Create))
+        Dim fsPdf As New FileStream(sNomePDF, FileMode.Create)
+        Dim writer As PdfWriter = PdfWriter.GetInstance(documento, fsPdf)
         Dim pdfParagraph As New Paragraph
         Dim pdfTable As Table
         Dim pdfCell As New Cell
@@ -843,6 +844,7 @@ Partial Module mdlPrint
         ' Close writes out and closes the file; it must come before the viewer or printer opens
         ' the file.
         documento.Close()
+        fsPdf.Close()
         ' Open and print can both run; the same Process object is reused with a different shell
         ' verb, which relies on a program associated with PDF files.
         If bolOpenPDF Then

@@ -63,7 +63,8 @@ Partial Module mdlPrint
         Dim doc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 20, 20, 10, 10)
         ' FileMode.Create overwrites an existing file, so printing the same document again
         ' replaces the earlier PDF.
-        PdfWriter.GetInstance(doc, New FileStream(sNomeFile, FileMode.Create))
+        Dim fsPdf As New FileStream(sNomeFile, FileMode.Create)
+        PdfWriter.GetInstance(doc, fsPdf)
 
         Dim par As New Paragraph()
         Dim tab As Table
@@ -923,6 +924,7 @@ Partial Module mdlPrint
         ' Close flushes and releases the file, so it has to come before the file is opened in a
         ' viewer.
         doc.Close()
+        fsPdf.Close()
         If bolOpenPDF Then
             proc.StartInfo.FileName = sNomeFile
             ' The file opens through the shell association for .pdf files. The path is returned

@@ -80,7 +80,8 @@ Partial Module mdlPrint
         Dim myDoc As New Document(PageSize.A4, 20, 20, 10, 10) 'left,right,top,bottom
         ' FileMode.Create replaces any existing file with the same name. myDoc.Close writes the
         ' document and releases the stream.
-        PdfWriter.GetInstance(myDoc, New FileStream(sDir, FileMode.Create))
+        Dim fsPdf As New FileStream(sDir, FileMode.Create)
+        PdfWriter.GetInstance(myDoc, fsPdf)
 
         'variabili
         Dim Intestazione As New Paragraph
@@ -598,6 +599,7 @@ Partial Module mdlPrint
         ' The file must be closed before it is opened below, or the viewer gets an incomplete
         ' file.
         myDoc.Close()
+        fsPdf.Close()
 
         'apro il pdf
         If bolOpenPDF Then

@@ -52,7 +52,8 @@ Partial Module mdlPrint
         Dim myDoc = New Document(PageSize.A4, 20.0F, 20.0F, 10.0F, 10.0F)
         ' FileMode.Create replaces an existing file of the same name, so printing the same quote
         ' again overwrites it.
-        Dim docWriter = PdfWriter.GetInstance(myDoc, New FileStream(m_pha_Pdf_Stampa, FileMode.Create))
+        Dim fsPdf As New FileStream(m_pha_Pdf_Stampa, FileMode.Create)
+        Dim docWriter = PdfWriter.GetInstance(myDoc, fsPdf)
         Dim myParagraph = New Paragraph
         Dim myCell = New Cell
 
@@ -565,6 +566,7 @@ Partial Module mdlPrint
 
         ' The PDF must be completed by Close before it is handed to the viewer.
         myDoc.Close()
+        fsPdf.Close()
 
         If bolOpenPDF = True Then
             ' The file path with the OPEN verb starts whatever application is associated with PDF

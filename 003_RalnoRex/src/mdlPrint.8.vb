@@ -55,7 +55,8 @@ Partial Module mdlPrint
 		' A4 page with margins of 20 points left and right, and 10 points top and bottom.
 		Dim doc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 20, 20, 10, 10)
 		' FileMode.Create overwrites an existing file with the same name.
-		Dim writer As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(strpath, FileMode.Create))
+		Dim fsPdf As New FileStream(strpath, FileMode.Create)
+		Dim writer As PdfWriter = PdfWriter.GetInstance(doc, fsPdf)
 		Dim oParagraph As Paragraph = New Paragraph
 
 
@@ -646,6 +647,7 @@ Partial Module mdlPrint
 		' Closing writes out the document and releases the file. This must happen before the file
 		' is opened below.
 		doc.Close()
+		fsPdf.Close()
 
 		If bolOpenPDF Then
 

@@ -47,7 +47,8 @@ Partial Module mdlPrint
         Dim myWriter As PdfWriter
         ' FileMode.Create overwrites any file of the same name, so printing the same invoice again
         ' replaces the earlier PDF.
-        myWriter = PdfWriter.GetInstance(myDocument, New FileStream(sNome, FileMode.Create))
+        Dim fsPdf As New FileStream(sNome, FileMode.Create)
+        myWriter = PdfWriter.GetInstance(myDocument, fsPdf)
         Dim oLinkPagamento As Paragraph = New Paragraph
         Dim oCella As Cell = New Cell
         Dim i As Integer = 0
@@ -440,6 +441,7 @@ Partial Module mdlPrint
         ' Close writes out and releases the file. It must come before the viewer is started, or
         ' the viewer would find an incomplete or locked file.
         myDocument.Close()
+        fsPdf.Close()
 
         If bolOpenPDF = True Then
             myProcess.StartInfo.FileName = sNome

@@ -25,7 +25,8 @@ Partial Module mdlPrint
 
         objDoc = New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 20, 20, 10, 10)
         ' FileMode.Create overwrites any existing file with the same name.
-        PdfWriter.GetInstance(objDoc, New FileStream(strFilePdf, FileMode.Create))
+        Dim fsPdf As New FileStream(strFilePdf, FileMode.Create)
+        PdfWriter.GetInstance(objDoc, fsPdf)
 
         objPara = New iTextSharp.text.Paragraph
 
@@ -417,6 +418,7 @@ Partial Module mdlPrint
 
         ' Close() flushes and finishes the file. It must come before the viewer opens it.
         objDoc.Close()
+        fsPdf.Close()
 
         ' With only a file name and the OPEN verb, Windows starts the program registered for PDF
         ' files.

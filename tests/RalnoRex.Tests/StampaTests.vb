@@ -119,6 +119,8 @@ Public Class StampaTests
         For Each s As String In {"BIANCHI LUCA", "7/2026", "OGGETTO: Cena aziendale", "MENU DEGUSTAZIONE", "50,00", "VINO DELLA CASA", "11,00", "Aliquota 22 %", "Aliquota 10 %"}
             Assert.Contains(s.ToUpper, sTesto.ToUpper)
         Next
+        ' Printed again under the same name in the same run, the file is whole again.
+        Assert.Contains("BIANCHI LUCA", TestoPdf(Chiama("mdlPrint", "StampaPreventivoClientePDF", nPreventivo, sDir, False)).ToUpper)
     End Sub
 
     <Fact>
