@@ -133,6 +133,13 @@ Partial Public Class frmRicercaForm
 
     Private Sub setDeleteRecord(nRow As Integer)
         If nRow < 0 OrElse m_key.ToUpper = "TAB_CAS" Then Exit Sub
+        ' A category or subcategory that articles use stays, as its card's delete refuses it.
+        If m_key.ToUpper = "TAB_CAT" AndAlso If(dgView("Tipo", nRow).Value.ToString = "S", getCountSottoCategoriaArticoli(CLng(dgView("id", nRow).Value)), getCountCategoriaArticoli(CLng(dgView("id", nRow).Value))) > 0 Then
+            Dim strMSG As Object = "Attenzione, non è possibile eliminare questa categoria perchè ci sono articoli legati."
+            getLanguage("key_no_delete_categoria_causa_articoli", strMSG, strMSG, False)
+            MsgBox(strMSG, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         If Not getAutorizzazioneUtente(m_Key_Fun_EliminaDocumenti, True, True) Then Exit Sub
         Dim aDef As String() = getDefinizione(m_key)
         If recordDelete(connDB, aDef(3), aDef(4), dgView("id", nRow).Value.ToString, True) Then CompilaGriglia()

@@ -106,7 +106,7 @@ Partial Module mdlGenerale
     End Function
 
     Public Function getCountSottoCategoriaArticoli(id_cat As Long) As Long
-        Return CLng(getScalareBO("SELECT COUNT(*) FROM Articoli WHERE id_cat=@p0", id_cat))
+        Return CLng(getScalareBO("SELECT COUNT(*) FROM Articoli WHERE id_sca=@p0", id_cat))
     End Function
 
     ''' <summary>

@@ -31,17 +31,17 @@ Public Class BackOfficeTests
 
     ''' <summary>
     ''' Runs a handler of the form as its button does, closing every dialog it opens on the way
-    ''' (the save question answered No) and the notices it shows.
+    ''' (the save question answered No, or nRisposta) and the notices it shows.
     ''' </summary>
-    Friend Shared Sub Premi(frm As Form, sHandler As String)
+    Friend Shared Sub Premi(frm As Form, sHandler As String, Optional nRisposta As DialogResult = DialogResult.No, Optional aArgomenti As Object() = Nothing)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If f IsNot frm AndAlso f.Modal Then f.DialogResult = DialogResult.No
+                                   If f IsNot frm AndAlso f.Modal Then f.DialogResult = nRisposta
                                Next
                            End Sub
         t.Start()
-        frm.GetType.GetMethod(sHandler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm, EventArgs.Empty})
+        frm.GetType.GetMethod(sHandler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, If(aArgomenti, {frm, EventArgs.Empty}))
         t.Dispose()
         ' The notices it left open go too, so that no other test finds them.
         For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) TypeOf o Is frmMsgAlert).ToList

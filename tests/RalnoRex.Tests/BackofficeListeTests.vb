@@ -65,6 +65,29 @@ Public Class BackofficeListeTests
     End Sub
 
     <Fact>
+    Public Sub CategoriaUsataDagliArticoliNonSiElimina()
+        Dim nCat As Long = BackOfficeTests.Inserisci("Categorie", "Descrizione", "PIZZE", "id_rif", 0D)
+        Dim nSca As Long = BackOfficeTests.Inserisci("Categorie", "Descrizione", "ROSSE", "id_rif", CDec(nCat))
+        BackOfficeTests.Inserisci("Articoli", "Articolo", "MARINARA", "id_cat", CDec(nCat), "id_sca", CDec(nSca))
+        Imposta("m_Login_Type", "A")
+        Try
+            ' The list's bin on the category and the subcategory card's delete, each answered SI.
+            Dim frm As Form = New frmRicercaForm With {.m_key = "TAB_CAT"}
+            frm.Show()
+            Dim nRiga As Integer = CType(frm, frmRicercaForm).dgView.Rows.Cast(Of DataGridViewRow).First(Function(o) CLng(o.Cells("id").Value) = nCat).Index
+            BackOfficeTests.Premi(frm, "setDeleteRecord", DialogResult.OK, {nRiga})
+            frm.Dispose()
+            frm = New frmCategorieEdit With {.m_ID = nSca}
+            frm.Show()
+            BackOfficeTests.Premi(frm, "btnEliminaSottocategoria_Click", DialogResult.OK)
+            frm.Dispose()
+        Finally
+            Imposta("m_Login_Type", Nothing)
+        End Try
+        Assert.Equal(2, CInt(Valore("SELECT COUNT(*) FROM Categorie WHERE id_sys IN (" & nCat & "," & nSca & ")")))
+    End Sub
+
+    <Fact>
     Public Sub ArticoloTieneLaStampante()
         Dim nStampante As Long = BackOfficeTests.Inserisci("Stampanti", "reparto", "FORNO")
         Dim nArt As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "CALZONE", "Listino1", 8D, "iva", 10D, "StampanteReparto", CDec(nStampante), "StampanteReparto2", 0D)
