@@ -1,8 +1,9 @@
 ''' <summary>
 ''' The invoice of a till order or of a customer's receipts: its customer, totals, saving (header,
 ''' rows, references, discount item, payment), reading back and printing by the StampaFattura
-''' setting. The order rows are mDataTableOrdine (id_art, articolo, quantita, prezzo, importo); the
-''' whole invoice carries the 10% rate that the other invoice code stores (Aliquota 10).
+''' setting. The order rows are mDataTableOrdine (id_art, articolo, quantita, prezzo, importo); each
+''' row takes its article's rate, as the VAT summary (getDataTableIva) does; the header and the
+''' discount carry the 10% that the other invoice code stores (Aliquota 10).
 ''' </summary>
 Partial Public Class frmClientiFatture
 
@@ -24,17 +25,19 @@ Partial Public Class frmClientiFatture
     End Function
 
     ''' <summary>
-    ''' Total of the order rows less the discount, and the taxable and VAT taken out of it.
+    ''' Total of the order rows less the discount, and the VAT of each rate (getDataTableIva) taken
+    ''' out of it.
     ''' </summary>
     Private Sub CalcolaTotali()
         Dim nTotale As Decimal = 0
         For Each r As DataRow In mDataTableOrdine.Rows
             If mDataTableOrdine.Columns.Contains("importo") Then nTotale += DecimaleDB(r("importo"))
         Next
-        nTotale -= DecimaleDB(Val(txtSconto.Text.Replace(",", ".")))
-        Dim nImponibile As Decimal = ScorporaIva(nTotale, ALIQUOTA_FATTURA, 2)
-        txtImponibile.Text = FormatNumber(nImponibile, 2)
-        txtIva.Text = FormatNumber(nTotale - nImponibile, 2)
+        Dim nSconto As Decimal = DecimaleDB(Val(txtSconto.Text.Replace(",", ".")))
+        nTotale -= nSconto
+        Dim nIva As Decimal = DecimaleDB(getDataTableIva(mDataTableOrdine, nSconto, True, cmbTipoFattura.SelectedIndex).Compute("SUM(Iva)", ""))
+        txtImponibile.Text = FormatNumber(nTotale - nIva, 2)
+        txtIva.Text = FormatNumber(nIva, 2)
         txtTotale.Text = FormatNumber(nTotale, 2)
     End Sub
 
@@ -206,7 +209,7 @@ Partial Public Class frmClientiFatture
             oDB.sqlSetField("Quantita", DecimaleDB(r("quantita")), clsSqlDB.sqlTipoDati.Numerico)
             oDB.sqlSetField("Prezzo", DecimaleDB(r("prezzo")), clsSqlDB.sqlTipoDati.Numerico)
             oDB.sqlSetField("Importo", DecimaleDB(r("importo")), clsSqlDB.sqlTipoDati.Numerico)
-            oDB.sqlSetField("Iva", ALIQUOTA_FATTURA, clsSqlDB.sqlTipoDati.Numerico)
+            oDB.sqlSetField("Iva", If(Val(r("id_art").ToString) > 0, getArticoloIva(CLng(Val(r("id_art").ToString))), ALIQUOTA_FATTURA), clsSqlDB.sqlTipoDati.Numerico)
             oDB.sqlSetField("Note", String.Empty, clsSqlDB.sqlTipoDati.Testo)
             oDB.sqlInsert(False)
             If bolMagazzino AndAlso Val(r("id_art").ToString) > 0 Then

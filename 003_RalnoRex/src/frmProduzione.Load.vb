@@ -259,18 +259,22 @@ Partial Class frmProduzione
     ''' <summary>
     ''' The VAT registers of the year, sales (FAT, NCV) then purchases (FAC, NCA), each closed by its
     ''' TOTALE REGISTRO row, through the register print: one row per invoice and rate, or, for the
-    ''' liquidation, one per rate. The VAT of a row is its amount less its taxable amount. An empty
-    ''' last row stands where the print expects a grid's new row.
+    ''' liquidation, one per rate. The VAT of a row is its amount less its taxable amount; a credit
+    ''' note's rows count negative. A received invoice shows its supplier's number (Note, while
+    ''' Numero is 0). The last row stands where the print expects a grid's new row: empty, or, for
+    ''' the liquidation, the VAT due (sales VAT less purchase VAT).
     ''' </summary>
     Private Sub mnuStampaRegistroIva_Click(sender As Object, e As EventArgs) Handles mnuStampaRegistroIva.Click, mnuStampaLiquidazioneIva.Click
         Dim bolDettaglio As Boolean = sender Is mnuStampaRegistroIva
+        Dim sSegno As String = "(CASE WHEN Documenti.tipoDocumento = @p2 THEN -1 ELSE 1 END) * "
         Dim sImponibile As String = "ISNULL(Documenti_Item.imponibile, Documenti_Item.importo * 100.0 / (100 + Documenti_Item.iva))"
-        Dim sSQL As String = "SELECT " & If(bolDettaglio, "Documenti.Data, Documenti.Numero, ISNULL(Fornitori.RagioneSociale, ISNULL(Clienti.Cognome,'') + ' ' + ISNULL(Clienti.Nome,''))", "@p0") &
-            " AS Destinatario, CAST(Documenti_Item.iva AS INT) AS CodIva, SUM(" & sImponibile & ") AS Imponibile, SUM(Documenti_Item.importo - " & sImponibile & ") AS Imposta" &
+        Dim sSQL As String = "SELECT " & If(bolDettaglio, "Documenti.Data, ISNULL(CAST(NULLIF(Documenti.Numero, 0) AS nvarchar(20)), Documenti.Note) AS Numero, ISNULL(Fornitori.RagioneSociale, ISNULL(Clienti.Cognome,'') + ' ' + ISNULL(Clienti.Nome,''))", "@p0") &
+            " AS Destinatario, CAST(Documenti_Item.iva AS INT) AS CodIva, SUM(" & sSegno & sImponibile & ") AS Imponibile, SUM(" & sSegno & "(Documenti_Item.importo - " & sImponibile & ")) AS Imposta" &
             " FROM Documenti INNER JOIN Documenti_Item ON Documenti_Item.id_rif = Documenti.id_sys LEFT JOIN Clienti ON Documenti.id_cli = Clienti.id_sys LEFT JOIN Fornitori ON Documenti.id_for = Fornitori.id_sys" &
             " WHERE Documenti.tipoDocumento IN (@p1, @p2) AND Documenti.Data BETWEEN @p3 AND @p4 GROUP BY " &
-            If(bolDettaglio, "Documenti.id_sys, Documenti.Data, Documenti.Numero, Fornitori.RagioneSociale, Clienti.Cognome, Clienti.Nome, ", "") & "Documenti_Item.iva ORDER BY " & If(bolDettaglio, "Documenti.Data, Documenti.Numero, ", "") & "Documenti_Item.iva"
+            If(bolDettaglio, "Documenti.id_sys, Documenti.Data, Documenti.Numero, Documenti.Note, Documenti.tipoDocumento, Fornitori.RagioneSociale, Clienti.Cognome, Clienti.Nome, ", "") & "Documenti_Item.iva ORDER BY " & If(bolDettaglio, "Documenti.Data, Documenti.Numero, ", "") & "Documenti_Item.iva"
         Dim nAnno As Integer = CInt(Val(lblAnno.Text))
+        Dim nIvaDovuta As Decimal = 0
         Dim dg As New DataGridView With {.AllowUserToAddRows = False}
         For Each aRegistro As String() In {New String() {"VENDITE", "FAT", "NCV"}, New String() {"ACQUISTI", "FAC", "NCA"}}
             Dim dt As DataTable = getDataTableParametri(sSQL, aRegistro(0), aRegistro(1), aRegistro(2), New Date(nAnno, 1, 1), New Date(nAnno, 12, 31, 23, 59, 59))
@@ -281,10 +285,11 @@ Partial Class frmProduzione
             End If
             For Each r As DataRow In dt.Rows
                 dg.Rows.Add(r.ItemArray)
+                nIvaDovuta += If(aRegistro(1) = "FAT", 1, -1) * DecimaleDB(r("Imposta"))
             Next
             dg.Rows(dg.Rows.Add()).Cells("Destinatario").Value = "TOTALE REGISTRO " & aRegistro(0)
         Next
-        dg.Rows.Add()
+        If bolDettaglio Then dg.Rows.Add() Else dg.Rows.Add(If(nIvaDovuta >= 0, "IVA DA VERSARE", "IVA A CREDITO"), "", "", Math.Abs(nIvaDovuta))
         dg.Columns("Imponibile").DefaultCellStyle.Format = "N2"
         dg.Columns("Imposta").DefaultCellStyle.Format = "N2"
         StampaContabRegistriIva(dg, If(bolDettaglio, "REGISTRO IVA ", "LIQUIDAZIONE IVA ") & nAnno, "", Nothing, True)

@@ -13,14 +13,44 @@ Public Class VofficeTests
 
     ''' <summary>
     ''' A sales row of 15,00 at 22% goes in the register as 12,30 taxable and 2,70 VAT, also when
-    ''' the amount is a whole number.
+    ''' the amount is a whole number; a received invoice shows its supplier's number (Note, while
+    ''' Numero is 0).
     ''' </summary>
     <Fact>
     Public Sub RegistroIvaScorporaLImportoIntero()
-        Dim nCli As Long = BackOfficeTests.Inserisci("Clienti", "Cognome", "REGISTRO", "Nome", "PROVA")
-        Dim nDoc As Long = BackOfficeTests.Inserisci("Documenti", "tipoDocumento", "FAT", "Numero", 901, "id_cli", nCli, "Totale", 15)
-        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti SET Data='" & Today.ToShortDateString & "' WHERE id_sys=" & nDoc, False, Nothing)
-        BackOfficeTests.Inserisci("Documenti_Item", "id_rif", nDoc, "Articolo", "PRANZO", "Quantita", 1, "importo", 15, "iva", 22)
+        Documento("FAT", 901, "", Today, 15)
+        Documento("FAC", 0, "FA/77", Today, 3.66D)
+        Dim sTesto As String = Stampa(False, Today.Year)
+        Assert.Contains("12,30", sTesto)
+        Assert.Contains("2,70", sTesto)
+        Assert.Contains("FA/77", sTesto)
+    End Sub
+
+    ''' <summary>
+    ''' The liquidation takes a credit note off its register (30,50 less 6,10 at 22%: 20,00 and
+    ''' 4,40) and ends with the VAT due: 4,40 less the purchases' 0,66.
+    ''' </summary>
+    <Fact>
+    Public Sub LiquidazioneIvaConNotaDiCreditoEIvaDaVersare()
+        Documento("FAT", 903, "", New Date(2001, 3, 1), 30.5D)
+        Documento("NCV", 904, "", New Date(2001, 3, 1), 6.1D)
+        Documento("FAC", 0, "FA/78", New Date(2001, 3, 1), 3.66D)
+        Dim sTesto As String = Stampa(True, 2001)
+        Assert.Contains("20,00", sTesto)
+        Assert.Contains("IVA DA VERSARE", sTesto)
+        Assert.Contains("3,74", sTesto)
+    End Sub
+
+    ''' <summary>A document of one row at 22%: a customer's, or for FAC a supplier's.</summary>
+    Private Shared Sub Documento(sTipo As String, nNumero As Long, sNote As String, dData As Date, nImporto As Decimal)
+        Dim nId As Long = If(sTipo = "FAC", BackOfficeTests.Inserisci("Fornitori", "RagioneSociale", "MOLINO REGISTRO"), BackOfficeTests.Inserisci("Clienti", "Cognome", "REGISTRO", "Nome", "PROVA"))
+        Dim nDoc As Long = BackOfficeTests.Inserisci("Documenti", "tipoDocumento", sTipo, "Numero", nNumero, "Note", sNote, If(sTipo = "FAC", "id_for", "id_cli"), nId, "Totale", nImporto)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti SET Data='" & dData.ToShortDateString & "' WHERE id_sys=" & nDoc, False, Nothing)
+        BackOfficeTests.Inserisci("Documenti_Item", "id_rif", nDoc, "Articolo", "PRANZO", "Quantita", 1, "importo", nImporto, "iva", 22)
+    End Sub
+
+    ''' <summary>The text of the VAT register print, or of the liquidation, of the year nAnno.</summary>
+    Private Function Stampa(bolLiquidazione As Boolean, nAnno As Integer) As String
         ' The print opens its PDF: a silent xdg-open takes it, as no viewer is at hand here.
         Dim sPath As String = Environment.GetEnvironmentVariable("PATH")
         IO.File.WriteAllText(IO.Path.Combine(Fixture.Cartella, "xdg-open"), "#!/bin/sh" & vbLf)
@@ -28,14 +58,14 @@ Public Class VofficeTests
         Environment.SetEnvironmentVariable("PATH", Fixture.Cartella & ":" & sPath)
         Dim frm As New frmProduzione
         frm.Show()
-        frm.GetType.GetMethod("mnuStampaRegistroIva_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, {frm.mnuStampaRegistroIva, EventArgs.Empty})
+        frm.lblAnno.Text = nAnno.ToString
+        frm.GetType.GetMethod("mnuStampaRegistroIva_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, {If(bolLiquidazione, frm.mnuStampaLiquidazioneIva, frm.mnuStampaRegistroIva), EventArgs.Empty})
         frm.Close()
         frm.Dispose()
         Environment.SetEnvironmentVariable("PATH", sPath)
         Dim r As New iTextSharp.text.pdf.PdfReader(CStr(Leggi("m_Local_Dir_Temp")) & "ralverix_reg_iva.pdf")
         Dim sTesto As String = String.Concat(Enumerable.Range(1, r.NumberOfPages).Select(Function(p) Text.Encoding.GetEncoding(1252).GetString(r.GetPageContent(p))))
         r.Close()
-        Assert.Contains("12,30", sTesto)
-        Assert.Contains("2,70", sTesto)
-    End Sub
+        Return sTesto
+    End Function
 End Class
