@@ -35,9 +35,11 @@ Public Class clsPrint80mm
         If Not bolNascondiTelefono And r("Telefono").ToString <> String.Empty Then PrintRow("Tel. " & r("Telefono").ToString, nAllineamento, nFontSize, bolGrassetto)
     End Sub
 
-    ''' <summary>One row: alignment 0 left, 1 centre, 2 right.</summary>
+    ''' <summary>One row for each line of the text: alignment 0 left, 1 centre, 2 right.</summary>
     Public Sub PrintRow(ByVal sTesto As String, ByVal nAllineamento As Integer, ByVal nFontSize As Integer, Optional ByVal bolGrassetto As Boolean = False, Optional ByVal nOffset As Integer = 0, Optional ByVal bolSottolineato As Boolean = False, Optional ByVal sFont As String = "")
-        m_righe.Add(New Riga With {.Testo = sTesto, .Allineamento = nAllineamento, .FontSize = nFontSize, .Grassetto = bolGrassetto})
+        For Each sRiga As String In sTesto.Split({vbCrLf, vbLf}, StringSplitOptions.None)
+            m_righe.Add(New Riga With {.Testo = sRiga, .Allineamento = nAllineamento, .FontSize = nFontSize, .Grassetto = bolGrassetto})
+        Next
     End Sub
 
     ''' <summary>A heading of four columns: quantity, description, price, amount.</summary>

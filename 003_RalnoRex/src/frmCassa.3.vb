@@ -289,9 +289,11 @@ Partial Public Class frmCassa
 
         If bolDivisioneContiContinuazione = True Then fxDivisioneConti()
 
-        ' Without the full licence the send button stays disabled whatever mode set it above.
+        ' Without the full licence the send button and the order grid's single-turn send stay disabled
+        ' whatever mode set them above.
         If m_LicenseRalveRix.Contains("NFD-FULL") = False Then
             btnInviaComanda.Enabled = False
+            btnInviraTurnoSingolo.Enabled = False
         End If
 
 

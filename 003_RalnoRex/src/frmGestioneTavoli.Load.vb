@@ -274,7 +274,7 @@ Partial Public Class frmGestioneTavoli
         getStatoTavoloAdv(m_Select_TavoloID, sStato)
         Dim dt As DataTable = getDataTableParametri("SELECT OraApertura, coperti_totali, Importo FROM Tavoli WHERE id_sys=@p0", m_Select_TavoloID)
         Dim sInfo As String = getNomeTavolo(m_Select_TavoloID).ToUpper & " " & sStato
-        If dt.Rows.Count > 0 Then sInfo &= vbNewLine & "APERTO ALLE " & dt.Rows(0)("OraApertura").ToString & vbNewLine & "COPERTI " & Val(dt.Rows(0)("coperti_totali").ToString) & vbNewLine & "TOTALE " & FormatCurrency(Val(dt.Rows(0)("Importo").ToString), 2)
+        If dt.Rows.Count > 0 Then sInfo &= vbNewLine & "APERTO ALLE " & dt.Rows(0)("OraApertura").ToString & vbNewLine & "COPERTI " & Val(dt.Rows(0)("coperti_totali").ToString) & vbNewLine & "TOTALE " & FormatCurrency(Val(dt.Rows(0)("Importo").ToString.Replace(",", ".")), 2)
         Dim sPrenotazione As String = getDatiPrenotazione(m_Select_TavoloID)
         If sPrenotazione <> String.Empty Then sInfo &= vbNewLine & vbNewLine & sPrenotazione
         MsgBoxExt(sInfo, True, True, False, Nothing, "")

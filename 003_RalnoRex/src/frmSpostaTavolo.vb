@@ -52,11 +52,12 @@ Public Class frmSpostaTavolo
         End If
         cmd.Connection = connDB
         Dim sts As String = getStatoTavolo(cmbTavoloMittente.SelectedValue)
-        ' The shift count is read before either table changes state, then carried to the
-        ' destination once the order has moved.
+        ' The shift count and the amount are read before either table changes state (freeing the
+        ' source clears them), then carried to the destination.
         Dim tur As Object = getTavoloTurnoCount(cmbTavoloMittente.SelectedValue)
+        Dim imp As Decimal = CDec(getDataTableParametri("SELECT ISNULL(Importo,0) FROM Tavoli WHERE id_sys=@p0", cmbTavoloMittente.SelectedValue).Rows(0)(0))
         setStatoTavolo(cmbTavoloMittente.SelectedValue, "L")
-        setStatoTavolo(cmbTavoloDestinazione.SelectedValue, "O")
+        setStatoTavolo(cmbTavoloDestinazione.SelectedValue, "O", nImporto:=imp)
         ' Only open orders ('A') move; orders in any other state stay on the source table.
         cmd.CommandText = "UPDATE Tavoli_Ordini SET id_tav=@id_tav_dest" _
                             & " WHERE id_tav=@id_tav_mitt" _

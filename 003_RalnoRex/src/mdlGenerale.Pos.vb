@@ -311,7 +311,7 @@ Partial Module mdlGenerale
     ''' deposits (cancelled documents left out).
     ''' </summary>
     Public Function getTotaleTurnoCassa(nTurno As Integer) As Decimal
-        Dim oTotale As Object = getValorePos("SELECT SUM(CASE WHEN tipoDocumento='PRE' THEN -Totale ELSE Totale END) FROM Documenti WHERE ChiusuraTurno=@p0 AND tipoDocumento<>'DEL'" & getFiltroCassaTurno(), nTurno)
+        Dim oTotale As Object = getValorePos("SELECT SUM(Totale) FROM Documenti WHERE ChiusuraTurno=@p0 AND tipoDocumento<>'DEL'" & getFiltroCassaTurno(), nTurno)
         Return If(oTotale Is Nothing, 0D, CDec(oTotale))
     End Function
 

@@ -130,6 +130,31 @@ Public Class KitchenTests
     End Sub
 
     ''' <summary>
+    ''' Without the full licence the order grid's "Invia Turno Singolo" sends nothing, as INVIA.
+    ''' </summary>
+    <Fact>
+    Public Sub SenzaLicenzaInviaTurnoSingoloNonInvia()
+        Sql("INSERT INTO Categorie (Descrizione, id_rif, visibile) VALUES ('PIZZE', 0, 1)")
+        Sql("INSERT INTO Tavoli (Codice, nome, Stato, Visibile) VALUES ('T8', 'T8', 'L', 1)")
+        Dim nTavolo As Long = CLng(Valore("SELECT MAX(id_sys) FROM Tavoli"))
+        Imposta("m_ID_Tavolo_Selezionato", nTavolo)
+        Imposta("m_Login_Name", "Mario Rossi")
+        Try
+            Using f As New frmCassa With {.m_Tavolo = CInt(nTavolo), .m_TavoloDescrizione = "T8", .m_TavoloStato = "L"}
+                f.Show()
+                Application.DoEvents()
+                GetType(frmCassa).GetMethod("AggiungiRiga", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {1L, "MARGHERITA", 1D, 6D, ""})
+                Risponditore.Ctl(Of DataGridView)(f, "dgArticoliOrdinati").ContextMenuStrip.Items("btnInviraTurnoSingolo").PerformClick()
+            End Using
+            Assert.Equal("0", Valore("SELECT COUNT(*) FROM Tavoli_Ordini_Articoli"))
+        Finally
+            Imposta("m_ID_Tavolo_Selezionato", 0L)
+            Imposta("m_Login_Name", Nothing)
+            Sql("DELETE FROM Categorie WHERE Descrizione='PIZZE'")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' PRECONTO on the till with the default printer (the CUPS PDF queue of stubs/CupsPdf, which
     ''' .ci/run sets up) prints the pre-bill: a new PDF comes out.
     ''' </summary>

@@ -128,13 +128,14 @@ Public Class PosbTests
 
     ''' <summary>
     ''' Closing the shift stamps the open documents with the next shift number and keeps the
-    ''' declared cash; the till's shift total is the takings less the withdrawals.
+    ''' declared cash; the till's shift total is the takings less the withdrawals (stored negative),
+    ''' and the shortfall is the declared cash less that total.
     ''' </summary>
     <Fact>
     Public Sub ChiusuraTurnoNumeraIDocumentiApertiESalvaIlDichiarato()
         Sql("INSERT INTO Documenti (tipoDocumento, Totale, ChiusuraTurno) VALUES ('SCO', 100, 3)")
         Sql("INSERT INTO Documenti (tipoDocumento, Totale, ChiusuraTurno, Data, Ora) VALUES ('SCO', 20, 0, '01/03/2025', '12:30:00')")
-        Sql("INSERT INTO Documenti (tipoDocumento, Totale, ChiusuraTurno, Note) VALUES ('PRE', 5, 0, 'Fornitore pane')")
+        Sql("INSERT INTO Documenti (tipoDocumento, Totale, ChiusuraTurno, Note) VALUES ('PRE', -5, 0, 'Fornitore pane')")
         Dim nGestione As Integer = Global.RalnoRex.My.MySettings.Default.GestioneCompletaCassa
         Global.RalnoRex.My.MySettings.Default.GestioneCompletaCassa = 2
         Try
@@ -143,16 +144,16 @@ Public Class PosbTests
             Using f As New frmChiusuraTurno
                 f.Show()
                 Application.DoEvents()
-                Risponditore.Ctl(Of TextBox)(f, "txtContanti").Text = "15,00"
-                Risponditore.Ctl(Of Label)(f, "lblTotale").Text = "15,00"
+                Risponditore.Ctl(Of TextBox)(f, "txtContanti").Text = "18,00"
+                Risponditore.Ctl(Of Label)(f, "lblTotale").Text = "18,00"
                 m_Utente.Premi("frmMsgBox", "btnOK")
                 Risponditore.Ctl(Of Button)(f, "btnChiusuraTurno").PerformClick()
                 Assert.Equal(DialogResult.OK, f.DialogResult)
                 Assert.Equal(4L, f.m_result_chiusura_turno)
             End Using
             Assert.Equal("2", Valore("SELECT COUNT(*) FROM Documenti WHERE ChiusuraTurno=4"))
-            Assert.Equal(15D, CDec(Valore("SELECT CT_Dichiarato FROM Documenti_Chiusure WHERE CT_Numero=4 AND Tipo='CT'")))
-            Assert.Equal(15D, CDec(Chiama("mdlGenerale", "getTotaleTurnoCassa", 4)))
+            Assert.Equal(18D, CDec(Valore("SELECT CT_Dichiarato FROM Documenti_Chiusure WHERE CT_Numero=4 AND Tipo='CT'")))
+            Assert.Equal(3D, CDec(Valore("SELECT CT_Sbilancio FROM Documenti_Chiusure WHERE CT_Numero=4 AND Tipo='CT'")))
         Finally
             Global.RalnoRex.My.MySettings.Default.GestioneCompletaCassa = nGestione
         End Try
