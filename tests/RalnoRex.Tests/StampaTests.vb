@@ -86,7 +86,7 @@ Public Class StampaTests
     End Function
 
     ''' <summary>The text the pages of a PDF draw, as its content streams hold it.</summary>
-    Private Shared Function TestoPdf(sFile As String) As String
+    Friend Shared Function TestoPdf(sFile As String) As String
         Dim r As New iTextSharp.text.pdf.PdfReader(sFile)
         Dim s As New Text.StringBuilder
         For p As Integer = 1 To r.NumberOfPages
