@@ -50,13 +50,19 @@ Public Class VofficeTests
     End Sub
 
     ''' <summary>The text of the VAT register print, or of the liquidation, of the year nAnno.</summary>
-    Private Shared Function Stampa(bolLiquidazione As Boolean, nAnno As Integer) As String
+    Private Function Stampa(bolLiquidazione As Boolean, nAnno As Integer) As String
+        ' The print opens its PDF: a silent xdg-open takes it, as no viewer is at hand here.
+        Dim sPath As String = Environment.GetEnvironmentVariable("PATH")
+        IO.File.WriteAllText(IO.Path.Combine(Fixture.Cartella, "xdg-open"), "#!/bin/sh" & vbLf)
+        Process.Start(New ProcessStartInfo("chmod", "+x " & IO.Path.Combine(Fixture.Cartella, "xdg-open")) With {.UseShellExecute = False}).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Fixture.Cartella & ":" & sPath)
         Dim frm As New frmProduzione
         frm.Show()
         frm.lblAnno.Text = nAnno.ToString
         frm.GetType.GetMethod("mnuStampaRegistroIva_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, {If(bolLiquidazione, frm.mnuStampaLiquidazioneIva, frm.mnuStampaRegistroIva), EventArgs.Empty})
         frm.Close()
         frm.Dispose()
+        Environment.SetEnvironmentVariable("PATH", sPath)
         Return StampaTests.TestoPdf(CStr(Leggi("m_Local_Dir_Temp")) & "ralverix_reg_iva.pdf")
     End Function
 End Class
