@@ -17,7 +17,7 @@ for proj in tests/*.Tests/*.??proj; do
   timeout 900 xvfb-run -a mono "$runner" "$dll" -noshadow -parallel none > "$dll.log" 2>&1; code=$?
   pkill -f "$PWD/stubs/" 2>/dev/null   # a stand-in that a test left running
   out=$(cat "$dll.log"); echo "$out" | tail -n 40
-  line=$(echo "$out" | grep -E "^ *=== TEST EXECUTION SUMMARY" -A 20 | grep -Eo "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" | tail -1)
+  line=$(echo "$out" | grep -E "=== TEST EXECUTION SUMMARY" -A 20 | grep -Eo "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" | tail -1)
   if [ -z "$line" ]; then failed=$((failed+1)); rc=1; continue; fi
   t=$(echo "$line" | sed -E 's/Total: ([0-9]+).*/\1/'); e=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
   f=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/'); s=$(echo "$line" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
