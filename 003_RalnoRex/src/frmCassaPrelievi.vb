@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Cash taken out of the till (a withdrawal, or a scratch card's win with mGrattaVinciCodice):
 ''' saved as a PRE document of the amount, mPrelievo on OK; cash put in (a deposit) as a VER
-''' document, closing with Yes. The shift or fiscal closing buttons
-''' set m_ChiusuraTurno / m_ChiusuraFiscale and close, and the till logs the cashier out.
+''' document, closing with Yes. The shift closing (frmChiusuraTurno) or the fiscal closing, once
+''' done, sets m_ChiusuraTurno / m_ChiusuraFiscale, and the till logs the cashier out.
 ''' </summary>
 Public Class frmCassaPrelievi
     Inherits Form
@@ -58,8 +58,13 @@ Public Class frmCassaPrelievi
     End Sub
 
     Private Sub btnChiusura_Click(sender As Object, e As EventArgs) Handles btnChiusuraTurno.Click, btnChiusuraFiscale.Click
-        m_ChiusuraTurno = (sender Is btnChiusuraTurno)
-        m_ChiusuraFiscale = (sender Is btnChiusuraFiscale)
+        If sender Is btnChiusuraTurno Then
+            Dim frm As New frmChiusuraTurno
+            m_ChiusuraTurno = (frm.ShowDialog() = DialogResult.OK)
+            frm.Dispose()
+        Else
+            m_ChiusuraFiscale = ChiusuraFiscaleCassa()
+        End If
         DialogResult = DialogResult.Cancel
     End Sub
 End Class

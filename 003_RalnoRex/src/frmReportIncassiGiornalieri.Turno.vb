@@ -16,21 +16,9 @@ Partial Public Class frmReportIncassiGiornalieri
         frm.Dispose()
     End Sub
 
-    ''' <summary>
-    ''' The fiscal closing (Z report) on the till's register, through its driver as the fiscal
-    ''' reading goes; then the documents not yet closed take the closing's number and date.
-    ''' </summary>
+    ''' <summary>The fiscal closing, then the list again.</summary>
     Private Sub btnChiusuraCassa_Click(sender As Object, e As EventArgs) Handles btnChiusuraCassa.Click
-        If MsgBoxExt("Vuoi eseguire la chiusura fiscale del registratore di cassa?", False, False, False, Nothing, "") <> DialogResult.OK Then Exit Sub
-        Dim oReg As Object = getRegistratoreCassa(1)
-        If oReg IsNot Nothing AndAlso Not oReg.CashFiscalClose() Then
-            MsgBoxExt("Registratore di cassa non raggiungibile")
-            Exit Sub
-        End If
-        ExecuteQueryParametri("UPDATE Documenti SET ChiusuraCassa=@p0, ChiusuraCassaData=@p1 WHERE (ChiusuraCassa=0 OR ChiusuraCassa IS NULL)" &
-                              If(My.Settings.Multicassa > 0, " AND id_cassa=@p2", ""), getNumeroChiusuraCassa(connDB), Today, My.Settings.CassaID)
-        m_RegLastChiusuraFiscale = Today
-        InitCompila()
+        If ChiusuraFiscaleCassa() Then InitCompila()
     End Sub
 
     ''' <summary>The takings of a fiscal closing, as the management report opens them.</summary>

@@ -472,13 +472,21 @@ Partial Module mdlGenerale
     End Sub
 
     ''' <summary>
-    ''' The cashier is logged out after a document: the till closes and the login comes back.
+    ''' The cashier is logged out after a document: the till closes, with the main panel and the
+    ''' screens opened over it, and the login comes back.
     ''' </summary>
     Public Sub LogOutUtenteCassa()
         m_Login_Id = 0
         m_Login_Name = String.Empty
+        Dim bolPannello As Boolean = False
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
-            If TypeOf frm Is frmCassa Then frm.Close()
+            bolPannello = bolPannello OrElse TypeOf frm Is frmDashPannelNew
+            If TypeOf frm Is frmCassa Then
+                frm.Close()
+            ElseIf bolPannello Then
+                ' Modal under the till, they are disabled and a Close would leave them open.
+                frm.DialogResult = DialogResult.Cancel
+            End If
         Next
     End Sub
 

@@ -1,5 +1,6 @@
 ''' <summary>
-''' Text and number forms the register drivers print with, and the register ports.
+''' Text and number forms the register drivers print with, the register ports, and the fiscal
+''' closing.
 ''' </summary>
 Partial Module mdlRegCassa
 
@@ -56,6 +57,24 @@ Partial Module mdlRegCassa
             If Not dtScontrino.Columns.Contains("RepartoFiscale") OrElse Val(oRow("RepartoFiscale").ToString) > 0 Then Return True
         Next
         Return False
+    End Function
+
+    ''' <summary>
+    ''' The fiscal closing (Z report) on the till's register, through its driver as the fiscal
+    ''' reading goes, once confirmed; then the documents not yet closed take the closing's number
+    ''' and date. False when not confirmed or the register can't be reached.
+    ''' </summary>
+    Public Function ChiusuraFiscaleCassa() As Boolean
+        If MsgBoxExt("Vuoi eseguire la chiusura fiscale del registratore di cassa?", False, False, False, Nothing, "") <> DialogResult.OK Then Return False
+        Dim oReg As Object = getRegistratoreCassa(1)
+        If oReg IsNot Nothing AndAlso Not oReg.CashFiscalClose() Then
+            MsgBoxExt("Registratore di cassa non raggiungibile")
+            Return False
+        End If
+        ExecuteQueryParametri("UPDATE Documenti SET ChiusuraCassa=@p0, ChiusuraCassaData=@p1 WHERE (ChiusuraCassa=0 OR ChiusuraCassa IS NULL)" &
+                              If(My.Settings.Multicassa > 0, " AND id_cassa=@p2", ""), getNumeroChiusuraCassa(connDB), Today, My.Settings.CassaID)
+        m_RegLastChiusuraFiscale = Today
+        Return True
     End Function
 
 End Module

@@ -18,7 +18,7 @@ Public Class TillTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         m_Utente.Dispose()
-        Sql("DELETE FROM Documenti; DELETE FROM Documenti_Item; DELETE FROM Documenti_Pagamenti; DELETE FROM Articoli; DELETE FROM Categorie; DELETE FROM Tipo_Pagamenti; DELETE FROM Clienti; DELETE FROM Clienti_Movimenti")
+        Sql("DELETE FROM Documenti; DELETE FROM Documenti_Item; DELETE FROM Documenti_Pagamenti; DELETE FROM Articoli; DELETE FROM Categorie; DELETE FROM Tipo_Pagamenti; DELETE FROM Clienti; DELETE FROM Clienti_Movimenti; DELETE FROM Documenti_Chiusure")
     End Sub
 
     Private Shared Sub Sql(sSQL As String)
@@ -168,5 +168,53 @@ Public Class TillTests
             Assert.True(m_Utente.Finito)
             Assert.Equal(2D, CDec(Valore("SELECT SUM(Importo) FROM Clienti_Movimenti WHERE id_cli=" & sCliente)))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' MOVIMENTI > CHIUSURA TURNO at the till opened from the main panel, 10,00 declared against
+    ''' 7,00 taken: the shift closes with its declaration, then the cashier is logged out with the
+    ''' till and the panel closed, for the login to ask for a PIN.
+    ''' </summary>
+    <Fact>
+    Public Sub ChiusuraTurnoDaiMovimentiChiudeIlTurnoEIlPannello()
+        Sql("INSERT INTO Documenti (tipoDocumento, Totale, ChiusuraTurno) VALUES ('SCO', 7, 0)")
+        Imposta("m_Login_Id", 3L)
+        Dim oSettings As Global.RalnoRex.My.MySettings = Global.RalnoRex.My.MySettings.Default
+        Dim nPrelievi As Integer = oSettings.PrelieviCassa, nGestione As Integer = oSettings.GestioneCompletaCassa
+        oSettings.PrelieviCassa = 1
+        oSettings.GestioneCompletaCassa = 2
+        Dim p As New frmDashPannelNew
+        ' Should the panel stay open, it is closed after a while and the test fails.
+        Dim bolRimasto As Boolean = False
+        Dim t As New Timer With {.Interval = 30000}
+        AddHandler t.Tick, Sub()
+                               bolRimasto = True
+                               p.DialogResult = DialogResult.Cancel
+                           End Sub
+        m_Utente.Quando("frmDashPannelNew", Sub(f) f.BeginInvoke(New Action(Sub() Risponditore.Clicca(Risponditore.Ctl(Of Control)(f, "pnlTiles").Controls.Cast(Of ucDashboardButton).First(Function(c) c.CardID = "MOD-CAS")))))
+        Poi("frmCassa", "btnMovimenti")
+        ' The dialog's buttons have no name: the button is taken by its field.
+        m_Utente.Quando("frmCassaPrelievi", Sub(f) f.BeginInvoke(New Action(Sub() CType(GetType(frmCassaPrelievi).GetProperty("btnChiusuraTurno", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), Button).PerformClick())))
+        m_Utente.Quando("frmChiusuraTurno", Sub(f)
+                                                Risponditore.Ctl(Of TextBox)(f, "txtContanti").Text = "10,00"
+                                                Risponditore.Ctl(Of Label)(f, "lblTotale").Text = "10,00"
+                                                f.BeginInvoke(New Action(Sub() Risponditore.Ctl(Of Button)(f, "btnChiusuraTurno").PerformClick()))
+                                            End Sub)
+        m_Utente.Premi("frmMsgBox", "btnOK")
+        Try
+            t.Start()
+            p.ShowDialog()
+        Finally
+            t.Dispose()
+            p.Dispose()
+            oSettings.PrelieviCassa = nPrelievi
+            oSettings.GestioneCompletaCassa = nGestione
+        End Try
+        Assert.False(bolRimasto)
+        Assert.True(m_Utente.Finito)
+        Assert.Equal(0L, Leggi("m_Login_Id"))
+        Dim sTurno As String = Valore("SELECT ChiusuraTurno FROM Documenti")
+        Assert.NotEqual("0", sTurno)
+        Assert.Equal(3D, CDec(Valore("SELECT CT_Sbilancio FROM Documenti_Chiusure WHERE id_usr=3 AND CT_Dichiarato=10 AND CT_Numero=" & sTurno)))
     End Sub
 End Class
