@@ -101,7 +101,7 @@ Partial Public Class frmGestioneTavoli
         End Select
         Dim sTesto As String = If(oRow("nome").ToString = String.Empty, oRow("Codice").ToString, oRow("nome").ToString).ToUpper
         If sStato <> "L" And Val(oRow("coperti_totali").ToString) > 0 Then sTesto &= vbNewLine & "COPERTI " & oRow("coperti_totali").ToString
-        If sStato <> "L" And Val(oRow("Importo").ToString) <> 0 Then sTesto &= vbNewLine & FormatCurrency(CDec(oRow("Importo")), 2)
+        If sStato <> "L" And Val(oRow("Importo").ToString.Replace(",", ".")) <> 0 Then sTesto &= vbNewLine & FormatCurrency(CDec(oRow("Importo")), 2)
         If oRow("prenotazione_nome").ToString <> String.Empty Then sTesto &= vbNewLine & oRow("prenotazione_nome").ToString.ToUpper & " " & oRow("prenotazione_ora").ToString
         btn.Text = sTesto
         btn.AccessibleDescription = sStato

@@ -85,6 +85,7 @@ Partial Public Class frmReportIncassiGiornalieri
         tTimer.Enabled = False
         bolFirstOpen = True
         InitCompila()
+        picProgress.Visible = False
     End Sub
 
     Private Sub btnAggiorna_Click(sender As Object, e As EventArgs) Handles btnAggiorna.Click, lblTitolo.Click

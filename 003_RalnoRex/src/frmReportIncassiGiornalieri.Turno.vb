@@ -8,6 +8,7 @@ Partial Public Class frmReportIncassiGiornalieri
         Dim frm As New frmChiusuraTurno
         frm.ShowDialog()
         frm.Dispose()
+        InitCompila()
     End Sub
 
     Private Sub btnFunzioniRT_Click(sender As Object, e As EventArgs) Handles btnFunzioniRT.Click

@@ -18,9 +18,9 @@ Partial Module mdlGenerale
         Return sFile
     End Function
 
-    ''' <summary>The VAT contained in a VAT-inclusive amount, to the cent.</summary>
+    ''' <summary>The VAT inside a VAT-inclusive amount, unrounded: callers round each rate's sum.</summary>
     Public Function getIvaDaPrezzo(ByVal nImporto As Decimal, ByVal nAliquota As Decimal) As Decimal
-        Return Math.Round(nImporto - nImporto * 100 / (100 + nAliquota), 2)
+        Return nImporto - nImporto * 100 / (100 + nAliquota)
     End Function
 
     ''' <summary>A net price with its VAT added, to the cent.</summary>

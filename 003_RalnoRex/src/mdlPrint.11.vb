@@ -167,7 +167,7 @@ Partial Module mdlPrint
         ' both lower that taxable amount by 5.
         If Math.Abs(nSconto) > 0 Then
             nImponibile_10 = nImponibile_10 - Math.Abs(nSconto)
-            nIva_10 = nIva_10 + getIvaDaPrezzo(-Math.Abs(nSconto), nAliquotaIva)
+            nIva_10 = nIva_10 + getIvaDaPrezzo(-Math.Abs(nSconto), 10)
         End If
 
         ' VAT is rounded once per rate, after summing, with banker's rounding: 1.005 gives 1.00

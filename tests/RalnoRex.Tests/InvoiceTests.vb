@@ -38,8 +38,8 @@ Public Class InvoiceTests
 
     <Fact>
     Public Sub FatturaDaOrdineSalvataConRigheEIva()
-        Dim nArt As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "LASAGNA", "Um", "PZ", "PrezzoA", 3D, "Listino1", 11D, "iva", 10D)
-        Dim nVino As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "VINO ROSSO", "Um", "PZ", "PrezzoA", 3D, "Listino1", 12.2D, "iva", 22D)
+        Dim nArt As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "LASAGNA", "Um", "PZ", "PrezzoA", 1D, "Listino1", 3.5D, "iva", 10D)
+        Dim nVino As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "VINO ROSSO", "Um", "PZ", "PrezzoA", 3D, "Listino1", 15D, "iva", 22D)
         BackOfficeTests.Inserisci("Tipo_Pagamenti", "Codice", "1", "Descrizione", "CONTANTI")
         Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Attività", False, Nothing)
         BackOfficeTests.Inserisci("Attività", "Ragione", "Trattoria Da Gino", "PartitaIva", "01234567897", "Indirizzo", "Via Verdi 3", "Cap", "43121", "Citta", "Parma", "Provincia", "PR", "nazione", "IT")
@@ -48,8 +48,8 @@ Public Class InvoiceTests
         For Each sColonna As String In {"id_art", "articolo", "quantita", "prezzo", "importo", "Variante", "QntRichiesta"}
             frm.mDataTableOrdine.Columns.Add(sColonna)
         Next
-        frm.mDataTableOrdine.Rows.Add(nArt, "LASAGNA", 2, 11, 22, "", 0)
-        frm.mDataTableOrdine.Rows.Add(nVino, "VINO ROSSO", 1, FormatNumber(12.2, 2), FormatNumber(12.2, 2), "", 0)
+        frm.mDataTableOrdine.Rows.Add(nArt, "LASAGNA", 2, FormatNumber(3.5, 2), FormatNumber(7, 2), "", 0)
+        frm.mDataTableOrdine.Rows.Add(nVino, "VINO ROSSO", 1, FormatNumber(15, 2), FormatNumber(15, 2), "", 0)
         frm.Show()
         frm.txtCognome.Text = "VERDI SRL"
         frm.txtIndirizzo.Text = "VIA ROMA 1"
@@ -58,16 +58,19 @@ Public Class InvoiceTests
         frm.txtProvincia.Text = "RM"
         frm.txtPartitaIva.Text = "01234567897"
         frm.txtCodiceDestinatario.Text = "0000000"
+        frm.txtSconto.Text = "2"
+        BackOfficeTests.Premi(frm, "txtSconto_Validating", aArgomenti:={frm.txtSconto, New ComponentModel.CancelEventArgs})
         BackOfficeTests.Premi(frm, "btnSalvaFattura_Click")
         Dim nId As Long = CLng(Val(frm.txtID.Text))
         frm.Close()
         frm.Dispose()
 
         Assert.True(nId > 0)
-        ' Each row at its article's rate: 22.00 with 10% inside (20.00 + 2.00) and 12.20 with 22%
-        ' inside (10.00 + 2.20).
-        Assert.Equal(34.2D, CDec(BackOfficeTests.Valore("SELECT Totale FROM Documenti WHERE id_sys=" & nId)))
-        Assert.Equal(30D, CDec(BackOfficeTests.Valore("SELECT Imponibile FROM Documenti WHERE id_sys=" & nId)))
+        ' Each row at its article's rate, the 2.00 discount off the 10% rate whatever the last row's
+        ' rate, and each rate's VAT rounded once: 5.00 with 10% inside (0.45) and 15.00 with 22%
+        ' inside (2.70).
+        Assert.Equal(20D, CDec(BackOfficeTests.Valore("SELECT Totale FROM Documenti WHERE id_sys=" & nId)))
+        Assert.Equal(16.85D, CDec(BackOfficeTests.Valore("SELECT Imponibile FROM Documenti WHERE id_sys=" & nId)))
         Assert.Equal(22D, CDec(BackOfficeTests.Valore("SELECT Iva FROM Documenti_Item WHERE id_rif=" & nId & " AND id_art=" & nVino)))
         Assert.Equal(2D, CDec(BackOfficeTests.Valore("SELECT Quantita FROM Documenti_Item WHERE id_rif=" & nId & " AND id_art=" & nArt)))
         Assert.Equal("VERDI SRL", BackOfficeTests.Valore("SELECT c.Cognome FROM Clienti c JOIN Documenti d ON d.id_cli=c.id_sys WHERE d.id_sys=" & nId).ToString)

@@ -50,7 +50,7 @@ Public Class PosbTests
 
     ''' <summary>
     ''' The MOD-TAV tile opens the tables screen on the first room: one button a room, each table
-    ''' in its cell (or the next free one) with its state, covers and amount.
+    ''' in its cell (or the next free one) with its state, covers and amount (cents alone too).
     ''' </summary>
     <Fact>
     Public Sub TileTavoliDisegnaLaSalaConLoStatoDeiTavoli()
@@ -58,7 +58,7 @@ Public Class PosbTests
         Dim nSala As Long = Sala("SALA A", 3, 2)
         Sala("TERRAZZA", 2, 2)
         Dim nLibero As Long = Tavolo(nSala, "T1", "L", "0, 0")
-        Dim nOccupato As Long = Tavolo(nSala, "T2", "O", "2, 1", "2, 12.5")
+        Dim nOccupato As Long = Tavolo(nSala, "T2", "O", "2, 1", "2, 0.5")
         Dim nSenzaPosto As Long = Tavolo(nSala, "T3", "", "NULL, NULL")
         Dim oTavoli As New Dictionary(Of Long, String)
         Dim oCelle As New Dictionary(Of Long, TableLayoutPanelCellPosition)
@@ -81,7 +81,7 @@ Public Class PosbTests
         Assert.Equal({"SALA A", "TERRAZZA"}, aSale.ToArray)
         Assert.Equal(3, oTavoli.Count)
         Assert.Equal("L|T1", oTavoli(nLibero))
-        Assert.Equal("O|T2|COPERTI 2|" & FormatCurrency(12.5, 2), oTavoli(nOccupato))
+        Assert.Equal("O|T2|COPERTI 2|" & FormatCurrency(0.5, 2), oTavoli(nOccupato))
         Assert.Equal("L|T3", oTavoli(nSenzaPosto))
         Assert.Equal(New TableLayoutPanelCellPosition(2, 1), oCelle(nOccupato))
         Assert.Equal(New TableLayoutPanelCellPosition(0, 0), oCelle(nLibero))
@@ -127,33 +127,50 @@ Public Class PosbTests
     End Sub
 
     ''' <summary>
-    ''' Closing the shift stamps the open documents with the next shift number and keeps the
-    ''' declared cash; the till's shift total is the takings less the withdrawals (stored negative),
-    ''' and the shortfall is the declared cash less that total.
+    ''' CHIUSURA TURNO on the takings screen (its list shown, the progress box gone) stamps the open
+    ''' documents with the next shift number and keeps the declared cash with its cents; the till's
+    ''' shift total is the takings less the withdrawals (stored negative), the shortfall is the
+    ''' declared cash less that total, and the list no longer shows the documents closed.
     ''' </summary>
     <Fact>
     Public Sub ChiusuraTurnoNumeraIDocumentiApertiESalvaIlDichiarato()
         Sql("INSERT INTO Documenti (tipoDocumento, Totale, ChiusuraTurno) VALUES ('SCO', 100, 3)")
-        Sql("INSERT INTO Documenti (tipoDocumento, Totale, ChiusuraTurno, Data, Ora) VALUES ('SCO', 20, 0, '01/03/2025', '12:30:00')")
+        Sql("INSERT INTO Documenti (tipoDocumento, Totale, ChiusuraTurno, ChiusuraCassa, Numero, Note, Data, Ora) VALUES ('SCO', 20, 0, 0, 1, '', '01/03/2025', '12:30:00')")
         Sql("INSERT INTO Documenti (tipoDocumento, Totale, ChiusuraTurno, Note) VALUES ('PRE', -5, 0, 'Fornitore pane')")
+        Imposta("m_Login_Type", "A")
+        Imposta("m_Login_User", "ADMIN")
         Dim nGestione As Integer = Global.RalnoRex.My.MySettings.Default.GestioneCompletaCassa
         Global.RalnoRex.My.MySettings.Default.GestioneCompletaCassa = 2
         Try
             Assert.Equal("Fornitore pane", CType(Chiama("mdlGenerale", "getTurnoPrelievi"), DataTable).Rows(0)("Note").ToString)
             Assert.StartsWith("01/03/2025", Chiama("mdlGenerale", "getInizioTurno").ToString)
-            Using f As New frmChiusuraTurno
+            Dim nTurno As Long = 0
+            Using f As New frmReportIncassiGiornalieri
                 f.Show()
-                Application.DoEvents()
-                Risponditore.Ctl(Of TextBox)(f, "txtContanti").Text = "18,00"
-                Risponditore.Ctl(Of Label)(f, "lblTotale").Text = "18,00"
-                m_Utente.Premi("frmMsgBox", "btnOK")
-                Risponditore.Ctl(Of Button)(f, "btnChiusuraTurno").PerformClick()
-                Assert.Equal(DialogResult.OK, f.DialogResult)
-                Assert.Equal(4L, f.m_result_chiusura_turno)
+                Risponditore.Ctl(Of DateTimePicker)(f, "dtData1").Value = #3/1/2025#
+                f.GetType.GetMethod("tTimer_Tick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {Nothing, EventArgs.Empty})
+                Dim dgDati As DataGridView = Risponditore.Ctl(Of DataGridView)(f, "dgDati")
+                Dim Voci = Function() dgDati.Rows.Cast(Of DataGridViewRow).Select(Function(r) If(r.Cells("Utente").Value, "").ToString.Trim).ToArray
+                Assert.False(Risponditore.Ctl(Of PictureBox)(f, "picProgress").Visible)
+                Assert.Contains("SCO", Voci())
+                m_Utente.Quando("frmChiusuraTurno",
+                    Sub(c)
+                        Risponditore.Ctl(Of TextBox)(c, "txtContanti").Text = "18,50"
+                        Risponditore.Ctl(Of Label)(c, "lblTotale").Text = "18,50"
+                        m_Utente.Premi("frmMsgBox", "btnOK")
+                        c.BeginInvoke(New Action(Sub()
+                                                     Risponditore.Ctl(Of Button)(c, "btnChiusuraTurno").PerformClick()
+                                                     nTurno = CType(c, frmChiusuraTurno).m_result_chiusura_turno
+                                                 End Sub))
+                    End Sub)
+                Risponditore.Clicca(Risponditore.Ctl(Of Button)(f, "btnChiusuraTurno"))
+                Assert.True(m_Utente.Finito)
+                Assert.Equal(4L, nTurno)
+                Assert.DoesNotContain("SCO", Voci())
             End Using
             Assert.Equal("2", Valore("SELECT COUNT(*) FROM Documenti WHERE ChiusuraTurno=4"))
-            Assert.Equal(18D, CDec(Valore("SELECT CT_Dichiarato FROM Documenti_Chiusure WHERE CT_Numero=4 AND Tipo='CT'")))
-            Assert.Equal(3D, CDec(Valore("SELECT CT_Sbilancio FROM Documenti_Chiusure WHERE CT_Numero=4 AND Tipo='CT'")))
+            Assert.Equal(18.5D, CDec(Valore("SELECT CT_Dichiarato FROM Documenti_Chiusure WHERE CT_Numero=4 AND Tipo='CT'")))
+            Assert.Equal(3.5D, CDec(Valore("SELECT CT_Sbilancio FROM Documenti_Chiusure WHERE CT_Numero=4 AND Tipo='CT'")))
         Finally
             Global.RalnoRex.My.MySettings.Default.GestioneCompletaCassa = nGestione
         End Try

@@ -331,13 +331,13 @@ CREATE TABLE Documenti (
 
 CREATE TABLE Documenti_Chiusure (
     id_sys            int IDENTITY(1,1) NOT NULL PRIMARY KEY,
-    CT_Bancomat       int NULL,
-    CT_BuoniPasto     int NULL,
+    CT_Bancomat       decimal(18,4) NULL,
+    CT_BuoniPasto     decimal(18,4) NULL,
     CT_CarteDiCredito decimal(18,4) NULL,
-    CT_Contanti       int NULL,
-    CT_Dichiarato     int NULL,
+    CT_Contanti       decimal(18,4) NULL,
+    CT_Dichiarato     decimal(18,4) NULL,
     CT_Numero         int NULL,
-    CT_Sbilancio      int NULL,
+    CT_Sbilancio      decimal(18,4) NULL,
     Data              datetime NULL,
     id_usr            int NULL,
     Tipo              nvarchar(255) NULL
