@@ -26,7 +26,7 @@ Partial Public Class frmClientiFatture
 
     ''' <summary>
     ''' Total of the order rows less the discount, and the VAT of each rate (getDataTableIva) taken
-    ''' out of it.
+    ''' out of it; the amount paid follows them as the Dati Fattura group sets it.
     ''' </summary>
     Private Sub CalcolaTotali()
         Dim nTotale As Decimal = 0
@@ -39,6 +39,7 @@ Partial Public Class frmClientiFatture
         txtImponibile.Text = FormatNumber(nTotale - nIva, 2)
         txtIva.Text = FormatNumber(nIva, 2)
         txtTotale.Text = FormatNumber(nTotale, 2)
+        cmbSplitPayment_SelectedIndexChanged(Me, EventArgs.Empty)
     End Sub
 
     ''' <summary>

@@ -70,6 +70,8 @@ Public Class InvoiceTests
         ' rate, and each rate's VAT rounded once: 5.00 with 10% inside (0.45) and 15.00 with 22%
         ' inside (2.70).
         Assert.Equal(20D, CDec(BackOfficeTests.Valore("SELECT Totale FROM Documenti WHERE id_sys=" & nId)))
+        ' The amount paid follows the discount without the Dati Fattura group being entered.
+        Assert.Equal(20D, CDec(BackOfficeTests.Valore("SELECT Corrispettivo FROM Documenti WHERE id_sys=" & nId)))
         Assert.Equal(16.85D, CDec(BackOfficeTests.Valore("SELECT Imponibile FROM Documenti WHERE id_sys=" & nId)))
         Assert.Equal(22D, CDec(BackOfficeTests.Valore("SELECT Iva FROM Documenti_Item WHERE id_rif=" & nId & " AND id_art=" & nVino)))
         Assert.Equal(2D, CDec(BackOfficeTests.Valore("SELECT Quantita FROM Documenti_Item WHERE id_rif=" & nId & " AND id_art=" & nArt)))
