@@ -259,20 +259,25 @@ Partial Class frmProduzione
     ''' <summary>
     ''' The VAT registers of the year, sales (FAT, NCV) then purchases (FAC, NCA), each closed by its
     ''' TOTALE REGISTRO row, through the register print: one row per invoice and rate, or, for the
-    ''' liquidation, one per rate. The VAT of a row is its amount less its taxable amount; a credit
-    ''' note's rows count negative. A received invoice shows its supplier's number (Note, while
-    ''' Numero is 0). The last row stands where the print expects a grid's new row: empty, or, for
-    ''' the liquidation, the VAT due (sales VAT less purchase VAT).
+    ''' liquidation, one per rate that adds up those rows. A row is its invoice's rate line to the
+    ''' cent, as the invoice prints it (getDataTableIva): the VAT inside its amounts, with the VAT of
+    ''' the rows that hold their taxable amount (amount less taxable amount), rounded once, half to
+    ''' even; the taxable amount is the rest. A credit note's rows count negative. A received invoice
+    ''' shows its supplier's number (Note, while Numero is 0). The last row stands where the print
+    ''' expects a grid's new row: empty, or, for the liquidation, the VAT due (sales VAT less
+    ''' purchase VAT).
     ''' </summary>
     Private Sub mnuStampaRegistroIva_Click(sender As Object, e As EventArgs) Handles mnuStampaRegistroIva.Click, mnuStampaLiquidazioneIva.Click
         Dim bolDettaglio As Boolean = sender Is mnuStampaRegistroIva
         Dim sSegno As String = "(CASE WHEN Documenti.tipoDocumento = @p2 THEN -1 ELSE 1 END) * "
-        Dim sImponibile As String = "ISNULL(Documenti_Item.imponibile, Documenti_Item.importo * 100.0 / (100 + Documenti_Item.iva))"
+        ' Imponibile reads the amounts, Imposta the VAT of the rows that hold their taxable amount,
+        ' Scorporo the amounts of the others, whose VAT is worked out below.
         Dim sSQL As String = "SELECT " & If(bolDettaglio, "Documenti.Data, ISNULL(CAST(NULLIF(Documenti.Numero, 0) AS nvarchar(20)), Documenti.Note) AS Numero, ISNULL(Fornitori.RagioneSociale, ISNULL(Clienti.Cognome,'') + ' ' + ISNULL(Clienti.Nome,''))", "@p0") &
-            " AS Destinatario, CAST(Documenti_Item.iva AS INT) AS CodIva, SUM(" & sSegno & sImponibile & ") AS Imponibile, SUM(" & sSegno & "(Documenti_Item.importo - " & sImponibile & ")) AS Imposta" &
+            " AS Destinatario, CAST(Documenti_Item.iva AS INT) AS CodIva, SUM(" & sSegno & "Documenti_Item.importo) AS Imponibile, SUM(" & sSegno & "(Documenti_Item.importo - Documenti_Item.imponibile)) AS Imposta," &
+            " SUM(" & sSegno & "CASE WHEN Documenti_Item.imponibile IS NULL THEN Documenti_Item.importo ELSE 0 END) AS Scorporo" &
             " FROM Documenti INNER JOIN Documenti_Item ON Documenti_Item.id_rif = Documenti.id_sys LEFT JOIN Clienti ON Documenti.id_cli = Clienti.id_sys LEFT JOIN Fornitori ON Documenti.id_for = Fornitori.id_sys" &
-            " WHERE Documenti.tipoDocumento IN (@p1, @p2) AND Documenti.Data BETWEEN @p3 AND @p4 GROUP BY " &
-            If(bolDettaglio, "Documenti.id_sys, Documenti.Data, Documenti.Numero, Documenti.Note, Documenti.tipoDocumento, Fornitori.RagioneSociale, Clienti.Cognome, Clienti.Nome, ", "") & "Documenti_Item.iva ORDER BY " & If(bolDettaglio, "Documenti.Data, Documenti.Numero, ", "") & "Documenti_Item.iva"
+            " WHERE Documenti.tipoDocumento IN (@p1, @p2) AND Documenti.Data BETWEEN @p3 AND @p4 GROUP BY Documenti.id_sys, " &
+            If(bolDettaglio, "Documenti.Data, Documenti.Numero, Documenti.Note, Documenti.tipoDocumento, Fornitori.RagioneSociale, Clienti.Cognome, Clienti.Nome, ", "") & "Documenti_Item.iva ORDER BY " & If(bolDettaglio, "Documenti.Data, Documenti.Numero, ", "") & "Documenti_Item.iva"
         Dim nAnno As Integer = CInt(Val(lblAnno.Text))
         Dim nIvaDovuta As Decimal = 0
         Dim dg As New DataGridView With {.AllowUserToAddRows = False}
@@ -284,12 +289,22 @@ Partial Class frmProduzione
                 Next
             End If
             For Each r As DataRow In dt.Rows
-                dg.Rows.Add(r.ItemArray)
-                nIvaDovuta += If(aRegistro(1) = "FAT", 1, -1) * DecimaleDB(r("Imposta"))
+                Dim nImposta As Decimal = Math.Round(DecimaleDB(r("Imposta")) + getIvaDaPrezzo(DecimaleDB(r("Scorporo")), DecimaleDB(r("CodIva"))), 2, MidpointRounding.ToEven)
+                ' The liquidation adds each invoice's line to the line of its rate.
+                Dim nRiga As Integer = dg.RowCount - 1
+                If bolDettaglio OrElse nRiga < 0 OrElse Not Equals(dg.Item("CodIva", nRiga).Value, r("CodIva")) Then
+                    nRiga = dg.Rows.Add(r.ItemArray)
+                    dg.Item("Imponibile", nRiga).Value = 0D
+                    dg.Item("Imposta", nRiga).Value = 0D
+                End If
+                dg.Item("Imponibile", nRiga).Value += DecimaleDB(r("Imponibile")) - nImposta
+                dg.Item("Imposta", nRiga).Value += nImposta
+                nIvaDovuta += If(aRegistro(1) = "FAT", 1, -1) * nImposta
             Next
             dg.Rows(dg.Rows.Add()).Cells("Destinatario").Value = "TOTALE REGISTRO " & aRegistro(0)
         Next
         If bolDettaglio Then dg.Rows.Add() Else dg.Rows.Add(If(nIvaDovuta >= 0, "IVA DA VERSARE", "IVA A CREDITO"), "", "", Math.Abs(nIvaDovuta))
+        dg.Columns("Scorporo").Visible = False
         dg.Columns("Imponibile").DefaultCellStyle.Format = "N2"
         dg.Columns("Imposta").DefaultCellStyle.Format = "N2"
         StampaContabRegistriIva(dg, If(bolDettaglio, "REGISTRO IVA ", "LIQUIDAZIONE IVA ") & nAnno, "", Nothing, True)
