@@ -419,7 +419,7 @@ Public Class frmCategorieEdit
 
         ' Deletion is refused while articles reference the category, and it needs the
         ' delete-documents permission. The form is neither cleared nor closed afterwards.
-        If txtCategoria.Tag.ToString <> String.Empty Then
+        If CStr(txtCategoria.Tag) <> String.Empty Then
             If getCountCategoriaArticoli(CLng(txtCategoria.Tag)) > 0 Then
                 strMSG = "Attenzione, non è possibile eliminare questa categoria perchè ci sono articoli legati."
                 getLanguage("key_no_delete_categoria_causa_articoli", strMSG, strMSG, False)
@@ -438,7 +438,7 @@ Public Class frmCategorieEdit
 
         ' This is the same rule as the category delete, counted against articles of this
         ' subcategory.
-        If txtSottocategoria.Tag.ToString <> String.Empty Then
+        If CStr(txtSottocategoria.Tag) <> String.Empty Then
             If getCountSottoCategoriaArticoli(CLng(txtSottocategoria.Tag)) > 0 Then
                 strMSG = "Attenzione, non è possibile eliminare questa categoria perchè ci sono articoli legati."
                 getLanguage("key_no_delete_categoria_causa_articoli", strMSG, strMSG, False)

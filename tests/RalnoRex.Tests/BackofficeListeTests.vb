@@ -81,6 +81,12 @@ Public Class BackofficeListeTests
             frm.Show()
             BackOfficeTests.Premi(frm, "btnEliminaSottocategoria_Click", DialogResult.OK)
             frm.Dispose()
+            ' On a new card, with no id yet, both delete buttons have nothing to delete.
+            frm = New frmCategorieEdit
+            frm.Show()
+            BackOfficeTests.Premi(frm, "btnEliminaCategoria_Click", DialogResult.OK)
+            BackOfficeTests.Premi(frm, "btnEliminaSottocategoria_Click", DialogResult.OK)
+            frm.Dispose()
         Finally
             Imposta("m_Login_Type", Nothing)
         End Try

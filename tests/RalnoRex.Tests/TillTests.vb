@@ -48,12 +48,13 @@ Public Class TillTests
     End Function
 
     ''' <summary>
-    ''' The till open on the category PIZZE (MARGHERITA 6,50, DIAVOLA 8,00), past its first-open pause.
+    ''' The till open on the category PIZZE (MARGHERITA 6,50, DIAVOLA 8,00, the same in list 2, which
+    ''' the till takes in the evening and on holidays), past its first-open pause.
     ''' </summary>
     Private Shared Function Cassa() As frmCassa
         Sql("INSERT INTO Categorie (Descrizione, visibile, id_rif) VALUES ('PIZZE', 1, 0)")
         Dim sCat As String = Valore("SELECT MAX(id_sys) FROM Categorie")
-        Sql("INSERT INTO Articoli (Articolo, id_cat, id_sca, Listino1, visibile, reparto_fiscale, posizione) VALUES ('MARGHERITA', " & sCat & ", " & sCat & ", 6.5, 1, 1, 1), ('DIAVOLA', " & sCat & ", " & sCat & ", 8, 1, 1, 2)")
+        Sql("INSERT INTO Articoli (Articolo, id_cat, id_sca, Listino1, Listino2, visibile, reparto_fiscale, posizione) VALUES ('MARGHERITA', " & sCat & ", " & sCat & ", 6.5, 6.5, 1, 1, 1), ('DIAVOLA', " & sCat & ", " & sCat & ", 8, 8, 1, 1, 2)")
         Dim f As New frmCassa
         f.Show()
         Application.DoEvents()
