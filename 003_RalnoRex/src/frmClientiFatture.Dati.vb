@@ -26,7 +26,9 @@ Partial Public Class frmClientiFatture
 
     ''' <summary>
     ''' Total of the order rows less the discount, and the VAT of each rate (getDataTableIva) taken
-    ''' out of it; the amount paid follows them as the Dati Fattura group sets it.
+    ''' out of it, the discount summed as its SCONTO row (no article, 10%) at the rate the invoice
+    ''' type gives it, as the printed invoice does; the amount paid follows them as the Dati Fattura
+    ''' group sets it.
     ''' </summary>
     Private Sub CalcolaTotali()
         Dim nTotale As Decimal = 0
@@ -35,7 +37,14 @@ Partial Public Class frmClientiFatture
         Next
         Dim nSconto As Decimal = DecimaleDB(Val(txtSconto.Text.Replace(",", ".")))
         nTotale -= nSconto
-        Dim nIva As Decimal = DecimaleDB(getDataTableIva(mDataTableOrdine, nSconto, True, cmbTipoFattura.SelectedIndex).Compute("SUM(Iva)", ""))
+        Dim dtRighe As DataTable = mDataTableOrdine.Copy
+        If nSconto <> 0 Then
+            Dim rSconto As DataRow = dtRighe.NewRow
+            rSconto("id_art") = 0
+            rSconto("importo") = -nSconto
+            dtRighe.Rows.Add(rSconto)
+        End If
+        Dim nIva As Decimal = DecimaleDB(getDataTableIva(dtRighe, 0, True, cmbTipoFattura.SelectedIndex).Compute("SUM(Iva)", ""))
         txtImponibile.Text = FormatNumber(nTotale - nIva, 2)
         txtIva.Text = FormatNumber(nIva, 2)
         txtTotale.Text = FormatNumber(nTotale, 2)

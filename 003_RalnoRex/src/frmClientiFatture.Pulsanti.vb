@@ -91,8 +91,10 @@ Partial Public Class frmClientiFatture
         txtCorrispettivo.Text = If(cmbSplitPayment.Text = "SI", txtImponibile.Text, txtTotale.Text)
     End Sub
 
+    ' The type chosen sets split payment, and the rates it forces give the totals.
     Private Sub cmbTipoFattura_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbTipoFattura.SelectedIndexChanged
         If cmbTipoFattura.Focused Then cmbSplitPayment.Text = If(cmbTipoFattura.SelectedIndex = 1, "SI", "NO")
+        CalcolaTotali()
     End Sub
 
     ' A company's tax code is its VAT number.

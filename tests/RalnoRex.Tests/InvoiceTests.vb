@@ -43,6 +43,30 @@ Public Class InvoiceTests
         BackOfficeTests.Inserisci("Tipo_Pagamenti", "Codice", "1", "Descrizione", "CONTANTI")
         Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Attività", False, Nothing)
         BackOfficeTests.Inserisci("Attività", "Ragione", "Trattoria Da Gino", "PartitaIva", "01234567897", "Indirizzo", "Via Verdi 3", "Cap", "43121", "Citta", "Parma", "Provincia", "PR", "nazione", "IT")
+        Dim nId As Long = FatturaDaOrdine(nArt, nVino, "2", 0, False)
+        Assert.True(nId > 0)
+        ' Each row at its article's rate, the 2.00 discount off the 10% rate whatever the last row's
+        ' rate, and each rate's VAT rounded once: 5.00 with 10% inside (0.45) and 15.00 with 22%
+        ' inside (2.70).
+        Assert.Equal(20D, CDec(BackOfficeTests.Valore("SELECT Totale FROM Documenti WHERE id_sys=" & nId)))
+        ' The amount paid follows the discount without the Dati Fattura group being entered.
+        Assert.Equal(20D, CDec(BackOfficeTests.Valore("SELECT Corrispettivo FROM Documenti WHERE id_sys=" & nId)))
+        Assert.Equal(16.85D, CDec(BackOfficeTests.Valore("SELECT Imponibile FROM Documenti WHERE id_sys=" & nId)))
+        Assert.Equal(22D, CDec(BackOfficeTests.Valore("SELECT Iva FROM Documenti_Item WHERE id_rif=" & nId & " AND id_art=" & nVino)))
+        Assert.Equal(2D, CDec(BackOfficeTests.Valore("SELECT Quantita FROM Documenti_Item WHERE id_rif=" & nId & " AND id_art=" & nArt)))
+        Assert.Equal("VERDI SRL", BackOfficeTests.Valore("SELECT c.Cognome FROM Clienti c JOIN Documenti d ON d.id_cli=c.id_sys WHERE d.id_sys=" & nId).ToString)
+
+        ' The type chosen recalculates the totals, every row and the discount at the rate it forces,
+        ' as the printed invoice: Imponibile, Iva, Totale, Corrispettivo. Esente Art. 10 at 0%.
+        Dim Testata = Function(n As Long) String.Join(" ", From c In {"Imponibile", "Iva", "Totale", "Corrispettivo"} Select FormatNumber(BackOfficeTests.Valore("SELECT " & c & " FROM Documenti WHERE id_sys=" & n), 2))
+        Assert.Equal("20,00 0,00 20,00 20,00", Testata(FatturaDaOrdine(nArt, nVino, "2", 2, False)))
+        ' Iva 22: 22.00 with 22% inside (3.97); with split payment the amount paid is the taxable.
+        Assert.Equal("18,03 3,97 22,00 18,03", Testata(FatturaDaOrdine(nArt, nVino, "0", 4, True)))
+    End Sub
+
+    ' A till order of those rows invoiced to VERDI SRL: the discount, then the type, then split
+    ' payment (for a public office, whose code has 6 characters).
+    Private Function FatturaDaOrdine(nArt As Long, nVino As Long, sSconto As String, nTipo As Integer, bolSplit As Boolean) As Long
         Dim frm As New frmClientiFatture
         frm.mDataTableOrdine = New DataTable
         For Each sColonna As String In {"id_art", "articolo", "quantita", "prezzo", "importo", "Variante", "QntRichiesta"}
@@ -58,25 +82,15 @@ Public Class InvoiceTests
         frm.txtProvincia.Text = "RM"
         frm.txtPartitaIva.Text = "01234567897"
         frm.txtCodiceDestinatario.Text = "0000000"
-        frm.txtSconto.Text = "2"
+        frm.txtSconto.Text = sSconto
         BackOfficeTests.Premi(frm, "txtSconto_Validating", aArgomenti:={frm.txtSconto, New ComponentModel.CancelEventArgs})
+        frm.cmbTipoFattura.SelectedIndex = nTipo
+        If bolSplit Then frm.cmbSplitPayment.Text = "SI" : frm.txtCodiceDestinatario.Text = "UFE3C1"
         BackOfficeTests.Premi(frm, "btnSalvaFattura_Click")
-        Dim nId As Long = CLng(Val(frm.txtID.Text))
+        FatturaDaOrdine = CLng(Val(frm.txtID.Text))
         frm.Close()
         frm.Dispose()
-
-        Assert.True(nId > 0)
-        ' Each row at its article's rate, the 2.00 discount off the 10% rate whatever the last row's
-        ' rate, and each rate's VAT rounded once: 5.00 with 10% inside (0.45) and 15.00 with 22%
-        ' inside (2.70).
-        Assert.Equal(20D, CDec(BackOfficeTests.Valore("SELECT Totale FROM Documenti WHERE id_sys=" & nId)))
-        ' The amount paid follows the discount without the Dati Fattura group being entered.
-        Assert.Equal(20D, CDec(BackOfficeTests.Valore("SELECT Corrispettivo FROM Documenti WHERE id_sys=" & nId)))
-        Assert.Equal(16.85D, CDec(BackOfficeTests.Valore("SELECT Imponibile FROM Documenti WHERE id_sys=" & nId)))
-        Assert.Equal(22D, CDec(BackOfficeTests.Valore("SELECT Iva FROM Documenti_Item WHERE id_rif=" & nId & " AND id_art=" & nVino)))
-        Assert.Equal(2D, CDec(BackOfficeTests.Valore("SELECT Quantita FROM Documenti_Item WHERE id_rif=" & nId & " AND id_art=" & nArt)))
-        Assert.Equal("VERDI SRL", BackOfficeTests.Valore("SELECT c.Cognome FROM Clienti c JOIN Documenti d ON d.id_cli=c.id_sys WHERE d.id_sys=" & nId).ToString)
-    End Sub
+    End Function
 
     <Fact>
     Public Sub FatturaAcquistoSalvataDallaMaschera()
