@@ -260,29 +260,32 @@ Partial Class frmProduzione
     ''' The VAT registers of the year, sales (FAT, NCV) then purchases (FAC, NCA), each closed by its
     ''' TOTALE REGISTRO row, through the register print: one row per invoice and rate, or, for the
     ''' liquidation, one per rate that adds up those rows. A row is its invoice's rate line to the
-    ''' cent, as the invoice prints it (getDataTableIva): the VAT inside its amounts, with the VAT of
-    ''' the rows that hold their taxable amount (amount less taxable amount), rounded once, half to
-    ''' even; the taxable amount is the rest. A credit note's rows count negative. A received invoice
-    ''' shows its supplier's number (Note, while Numero is 0). The last row stands where the print
-    ''' expects a grid's new row: empty, or, for the liquidation, the VAT due (sales VAT less
-    ''' purchase VAT).
+    ''' cent, as the invoice prints it (getDataTableIva): its rows, the discount's too, at the rate
+    ''' that its type forces (TipoFatturazione 2, 3 and 5: 0%, 4: 22%), else at their own; the VAT
+    ''' inside its amounts, with the VAT of the rows that hold their taxable amount (amount less
+    ''' taxable amount), rounded once, half to even; the taxable amount is the rest. Purchases store
+    ''' no type. A credit note's rows count negative. A received invoice shows its supplier's number
+    ''' (Note, while Numero is 0). The last row stands where the print expects a grid's new row:
+    ''' empty, or, for the liquidation, the VAT due (sales VAT less purchase VAT).
     ''' </summary>
     Private Sub mnuStampaRegistroIva_Click(sender As Object, e As EventArgs) Handles mnuStampaRegistroIva.Click, mnuStampaLiquidazioneIva.Click
         Dim bolDettaglio As Boolean = sender Is mnuStampaRegistroIva
         Dim sSegno As String = "(CASE WHEN Documenti.tipoDocumento = @p2 THEN -1 ELSE 1 END) * "
         ' Imponibile reads the amounts, Imposta the VAT of the rows that hold their taxable amount,
-        ' Scorporo the amounts of the others, whose VAT is worked out below.
+        ' Scorporo the amounts of the others, whose VAT is worked out below. The rate is the one
+        ' that the invoice's type forces (@p5 to @p10), else the row's.
+        Dim sIva As String = "(CASE WHEN Documenti.TipoFatturazione IN (@p5, @p6, @p7) THEN @p8 WHEN Documenti.TipoFatturazione = @p9 THEN @p10 ELSE Documenti_Item.iva END)"
         Dim sSQL As String = "SELECT " & If(bolDettaglio, "Documenti.Data, ISNULL(CAST(NULLIF(Documenti.Numero, 0) AS nvarchar(20)), Documenti.Note) AS Numero, ISNULL(Fornitori.RagioneSociale, ISNULL(Clienti.Cognome,'') + ' ' + ISNULL(Clienti.Nome,''))", "@p0") &
-            " AS Destinatario, CAST(Documenti_Item.iva AS INT) AS CodIva, SUM(" & sSegno & "Documenti_Item.importo) AS Imponibile, SUM(" & sSegno & "(Documenti_Item.importo - Documenti_Item.imponibile)) AS Imposta," &
+            " AS Destinatario, CAST(" & sIva & " AS INT) AS CodIva, SUM(" & sSegno & "Documenti_Item.importo) AS Imponibile, SUM(" & sSegno & "(Documenti_Item.importo - Documenti_Item.imponibile)) AS Imposta," &
             " SUM(" & sSegno & "CASE WHEN Documenti_Item.imponibile IS NULL THEN Documenti_Item.importo ELSE 0 END) AS Scorporo" &
             " FROM Documenti INNER JOIN Documenti_Item ON Documenti_Item.id_rif = Documenti.id_sys LEFT JOIN Clienti ON Documenti.id_cli = Clienti.id_sys LEFT JOIN Fornitori ON Documenti.id_for = Fornitori.id_sys" &
             " WHERE Documenti.tipoDocumento IN (@p1, @p2) AND Documenti.Data BETWEEN @p3 AND @p4 GROUP BY Documenti.id_sys, " &
-            If(bolDettaglio, "Documenti.Data, Documenti.Numero, Documenti.Note, Documenti.tipoDocumento, Fornitori.RagioneSociale, Clienti.Cognome, Clienti.Nome, ", "") & "Documenti_Item.iva ORDER BY " & If(bolDettaglio, "Documenti.Data, Documenti.Numero, ", "") & "Documenti_Item.iva"
+            If(bolDettaglio, "Documenti.Data, Documenti.Numero, Documenti.Note, Documenti.tipoDocumento, Fornitori.RagioneSociale, Clienti.Cognome, Clienti.Nome, ", "") & sIva & " ORDER BY " & If(bolDettaglio, "Documenti.Data, Documenti.Numero, ", "") & sIva
         Dim nAnno As Integer = CInt(Val(lblAnno.Text))
         Dim nIvaDovuta As Decimal = 0
         Dim dg As New DataGridView With {.AllowUserToAddRows = False}
         For Each aRegistro As String() In {New String() {"VENDITE", "FAT", "NCV"}, New String() {"ACQUISTI", "FAC", "NCA"}}
-            Dim dt As DataTable = getDataTableParametri(sSQL, aRegistro(0), aRegistro(1), aRegistro(2), New Date(nAnno, 1, 1), New Date(nAnno, 12, 31, 23, 59, 59))
+            Dim dt As DataTable = getDataTableParametri(sSQL, aRegistro(0), aRegistro(1), aRegistro(2), New Date(nAnno, 1, 1), New Date(nAnno, 12, 31, 23, 59, 59), 2, 3, 5, 0, 4, 22)
             If dg.ColumnCount = 0 Then
                 For Each c As DataColumn In dt.Columns
                     dg.Columns.Add(c.ColumnName, c.ColumnName)
