@@ -25,7 +25,7 @@ namespace NordaVio.Tests
         public PaymentsApiFixture()
         {
             Url = "http://127.0.0.1:" + FreePort();
-            string exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PaymentsApi.exe");
+            string exe = Path.Combine(Path.GetDirectoryName(typeof(PaymentsApiFixture).Assembly.Location), "PaymentsApi.exe");
             bool mono = Type.GetType("Mono.Runtime") != null;
             process = Process.Start(new ProcessStartInfo(mono ? "mono" : exe, (mono ? "\"" + exe + "\" " : "") + Url.Split(':')[2])
             {

@@ -9,7 +9,7 @@ Imports RalnoRex
 Public Class LinguaTests
 
     Private Function ApriInfo(sLingua As String) As frmInfo
-        Imposta("m_Local_Dir_Launguage", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Launguage") & IO.Path.DirectorySeparatorChar)
+        Imposta("m_Local_Dir_Launguage", IO.Path.Combine(IO.Path.GetDirectoryName(GetType(LinguaTests).Assembly.Location), "Launguage") & IO.Path.DirectorySeparatorChar)
         Imposta("m_Language_System", sLingua)
         Chiama("mdlLanguage", "LoadLanguage")
         Dim f As New frmInfo

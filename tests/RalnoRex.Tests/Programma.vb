@@ -23,7 +23,7 @@ Friend Module Programma
 
     ''' <summary>The root of the repository, found upwards from the test assembly.</summary>
     Function Radice() As String
-        Dim sDir As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim sDir As String = IO.Path.GetDirectoryName(GetType(Programma).Assembly.Location)
         Do Until IO.File.Exists(IO.Path.Combine(sDir, "Enterprise.sln"))
             sDir = IO.Path.GetDirectoryName(sDir.TrimEnd(IO.Path.DirectorySeparatorChar))
         Loop

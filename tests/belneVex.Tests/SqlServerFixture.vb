@@ -15,7 +15,7 @@ Public Class SqlServerFixture
     Private ReadOnly m_Temp As String
 
     Public Sub New()
-        Dim sBase As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim sBase As String = Path.GetDirectoryName(GetType(SqlServerFixture).Assembly.Location)
         Dim sStub As String = Path.GetFullPath(Path.Combine(sBase, "..", "..", "..", "..", "stubs", "SqlServer", "bin", "Debug", "SqlServer.dll"))
         m_Temp = Path.Combine(Path.GetTempPath(), "belneVex.Tests." & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(m_Temp, "data"))
