@@ -14,7 +14,9 @@ for proj in tests/*.Tests/*.??proj; do
   grep -q "$name\.[cv][sb]proj" Enterprise.sln || continue   # not in the build yet (README)
   dll=$(dirname "$proj")/bin/Debug/$name.dll
   [ -f "$dll" ] || { echo "missing $dll"; failed=$((failed+1)); rc=1; continue; }
-  timeout 900 xvfb-run -a mono "$runner" "$dll" -noshadow -parallel none > "$dll.log" 2>&1; code=$?
+  # -noreset: Mono connects to the X server twice; a server that resets when the first
+  # connection closes can refuse the second ("Could not open display").
+  timeout 900 xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" mono "$runner" "$dll" -noshadow -parallel none > "$dll.log" 2>&1; code=$?
   pkill -f "$PWD/stubs/" 2>/dev/null   # a stand-in that a test left running
   out=$(cat "$dll.log"); echo "$out" | tail -n 40
   line=$(echo "$out" | grep -E "=== TEST EXECUTION SUMMARY" -A 20 | grep -Eo "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+, Skipped: [0-9]+" | tail -1)
@@ -22,6 +24,11 @@ for proj in tests/*.Tests/*.??proj; do
   t=$(echo "$line" | sed -E 's/Total: ([0-9]+).*/\1/'); e=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
   f=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/'); s=$(echo "$line" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
   passed=$((passed + t - f - s)); failed=$((failed + f + e))
+  # Mono aborts its background threads at exit: an abort that meets the timer thread inside its
+  # sort is reported after the summary as an unhandled exception (exit code 1), not a test's result.
+  after=$(echo "$out" | sed -n '/=== TEST EXECUTION SUMMARY/,$p')
+  [ $code -eq 1 ] && [ $((f + e)) -eq 0 ] && echo "$after" | grep -q "ThreadAbortException" \
+    && echo "$after" | grep -q "Timer+Scheduler.SchedulerThread" && code=0
   [ $code -ne 0 ] && rc=1
 done
 
