@@ -26,6 +26,7 @@ namespace BelveZo.ViewModels
 
         public IObservable<IEnumerable<PaymentViewModel>> Payments {
             get {
+                var rows = new SerialDisposable();
                 return PaymentsPoll.Payments
                     .Select((List<Payment> payments) => {
                         return payments.Where(payment => payment.status == Payment.Status.ACCEPTED);
@@ -38,15 +39,16 @@ namespace BelveZo.ViewModels
                     })
                     .DistinctUntilChanged(new EnumerableComparer<Payment>())
                     .Select((IEnumerable<Payment> payments) => {
-                        // Select is lazy, so each enumeration of the emitted sequence builds new
-                        // view models.
-                        return payments.Select(GetViewModel);
+                        // View models are built once per emission; the previous batch's row
+                        // subscriptions are released.
+                        return GetViewModels(payments, rows);
                     });
             }
         }
 
         public IObservable<IEnumerable<PaymentViewModel>> PendingPayments {
             get {
+                var rows = new SerialDisposable();
                 return PaymentsPoll.Payments
                     .Select((List<Payment> payments) => {
                         return payments.Where(payment => payment.status == Payment.Status.PENDING);
@@ -57,14 +59,13 @@ namespace BelveZo.ViewModels
                     })
                     .DistinctUntilChanged(new EnumerableComparer<Payment>())
                     .Select((IEnumerable<Payment> payments) => {
-                        return payments.Select(GetViewModel);
+                        return GetViewModels(payments, rows);
                     });
             }
         }
 
         readonly PaymentsService _paymentsService = new PaymentsService();
         readonly ImageDownloadService _imageDownloadService = new ImageDownloadService();
-        readonly CompositeDisposable _disposeBag = new CompositeDisposable();
 
         private PaymentsPaginationUseCase PaymentsPagination { get; set; }
 
@@ -183,9 +184,18 @@ namespace BelveZo.ViewModels
         {
             var paymentUpdate = new PaymentUpdateUseCase(_paymentsService);
             PaymentViewModel viewModel = new PaymentViewModel(payment, _imageDownloadService, paymentUpdate);
-            // Updates made through the row are pushed back into the shared poll.
-            _disposeBag.Add(viewModel.PaymentUpdate.Subscribe(PaymentsPoll.PaymentUpdate));
             return viewModel;
+        }
+
+        private IEnumerable<PaymentViewModel> GetViewModels(IEnumerable<Payment> payments, SerialDisposable rows)
+        {
+            var viewModels = payments.Select(GetViewModel).ToList();
+            var subscriptions = new CompositeDisposable();
+            // Updates made through the row are pushed back into the shared poll.
+            foreach (var viewModel in viewModels)
+                subscriptions.Add(viewModel.PaymentUpdate.Subscribe(PaymentsPoll.PaymentUpdate));
+            rows.Disposable = subscriptions;
+            return viewModels;
         }
     }
 }
