@@ -69,15 +69,13 @@ namespace FiscalPrinter
             {
                 iFind = false;
                 // A null entry makes ToString throw NullReferenceException. An entry that is empty
-                // or only blanks trims to "", and Substring with start -1 then throws
-                // ArgumentOutOfRangeException. Such lines therefore stop the whole check with an
-                // exception instead of producing a message.
+                // or only blanks trims to "", which becomes "/" below and reports missing fields.
                 tmpStr = Ticket[i].ToString().Trim();
                 // Appending the terminator gives Split a final empty entry and makes the slash
                 // count equal the field count, and every index check below relies on that.
                 // Example: "w/2/5" becomes "w/2/5/". A line that already ends in a slash is not
                 // written back, so its untrimmed original text stays in Ticket.
-                if (tmpStr.Substring(tmpStr.Length - 1, 1) != "/")
+                if (tmpStr.Length == 0 || tmpStr.Substring(tmpStr.Length - 1, 1) != "/")
                 {
                     tmpStr += "/";
                     Ticket[i] = tmpStr;
@@ -459,16 +457,9 @@ namespace FiscalPrinter
 
                     // ")" may leave out its second value, so ")/5/" and ")/5/1/" both pass the
                     // count. Every other command here needs cnt 3.
-                    if (cnt < 3)
+                    if (cnt < 2 || (cnt < 3 && arrTkn[0] != ")"))
                     {
-                        if (arrTkn[0] != ")")
-                        {
-                            ifErr = 1;
-                        }
-                        else if (cnt < 2)
-                        {
-                            ifErr = 1;
-                        }
+                        ifErr = 1;
                     }
                     else if (cnt > 3)
                     {
@@ -651,16 +642,9 @@ namespace FiscalPrinter
 
                     // "I" may leave out its third value, so cnt 3 passes for it. Any other command
                     // here with fewer than four fields reports code 1.
-                    if (cnt < 4)
+                    if (cnt < 3 || (cnt < 4 && arrTkn[0] != "I"))
                     {
-                        if (arrTkn[0] != "I")
-                        {
-                            ifErr = 1;
-                        }
-                        else if (cnt < 3)
-                        {
-                            ifErr = 1;
-                        }
+                        ifErr = 1;
                     }
                     else if (cnt > 4)
                     {
@@ -713,10 +697,10 @@ namespace FiscalPrinter
                             }
                         }
 
-                        // The second value goes to Convert.ToUInt16 without a TryParse, so it must
-                        // be plain integer text. An empty or non-numeric value throws rather than
-                        // reporting a code. Accepted values are 0 to 3.
-                        if (ifErr == 0 && Convert.ToUInt16(arrTkn[2]) > 3)
+                        // The second value must be plain integer text, and an empty or non-numeric
+                        // value reports code 5. Accepted values are 0 to 3.
+                        UInt16 zv;
+                        if (ifErr == 0 && (!UInt16.TryParse(arrTkn[2], out zv) || zv > 3))
                         {
                             ifErr = 5;
                         }
@@ -1180,6 +1164,7 @@ namespace FiscalPrinter
                             // at most 5 characters and a value of at most 100. Example:
                             // "b/10/20/30/40/100/" passes, and 101 in any field reports code 5.
                             decimal n;
+                            Int32 bv;
                             if (!decimal.TryParse(arrTkn[1], out n))
                             {
                                 ifErr = 5;
@@ -1213,7 +1198,7 @@ namespace FiscalPrinter
                                 {
                                     ifErr = 2;
                                 }
-                                if (Convert.ToInt32(arrTkn[1]) > 100)
+                                if (!Int32.TryParse(arrTkn[1], out bv) || bv > 100)
                                 {
                                     ifErr = 5;
                                 }
@@ -1224,7 +1209,7 @@ namespace FiscalPrinter
                                 {
                                     ifErr = 2;
                                 }
-                                if (Convert.ToInt32(arrTkn[2]) > 100)
+                                if (!Int32.TryParse(arrTkn[2], out bv) || bv > 100)
                                 {
                                     ifErr = 5;
                                 }
@@ -1235,7 +1220,7 @@ namespace FiscalPrinter
                                 {
                                     ifErr = 2;
                                 }
-                                if (Convert.ToInt32(arrTkn[3]) > 100)
+                                if (!Int32.TryParse(arrTkn[3], out bv) || bv > 100)
                                 {
                                     ifErr = 5;
                                 }
@@ -1246,7 +1231,7 @@ namespace FiscalPrinter
                                 {
                                     ifErr = 2;
                                 }
-                                if (Convert.ToInt32(arrTkn[4]) > 100)
+                                if (!Int32.TryParse(arrTkn[4], out bv) || bv > 100)
                                 {
                                     ifErr = 5;
                                 }
@@ -1257,7 +1242,7 @@ namespace FiscalPrinter
                                 {
                                     ifErr = 2;
                                 }
-                                if (Convert.ToInt32(arrTkn[5]) > 100)
+                                if (!Int32.TryParse(arrTkn[5], out bv) || bv > 100)
                                 {
                                     ifErr = 5;
                                 }
@@ -1327,16 +1312,9 @@ namespace FiscalPrinter
                     ifErr = 0;
                     // For "x" with fewer than seven fields, only the lower bound of four applies.
                     // Every other command here needs all seven.
-                    if (cnt < 7)
+                    if (cnt < 4 || (cnt < 7 && arrTkn[0] != "x"))
                     {
-                        if (arrTkn[0] != "x")
-                        {
-                            ifErr = 1;
-                        }
-                        if (cnt < 4)
-                        {
-                            ifErr = 1;
-                        }
+                        ifErr = 1;
                     }
                     else if (cnt > 7)
                     {
@@ -1953,7 +1931,7 @@ namespace FiscalPrinter
 
                             // Not gated on ifErr, so a bad value here reports code 5 even after an
                             // earlier code was set.
-                            if (arrTkn[9].Length > 0)
+                            if (cnt > 9 && arrTkn[9].Length > 0)
                             {
                                 if (arrTkn[9] != "0" && arrTkn[9] != "1")
                                 {
@@ -2501,19 +2479,19 @@ namespace FiscalPrinter
                                 {
                                     ifErr = 2;
                                 }
-                                if (arrTkn[11].Length > 5)
+                                if (cnt > 11 && arrTkn[11].Length > 5)
                                 {
                                     ifErr = 2;
                                 }
-                                if (arrTkn[12].Length > 2)
+                                if (cnt > 12 && arrTkn[12].Length > 2)
                                 {
                                     ifErr = 2;
                                 }
-                                if (arrTkn[13].Length > 32)
+                                if (cnt > 13 && arrTkn[13].Length > 32)
                                 {
                                     ifErr = 2;
                                 }
-                                if (arrTkn[14].Length > 32)
+                                if (cnt > 14 && arrTkn[14].Length > 32)
                                 {
                                     ifErr = 2;
                                 }
