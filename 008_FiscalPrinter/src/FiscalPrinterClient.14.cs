@@ -282,7 +282,7 @@ namespace FiscalPrinter
             //TUTTO IL RESTO CHE SERVE PER CERTIFICAZIONE
 
 
-            switch (tipo)
+            switch (tipo.ToUpper())
             {
                 // Only the "C" and "F" levels send the extra commands below. "S" needs just the
                 // serial, fiscal memory and last receipt values read above.
@@ -795,10 +795,10 @@ namespace FiscalPrinter
                     int fwNumerOnly = 0;
                     try
                     {
-                        // The number is taken from the first "F" onward with the dots removed.
+                        // The number is taken from after the first "F", with the dots removed.
                         // Example: "F6.01" becomes 601. A version without "F" makes Substring
                         // throw, and that is treated as old firmware.
-                        fwNumerOnly = int.Parse(fW_Version.Substring(fW_Version.IndexOf("F")).Replace(".", "").Trim());
+                        fwNumerOnly = int.Parse(fW_Version.Substring(fW_Version.IndexOf("F")).Substring(1).Replace(".", "").Trim());
                     }
                     catch
                     {
