@@ -851,8 +851,12 @@ namespace FiscalPrinter
                             }
                         }//if FlgErr
                     }
-                    catch
+                    catch (Exception ex)
                     {
+                        ScriviLog(2, "Errore in InviaRichiestaUDP: " + ex.Message, 0, 0);
+                        FlgErr = false;
+                        ReplyExt = "Errore comunicazione: " + ex.Message;
+                        i = Pa + 1;
                     }
                 }
             }//for
