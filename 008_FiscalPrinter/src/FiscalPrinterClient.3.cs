@@ -259,12 +259,13 @@ namespace FiscalPrinter
 									timeout = false;
 
 									// Three timeout retries are shared by the whole run and reset
-									// to 3 only after a reply parses. A retry does not step j
-									// back, so the loop moves on to the next command.
+									// to 3 only after a reply parses. A retry steps j back, so
+									// the same command is sent again.
 									if (ntentativiComandoSF20 > 0)
 									{
 										this.ScriviLog(2, "Timeout su Richiesta Dati Iniziali via TCP! Ritentativo...", 0, 2);
 										ntentativiComandoSF20--;
+										j--;
 										System.Threading.Thread.Sleep(50);
 									}
 									else
@@ -767,8 +768,8 @@ namespace FiscalPrinter
 		/// <summary>
 		/// Sends each line of Ticket over the serial port. Each line first needs an ENQ answered by
 		/// ACK, then the framed command must get its reply, which is acknowledged with ACK. Returns
-		/// the outcome of the last step; exceptions inside a step are swallowed and the loop moves
-		/// on to the next line.
+		/// the outcome of the last step; an exception inside a step is logged and ends the run
+		/// with a false result.
 		/// </summary>
 		private bool InviaComandiRS232()
 		{
@@ -1242,8 +1243,11 @@ namespace FiscalPrinter
 							}
 						}
 					}
-					catch
+					catch (Exception e)
 					{
+						bEsito = false;
+						this.ScriviLog(2, e.Message);
+						j = this.Ticket.Count;
 					}
 				}
 			}
