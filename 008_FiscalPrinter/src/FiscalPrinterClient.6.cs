@@ -196,7 +196,7 @@ namespace FiscalPrinter
 							if ((RispostaUDP == "NAK") || (RispostaUDP == "ERR"))
 							{
 								ScriviLog(2, "Risposta NAK o ERR su invio ENQ. Tentativo " + iCountEnq.ToString().Trim() + " di " + iRetryEnq.ToString().Trim());
-								if (iCountEnq == iRetryEnq)
+								if (iCountEnq >= iRetryEnq)
 								{
 									RispostaSingleCMD = "Massimo numero tentativi (" + iRetryEnq.ToString().Trim() + ") di invio ENQ";
 									ScriviLog(2, "Raggiunto massimo numero tentativi (" + iRetryEnq.ToString().Trim() + ") di invio ENQ");
@@ -889,6 +889,12 @@ namespace FiscalPrinter
 						}
 						Continua = false;
 					}
+				}
+				else
+				{
+					RispostaSingleCMD = "Comando vuoto";
+					Fatto2 = false;
+					Continua = false;
 				}
 			}
 
