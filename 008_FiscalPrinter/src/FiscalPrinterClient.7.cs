@@ -256,7 +256,7 @@ namespace FiscalPrinter
                                                 // answer to the enable command. The stored refund is
                                                 // now resent once, with the 7000 ms timeout, and the
                                                 // store is emptied.
-                                                if (MemoComandoReso.Length > 0)
+                                                if (MemoComandoReso.Length > 0 && cComando == @"@/1/1//1/1///0/")
                                                 {
                                                     ScriviLog(2, "Reinvio del comando di RESO: " + MemoComandoReso + " dopo invio del comando @/1/1//1/1///0/ OK", 0, 0);
                                                     doMess_1A = false;
@@ -676,6 +676,12 @@ namespace FiscalPrinter
 
                             doLoop = false;
                         }
+                    }
+                    else
+                    {
+                        RispostaSingleCMD = "Comando vuoto";
+                        InviaSingleTCP = false;
+                        doLoop = false;
                     }
                 }
             }

@@ -101,6 +101,8 @@ namespace FiscalPrinter.Tests
                 Assert.True(fp.PrintSingleCMD("?/", out reply));
                 Assert.Equal("False", fp.ReadPstatus(FiscalPrinterClient.PSAttributeEnum.PS_Fiscal_TROpen));
                 Assert.Equal("True", fp.ReadPstatus(FiscalPrinterClient.PSAttributeEnum.PS_Fiscal_DayOpen));
+                var empty = System.Threading.Tasks.Task.Run(() => fp.PrintSingleCMD("", out string none));
+                Assert.True(empty.Wait(10000) && !empty.Result, "an empty command must end the call");
                 fp.CloseCommunication();
             }
         }
