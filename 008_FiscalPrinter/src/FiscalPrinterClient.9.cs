@@ -68,6 +68,12 @@ namespace FiscalPrinter
                 nValue -= 32;
             }
 
+            if (nValue >= 16)
+            {
+                Pstatus.Device.Pconn = true;
+                nValue -= 16;
+            }
+
             if (nValue >= 8)
             {
                 if (Model.ToUpper() == "AXONONE")
