@@ -759,8 +759,12 @@ namespace FiscalPrinter
                         }
 
                     }
-                    catch
+                    catch (Exception ex)
                     {
+                        esito_OK = false;
+                        ReplyExt = "Errore comunicazione: " + ex.Message;
+                        ScriviLog(2, "Abbandono InviaRichiestaRS232 per errore: " + ex.Message, 0, 0);
+                        ind = m_Max + 1;
                     }
                 }
             }
