@@ -114,8 +114,7 @@ namespace FiscalPrinter
 				WaitRispostaRS232 = false;
 				WaitRispostaComandoRS232 = false;
 
-				// An empty command skips the whole exchange; the loop then never changes
-				// AncoraInLoop and does not end.
+				// An empty command skips the whole exchange and ends the call with a false result.
 				if (cComando.Length > 0)
 				{
 					// Controllo del comando in ricezione e completamento della parte iniziale e finale
@@ -952,6 +951,12 @@ namespace FiscalPrinter
 						}
 						AncoraInLoop = false;
 					}
+				}
+				else
+				{
+					RispostaSingleCMD = "Comando vuoto";
+					rtFunz = false;
+					AncoraInLoop = false;
 				}
 			}
 			ScriviLog(1, "Fine Elaborazione Comando");
