@@ -584,7 +584,12 @@ namespace FiscalPrinter
 
                         }
                     }
-                    catch { }
+                    catch
+                    {
+                        ScriviLog(2, "Errore su invio comando. Elenco comandi abbandonato.", 0, 0);
+                        SendOk = false;
+                        i = Ticket.Count + 1;
+                    }
                 } //end if ComandoCorrente.Length
             } // end for
 
