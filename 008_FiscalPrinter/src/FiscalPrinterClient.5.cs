@@ -500,7 +500,7 @@ namespace FiscalPrinter
 								{
 									// "00" right after the reset command: the saved refund is sent
 									// once more, and the shorter 7 s timeouts stay in force.
-									if (MemoComandoReso.Length > 0)
+									if (MemoComandoReso.Length > 0 && cComando.Contains("@/1/1//1/1///0/"))
 									{
 										// Abbiamo Eseguifo RESO adesso dobbiamo richiamare il comando nuovamente
 										ScriviLog(2, "Reinvio del comando di RESO: " + MemoComandoReso + " dopo invio del comando @/1/1//1/1///0/ OK");

@@ -477,7 +477,7 @@ namespace FiscalPrinter
 							if (aa == "00")
 							{
 								// risposta ok al CHECK STATUS (da reinviare eventuale comando di pagamento)
-								if (MemoComandoReso.Length > 0)
+								if (MemoComandoReso.Length > 0 && cComando.Contains("@/1/1//1/1///0/"))
 								{
 									ScriviLog(2, "Reinvio del comando di RESO: " + MemoComandoReso + " dopo invio del comando @/1/1//1/1///0/ OK");
 									bComandoDiCheck = false;
