@@ -114,8 +114,7 @@ namespace FiscalPrinter
 				WaitRispostaRS232 = false;
 				WaitRispostaComandoRS232 = false;
 
-				// An empty command skips the whole exchange; the loop then never changes
-				// AncoraInLoop and does not end.
+				// An empty command skips the whole exchange and ends the call with a false result.
 				if (cComando.Length > 0)
 				{
 					// Controllo del comando in ricezione e completamento della parte iniziale e finale
@@ -501,7 +500,7 @@ namespace FiscalPrinter
 								{
 									// "00" right after the reset command: the saved refund is sent
 									// once more, and the shorter 7 s timeouts stay in force.
-									if (MemoComandoReso.Length > 0)
+									if (MemoComandoReso.Length > 0 && cComando.Contains("@/1/1//1/1///0/"))
 									{
 										// Abbiamo Eseguifo RESO adesso dobbiamo richiamare il comando nuovamente
 										ScriviLog(2, "Reinvio del comando di RESO: " + MemoComandoReso + " dopo invio del comando @/1/1//1/1///0/ OK");
@@ -952,6 +951,12 @@ namespace FiscalPrinter
 						}
 						AncoraInLoop = false;
 					}
+				}
+				else
+				{
+					RispostaSingleCMD = "Comando vuoto";
+					rtFunz = false;
+					AncoraInLoop = false;
 				}
 			}
 			ScriviLog(1, "Fine Elaborazione Comando");
