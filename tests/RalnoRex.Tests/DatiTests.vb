@@ -72,7 +72,7 @@ Public Class DatiTests
         Assert.Equal(#12/25/2024#, CDate(dt.Rows(0)("DataModifica")))
         Assert.True(CBool(dt.Rows(0)("visibile")))
 
-        ' The photo as frmCassa.10 stores it: a row of Articoli_Foto, then the image column.
+        ' The photo as frmCassa.Articoli stores it: a row of Articoli_Foto, then the image column.
         Dim sFile As String = IO.Path.Combine(Fixture.Cartella, "foto.png")
         Using bmp As New Bitmap(40, 30)
             bmp.Save(sFile, Imaging.ImageFormat.Png)
