@@ -1,5 +1,5 @@
-' Code 128 barcode drawn as a bitmap for the label printer (mdlPrint.11). The program uses this
-' GDI class without its source; it draws through ZXing.Net.
+' Code 128 barcode drawn as a bitmap for the label printer (mdlPrint.IvaManualeEtichetta). The
+' program uses this GDI class without its source; it draws through ZXing.Net.
 Namespace Barcodes
 
     Public Class Barcode128

@@ -4,7 +4,8 @@ Imports iTextSharp.text
 Partial Module mdlPrint
 
     ''' <summary>
-    ''' The fonts and colours that every PDF of this module reads (declared in mdlPrint.2.vb).
+    ''' The fonts and colours that every PDF of this module reads (declared in
+    ''' mdlPrint.AnteprimaFatturaDDT.vb).
     ''' </summary>
     Sub New()
         pdfFont = FontFactory.GetFont(FontFactory.HELVETICA, 8)
