@@ -1,6 +1,6 @@
 ''' <summary>
-''' Table commands that use the order and layout helpers of frmGestioneTavoli.2/.3: seating guests
-''' (covers) and placing the tables.
+''' Table commands that use the order and layout helpers of frmGestioneTavoli.Menu/.Scontrino:
+''' seating guests (covers) and placing the tables.
 ''' </summary>
 Partial Public Class frmGestioneTavoli
 
