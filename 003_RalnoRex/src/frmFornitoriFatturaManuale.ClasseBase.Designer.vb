@@ -1,4 +1,0 @@
-Partial Class frmFornitoriFatturaManuale
-    Inherits System.Windows.Forms.Form
-
-End Class
