@@ -429,15 +429,14 @@ Public Class frmRicercaDatiTouch
         b0.Click, b1.Click, b2.Click, b3.Click, b4.Click, b5.Click, b6.Click, b7.Click, b8.Click, b9.Click, bSpace.Click, bCanc.Click
         ' The button caption is the text appended, so renaming a key changes what it types. "CANC"
         ' and "SPA" are matched by caption. Every change refilters through TextChanged.
-        Dim riga As New Button
-        riga = CType(sender, Button)
-        If riga.Text = "CANC" Then
+        Dim tasto As Button = CType(sender, Button)
+        If tasto.Text = "CANC" Then
             If Len(Me.txtTesto.Text) < 1 Then Exit Sub
             Me.txtTesto.Text = Mid(txtTesto.Text, 1, Len(Me.txtTesto.Text) - 1)
-        ElseIf riga.Text = "SPA" Then
+        ElseIf tasto.Text = "SPA" Then
             Me.txtTesto.Text = Me.txtTesto.Text & " "
         Else
-            Me.txtTesto.Text = Me.txtTesto.Text & riga.Text
+            Me.txtTesto.Text = Me.txtTesto.Text & tasto.Text
         End If
     End Sub
 End Class
