@@ -35,7 +35,7 @@ namespace BelveZo.ViewModels
                         // DateTime.Today is midnight, so a payment from three days ago at 00:00
                         // gives exactly 3.0 days and is kept. The same day at 10:00 gives 2.58
                         // days. Four days ago at 10:00 gives 3.58 days and is dropped.
-                        return payments.Where(payment => ((TimeSpan)DateTime.Today.Subtract(payment.insertDate)).TotalDays <= MAX_DAY_COUNT);
+                        return payments.Where(payment => DateTime.Today.Subtract(payment.insertDate).TotalDays <= MAX_DAY_COUNT);
                     })
                     .DistinctUntilChanged(new EnumerableComparer<Payment>())
                     .Select((IEnumerable<Payment> payments) => {
