@@ -10,7 +10,7 @@ Partial Module mdlGenerale
                                            nScadenza As String, nProgressivo As String, Optional id_grid As Long = 0, Optional sTipoMovimento As String = "", Optional bolReso As Boolean = False,
                                            Optional sNote As String = "", Optional bolScaricaDistintaBase As Boolean = True, Optional sDescrizione As String = "", Optional id_riga_ordine As Long = 0) As Long
 
-        Dim sste As String = String.Empty
+        Dim sSQL As String = String.Empty
         Dim objCommand As New clsSqlDB
         Dim nID As Long = 0
         Dim nQuantitaRecord As Decimal = 0
@@ -44,18 +44,18 @@ Partial Module mdlGenerale
 
                 ' Principal ids below -4 read from Categorie_Varianti the row whose id_dis equals
                 ' the absolute id. TOP 1 allows at most one linked item on this path.
-                sste = "SELECT TOP 1 Categorie_Varianti.id_dis AS id_art, Articoli.Articolo, articoli.PrezzoA,  Articoli.Listino1, Categorie_Varianti.Quantita FROM Categorie_Varianti, Articoli " &
+                sSQL = "SELECT TOP 1 Categorie_Varianti.id_dis AS id_art, Articoli.Articolo, articoli.PrezzoA,  Articoli.Listino1, Categorie_Varianti.Quantita FROM Categorie_Varianti, Articoli " &
                     " WHERE Categorie_Varianti.id_dis=articoli.id_sys AND Categorie_Varianti.id_dis='" & Math.Abs(id_art_principale) & "'"
 
             Else
                 ' Otherwise every Articoli_Legami_Scarico row whose id_rif is the principal
                 ' article becomes a linked item. Its Quantita is the amount per unit of the
                 ' principal.
-                sste = "SELECT Articoli_Legami_Scarico.id_art, Articoli.Articolo, Articoli.PrezzoA,  Articoli.Listino1, Articoli_Legami_Scarico.Quantita FROM Articoli_Legami_Scarico, Articoli " &
+                sSQL = "SELECT Articoli_Legami_Scarico.id_art, Articoli.Articolo, Articoli.PrezzoA,  Articoli.Listino1, Articoli_Legami_Scarico.Quantita FROM Articoli_Legami_Scarico, Articoli " &
                 " WHERE Articoli_Legami_Scarico.id_art=Articoli.id_sys AND id_rif='" & id_art_principale & "'"
             End If
 
-            Dim dtArt As DataTable = getDataTable(sste, "Table", Nothing, True)
+            Dim dtArt As DataTable = getDataTable(sSQL, "Table", Nothing, True)
 
             For Each drArt As DataRow In dtArt.Rows
                 bolScaricaDistinta = True
@@ -219,7 +219,7 @@ Partial Module mdlGenerale
                                            nScadenza As String, nProgressivo As String, Optional id_grid As Long = 0, Optional sTipoMovimento As String = "", Optional bolReso As Boolean = False,
                                            Optional sNote As String = "", Optional bolScaricaDistintaBase As Boolean = True, Optional sDescrizione As String = "", Optional id_riga_ordine As Long = 0) As Long
 
-        Dim sste As String = String.Empty
+        Dim sSQL As String = String.Empty
         Dim objCommand As New clsSqlDB
         Dim nID As Long = 0
         Dim nQuantitaRecord As Decimal = 0
@@ -248,15 +248,15 @@ Partial Module mdlGenerale
             ' primo giro
             If id_art_principale < -4 Then
 
-                sste = "SELECT TOP 1 Categorie_Varianti.id_dis AS id_art, Articoli.Articolo, articoli.PrezzoA,  Articoli.Listino1, Categorie_Varianti.Quantita FROM Categorie_Varianti, Articoli " &
+                sSQL = "SELECT TOP 1 Categorie_Varianti.id_dis AS id_art, Articoli.Articolo, articoli.PrezzoA,  Articoli.Listino1, Categorie_Varianti.Quantita FROM Categorie_Varianti, Articoli " &
                     " WHERE Categorie_Varianti.id_dis=articoli.id_sys AND Categorie_Varianti.id_dis='" & Math.Abs(id_art_principale) & "'"
 
             Else
-                sste = "SELECT Articoli_Legami_Scarico.id_art, Articoli.Articolo, Articoli.PrezzoA,  Articoli.Listino1, Articoli_Legami_Scarico.Quantita FROM Articoli_Legami_Scarico, Articoli " &
+                sSQL = "SELECT Articoli_Legami_Scarico.id_art, Articoli.Articolo, Articoli.PrezzoA,  Articoli.Listino1, Articoli_Legami_Scarico.Quantita FROM Articoli_Legami_Scarico, Articoli " &
                 " WHERE Articoli_Legami_Scarico.id_art=Articoli.id_sys AND id_rif='" & id_art_principale & "'"
             End If
 
-            Dim dtArt As DataTable = getDataTable(sste, "Table", Nothing, True)
+            Dim dtArt As DataTable = getDataTable(sSQL, "Table", Nothing, True)
 
             For Each drArt As DataRow In dtArt.Rows
                 bolScaricaDistinta = True
