@@ -109,9 +109,9 @@ Public Class frmProduzioneRepOrdini
             If decTotale = 0 Then
                 ' The amount uses the product's Listino3 price, not the order price. For example,
                 ' 6 × 2.50 = 15.00. A product not found keeps 0.
-                Dim dRowsxxx() As DataRow = drwArticoli.Select("id_sys=" & sdrwDati2("id_art").ToString)
-                If dRowsxxx.Length > 0 Then
-                    decTotale = decQTA * dRowsxxx(0).Item("Listino3").ToString
+                Dim dRowsArticolo() As DataRow = drwArticoli.Select("id_sys=" & sdrwDati2("id_art").ToString)
+                If dRowsArticolo.Length > 0 Then
+                    decTotale = decQTA * dRowsArticolo(0).Item("Listino3").ToString
                 End If
             End If
 
