@@ -478,8 +478,8 @@ namespace FiscalPrinter
                                         StepScontrino = 0; //utilizzo solo se CancelOnPaperEnd = On
                                         if (this.CancelOnPaperEnd == CancelOnPaperEndType.CancelOnPaperEnd_On)
                                         {
-                                            string rrr = ReadPstatus(PSAttributeEnum.PS_Fiscal_TROpen);
-                                            if ((rrr.ToUpper() == "VERO") || (rrr.ToUpper() == "TRUE"))
+                                            string cTROpen = ReadPstatus(PSAttributeEnum.PS_Fiscal_TROpen);
+                                            if ((cTROpen.ToUpper() == "VERO") || (cTROpen.ToUpper() == "TRUE"))
                                                 StepScontrino = 1; //uso solo se CancelOnPaperEnd = On
                                         }
 
@@ -898,8 +898,8 @@ namespace FiscalPrinter
                                                 StepScontrino = 0; //utilizzo solo se CancelOnPaperEnd = On
                                                 if (this.CancelOnPaperEnd == CancelOnPaperEndType.CancelOnPaperEnd_On)
                                                 {
-                                                    string rrr = ReadPstatus(PSAttributeEnum.PS_Fiscal_TROpen);
-                                                    if ((rrr.ToUpper() == "VERO") || (rrr.ToUpper() == "TRUE"))
+                                                    string cTROpen = ReadPstatus(PSAttributeEnum.PS_Fiscal_TROpen);
+                                                    if ((cTROpen.ToUpper() == "VERO") || (cTROpen.ToUpper() == "TRUE"))
                                                         StepScontrino = 1; //uso solo se CancelOnPaperEnd = On
                                                 }
 

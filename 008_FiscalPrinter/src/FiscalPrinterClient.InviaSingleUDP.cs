@@ -65,12 +65,12 @@ namespace FiscalPrinter
 			// Cleared on every call, so a refund kept for resending never carries over between
 			// calls.
 			MemoComandoReso = string.Empty;
-			string aaa = string.Empty;
+			string cComando_Compare = string.Empty;
 			if (cComando.Length > 1)
 			{
 				// Two-character prefix of the caller's original command. The 74/75 refund branches
 				// test it, and the working command may have changed by then.
-				aaa = cComando.Substring(0, 2);
+				cComando_Compare = cComando.Substring(0, 2);
 			}
 
 			bool RitentaEnqRESO = false;
@@ -146,8 +146,8 @@ namespace FiscalPrinter
 							{
 								if (RXUdpClient.Available > 0)
 								{
-									byte[] rr = RXUdpClient.Receive(ref RemoteIpEndPoint);
-									RXbufferUDP = Encoding.Default.GetString(rr);
+									byte[] receiveBytes = RXUdpClient.Receive(ref RemoteIpEndPoint);
+									RXbufferUDP = Encoding.Default.GetString(receiveBytes);
 
 									if (RXbufferUDP.Length == 1)
 									{
@@ -294,8 +294,8 @@ namespace FiscalPrinter
 									// attendo Risposta di ACK o Nak o Comando
 									if (RXUdpClient.Available > 0)
 									{
-										byte[] rr = RXUdpClient.Receive(ref RemoteIpEndPoint);
-										RXbufferUDP = RXbufferUDP + Encoding.Default.GetString(rr);
+										byte[] receiveBytes = RXUdpClient.Receive(ref RemoteIpEndPoint);
+										RXbufferUDP = RXbufferUDP + Encoding.Default.GetString(receiveBytes);
 
 										// A reply is complete only when the last buffered byte is
 										// ETX. Until then, datagrams are appended to RXbufferUDP.
@@ -465,16 +465,16 @@ namespace FiscalPrinter
 							ScriviLog(2, "Ricevuto messaggio :" + cRispostaDaHashMap);
 							// The first two characters of the reply are the reply code used for
 							// every branch below. The first eight are passed as the status header.
-							string aa = cRispostaDaHashMap.Substring(0, 2);
+							string myreply = cRispostaDaHashMap.Substring(0, 2);
 
-							DammiPostaction(aa);
+							DammiPostaction(myreply);
 							ScriviPstatus(cRispostaDaHashMap.Substring(0, 8), cRispostaDaHashMap);
 							FineCarta = false;
 							SportelloAperto = false;
 							DisplayDisconnesso = false;
 							StatoNonOK = false;
 
-							if (aa == "00")
+							if (myreply == "00")
 							{
 								// risposta ok al CHECK STATUS (da reinviare eventuale comando di pagamento)
 								if (MemoComandoReso.Length > 0 && cComando.Contains("@/1/1//1/1///0/"))
@@ -536,7 +536,7 @@ namespace FiscalPrinter
 									}
 								}
 							}
-							else if (aa == "1A")
+							else if (myreply == "1A")
 							{
 								// STAMPANTE BUSY - Da gestire come per timeout
 								ScriviLog(2, "Condizione stampante : STAMPANTE BUSY");
@@ -568,7 +568,7 @@ namespace FiscalPrinter
 									cComando = cCommandFS20P;
 								}
 							}
-							else if (aa == cPaperEnd)
+							else if (myreply == cPaperEnd)
 							{
 								// CARTA FINITA - Comando utile per richiamare uno Status per registrazione
 								ScriviLog(2, "Condizione stampante : CARTA FINITA");
@@ -604,7 +604,7 @@ namespace FiscalPrinter
 									cComando = cCommandFS20P;
 								}
 							}
-							else if (aa == cSpoOpen)
+							else if (myreply == cSpoOpen)
 							{
 								// SPORTELLO APERTO - Comando utile per richiamare uno Status per registrazione
 								ScriviLog(2, "Condizione stampante : SPORTELLO APERTO");
@@ -637,7 +637,7 @@ namespace FiscalPrinter
 									cComando = cCommandFS20P;
 								}
 							}
-							else if (aa == cDispNok)
+							else if (myreply == cDispNok)
 							{
 								// DISPLAY NON CONECCESSO - Comando utile per richiamare uno Status per registrazione
 								ScriviLog(2, "Condizione stampante : DISPLAY NON CONNESSO");
@@ -670,7 +670,7 @@ namespace FiscalPrinter
 									cComando = cCommandFS20P;
 								}
 							}
-							else if ((aa == "75") && (aaa == "-/"))
+							else if ((myreply == "75") && (cComando_Compare == "-/"))
 							{
 								// Gestione 75 esadecimale su inizio di Comando di RESO
 								if (MemoComandoReso == string.Empty)
@@ -691,7 +691,7 @@ namespace FiscalPrinter
 									Fatto2 = false;
 								}
 							}
-							else if ((aa == "74") && (aaa == "-/"))
+							else if ((myreply == "74") && (cComando_Compare == "-/"))
 							{
 								// Gestione 74 esadecimale su inizio di Comando di RESO
 								if (MemoComandoReso == string.Empty)
@@ -712,7 +712,7 @@ namespace FiscalPrinter
 									bComandoRiuscito = false;
 								}
 							}
-							else if (aa == cRTinatt)
+							else if (myreply == cRTinatt)
 							{
 								ScriviLog(2, "Condizione stampante : RT PERIODO INATTIVO (" + cRispostaDaHashMap + ")");
 								// An inactive-period reply ends the call as a failure but is not
@@ -722,14 +722,14 @@ namespace FiscalPrinter
 								RispostaSingleCMD = cRispostaDaHashMap;
 								Continua = false;
 							}
-							else if (aa == cRispok)
+							else if (myreply == cRispok)
 							{
 								RispostaSingleCMD = cRispostaDaHashMap;
 								ScriviLog(2, "Comando non eseguito. Verificare ErrorDescription");
 								Continua = false;
 								Fatto2 = false;
 							}
-							else if (aa == cRispoAst)
+							else if (myreply == cRispoAst)
 							{
 								RispostaSingleCMD = cRispostaDaHashMap.Substring(0, 8) + " Comando non eseguito. Verificare ErrorDescription";
 								ScriviLog(2, "Comando non eseguito. Verificare ErrorDescription");
