@@ -29,12 +29,12 @@ namespace FiscalPrinter
             byte[] ENQ = { 5 };
             byte[] CAN = { 24 };
             byte[] ACK = { 6 };
-            int m_for = 0;
-            int m_offst = 0;
+            int iCountTimeoutEnq = 0;
+            int posDecimali = 0;
             bool TimeoutRisposta = false;
-            bool m_resp = false;
+            bool bFormatoEsteso = false;
             bool DaRipetere = false;
-            string MyAI = String.Empty;
+            string cIvaN = String.Empty;
             // All outputs are reset first so that a failed or partial run leaves "0" or empty
             // values instead of those from a previous call.
             Model = String.Empty;
@@ -67,9 +67,9 @@ namespace FiscalPrinter
 
             for (int ind = 0; ind <= m_Max; ind++)
             {
-                // m_for counts ENQ timeouts for the current step only. m_bufferRS232ENQ and
+                // iCountTimeoutEnq counts ENQ timeouts for the current step only. m_bufferRS232ENQ and
                 // m_bufferRS232 are not reset here; they carry over between steps.
-                m_for = 0;
+                iCountTimeoutEnq = 0;
                 if (ind == 0)
                 {
                     ComandoMath = "a/";
@@ -194,10 +194,10 @@ namespace FiscalPrinter
                             else if (TimeoutRisposta)
                             {
                                 TimeoutRisposta = false;
-                                m_for++;
+                                iCountTimeoutEnq++;
                                 // The second ENQ timeout on the same step ends everything: ind =
                                 // m_Max + 1 stops the outer for loop after this pass.
-                                if (m_for == 2)
+                                if (iCountTimeoutEnq == 2)
                                 {
                                     ScriviLog(2, "Abbandono InviaRichiestaRS232 per Timeout Risposta a ENQ", 0, 0);
                                     esito_OK = false;
@@ -395,7 +395,7 @@ namespace FiscalPrinter
                                                 {
                                                     ComandoMath = strOut.Substring(0, m_offsetSplit).Trim().ToUpper();
                                                     Model = String.Empty;
-                                                    m_resp = false;
+                                                    bFormatoEsteso = false;
                                                     // An unknown code leaves Model empty. In that case
                                                     // the status-code constants are not set at the end
                                                     // of the method.
@@ -420,19 +420,19 @@ namespace FiscalPrinter
                                                     // inserting a model tag after the first two
                                                     // characters. Example: serial "91123456", code "TN",
                                                     // marker "V2" gives "8A123456", and then
-                                                    // "8AMTN123456". m_resp then allows the extra
+                                                    // "8AMTN123456". bFormatoEsteso then allows the extra
                                                     // department field to be read in later steps.
                                                     if (Model == "Aura RT")
                                                     {
                                                         Serial_Number = Serial_Number.Substring(0, 2) + "EVR" + Serial_Number.Substring(2);
-                                                        m_resp = true;
+                                                        bFormatoEsteso = true;
                                                     }
                                                     else
                                                     {
                                                         if (strOut.Substring(0, 2).ToUpper() == "V2")
                                                         {
                                                             Model += " RT";
-                                                            m_resp = true;
+                                                            bFormatoEsteso = true;
                                                             if (Serial_Number.Substring(0, 2) == "91")
                                                             {
                                                                 Serial_Number = "8A" + Serial_Number.Substring(2);
@@ -471,10 +471,10 @@ namespace FiscalPrinter
                                             if (m_offsetSplit > -1)
                                             {
                                                 s_tmp = strOut.Substring(0, m_offsetSplit);
-                                                m_offst = s_tmp.IndexOf(".00");
-                                                if (m_offst > -1)
+                                                posDecimali = s_tmp.IndexOf(".00");
+                                                if (posDecimali > -1)
                                                 {
-                                                    s_tmp = s_tmp.Substring(0, m_offst).Trim();
+                                                    s_tmp = s_tmp.Substring(0, posDecimali).Trim();
                                                 }
 
                                                 if (m_pos == 0)
@@ -510,8 +510,8 @@ namespace FiscalPrinter
                                         m_offsetSplit = strOut.IndexOf('/');
                                         if (m_offsetSplit > -1)
                                         {
-                                            var m_tmp = strOut.Split('/');
-                                            s_tmp = m_tmp[1];
+                                            var CampiReparto = strOut.Split('/');
+                                            s_tmp = CampiReparto[1];
 
                                             if (s_tmp == "1")
                                             {
@@ -541,116 +541,116 @@ namespace FiscalPrinter
                                             // Field 11 is read only for models flagged as RT in
                                             // step 0, so the reply must then have at least 12
                                             // fields.
-                                            if (m_resp == true)
+                                            if (bFormatoEsteso == true)
                                             {
-                                                MyAI = m_tmp[11];
+                                                cIvaN = CampiReparto[11];
                                             }
                                             else
                                             {
-                                                MyAI = "0";
+                                                cIvaN = "0";
                                             }
 
                                             switch (ind)
                                             {
                                                 case 3:
                                                     IVA_Reparto1 = s_tmp;
-                                                    IVA_Reparto1N = MyAI;
-                                                    Reparto1 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto1N = cIvaN;
+                                                    Reparto1 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 4:
                                                     IVA_Reparto2 = s_tmp;
-                                                    IVA_Reparto2N = MyAI;
-                                                    Reparto2 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto2N = cIvaN;
+                                                    Reparto2 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 5:
                                                     IVA_Reparto3 = s_tmp;
-                                                    IVA_Reparto3N = MyAI;
-                                                    Reparto3 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto3N = cIvaN;
+                                                    Reparto3 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 6:
                                                     IVA_Reparto4 = s_tmp;
-                                                    IVA_Reparto4N = MyAI;
-                                                    Reparto4 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto4N = cIvaN;
+                                                    Reparto4 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 7:
                                                     IVA_Reparto5 = s_tmp;
-                                                    IVA_Reparto5N = MyAI;
-                                                    Reparto5 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto5N = cIvaN;
+                                                    Reparto5 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 8:
                                                     IVA_Reparto6 = s_tmp;
-                                                    IVA_Reparto6N = MyAI;
-                                                    Reparto6 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto6N = cIvaN;
+                                                    Reparto6 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 9:
                                                     IVA_Reparto7 = s_tmp;
-                                                    IVA_Reparto7N = MyAI;
-                                                    Reparto7 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto7N = cIvaN;
+                                                    Reparto7 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 10:
                                                     IVA_Reparto8 = s_tmp;
-                                                    IVA_Reparto8N = MyAI;
-                                                    Reparto8 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto8N = cIvaN;
+                                                    Reparto8 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 11:
                                                     IVA_Reparto9 = s_tmp;
-                                                    IVA_Reparto9N = MyAI;
-                                                    Reparto9 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto9N = cIvaN;
+                                                    Reparto9 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 12:
                                                     IVA_Reparto10 = s_tmp;
-                                                    IVA_Reparto10N = MyAI;
-                                                    Reparto10 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto10N = cIvaN;
+                                                    Reparto10 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 13:
                                                     IVA_Reparto11 = s_tmp;
-                                                    IVA_Reparto11N = MyAI;
-                                                    Reparto11 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto11N = cIvaN;
+                                                    Reparto11 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 14:
                                                     IVA_Reparto12 = s_tmp;
-                                                    IVA_Reparto12N = MyAI;
-                                                    Reparto12 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto12N = cIvaN;
+                                                    Reparto12 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 15:
                                                     IVA_Reparto13 = s_tmp;
-                                                    IVA_Reparto13N = MyAI;
-                                                    Reparto13 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto13N = cIvaN;
+                                                    Reparto13 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 16:
                                                     IVA_Reparto14 = s_tmp;
-                                                    IVA_Reparto14N = MyAI;
-                                                    Reparto14 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto14N = cIvaN;
+                                                    Reparto14 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 17:
                                                     IVA_Reparto15 = s_tmp;
-                                                    IVA_Reparto15N = MyAI;
-                                                    Reparto15 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto15N = cIvaN;
+                                                    Reparto15 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 18:
                                                     IVA_Reparto16 = s_tmp;
-                                                    IVA_Reparto16N = MyAI;
-                                                    Reparto16 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto16N = cIvaN;
+                                                    Reparto16 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 19:
                                                     IVA_Reparto17 = s_tmp;
-                                                    IVA_Reparto17N = MyAI;
-                                                    Reparto17 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto17N = cIvaN;
+                                                    Reparto17 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 20:
                                                     IVA_Reparto18 = s_tmp;
-                                                    IVA_Reparto18N = MyAI;
-                                                    Reparto18 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto18N = cIvaN;
+                                                    Reparto18 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 21:
                                                     IVA_Reparto19 = s_tmp;
-                                                    IVA_Reparto19N = MyAI;
-                                                    Reparto19 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto19N = cIvaN;
+                                                    Reparto19 = new DepartmentInfo(CampiReparto);
                                                     break;
                                                 case 22:
                                                     IVA_Reparto20 = s_tmp;
-                                                    IVA_Reparto20N = MyAI;
-                                                    Reparto20 = new DepartmentInfo(m_tmp);
+                                                    IVA_Reparto20N = cIvaN;
+                                                    Reparto20 = new DepartmentInfo(CampiReparto);
                                                     break;
                                             }
                                         }

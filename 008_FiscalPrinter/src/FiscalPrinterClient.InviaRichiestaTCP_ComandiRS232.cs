@@ -74,16 +74,16 @@ namespace FiscalPrinter
 				string cSF20 = string.Empty;
 				int posizione;
 				string cElabora = string.Empty;
-				string cDatiSFB = string.Empty;
+				string cCodiceModello = string.Empty;
 				long totelapsed = 0;
 				string cBuffer = string.Empty;
-				string cRXbufferRS232 = string.Empty;
+				string cRXbufferTCP = string.Empty;
 				int nComandi;
-				int iPrimaRiga;
-				bool bComDataReceived = false;
+				int posDecimali;
+				bool bFormatoEsteso = false;
 				string cRispChiamante = string.Empty;
 				string cIvaN = string.Empty;
-				string[] CheckRT;
+				string[] CampiReparto;
 				byte[] rxbytes = new byte[512];
 
 				// Every result field is reset before the loop, so a run that stops early never
@@ -191,7 +191,7 @@ namespace FiscalPrinter
 					bNoConn = false;
 					bEOF = false;
 					cRispChiamante = string.Empty;
-					cRXbufferRS232 = string.Empty;
+					cRXbufferTCP = string.Empty;
 
 					try
 					{
@@ -239,8 +239,8 @@ namespace FiscalPrinter
 										}
 										else
 										{
-											cRXbufferRS232 += Encoding.Default.GetString(rxbytes, 0, (int)rcvCount);
-											cRispChiamante = cRXbufferRS232;
+											cRXbufferTCP += Encoding.Default.GetString(rxbytes, 0, (int)rcvCount);
+											cRispChiamante = cRXbufferTCP;
 											bEOF = true;
 										}
 									}
@@ -332,13 +332,13 @@ namespace FiscalPrinter
 															}
 															else if (i == 2)
 															{
-																cDatiSFB = cElabora.Substring(0, posizione).Trim().ToUpper();
+																cCodiceModello = cElabora.Substring(0, posizione).Trim().ToUpper();
 																this.Model = string.Empty;
-																// bComDataReceived is set only by the model/V2 check
+																// bFormatoEsteso is set only by the model/V2 check
 																// below. The department steps read it to decide
 																// whether the extended reply field 11 is present.
-																bComDataReceived = false;
-																switch(cDatiSFB)
+																bFormatoEsteso = false;
+																switch(cCodiceModello)
 																{
 																	case "TN":
 																		this.Model = "Hydra";
@@ -373,12 +373,12 @@ namespace FiscalPrinter
 																	// two serial characters; for example, "12345"
 																	// becomes "12EVR345".
 																	this.Serial_Number = this.Serial_Number.Substring(0, 2) + "EVR" + this.Serial_Number.Substring(2);
-																	bComDataReceived = true;
+																	bFormatoEsteso = true;
 																}
 																else if(cElabora.Substring(0,2).ToUpper() == "V2")
 																{
 																	this.Model += " RT";
-																	bComDataReceived = true;
+																	bFormatoEsteso = true;
 																	if(this.Serial_Number.Substring(0,2) == "91")
 																	{
 																		this.Serial_Number = "8A" + this.Serial_Number.Substring(2);
@@ -386,7 +386,7 @@ namespace FiscalPrinter
 																	// The model code is spliced in after the first two
 																	// characters; for example, serial "8A123" with code
 																	// "PD" becomes "8AMPD123".
-																	this.Serial_Number = this.Serial_Number.Substring(0, 2) + "M" + cDatiSFB + this.Serial_Number.Substring(2);
+																	this.Serial_Number = this.Serial_Number.Substring(0, 2) + "M" + cCodiceModello + this.Serial_Number.Substring(2);
 																}
 															}
 														}
@@ -418,10 +418,10 @@ namespace FiscalPrinter
 															// Rate strings are cut before ".00"; for example,
 															// "22.00" is stored as "22". Rates with other
 															// decimals are kept as received.
-															iPrimaRiga = cBuffer.IndexOf(".00");
-															if (iPrimaRiga > -1)
+															posDecimali = cBuffer.IndexOf(".00");
+															if (posDecimali > -1)
 															{
-																cBuffer = cBuffer.Substring(0, iPrimaRiga).Trim();
+																cBuffer = cBuffer.Substring(0, posDecimali).Trim();
 															}
 
 															if (i == 0)
@@ -454,11 +454,11 @@ namespace FiscalPrinter
 													posizione = cElabora.IndexOf('/');
 													if (posizione > -1)
 													{
-														// CheckRT[1] is the rate index 1..5 and maps to the
+														// CampiReparto[1] is the rate index 1..5 and maps to the
 														// rates read at step 2, so step 2 must run before
 														// any department step. An unknown index gives "0".
-														CheckRT = cElabora.Split('/');
-														cBuffer = CheckRT[1];
+														CampiReparto = cElabora.Split('/');
+														cBuffer = CampiReparto[1];
 														if (cBuffer == "1")
 														{
 															cBuffer = this.AliquotaIVA1;
@@ -484,12 +484,12 @@ namespace FiscalPrinter
 															cBuffer = "0";
 														}
 
-														if (bComDataReceived)
+														if (bFormatoEsteso)
 														{
 															// Index 11 is read only for the extended format; a
 															// shorter reply throws, and that department is left
 															// at its defaults.
-															cIvaN = CheckRT[11];
+															cIvaN = CampiReparto[11];
 														}
 														else
 														{
@@ -503,102 +503,102 @@ namespace FiscalPrinter
 																this.IVA_Reparto1N = cIvaN;
 																// Steps 3..22 map to departments 1..20; any other j
 																// is ignored.
-																this.Reparto1 = new DepartmentInfo(CheckRT);
+																this.Reparto1 = new DepartmentInfo(CampiReparto);
 																break;
 															case 4:
 																this.IVA_Reparto2 = cBuffer;
 																this.IVA_Reparto2N = cIvaN;
-																this.Reparto2 = new DepartmentInfo(CheckRT);
+																this.Reparto2 = new DepartmentInfo(CampiReparto);
 																break;
 															case 5:
 																this.IVA_Reparto3 = cBuffer;
 																this.IVA_Reparto3N = cIvaN;
-																this.Reparto3 = new DepartmentInfo(CheckRT);
+																this.Reparto3 = new DepartmentInfo(CampiReparto);
 																break;
 															case 6:
 																this.IVA_Reparto4 = cBuffer;
 																this.IVA_Reparto4N = cIvaN;
-																this.Reparto4 = new DepartmentInfo(CheckRT);
+																this.Reparto4 = new DepartmentInfo(CampiReparto);
 																break;
 															case 7:
 																this.IVA_Reparto5 = cBuffer;
 																this.IVA_Reparto5N = cIvaN;
-																this.Reparto5 = new DepartmentInfo(CheckRT);
+																this.Reparto5 = new DepartmentInfo(CampiReparto);
 																break;
 															case 8:
 																this.IVA_Reparto6 = cBuffer;
 																this.IVA_Reparto6N = cIvaN;
-																this.Reparto6 = new DepartmentInfo(CheckRT);
+																this.Reparto6 = new DepartmentInfo(CampiReparto);
 																break;
 															case 9:
 																this.IVA_Reparto7 = cBuffer;
 																this.IVA_Reparto7N = cIvaN;
-																this.Reparto7 = new DepartmentInfo(CheckRT);
+																this.Reparto7 = new DepartmentInfo(CampiReparto);
 																break;
 															case 10:
 																this.IVA_Reparto8 = cBuffer;
 																this.IVA_Reparto8N = cIvaN;
-																this.Reparto8 = new DepartmentInfo(CheckRT);
+																this.Reparto8 = new DepartmentInfo(CampiReparto);
 																break;
 															case 11:
 																this.IVA_Reparto9 = cBuffer;
 																this.IVA_Reparto9N = cIvaN;
-																this.Reparto9 = new DepartmentInfo(CheckRT);
+																this.Reparto9 = new DepartmentInfo(CampiReparto);
 																break;
 															case 12:
 																this.IVA_Reparto10 = cBuffer;
 																this.IVA_Reparto10N = cIvaN;
-																this.Reparto10 = new DepartmentInfo(CheckRT);
+																this.Reparto10 = new DepartmentInfo(CampiReparto);
 																break;
 															case 13:
 																this.IVA_Reparto11 = cBuffer;
 																this.IVA_Reparto11N = cIvaN;
-																this.Reparto11 = new DepartmentInfo(CheckRT);
+																this.Reparto11 = new DepartmentInfo(CampiReparto);
 																break;
 															case 14:
 																this.IVA_Reparto12 = cBuffer;
 																this.IVA_Reparto12N = cIvaN;
-																this.Reparto12 = new DepartmentInfo(CheckRT);
+																this.Reparto12 = new DepartmentInfo(CampiReparto);
 																break;
 															case 15:
 																this.IVA_Reparto13 = cBuffer;
 																this.IVA_Reparto13N = cIvaN;
-																this.Reparto13 = new DepartmentInfo(CheckRT);
+																this.Reparto13 = new DepartmentInfo(CampiReparto);
 																break;
 															case 16:
 																this.IVA_Reparto14 = cBuffer;
 																this.IVA_Reparto14N = cIvaN;
-																this.Reparto14 = new DepartmentInfo(CheckRT);
+																this.Reparto14 = new DepartmentInfo(CampiReparto);
 																break;
 															case 17:
 																this.IVA_Reparto15 = cBuffer;
 																this.IVA_Reparto15N = cIvaN;
-																this.Reparto15 = new DepartmentInfo(CheckRT);
+																this.Reparto15 = new DepartmentInfo(CampiReparto);
 																break;
 															case 18:
 																this.IVA_Reparto16 = cBuffer;
 																this.IVA_Reparto16N = cIvaN;
-																this.Reparto16 = new DepartmentInfo(CheckRT);
+																this.Reparto16 = new DepartmentInfo(CampiReparto);
 																break;
 															case 19:
 																this.IVA_Reparto17 = cBuffer;
 																this.IVA_Reparto17N = cIvaN;
-																this.Reparto17 = new DepartmentInfo(CheckRT);
+																this.Reparto17 = new DepartmentInfo(CampiReparto);
 																break;
 															case 20:
 																this.IVA_Reparto18 = cBuffer;
 																this.IVA_Reparto18N = cIvaN;
-																this.Reparto18 = new DepartmentInfo(CheckRT);
+																this.Reparto18 = new DepartmentInfo(CampiReparto);
 																break;
 															case 21:
 																this.IVA_Reparto19 = cBuffer;
 																this.IVA_Reparto19N = cIvaN;
-																this.Reparto19 = new DepartmentInfo(CheckRT);
+																this.Reparto19 = new DepartmentInfo(CampiReparto);
 																break;
 															case 22:
 																this.IVA_Reparto20 = cBuffer;
 																this.IVA_Reparto20N = cIvaN;
-																this.Reparto20 = new DepartmentInfo(CheckRT);
+																this.Reparto20 = new DepartmentInfo(CampiReparto);
 																break;
 															default:
 																break;

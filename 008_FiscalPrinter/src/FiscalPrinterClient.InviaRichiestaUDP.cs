@@ -19,23 +19,23 @@ namespace FiscalPrinter
             int NumeroTentativiCMD = 3;
             bool FlgErr = true;
             string Log_Messaggio = string.Empty;
-            int Pa = 0;
+            int m_Max = 0;
             string StrR = string.Empty;
-            string NomeModello = string.Empty;
+            string cIvaN = string.Empty;
 
             TimeSpan ts;
-            DateTime ch0, ch1;
+            DateTime dtIniEN, dtFinEN;
             byte[] ENQ = { (byte)5 };
             byte[] ACK = { (byte)6 };
             string Rep2 = string.Empty;
             string Aliquota = string.Empty;
-            int zz = 0;
-            int yy = 0;
-            int ff = 0;
+            int iCountTimeoutEnq = 0;
+            int posDecimali = 0;
+            int posizione = 0;
             bool tent = false;
-            bool r1 = false;
-            bool isVR = false;
-            string isRT2 = String.Empty;
+            bool DaRipetere = false;
+            bool bFormatoEsteso = false;
+            string cCodiceModello = String.Empty;
             // All outputs are reset before anything is sent, so a call that gives up part way
             // leaves empty strings and "0" for every value it did not reach, never values from an
             // earlier call.
@@ -98,24 +98,24 @@ namespace FiscalPrinter
             // to a command.
             long TimeOut_PrimoSend = 45000;
             long TimeOut_SecondoSend = 45000;
-            string[] sa;
+            string[] CampiReparto;
             ScriviLog(1, "Avvio richiesta Dati Iniziali alla stampante - DLL SF20_NET versione " + Versione, 0, 0);
-            // Pa is the last loop index. Pa 2 gives i 0..2, which are a/, v/ and e/. Pa 22 gives i
+            // m_Max is the last loop index. m_Max 2 gives i 0..2, which are a/, v/ and e/. m_Max 22 gives i
             // 0..22, which adds departments 1..20 at i 3..22.
-            Pa = 0 + 2;
+            m_Max = 0 + 2;
             if (nsele == 2)
             {
-                Pa = 0 + 22;
+                m_Max = 0 + 22;
             }
-            // The body moves i directly. i = Pa + 1 makes the i++ push it past Pa, so the loop
+            // The body moves i directly. i = m_Max + 1 makes the i++ push it past m_Max, so the loop
             // ends after the current pass. i = i - 1 cancels the i++, so the same command is sent
             // again.
-            for (int i = 0; i < Pa + 1; i++)
+            for (int i = 0; i < m_Max + 1; i++)
             {
-                // r1 and zz are per command: r1 marks a command being resent after a timeout, and
-                // zz counts ENQ timeouts for this command only.
-                r1 = false;
-                zz = 0;
+                // DaRipetere and iCountTimeoutEnq are per command: DaRipetere marks a command being resent after a timeout, and
+                // iCountTimeoutEnq counts ENQ timeouts for this command only.
+                DaRipetere = false;
+                iCountTimeoutEnq = 0;
                 if (i == 0)
                 {
                     comando = "a/"; //richiesta Modello e Serial Number
@@ -172,7 +172,7 @@ namespace FiscalPrinter
                             // previous exchange cannot be read as belonging to this one.
                             ClearPstatus(out Pstatus); //azzero i campi precedenti di Pstatus
                             Pstatus.CmdSent = "ENQ"; //Salvo solo comando
-                            ch0 = DateTime.Now; //partenza
+                            dtIniEN = DateTime.Now; //partenza
                             RXUdpClient.Send(ENQ, ENQ.Length); //Send di ENQ
                             // Busy-wait polling on Available. The loop ends on the first datagram
                             // or when the time limit passes.
@@ -211,8 +211,8 @@ namespace FiscalPrinter
                                 }
                                 if (TimeOut_PrimoSend > 0)
                                 {
-                                    ch1 = DateTime.Now; //arriva
-                                    ts = ch1.Subtract(ch0);
+                                    dtFinEN = DateTime.Now; //arriva
+                                    ts = dtFinEN.Subtract(dtIniEN);
                                     // Elapsed time is built from minutes, seconds and
                                     // milliseconds. 45 s shows as Seconds 45, Milliseconds 0,
                                     // which gives 45000 and meets the limit.
@@ -226,7 +226,7 @@ namespace FiscalPrinter
                                     }
                                 }
                             }
-                            // NAK or ERR to ENQ does not count toward zz; only timeouts do. The
+                            // NAK or ERR to ENQ does not count toward iCountTimeoutEnq; only timeouts do. The
                             // ENQ is sent again after 50 ms.
                             if (RispostaUDP == "NAK" || RispostaUDP == "ERR")
                             {
@@ -236,15 +236,15 @@ namespace FiscalPrinter
                             else if (Errore) //TIMEOUT!
                             {
                                 Errore = false;
-                                zz++;
+                                iCountTimeoutEnq++;
                                 // Two ENQ timeouts on the same command give up the whole request.
-                                // i is pushed past Pa so no later command is tried.
-                                if (zz == 2)
+                                // i is pushed past m_Max so no later command is tried.
+                                if (iCountTimeoutEnq == 2)
                                 {
                                     ScriviLog(2, "Abbandono InviaRichiestaUDP per Timeout Risposta a ENQ", 0, 0);
                                     FlgErr = false;
                                     ReplyExt = "Timeout risposta a ENQ.";
-                                    i = Pa + 1;
+                                    i = m_Max + 1;
                                     tent = false;
                                     break;
                                 }
@@ -271,7 +271,7 @@ namespace FiscalPrinter
                                 RXbufferUDP = "";
                                 ClearPstatus(out Pstatus); //azzero i campi precedenti di Pstatus
                                 Pstatus.CmdSent = comando; //Salvo solo comando
-                                ch0 = DateTime.Now; //partenza
+                                dtIniEN = DateTime.Now; //partenza
                                 RXUdpClient.Send(buffer, buffer.Length);
                                 Errore = false;
                                 // Two flags are tracked because the ACK and the framed reply may
@@ -335,8 +335,8 @@ namespace FiscalPrinter
                                     }
                                     if (TimeOut_SecondoSend > 0)
                                     {
-                                        ch1 = DateTime.Now; //arriva
-                                        ts = ch1.Subtract(ch0);
+                                        dtFinEN = DateTime.Now; //arriva
+                                        ts = dtFinEN.Subtract(dtIniEN);
                                         if (ts.Minutes * 60 * 1000 + ts.Seconds * 1000 + ts.Milliseconds >= TimeOut_SecondoSend)
                                         {
                                             //non ricevuto più nulla, e transazione chiusa, restituisco risultato
@@ -355,7 +355,7 @@ namespace FiscalPrinter
                                 }
                                 else if (Errore)
                                 {
-                                    r1 = false;
+                                    DaRipetere = false;
                                     Errore = false;
                                     // NumeroTentativiCMD is not reset per command, only after a
                                     // good reply. Three timeouts in a row across the current
@@ -364,8 +364,8 @@ namespace FiscalPrinter
                                     {
                                         ScriviLog(2, "Timeout Risposta a comando! Ripeto il Comando", 0, 0);
                                         NumeroTentativiCMD -= 1;
-                                        r1 = true;
-                                        // r1 true tells the check below not to treat this pass as
+                                        DaRipetere = true;
+                                        // DaRipetere true tells the check below not to treat this pass as
                                         // a reply, and i - 1 makes the for loop redo this command,
                                         // ENQ included.
                                         i = i - 1;
@@ -373,7 +373,7 @@ namespace FiscalPrinter
                                     }
                                     else
                                     {
-                                        i = Pa + 1;
+                                        i = m_Max + 1;
                                         ScriviLog(2, "Timeout Risposta a comando! Terminati i tentativi. Abbandono la richiesta dati", 0, 0);
                                         RispostaRS232 = "";
                                         FlgErr = false;
@@ -383,14 +383,14 @@ namespace FiscalPrinter
                                 }
                                 else
                                 {
-                                    r1 = false;
+                                    DaRipetere = false;
                                     FlgErr = true;
                                     tent = false;
                                 }
                             }
                             // The ACK back to the printer is sent only for a reply that arrived. A
-                            // resend (r1) or an abandoned request sends nothing.
-                            if ((FlgErr) & (!r1))
+                            // resend (DaRipetere) or an abandoned request sends nothing.
+                            if ((FlgErr) & (!DaRipetere))
                             {
                                 //Risposta OK
                                 NumeroTentativiCMD = 3;
@@ -427,23 +427,23 @@ namespace FiscalPrinter
                                         // The a/ reply is read as five '/'-ended fields. Field 0
                                         // is the serial, field 2 is a two-letter model code, and
                                         // field 4 is checked for a "V2" prefix. Missing fields are
-                                        // skipped, since ff stays -1 and Rep2 is not advanced.
+                                        // skipped, since posizione stays -1 and Rep2 is not advanced.
                                         for (int j = 0; j < 5; j++)
                                         {
-                                            ff = Rep2.IndexOf('/');
-                                            if (ff > -1)
+                                            posizione = Rep2.IndexOf('/');
+                                            if (posizione > -1)
                                             {
                                                 if (j == 0)
-                                                    Serial_Number = Rep2.Substring(0, ff).Trim();
+                                                    Serial_Number = Rep2.Substring(0, posizione).Trim();
                                                 if (j == 2)
                                                 {
-                                                    isRT2 = Rep2.Substring(0, ff).Trim().ToUpper();
+                                                    cCodiceModello = Rep2.Substring(0, posizione).Trim().ToUpper();
                                                     Model = string.Empty;
-                                                    isVR = false;
+                                                    bFormatoEsteso = false;
                                                     // A code not listed leaves Model empty. An empty
                                                     // Model also skips the condition-code constant
                                                     // update after the loop.
-                                                    switch (isRT2)
+                                                    switch (cCodiceModello)
                                                     {
                                                         case "TN":
                                                             Model = "Hydra";
@@ -474,12 +474,12 @@ namespace FiscalPrinter
                                                     {
                                                         // Example: serial "12345678" becomes "12EVR345678".
                                                         Serial_Number = Serial_Number.Substring(0, 2) + "EVR" + Serial_Number.Substring(2);
-                                                        isVR = true;
+                                                        bFormatoEsteso = true;
                                                     }
                                                     else if (Rep2.Substring(0, 2).ToUpper() == "V2")
                                                     {
                                                         Model = Model + " RT";
-                                                        isVR = true;
+                                                        bFormatoEsteso = true;
                                                         if (Serial_Number.Substring(0, 2) == "91")
                                                         {
                                                             // A serial starting "91" first has those two chars
@@ -487,10 +487,10 @@ namespace FiscalPrinter
                                                             // becomes "8A123456", then "8AMTN123456".
                                                             Serial_Number = "8A" + Serial_Number.Substring(2);
                                                         }
-                                                        Serial_Number = Serial_Number.Substring(0, 2) + "M" + isRT2 + Serial_Number.Substring(2);
+                                                        Serial_Number = Serial_Number.Substring(0, 2) + "M" + cCodiceModello + Serial_Number.Substring(2);
                                                     }
                                                 }
-                                                Rep2 = Rep2.Substring(ff + 1);
+                                                Rep2 = Rep2.Substring(posizione + 1);
                                             }
                                         }
                                         // tent is already false at this point; setting it again
@@ -501,12 +501,12 @@ namespace FiscalPrinter
                                     else if (i == 1)
                                     {
                                         FW_Version = string.Empty;
-                                        ff = Rep2.IndexOf('/');
-                                        if (ff > -1)
+                                        posizione = Rep2.IndexOf('/');
+                                        if (posizione > -1)
                                         {
                                             // Only the first '/'-ended field is kept; a reply with
                                             // no '/' leaves FW_Version empty.
-                                            FW_Version = Rep2.Substring(0, ff).Trim();
+                                            FW_Version = Rep2.Substring(0, posizione).Trim();
                                         }
                                         FlgErr = true;
                                         tent = false;
@@ -515,17 +515,17 @@ namespace FiscalPrinter
                                     {
                                         for (int j = 0; j < 5; j++)
                                         {
-                                            ff = Rep2.IndexOf('/');
-                                            if (ff > -1)
+                                            posizione = Rep2.IndexOf('/');
+                                            if (posizione > -1)
                                             {
-                                                Aliquota = Rep2.Substring(0, ff);
+                                                Aliquota = Rep2.Substring(0, posizione);
                                                 // Whole-number rates lose their decimals: "22.00"
                                                 // becomes "22", while "10.50" is kept as is. Any
                                                 // text after ".00" is cut too.
-                                                yy = Aliquota.IndexOf(".00");
-                                                if (yy > -1)
+                                                posDecimali = Aliquota.IndexOf(".00");
+                                                if (posDecimali > -1)
                                                 {
-                                                    Aliquota = Aliquota.Substring(0, yy).Trim();
+                                                    Aliquota = Aliquota.Substring(0, posDecimali).Trim();
                                                 }
                                                 // Rates with fewer than five fields keep "0" for the
                                                 // missing positions.
@@ -539,22 +539,22 @@ namespace FiscalPrinter
                                                     AliquotaIVA4 = Aliquota;
                                                 else if (j == 4)
                                                     AliquotaIVA5 = Aliquota;
-                                                Rep2 = Rep2.Substring(ff + 1);
+                                                Rep2 = Rep2.Substring(posizione + 1);
                                             }
                                         }
                                         tent = false;
                                     }
                                     else //risposta a :/nnn/ dati reparto n
                                     {
-                                        ff = Rep2.IndexOf('/');
-                                        if (ff > -1)
+                                        posizione = Rep2.IndexOf('/');
+                                        if (posizione > -1)
                                         {
                                             // Field 1 of a department reply is a VAT index from 1
                                             // to 5, resolved against the rates read by e/. This is
                                             // why e/ must run before any department command. Any
                                             // other value gives "0".
-                                            sa = Rep2.Split('/');
-                                            Aliquota = sa[1];
+                                            CampiReparto = Rep2.Split('/');
+                                            Aliquota = CampiReparto[1];
                                             if (Aliquota == "1")
                                             {
                                                 Aliquota = AliquotaIVA1;
@@ -579,16 +579,16 @@ namespace FiscalPrinter
                                             {
                                                 Aliquota = "0";
                                             }
-                                            // isVR is set only while parsing the a/ reply of this
+                                            // bFormatoEsteso is set only while parsing the a/ reply of this
                                             // same call. When it is true, the reply must have at
                                             // least 12 fields, because index 11 is read.
-                                            if (isVR)
+                                            if (bFormatoEsteso)
                                             {
-                                                NomeModello = sa[11];
+                                                cIvaN = CampiReparto[11];
                                             }
                                             else
                                             {
-                                                NomeModello = "0";
+                                                cIvaN = "0";
                                             }
                                             // i maps to department i - 2: case 3 fills department
                                             // 1 and case 22 fills department 20. The full split
@@ -598,141 +598,141 @@ namespace FiscalPrinter
                                                 case 3:
                                                     {
                                                         IVA_Reparto1 = Aliquota;
-                                                        IVA_Reparto1N = NomeModello;
-                                                        Reparto1 = new DepartmentInfo(sa);
+                                                        IVA_Reparto1N = cIvaN;
+                                                        Reparto1 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 4:
                                                     {
                                                         IVA_Reparto2 = Aliquota;
-                                                        IVA_Reparto2N = NomeModello;
-                                                        Reparto2 = new DepartmentInfo(sa);
+                                                        IVA_Reparto2N = cIvaN;
+                                                        Reparto2 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 5:
                                                     {
                                                         IVA_Reparto3 = Aliquota;
-                                                        IVA_Reparto3N = NomeModello;
-                                                        Reparto3 = new DepartmentInfo(sa);
+                                                        IVA_Reparto3N = cIvaN;
+                                                        Reparto3 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 6:
                                                     {
                                                         IVA_Reparto4 = Aliquota;
-                                                        IVA_Reparto4N = NomeModello;
-                                                        Reparto4 = new DepartmentInfo(sa);
+                                                        IVA_Reparto4N = cIvaN;
+                                                        Reparto4 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 7:
                                                     {
                                                         IVA_Reparto5 = Aliquota;
-                                                        IVA_Reparto5N = NomeModello;
-                                                        Reparto5 = new DepartmentInfo(sa);
+                                                        IVA_Reparto5N = cIvaN;
+                                                        Reparto5 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 8:
                                                     {
                                                         IVA_Reparto6 = Aliquota;
-                                                        IVA_Reparto6N = NomeModello;
-                                                        Reparto6 = new DepartmentInfo(sa);
+                                                        IVA_Reparto6N = cIvaN;
+                                                        Reparto6 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 9:
                                                     {
                                                         IVA_Reparto7 = Aliquota;
-                                                        IVA_Reparto7N = NomeModello;
-                                                        Reparto7 = new DepartmentInfo(sa);
+                                                        IVA_Reparto7N = cIvaN;
+                                                        Reparto7 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 10:
                                                     {
                                                         IVA_Reparto8 = Aliquota;
-                                                        IVA_Reparto8N = NomeModello;
-                                                        Reparto8 = new DepartmentInfo(sa);
+                                                        IVA_Reparto8N = cIvaN;
+                                                        Reparto8 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 11:
                                                     {
                                                         IVA_Reparto9 = Aliquota;
-                                                        IVA_Reparto9N = NomeModello;
-                                                        Reparto9 = new DepartmentInfo(sa);
+                                                        IVA_Reparto9N = cIvaN;
+                                                        Reparto9 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 12:
                                                     {
                                                         IVA_Reparto10 = Aliquota;
-                                                        IVA_Reparto10N = NomeModello;
-                                                        Reparto10 = new DepartmentInfo(sa);
+                                                        IVA_Reparto10N = cIvaN;
+                                                        Reparto10 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 13:
                                                     {
                                                         IVA_Reparto11 = Aliquota;
-                                                        IVA_Reparto11N = NomeModello;
-                                                        Reparto11 = new DepartmentInfo(sa);
+                                                        IVA_Reparto11N = cIvaN;
+                                                        Reparto11 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 14:
                                                     {
                                                         IVA_Reparto12 = Aliquota;
-                                                        IVA_Reparto12N = NomeModello;
-                                                        Reparto12 = new DepartmentInfo(sa);
+                                                        IVA_Reparto12N = cIvaN;
+                                                        Reparto12 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 15:
                                                     {
                                                         IVA_Reparto13 = Aliquota;
-                                                        IVA_Reparto13N = NomeModello;
-                                                        Reparto13 = new DepartmentInfo(sa);
+                                                        IVA_Reparto13N = cIvaN;
+                                                        Reparto13 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 16:
                                                     {
                                                         IVA_Reparto14 = Aliquota;
-                                                        IVA_Reparto14N = NomeModello;
-                                                        Reparto14 = new DepartmentInfo(sa);
+                                                        IVA_Reparto14N = cIvaN;
+                                                        Reparto14 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 17:
                                                     {
                                                         IVA_Reparto15 = Aliquota;
-                                                        IVA_Reparto15N = NomeModello;
-                                                        Reparto15 = new DepartmentInfo(sa);
+                                                        IVA_Reparto15N = cIvaN;
+                                                        Reparto15 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 18:
                                                     {
                                                         IVA_Reparto16 = Aliquota;
-                                                        IVA_Reparto16N = NomeModello;
-                                                        Reparto16 = new DepartmentInfo(sa);
+                                                        IVA_Reparto16N = cIvaN;
+                                                        Reparto16 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 19:
                                                     {
                                                         IVA_Reparto17 = Aliquota;
-                                                        IVA_Reparto17N = NomeModello;
-                                                        Reparto17 = new DepartmentInfo(sa);
+                                                        IVA_Reparto17N = cIvaN;
+                                                        Reparto17 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 20:
                                                     {
                                                         IVA_Reparto18 = Aliquota;
-                                                        IVA_Reparto18N = NomeModello;
-                                                        Reparto18 = new DepartmentInfo(sa);
+                                                        IVA_Reparto18N = cIvaN;
+                                                        Reparto18 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 21:
                                                     {
                                                         IVA_Reparto19 = Aliquota;
-                                                        IVA_Reparto19N = NomeModello;
-                                                        Reparto19 = new DepartmentInfo(sa);
+                                                        IVA_Reparto19N = cIvaN;
+                                                        Reparto19 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                                 case 22:
                                                     {
                                                         IVA_Reparto20 = Aliquota;
-                                                        IVA_Reparto20N = NomeModello;
-                                                        Reparto20 = new DepartmentInfo(sa);
+                                                        IVA_Reparto20N = cIvaN;
+                                                        Reparto20 = new DepartmentInfo(CampiReparto);
                                                         break;
                                                     }
                                             }
@@ -766,9 +766,9 @@ namespace FiscalPrinter
                                     {
                                         FlgErr = false;
                                         ReplyExt = "Fine Carta.";
-                                        i = Pa + 1;
+                                        i = m_Max + 1;
                                         tent = false;
-                                        // break leaves the send loop; i = Pa + 1 then ends the for
+                                        // break leaves the send loop; i = m_Max + 1 then ends the for
                                         // loop.
                                         break;
                                     }
@@ -789,7 +789,7 @@ namespace FiscalPrinter
                                     {
                                         FlgErr = false;
                                         ReplyExt = "Sportello aperto.";
-                                        i = Pa + 1;
+                                        i = m_Max + 1;
                                         tent = false;
                                         break;
                                     }
@@ -810,7 +810,7 @@ namespace FiscalPrinter
                                     {
                                         FlgErr = false;
                                         ReplyExt = "Display disconnesso.";
-                                        i = Pa + 1;
+                                        i = m_Max + 1;
                                         tent = false;
                                         break;
                                     }
@@ -828,7 +828,7 @@ namespace FiscalPrinter
                                         ScriviLog(2, "Condizione stampante : stampante non disponibile.", 0, 0);
                                     }
                                     FlgErr = false;
-                                    i = Pa + 1;
+                                    i = m_Max + 1;
                                     tent = false;
                                     break;
                                 }
@@ -844,7 +844,7 @@ namespace FiscalPrinter
                                     FlgErr = false;
                                     ReplyExt = PostActionError;
                                     ScriviLog(2, "Condizione stampante : " + ReplyExt + ".", 0, 0);
-                                    i = Pa + 1;
+                                    i = m_Max + 1;
                                     tent = false;
                                     break;
                                 }
@@ -856,7 +856,7 @@ namespace FiscalPrinter
                         ScriviLog(2, "Errore in InviaRichiestaUDP: " + ex.Message, 0, 0);
                         FlgErr = false;
                         ReplyExt = "Errore comunicazione: " + ex.Message;
-                        i = Pa + 1;
+                        i = m_Max + 1;
                     }
                 }
             }//for
