@@ -217,7 +217,7 @@ namespace FiscalPrinter
 									if (this.netstream.DataAvailable == true)
 									{
 										reader = new BinaryReader(this.netstream);
-										long rcvCount = reader.Read(rxbytes, 0, rxbytes.Length);
+										int rcvCount = reader.Read(rxbytes, 0, rxbytes.Length);
 										// A read of zero bytes means the peer closed the socket,
 										// so the run stops and the service is marked inactive,
 										// forcing a reconnect on the next call.
@@ -239,7 +239,7 @@ namespace FiscalPrinter
 										}
 										else
 										{
-											cRXbufferTCP += Encoding.Default.GetString(rxbytes, 0, (int)rcvCount);
+											cRXbufferTCP += Encoding.Default.GetString(rxbytes, 0, rcvCount);
 											cRispChiamante = cRXbufferTCP;
 											bEOF = true;
 										}

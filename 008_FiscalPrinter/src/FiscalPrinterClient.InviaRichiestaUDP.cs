@@ -25,8 +25,8 @@ namespace FiscalPrinter
 
             TimeSpan ts;
             DateTime dtIniEN, dtFinEN;
-            byte[] ENQ = { (byte)5 };
-            byte[] ACK = { (byte)6 };
+            byte[] ENQ = { 5 };
+            byte[] ACK = { 6 };
             string Rep2 = string.Empty;
             string Aliquota = string.Empty;
             int iCountTimeoutEnq = 0;
