@@ -676,8 +676,7 @@ namespace FiscalPrinter
             // gives 116..120, five receipts. If k=3, the range is 1..3.
             if (k >= numeroDocumento)
             {
-                int temp = k - numeroDocumento;
-                valore_1 = temp + 1;
+                valore_1 = k - numeroDocumento + 1;
             }
             else
             {

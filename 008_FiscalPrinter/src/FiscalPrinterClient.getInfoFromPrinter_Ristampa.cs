@@ -145,7 +145,7 @@ namespace FiscalPrinter
 
                 string stNumSeriale = stCmdAnsw[0].Trim();
                 string model = stCmdAnsw[2].Trim();
-                string hydraV2 = stCmdAnsw[4].Trim();
+                string flagV2 = stCmdAnsw[4].Trim();
 
                 // A serial number set on the client always wins over the one the printer reports.
                 // Only when it is blank is a serial built from the reply, with a prefix depending
@@ -154,7 +154,7 @@ namespace FiscalPrinter
                     aStInfo[1] = this.Serial_Number;
                 else if (model.Equals("VR"))
                     aStInfo[1] = "8AEVR" + stNumSeriale.Substring(2);
-                else if (hydraV2.Equals("V2"))
+                else if (flagV2.Equals("V2"))
                     aStInfo[1] = "8AM" + model + stNumSeriale.Substring(2);
                 else
                     aStInfo[1] = stNumSeriale;
@@ -167,37 +167,37 @@ namespace FiscalPrinter
                         aStInfo[0] = "Aura RT";
                         break;
                     case "TN":
-                        if (hydraV2.Equals("V2"))
+                        if (flagV2.Equals("V2"))
                             aStInfo[0] = "Hydra RT";
                         else
                             aStInfo[0] = "Hydra";
                         break;
                     case "PD":
-                        if (hydraV2.Equals("V2"))
+                        if (flagV2.Equals("V2"))
                             aStInfo[0] = "Helios RT";
                         else
                             aStInfo[0] = "Helios";
                         break;
                     case "CA":
-                        if (hydraV2.Equals("V2"))
+                        if (flagV2.Equals("V2"))
                             aStInfo[0] = "EdoPlus RT";
                         else
                             aStInfo[0] = "EdoPlus";
                         break;
                     case "AB":
-                        if (hydraV2.Equals("V2"))
+                        if (flagV2.Equals("V2"))
                             aStInfo[0] = "SKY tp07FR RT";
                         else
                             aStInfo[0] = "SKY tp07FR";
                         break;
                     case "AA":
-                        if (hydraV2.Equals("V2"))
+                        if (flagV2.Equals("V2"))
                             aStInfo[0] = "SKY tp07F RT";
                         else
                             aStInfo[0] = "SKY tp07F";
                         break;
                     case "NA":
-                        if (hydraV2.Equals("V2"))
+                        if (flagV2.Equals("V2"))
                             aStInfo[0] = "AxonOne RT";
                         else
                             aStInfo[0] = "AxonOne";
