@@ -60,7 +60,7 @@ namespace FiscalPrinter
             // With nsele other than 2 only steps 0 to 2 run. With nsele 2, steps 3 to 22 map to
             // departments 1 to 20, since ind - 2 gives the department number.
             int m_Max = 2;
-            if (nsele == 2)
+            if (nsele == RequestTipo.Info_IvaReparti)
             {
                 m_Max = 22;
             }

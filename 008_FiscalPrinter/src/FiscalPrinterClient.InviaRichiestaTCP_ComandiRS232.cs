@@ -153,7 +153,7 @@ namespace FiscalPrinter
 				// Steps run from 0 to nComandi inclusive: 3 steps (a/, v/, e/) by default, 23 when
 				// nsele is 2, of which steps 3..22 query departments 1..20.
 				nComandi = 2;
-				if (nsele == 2)
+				if (nsele == RequestTipo.Info_IvaReparti)
 				{
 					nComandi = 22;
 				}

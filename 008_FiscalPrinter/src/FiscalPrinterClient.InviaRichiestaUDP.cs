@@ -103,7 +103,7 @@ namespace FiscalPrinter
             // m_Max is the last loop index. m_Max 2 gives i 0..2, which are a/, v/ and e/. m_Max 22 gives i
             // 0..22, which adds departments 1..20 at i 3..22.
             m_Max = 0 + 2;
-            if (nsele == 2)
+            if (nsele == RequestTipo.Info_IvaReparti)
             {
                 m_Max = 0 + 22;
             }
