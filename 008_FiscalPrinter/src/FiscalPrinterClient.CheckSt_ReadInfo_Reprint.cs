@@ -66,7 +66,7 @@ namespace FiscalPrinter
                 // command reply wait, and timRP is the TCP reply wait.
                 long timAR = 2000, timAC = 2000, timRP = 2000;
 
-                byte[] buf1 = Encoding.Default.GetBytes(Cmd);
+                byte[] sendBytes = Encoding.Default.GetBytes(Cmd);
 
                 switch (Dest)
                 {
@@ -176,7 +176,7 @@ namespace FiscalPrinter
                                 TransmissionRicevuta = true;
                                 FrameRX = string.Empty;
                                 tDataora = System.DateTime.Now;
-                                MSCOMM1.Write(buf1, 0, buf1.Length);
+                                MSCOMM1.Write(sendBytes, 0, sendBytes.Length);
                                 TempoTrasc = 0;
                                 Timeout = false;
                                 // The loop runs while either flag is set. Receiving ACK clears
@@ -396,7 +396,7 @@ namespace FiscalPrinter
                                 TransmissionRicevuta = true;
                                 FrameRX = string.Empty;
                                 tDataora = System.DateTime.Now;
-                                RXUdpClient.Send(buf1, buf1.Length);
+                                RXUdpClient.Send(sendBytes, sendBytes.Length);
                                 TempoTrasc = 0;
                                 Timeout = false;
                                 while (ProcessoTerminato | TransmissionRicevuta)
@@ -541,7 +541,7 @@ namespace FiscalPrinter
                                     if (netstream.CanWrite == true)
                                     {
                                         BinaryWriter writer = new BinaryWriter(netstream);
-                                        writer.Write(buf1, 0, buf1.Length);
+                                        writer.Write(sendBytes, 0, sendBytes.Length);
                                     }
                                     else { tWriteNOK = true; }
 
