@@ -807,9 +807,9 @@ Public Class FiskalySignIT
     Public Function fs_scontrino(ByRef nDocumento As Integer, ByRef sPagamento As String, ByRef oTableItem As DataTable, ByRef sClientSystemId As String) As ReceiptResponse
 
         Dim res As New ReceiptResponse()
-        ' sa always targets the live endpoint with this instance's key and secret. The token it
+        ' sa targets the same endpoint as this instance, with this instance's key and secret. The token it
         ' obtains is stored on sa, so this instance's _bearerToken is left as it was.
-        Dim sa As New FiskalySignIT(_apiKey, _apiSecret, False)
+        Dim sa As New FiskalySignIT(_apiKey, _apiSecret, _baseUrl = BASE_URL_SANDBOX)
         ' Se non ho gia imposto il token, lo creo qui
         Dim tokenResult = sa.CreateToken()
 
@@ -878,7 +878,7 @@ Public Class FiskalySignIT
 
             Next
 
-            rec.TotalAmount = 0
+            rec.TotalAmount = nTotaleScontrino
             rec.TotalAmountExcludingVat = nTotaleBaseImpVence
             rec.TotalVatAmount = nTotaleVenceScontrino
 
