@@ -150,9 +150,12 @@ Public Class frmCashGloryV2
 
     Private Sub clsBrueBoxService_ChangeOperationCompleted(ByVal sender As Object, ByVal e As com.glory.fcc.service.ChangeOperationCompletedEventArgs) Handles clsBrueBoxService.ChangeOperationCompleted
 
-        ' A failed async completion is ignored. The form stays open and the poll timer keeps
-        ' running.
+        ' A failed async completion stops the poll timer and shows the error.
         If Not IsNothing(e.Error) Then
+            Me.tTimerPay.Enabled = False
+            Me.picStatus.BackColor = Color.Red
+            Me.lblLog.Text = e.Error.Message.ToString.ToUpper
+            Me.lblLog.Visible = True
             Exit Sub
         End If
 
@@ -218,6 +221,12 @@ Public Class frmCashGloryV2
         Dim contaPrelevamenti As Integer
         Dim monete As Decimal = 0
         Dim banconote As Decimal = 0
+
+        If Not IsNothing(e.Error) Then
+            Me.picStatus.BackColor = Color.Red
+            Me.lblLog.Text = e.Error.Message.ToString.ToUpper
+            Exit Sub
+        End If
 
         ' A non-zero result leaves here before InitPay, so the payment never starts and the form
         ' waits for the cashier.
