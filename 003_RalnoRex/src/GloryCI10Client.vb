@@ -225,9 +225,13 @@ Public Class GloryCI10Client
         ' ContentLength is the UTF-8 byte count, not the character count, and it must be set
         ' before GetRequestStream is called.
         request.ContentLength = buffer.Length
-        Using stream = request.GetRequestStream()
-            stream.Write(buffer, 0, buffer.Length)
-        End Using
+        Try
+            Using stream = request.GetRequestStream()
+                stream.Write(buffer, 0, buffer.Length)
+            End Using
+        Catch ex As WebException
+            Throw New GloryConnectionException("Errore di connessione: " & ex.Message, ex)
+        End Try
 
         Return ReadResponse(Of T)(request)
     End Function
