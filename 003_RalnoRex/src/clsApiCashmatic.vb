@@ -133,6 +133,9 @@ Public Class clsApiCashmatic
             Return 0
         End Try
 
+        If oInit Is Nothing Then
+            Return 0
+        End If
         Return oInit.code
     End Function
     Public Function cmCancelPayment() As Int64
@@ -159,6 +162,9 @@ Public Class clsApiCashmatic
             Return 0
         End Try
 
+        If oInit Is Nothing Then
+            Return 0
+        End If
         Return oInit.code
     End Function
     Public Function cmActiveTransaction() As cmCurrentPayment
