@@ -1,5 +1,6 @@
 Imports System
 Imports System.IO
+Imports System.Collections.Generic
 Imports System.Xml
 Imports System.Xml.Linq
 
@@ -230,6 +231,7 @@ Public Class clsFatturaPA
 
         Dim xiDatiBeniServizi As XElement = <DatiBeniServizi></DatiBeniServizi>
         Dim cDettaglioLinee As New Collection
+        Dim dicRiepilogo As New Dictionary(Of Decimal, Decimal)
         Dim i As Integer = 0
         For i = 0 To dtArtDett.Rows.Count - 1
             ' 10 is the fallback rate when IvaArticolo is null or cannot convert to Decimal.
@@ -240,13 +242,20 @@ Public Class clsFatturaPA
 
             End Try
 
+            Dim decTotLinea As Decimal = Math.Round(CDec(dtArtDett.Rows(i).Item("Prezzo")) * CDec(dtArtDett.Rows(i).Item("Quantita")), 2, MidpointRounding.AwayFromZero)
+            If dicRiepilogo.ContainsKey(decIvaPrg) Then
+                dicRiepilogo(decIvaPrg) += decTotLinea
+            Else
+                dicRiepilogo.Add(decIvaPrg, decTotLinea)
+            End If
+
             'Natura
             Dim aDettaglioLinee As XElement = <DettaglioLinee>
                                                   <NumeroLinea><%= (i + 1) %></NumeroLinea>
                                                   <Descrizione><%= dtArtDett.Rows(i).Item("Articolo").ToString %></Descrizione>
-                                                  <Quantita><%= FormatNumber(dtArtDett.Rows(i).Item("Quantita"), 2).ToString.Replace(",", ".") %></Quantita>
-                                                  <PrezzoUnitario><%= FormatNumber(dtArtDett.Rows(i).Item("Prezzo"), 2).ToString.Replace(",", ".") %></PrezzoUnitario>
-                                                  <PrezzoTotale><%= FormatNumber(dtArtDett.Rows(i).Item("Prezzo") * dtArtDett.Rows(i).Item("Quantita"), 2).ToString.Replace(",", ".") %></PrezzoTotale>
+                                                  <Quantita><%= FormatNumber(dtArtDett.Rows(i).Item("Quantita"), 2, , , TriState.False).ToString.Replace(",", ".") %></Quantita>
+                                                  <PrezzoUnitario><%= FormatNumber(dtArtDett.Rows(i).Item("Prezzo"), 2, , , TriState.False).ToString.Replace(",", ".") %></PrezzoUnitario>
+                                                  <PrezzoTotale><%= FormatNumber(dtArtDett.Rows(i).Item("Prezzo") * dtArtDett.Rows(i).Item("Quantita"), 2, , , TriState.False).ToString.Replace(",", ".") %></PrezzoTotale>
                                                   <AliquotaIVA><%= FormatNumber(decIvaPrg, 2).ToString.Replace(",", ".") %></AliquotaIVA>
                                               </DettaglioLinee>
             ' A zero or negative rate adds Natura N1 after AliquotaIVA.
@@ -257,16 +266,30 @@ Public Class clsFatturaPA
 
             xiDatiBeniServizi.Add(aDettaglioLinee)
         Next
-        ' The summary is one block at a fixed 10.00 rate. Its amounts come from the document's
-        ' Imponibile and Iva fields, not from the line totals.
+        ' The summary has one block per line rate. Line prices include VAT: with one rate the
+        ' block takes the document's Imponibile and Iva, with several each rate's line total is
+        ' split into taxable and tax.
         Dim dec_Prz2 As String = "10.00"
 
-        xiDatiBeniServizi.Add(<DatiRiepilogo>
-                                  <AliquotaIVA><%= dec_Prz2 %></AliquotaIVA>
-                                  <ImponibileImporto><%= dtFattura.Rows(0).Item("Imponibile").ToString.Replace(",", ".") %></ImponibileImporto>
-                                  <Imposta><%= dtFattura.Rows(0).Item("Iva").ToString.Replace(",", ".") %></Imposta>
-                                  <EsigibilitaIVA>D</EsigibilitaIVA>
-                              </DatiRiepilogo>)
+        For Each kvIva As KeyValuePair(Of Decimal, Decimal) In dicRiepilogo
+            dec_Prz2 = FormatNumber(kvIva.Key, 2, , , TriState.False).Replace(",", ".")
+            Dim xeRiepilogo As XElement = <DatiRiepilogo>
+                                              <AliquotaIVA><%= dec_Prz2 %></AliquotaIVA>
+                                          </DatiRiepilogo>
+            If kvIva.Key <= 0 Then
+                xeRiepilogo.Add(<Natura>N1</Natura>)
+            End If
+            Dim sImponibile As String = dtFattura.Rows(0).Item("Imponibile").ToString.Replace(",", ".")
+            Dim sImposta As String = dtFattura.Rows(0).Item("Iva").ToString.Replace(",", ".")
+            If dicRiepilogo.Count > 1 Then
+                sImponibile = FormatNumber(ScorporaIva(kvIva.Value, kvIva.Key, 2), 2, , , TriState.False).Replace(",", ".")
+                sImposta = FormatNumber(kvIva.Value - ScorporaIva(kvIva.Value, kvIva.Key, 2), 2, , , TriState.False).Replace(",", ".")
+            End If
+            xeRiepilogo.Add(<ImponibileImporto><%= sImponibile %></ImponibileImporto>)
+            xeRiepilogo.Add(<Imposta><%= sImposta %></Imposta>)
+            xeRiepilogo.Add(<EsigibilitaIVA>D</EsigibilitaIVA>)
+            xiDatiBeniServizi.Add(xeRiepilogo)
+        Next
 
         'Pagamento
         Dim sModalitaPagamento As String = String.Empty
