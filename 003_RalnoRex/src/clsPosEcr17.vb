@@ -148,6 +148,7 @@ Public Class clsPosEcr17
             _client.ReceiveTimeout = ACK_TIMEOUT_MS
             _stream = _client.GetStream()
         Catch ex As Exception
+            Try : _client.Close() : Catch : End Try
             risultato.Messaggio = "Impossibile connettersi al POS: " & ex.Message
             Return risultato
         End Try
@@ -160,7 +161,7 @@ Public Class clsPosEcr17
             ' ----------------------------------------------------------------
             ' 2. Heartbeat PB02 – comunica alla stazione l'intenzione di
             '    inviare dati. La risposta del POS viene letta con timeout
-            '    breve e scritta solo nel log di debug.
+            '    breve, scritta nel log di debug e usata per la verifica versione.
             ' ----------------------------------------------------------------
             Dim pbId02 As String = GetTxNum()
             ' The header is 12 characters: version (3), type (1), action (2), code (3), id (3).
@@ -172,33 +173,45 @@ Public Class clsPosEcr17
             ' Invia heartbeat
             Dim pbAck As Boolean = InviaFrame(pbFrame, ACK_TIMEOUT_MS)
 
-            ' Leggi eventuale risposta/prompt spontanea (solo debug, ignorata)
+            ' Leggi eventuale risposta/prompt spontanea (debug e verifica versione)
+            Dim risposta As String = Nothing
             If pbAck Then
                 ' No timeout is set here, so this read uses the 3000 ms that InviaFrame left on
                 ' the client.
-                Dim risposta As String = LeggiFrame()   ' usa il ReceiveTimeout impostato da InviaFrame
+                Try
+                    risposta = LeggiFrame()   ' usa il ReceiveTimeout impostato da InviaFrame
+                Catch ex As IOException
+                    risposta = String.Empty
+                End Try
                 System.IO.File.AppendAllText("C:\pos_debug.txt",
                     DateTime.Now.ToString("HH:mm:ss.fff") & " HS risposta: [" & risposta & "]" & Environment.NewLine)
             End If
 
-            For attempt As Integer = 1 To MAX_RETRIES
-                Try
-                    _stream.Write(pbFrame, 0, pbFrame.Length)
-                    _stream.Flush()
-                    _client.ReceiveTimeout = ACK_TIMEOUT_MS
-                    If _stream.ReadByte() = ACK Then
-                        pbAck = True
-                        Exit For
-                    End If
-                Catch ex As Exception
-                    'nessun ACK ricevuto, ritenta
-                End Try
-            Next
+            If Not pbAck Then
+                For attempt As Integer = 1 To MAX_RETRIES
+                    Try
+                        _stream.Write(pbFrame, 0, pbFrame.Length)
+                        _stream.Flush()
+                        _client.ReceiveTimeout = ACK_TIMEOUT_MS
+                        If _stream.ReadByte() = ACK Then
+                            pbAck = True
+                            Exit For
+                        End If
+                    Catch ex As Exception
+                        'nessun ACK ricevuto, ritenta
+                    End Try
+                Next
+            End If
 
             ' Verifica risposta del POS all'heartbeat (versione protocollo)
             If pbAck Then
                 _client.ReceiveTimeout = 5000
-                Dim rispostaVersione As String = LeggiFrame()
+                Dim rispostaVersione As String = risposta
+                Try
+                    If rispostaVersione Is Nothing Then rispostaVersione = LeggiFrame()
+                Catch ex As IOException
+                    rispostaVersione = String.Empty
+                End Try
                 ' Characters 6-8 carry the code. "001" means the terminal rejects this protocol
                 ' version.
                 If rispostaVersione.Length >= 9 AndAlso rispostaVersione.Substring(6, 3) = "001" Then
@@ -220,6 +233,7 @@ Public Class clsPosEcr17
                 risultato.Messaggio = "POS non risponde dopo " & MAX_RETRIES & " tentativi"
                 Return risultato
             End If
+            If Not sent Then
             For attempt As Integer = 1 To MAX_RETRIES
                 Try
                     _stream.Write(pbFrame2, 0, pbFrame2.Length)
@@ -234,6 +248,7 @@ Public Class clsPosEcr17
                     'nessuna risposta ricevuta, non succede niente, ritenta
                 End Try
             Next
+            End If
 
             If Not sent Then
                 risultato.Messaggio = "POS non risponde (nessun ACK)"
@@ -258,8 +273,12 @@ Public Class clsPosEcr17
                 Dim msg As String = LeggiFrame()
 
                 ' Empty results (bad LRC, truncated frame) and frames too short to hold a code are
-                ' skipped without ending the wait.
+                ' skipped without ending the wait, unless the terminal has closed the connection.
                 If String.IsNullOrEmpty(msg) OrElse msg.Length < 9 Then
+                    If _client.Client.Poll(0, SelectMode.SelectRead) AndAlso _client.Available = 0 Then
+                        risultato.Messaggio = "Connessione chiusa dal POS"
+                        Return risultato
+                    End If
                     Continue While
                 End If
 
