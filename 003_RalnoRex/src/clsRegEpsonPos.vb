@@ -85,10 +85,9 @@ Public Class clsRegEpsonPos
         End If
 
         Try
-            ServicePointManager.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf CertificateHandler)
-
             ' Create the request object.
             Dim oWebRequest As HttpWebRequest = CType(WebRequest.Create(sEpsonURL), HttpWebRequest)
+            oWebRequest.ServerCertificateValidationCallback = New System.Net.Security.RemoteCertificateValidationCallback(AddressOf CertificateHandler)
             oWebRequest.Headers.Add("Cache-Control", "no-cache")
             oWebRequest.Accept = "text/plain; charset=utf-8"
             oWebRequest.Method = "POST"
@@ -122,6 +121,7 @@ Public Class clsRegEpsonPos
 
                 ' Handle Web exceptions (404, etc)
                 Dim sr As WebResponse = ex.Response
+                If sr IsNot Nothing Then sr.Close()
 
                 ' Log the payload
                 m_result_log = ex.Message
@@ -135,13 +135,13 @@ Public Class clsRegEpsonPos
                 sXmlPrinterResult = m_result_log
                 If bolEsito Then MsgBox("Attenzione, errore comando in corso! " + vbCrLf + vbCrLf + sXmlPrinterResult, vbCritical)
 
-                CreateLogFile(oXml.OuterXml, sXmlPrinterResult)
+                CreateLogFile(oXmlRoot.OuterXml, sXmlPrinterResult)
 
                 If bolShowError Then
 
                     If MsgBox("Controllare lo stato della stampante!" + vbCrLf + vbCrLf + "(Fine carta, inceppamento carta, sportello aperto, comunicazione...)" + vbCrLf + vbCrLf + "Vuoi rilanciare il comando in corso?", vbYesNo + vbQuestion) = vbYes Then
                         'Rilancio Comando
-                        SendWebServer()
+                        Return SendWebServer()
                     End If
                 End If
 
@@ -390,6 +390,7 @@ Public Class clsRegEpsonPos
 
             Else
                 MsgBox("Attenzione, data non valida!", vbExclamation)
+                bolEsito = False
             End If
 
         Catch ex As Exception
@@ -568,9 +569,9 @@ Public Class clsRegEpsonPos
         Try
 
             If nQnt = 0 Then
-                nPrezzoTotaleRiga = sText + Space(m_com_row_line - sText.Length - nPrezzoTotaleRigaString.Length) + nPrezzoTotaleRigaString
+                nPrezzoTotaleRiga = sText + Space(Math.Max(0, m_com_row_line - sText.Length - nPrezzoTotaleRigaString.Length)) + nPrezzoTotaleRigaString
             Else
-                nPrezzoTotaleRiga = sQnt + " X " + sText + Space(m_com_row_line - (sQnt + " X " + sText).Length - nPrezzoTotaleRigaString.Length) + nPrezzoTotaleRigaString
+                nPrezzoTotaleRiga = sQnt + " X " + sText + Space(Math.Max(0, m_com_row_line - (sQnt + " X " + sText).Length - nPrezzoTotaleRigaString.Length)) + nPrezzoTotaleRigaString
             End If
 
             oXmlCommand = oXml.CreateElement("printNormal")
@@ -767,8 +768,8 @@ Public Class clsRegEpsonPos
                     Dim nResto As Decimal = CType(oRow("resto").ToString, Decimal)
                     nObsMasterCard = 1
 
-                    If mdlGenerale.m_Attivita_Piva = "02038100471" And nIDPagamento = 6 Then nObsMasterCard = 2 'Master Card
-                    If mdlGenerale.m_Attivita_Piva = "10887150968" And nIDPagamento = 6 Then nObsMasterCard = 3 'Bis Pay
+                    If mdlGenerale.m_Attivita_Piva = "02038100471" And Val(oRow("Codice").ToString) = 6 Then nObsMasterCard = 2 'Master Card
+                    If mdlGenerale.m_Attivita_Piva = "10887150968" And Val(oRow("Codice").ToString) = 6 Then nObsMasterCard = 3 'Bis Pay
 
                     If sTipoPagamento = 3 And nResto > 0 Then
 
@@ -813,6 +814,7 @@ Public Class clsRegEpsonPos
         If (m_total_row_fiscal > 0) And (nValoreRiga < m_total_row_fiscal) Then
 
             MsgBox("Attenzione, errore calcolo righe/pagamenti!" + vbCrLf + vbCrLf + "Totale Pagamenti: " + CStr(nValoreRiga) + " - Totale Righe: " + CStr(m_total_row_fiscal), vbCritical)
+            If oXmlRoot Is Nothing Then oXmlRoot = oXml.CreateElement("printerFiscalReceipt")
 
             'scontrino  un pagamento e chiudo con contanti
             'condizione con importo pagare superiore di 1 euro rispetto al totale delle righe
@@ -1231,7 +1233,7 @@ Public Class clsRegEpsonPos
             oXmlCommand.SetAttribute("data", "01")
             oXmlRoot.AppendChild(oXmlCommand)
 
-            SendWebServer()
+            If Not SendWebServer() Then Return sMessageReturn
 
             sMessageReturn = Mid(m_result_fiscal_key, 11, 2)
 
