@@ -24,9 +24,9 @@ Public Class clsSolralixClient
 
             Dim sResponse As String = System.Text.Encoding.UTF8.GetString(response)
 
-            ' Any response containing "ok" in any letter case counts as accepted. Otherwise the
+            ' Any response containing "ok" as a whole word in any letter case counts as accepted. Otherwise the
             ' document stays unmarked and can be sent again.
-            If sResponse.ToString.ToLower.Contains("ok") = True Then
+            If System.Text.RegularExpressions.Regex.IsMatch(sResponse, "\bok\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase) = True Then
                 Dim dNow As DateTime = Now
                 Dim GuidCloud As String = dNow.ToString
                 ' The current local time, as text, is stored as the sent marker.
