@@ -91,7 +91,7 @@ Public Class clsSqlDB
                 End If
             Case 3  'Data
                 If IsDate(strValueCampo) Then
-                    strValueCampo = FormatDateTime(CDate(strValueCampo), DateFormat.ShortDate)
+                    strValueCampo = CDate(strValueCampo).ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture)
                     colFieldValue.Add("'" & strValueCampo & "'")
                 Else
                     colFieldValue.Add("Null")
@@ -106,7 +106,7 @@ Public Class clsSqlDB
         End Select
     End Sub
     Public Sub sqlSetImage(ByVal strNomeCampoImage As String, ByVal strFileImage As String)
-        On Error Resume Next
+        On Error GoTo L0
 
         Dim fs As New FileStream(strFileImage, FileMode.Open, FileAccess.Read)
         Dim br As New BinaryReader(fs)
@@ -123,9 +123,14 @@ Public Class clsSqlDB
             = intImage
         cmd.ExecuteNonQuery()
         cmd.Dispose()
+        Exit Sub
+L0:
+        sql_ErrorNumber = Err.Number
+        sql_ErrorDescription = Err.Description
+        Throw Err.GetException()
     End Sub
     Public Sub sqlSetFile(ByVal strNomeCampoFile As String, ByVal strFile As String)
-        On Error Resume Next
+        On Error GoTo L0
         Dim fs As New FileStream(strFile, FileMode.Open, FileAccess.Read)
         Dim br As New BinaryReader(fs)
         Dim intFile() As Byte = br.ReadBytes(fs.Length)
@@ -140,6 +145,11 @@ Public Class clsSqlDB
             = intFile
         cmd.ExecuteNonQuery()
         cmd.Dispose()
+        Exit Sub
+L0:
+        sql_ErrorNumber = Err.Number
+        sql_ErrorDescription = Err.Description
+        Throw Err.GetException()
     End Sub
     Public Sub sqlSetWhere(ByVal strNomeCampo As String, ByVal strValueCampo As String, ByVal IsStringa As sqlTipoDati)
         strValueCampo = Replace(strValueCampo, "'", "’", 1)
@@ -156,10 +166,10 @@ Public Class clsSqlDB
                 sql_where &= CDbl(strValueCampo)
                 sql_id = CDbl(strValueCampo)
             Case 3  'Data
-                sql_where &= "'#" & CDate(strValueCampo) & "'#"
+                sql_where &= "'" & CDate(strValueCampo).ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
                 sql_id = CDate(strValueCampo)
             Case 4  'Booleano
-                sql_where &= CBool(strValueCampo)
+                sql_where &= If(CBool(strValueCampo), "1", "0")
                 sql_id = CBool(strValueCampo)
         End Select
     End Sub
@@ -192,8 +202,8 @@ Public Class clsSqlDB
         cmd.ExecuteNonQuery()
         cmd.Dispose()
 
-        colField = Nothing
-        colFieldValue = Nothing
+        colField = New Collection
+        colFieldValue = New Collection
         sql_id = getIdMax()
 
         Return True
@@ -269,7 +279,7 @@ L0:
         Try
             img.Save(fileName, GetCodecInfo("image/jpeg"), myEncoderParameters)
         Catch ex As System.Exception
-
+            Throw
         End Try
     End Sub
     Public Function getCompressImageFromBinary(ByVal oImage As Byte(), Optional ByVal quality As Int64 = 50) As Byte()
@@ -293,7 +303,7 @@ L0:
             imgTemp = System.Drawing.Image.FromStream(bytesStreamCompress)
             df.Close()
         Catch ex As System.Exception
-
+            Throw
         End Try
         Return bytesStreamCompress.ToArray
 
@@ -309,6 +319,7 @@ L0:
         g.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
         g.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.HighQuality
         g.DrawImage(imgOriginal, New System.Drawing.Rectangle(0, 0, nMaxWidth, nHeight))
+        g.Dispose()
         Return newImage
     End Function
 #End Region
