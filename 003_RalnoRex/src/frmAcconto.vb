@@ -50,10 +50,10 @@ Public Class frmAcconto
     Private Sub btnAcconto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImporto.Click
         My.Forms.frmTastieraNumerica.m_Title = "ACCONTO"
         Dim res As DialogResult = My.Forms.frmTastieraNumerica.ShowDialog()
-        ' CInt keeps only a whole amount, so a keypad value of 12.75 becomes 13 and appears as 13
+        ' CDec keeps the cents, so a keypad value of 12.75 appears as 12.75
         ' with two decimals. The value is read before Dispose, and a zero leaves the box
         ' unchanged.
-        Dim Valore As Integer = CInt(My.Forms.frmTastieraNumerica.m_Value)
+        Dim Valore As Decimal = CDec(My.Forms.frmTastieraNumerica.m_Value)
         My.Forms.frmTastieraNumerica.Dispose()
         If res = DialogResult.OK Then If Valore <> 0 Then txtImporto.Text = FormatNumber(Valore, 2)
     End Sub
