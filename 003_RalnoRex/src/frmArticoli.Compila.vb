@@ -179,7 +179,7 @@ Partial Public Class frmArticoli
         If Val(txtDisponibilità.Text) < 0 Then txtDisponibilità.ForeColor = Color.FromArgb(192, 0, 0) Else txtDisponibilità.ForeColor = Color.Green
         ' Minimum stock above current stock shows red. For example, a minimum of 5 with 3
         ' available is red.
-        If Val(txtQntScortaMin.Text) > Val(txtDisponibilità.Text) Then txtQntScortaMin.ForeColor = Color.FromArgb(192, 0, 0) Else txtQntScortaMin.ForeColor = Color.Green
+        If DecimaleDB(txtQntScortaMin.Text) > DecimaleDB(txtDisponibilità.Text) Then txtQntScortaMin.ForeColor = Color.FromArgb(192, 0, 0) Else txtQntScortaMin.ForeColor = Color.Green
 
         ' Empty barcodes are never checked. The warning appears only when the count is above one.
         If txtBarcode.Text <> String.Empty Then
