@@ -109,6 +109,8 @@ Partial Public Class frmArticoli
             ' before the user saves.
             connDB = getConnectionRemoteOrder("ZENTADOR_PRODUZIONE")
 
+            Try
+
             If SceltaArticoloLab(Me, txtIdArticolo, txtBarcodeArticolo, "", False, False, False, connDB) = True Then
                 'CARICO I DATI ARTICOLO
                 AzzeraForm()
@@ -121,8 +123,9 @@ Partial Public Class frmArticoli
                 MsgBoxExt("Adesso salva per importare l'articolo.", True)
             End If
 
-
+            Finally
             OpenConnection(True)
+            End Try
         End If
     End Sub
 
