@@ -52,7 +52,7 @@ Public Class frmArticoliCaricoImmediato
         Dim rsGenerico As SqlClient.SqlDataReader
 
         '--- COLLEGAMENTO
-        On Error Resume Next
+        On Error GoTo ErrCompila
 
         ' carico la struttura degli articoli
         cmdGenerico.Connection = connDB
@@ -69,12 +69,18 @@ Public Class frmArticoliCaricoImmediato
             ' as 2,5000 and 2,50 with a comma separator.
             Me.txtPrezzoA.Text = FormatNumber(rsGenerico.Item("PrezzoA"), 4)
             Me.txtPrezzoV.Text = FormatNumber(rsGenerico.Item("Listino1"), 2)
-            Me.txtDisponibilità.Text = rsGenerico.Item("Disponibilita")
+            Me.txtDisponibilità.Text = rsGenerico.Item("Disponibilita").ToString
         End If
 
         rsGenerico.Close()
 
         cmdGenerico.Dispose()
+        Exit Sub
+
+ErrCompila:
+        If rsGenerico IsNot Nothing AndAlso Not rsGenerico.IsClosed Then rsGenerico.Close()
+        cmdGenerico.Dispose()
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Sub
 
     Private Sub btnOk_Click(sender As System.Object, e As System.EventArgs) Handles btnSalva.Click
@@ -82,7 +88,7 @@ Public Class frmArticoliCaricoImmediato
         Dim strMsg As Object = String.Empty
         Dim lngNumeroDoc As Int64
 
-        On Error Resume Next
+        On Error GoTo ErrSalva
         '--- controllo della QUANTITA inserita
         If IsNumeric(txtQuantita.Text) = False OrElse CDec(txtQuantita.Text) = 0 Then
             strMsg = "Attenzione inserire una quantità valida!"
@@ -113,7 +119,7 @@ Public Class frmArticoliCaricoImmediato
         clsMagazzino.sqlSetField("fattura", 0, clsSqlDB.sqlTipoDati.Numerico)
         clsMagazzino.sqlSetField("riferimento_data", Me.dtData.Value, clsSqlDB.sqlTipoDati.DataOra)
         clsMagazzino.sqlSetField("Note", Me.txtNote.Text, clsSqlDB.sqlTipoDati.Testo)
-        clsMagazzino.sqlSetField("Imponibile", Me.txtPrezzoA.Text, clsSqlDB.sqlTipoDati.Numerico)
+        clsMagazzino.sqlSetField("Imponibile", CDbl(Me.txtPrezzoA.Text) * CDbl(Me.txtQuantita.Text), clsSqlDB.sqlTipoDati.Numerico)
         clsMagazzino.sqlSetField("Iva", 0, clsSqlDB.sqlTipoDati.Numerico)
         ' The quantity keeps its sign, so 2,5 × -4 gives a total of -10.
         clsMagazzino.sqlSetField("Totale", CDbl(Me.txtPrezzoA.Text) * CDbl(Me.txtQuantita.Text), clsSqlDB.sqlTipoDati.Numerico)
@@ -146,6 +152,10 @@ Public Class frmArticoliCaricoImmediato
         Else
             MsgBox(clsMagazzino.sqlErrorDescription, MsgBoxStyle.Critical)
         End If
+        Exit Sub
+
+ErrSalva:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Sub
 
     Private Sub btnKeyPrezzo_Click(sender As System.Object, e As System.EventArgs)
@@ -168,7 +178,8 @@ Public Class frmArticoliCaricoImmediato
     End Sub
 
     Private Sub txtPrezzo_Validating(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles txtPrezzoV.Validating, txtPrezzoA.Validating, txtUM.Validating
-        e.Cancel = ValidateControl(ValidateTipoDati.Prezzo, txtPrezzoA, 2)
+        If sender Is txtUM Then Exit Sub
+        e.Cancel = ValidateControl(ValidateTipoDati.Prezzo, CType(sender, TextBox), 2)
     End Sub
 
     Private Sub txtQuantita_Validating(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles txtQuantita.Validating
