@@ -101,15 +101,17 @@ Partial Public Class frmArticoliCaricoScarico
     End Sub
     Private Sub SelezionaArticoloReso(nRow As Integer, id_art As Integer, Optional bSelezionaQuantita As Boolean = True)
         Dim cmd As SqlCommand = New SqlCommand
-        Dim rs As SqlDataReader
+        Dim rs As SqlDataReader = Nothing
         Dim nQnt As Integer = 0
 
-        On Error Resume Next
+        On Error GoTo GestioneErrore
         ' The reader must be closed before the connection can run another command.
         cmd.Connection = connDB
         cmd.CommandText = "SELECT * FROM articoli WHERE articoli.id_sys='" & id_art & "'"
         rs = cmd.ExecuteReader
         If rs.Read Then
+            ' A null column, such as the stock of a new article, leaves its cell as it is.
+            On Error Resume Next
             dgReso.Item(dgReso.Columns("id_art2").Index, nRow).Value = rs("id_sys").ToString
             dgReso.Item(dgReso.Columns("Codice2").Index, nRow).Value = rs("Barcode").ToString
             dgReso.Item(dgReso.Columns("Descrizione2").Index, nRow).Value = rs("Articolo").ToString
@@ -129,6 +131,11 @@ Partial Public Class frmArticoliCaricoScarico
         End If
         rs.Close()
         cmd.Dispose()
+        Exit Sub
+GestioneErrore:
+        If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
+        cmd.Dispose()
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Sub
 
     Private Sub dgArticoli_RowsAdded(sender As Object, e As DataGridViewRowsAddedEventArgs) Handles dgArticoli.RowsAdded
@@ -341,8 +348,8 @@ Partial Public Class frmArticoliCaricoScarico
 
         ' VAT is a fixed 22% rate here, whatever the articles' own rates are.
         clsSqlDocs.sqlSetField("Imponibile", ScorporaIva(txtTotale.Text, 22, 2), clsSqlDB.sqlTipoDati.Numerico)
-        ' This is 22% of the total as entered; for example, a total of 100 stores 22.
-        clsSqlDocs.sqlSetField("Iva", CDbl(txtTotale.Text) * 22 / 100, clsSqlDB.sqlTipoDati.Numerico)
+        ' This is the total minus the taxable amount; for example, a total of 122 stores 22.
+        clsSqlDocs.sqlSetField("Iva", Math.Round(CDbl(txtTotale.Text) - CDbl(ScorporaIva(txtTotale.Text, 22, 2)), 2), clsSqlDB.sqlTipoDati.Numerico)
         clsSqlDocs.sqlSetField("Totale", txtTotale.Text, clsSqlDB.sqlTipoDati.Numerico)
 
         'VERIFICO L'INSERIMENTO DEL DOCUMENTO
