@@ -58,6 +58,7 @@ Partial Public Class frmArticoliCaricoScarico
         For Each r As DataRow In dt.Rows
             ' DataRow lookup falls back to case-insensitive names, so "barcode" finds the
             ' "Barcode" column.
+            If r.IsNull("barcode") Then Continue For
             barcode = r("barcode")
             qta = r("quantita")
             IdArticolo = mdlGenerale.getArticoloByBarcode(barcode, False)
