@@ -19,12 +19,13 @@ Public Class frmArticoliEdit
         clsControllaCampi.addControl(Me.txtArticolo, "Articolo", clsValidateDati.tipoControlli.testo)
         clsControllaCampi.addControl(Me.txtListino1, "Listino1", clsValidateDati.tipoControlli.numerico)
 
-        ' Only lists 1 to 3 are locked. Lists 4 and 5 stay editable without the permission or
-        ' mPrezziEdit.
+        ' Lists 1 to 5 are locked without the permission or mPrezziEdit.
         If Not getAutorizzazioneUtente(m_Key_Fun_ModificaPrezzoArticoli, False, True) And Not mPrezziEdit Then
             txtListino1.Enabled = False
             txtListino2.Enabled = False
             txtListino3.Enabled = False
+            txtListino4.Enabled = False
+            txtListino5.Enabled = False
         End If
 
         CompilaComboStampanti()
@@ -37,7 +38,7 @@ Public Class frmArticoliEdit
             Me.lblListinoAsporto.Text = "Listino3"
             Me.lblListinoDelivery.Text = "Listino4"
             Me.lblListinoBilancia.Text = "Listino5"
-            Me.txtListino1.Select(1, Me.txtListino1.Text.Length)
+            Me.txtListino1.Select(0, Me.txtListino1.Text.Length)
         End If
 
     End Sub
@@ -86,6 +87,11 @@ Public Class frmArticoliEdit
         rsArticoli.Parameters.AddWithValue("@id_sys", mIdArticolo)
 
         objReader = rsArticoli.ExecuteReader
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Critical)
+            rsArticoli.Dispose()
+            Exit Sub
+        End If
 
         If objReader.Read Then
             Me.lblNomeArticolo.Text = String.Format("Nome Articolo ({0})", mIdArticolo)
@@ -190,13 +196,12 @@ Public Class frmArticoliEdit
 
         If e.Cancel Then Exit Sub
 
-        ' Val returns 0 for blank text, for an explicit 0, and for text it stops reading early,
-        ' such as "0,80". Any of these in lists 2 to 5 is overwritten with list 1 when leaving
-        ' list 1.
-        If Val(Me.txtListino2.Text) = 0 Then Me.txtListino2.Text = Me.txtListino1.Text
-        If Val(Me.txtListino3.Text) = 0 Then Me.txtListino3.Text = Me.txtListino1.Text
-        If Val(Me.txtListino4.Text) = 0 Then Me.txtListino4.Text = Me.txtListino1.Text
-        If Val(Me.txtListino5.Text) = 0 Then Me.txtListino5.Text = Me.txtListino1.Text
+        ' Blank or non-numeric text and an explicit 0 in lists 2 to 5 are overwritten with
+        ' list 1 when leaving list 1.
+        If Not IsNumeric(Me.txtListino2.Text) OrElse CDbl(Me.txtListino2.Text) = 0 Then Me.txtListino2.Text = Me.txtListino1.Text
+        If Not IsNumeric(Me.txtListino3.Text) OrElse CDbl(Me.txtListino3.Text) = 0 Then Me.txtListino3.Text = Me.txtListino1.Text
+        If Not IsNumeric(Me.txtListino4.Text) OrElse CDbl(Me.txtListino4.Text) = 0 Then Me.txtListino4.Text = Me.txtListino1.Text
+        If Not IsNumeric(Me.txtListino5.Text) OrElse CDbl(Me.txtListino5.Text) = 0 Then Me.txtListino5.Text = Me.txtListino1.Text
 
 
     End Sub
