@@ -56,8 +56,10 @@ Public Class frmCashGloryV2Command
         If e.KeyCode = Keys.F10 Then
 
             Dim glory_liv As String = InputBox("Imposta i livelli", "Livelli Glory", My.Settings.GloryLevel)
-            My.Settings.GloryLevel = glory_liv
-            My.Settings.Save()
+            If glory_liv <> String.Empty Then
+                My.Settings.GloryLevel = glory_liv
+                My.Settings.Save()
+            End If
 
         End If
 
@@ -367,9 +369,9 @@ Public Class frmCashGloryV2Command
 
                     nDenominationRows = e.Result.Cash(0).Denomination
 
-                    ' A reply with a single denomination adds no rows, yet the grid has already
+                    ' A reply with no denominations adds no rows, yet the grid has already
                     ' been cleared.
-                    If nDenominationRows.GetLength(0) > 1 Then
+                    If nDenominationRows.GetLength(0) > 0 Then
 
                         For nCurrentIndex = 0 To (nDenominationRows.GetLength(0) - 1)
 
@@ -477,7 +479,7 @@ Public Class frmCashGloryV2Command
                             ' A row is matched by comparing the denomination text, so the decimal
                             ' formatting used here must match the one used when the row was
                             ' created.
-                            For nCurrentRowIndex = 1 To dgLivelli.Rows.Count - 1
+                            For nCurrentRowIndex = 0 To dgLivelli.Rows.Count - 1
 
                                 If dgLivelli.Rows(nCurrentRowIndex).Cells("TAGLIO").Value = CDec(FormatNumber(nCurrTaglio, 2)).ToString Then
 
@@ -748,7 +750,9 @@ Public Class frmCashGloryV2Command
         Dim nCurrentIndex As Integer = 0
         Dim nTotalAmount As Decimal = 0.0
 
-        If e.Result.result = "0" Then
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical)
+        ElseIf e.Result.result = "0" Then
 
             If e.Result.Cash.Denomination IsNot Nothing Then
 
@@ -830,7 +834,7 @@ Public Class frmCashGloryV2Command
                 Dim cTaglio As String = dgLivelli("TAGLIO", nCurrentIndex).Value
                 Dim cTotale As String = dgLivelli("TOTALE", nCurrentIndex).Value
 
-                If dgLivelli("TAGLIO", nCurrentIndex).Value.ToString.ToUpper = "TOTALI" Then
+                If dgLivelli("TAGLIO", nCurrentIndex).Value.ToString.ToUpper = "QUANTITA" Then
                     objPrintDistinta.PrintRow(cTaglio & "            " & dgLivelli("QUANTITA", nCurrentIndex).Value & "        " & dgLivelli("CASHBOX", nCurrentIndex).Value & "                   " & cTotale, 0, 10, True)
                 Else
                     objPrintDistinta.PrintRow(cTaglio & "              " & dgLivelli("QUANTITA", nCurrentIndex).Value & "            " & dgLivelli("CASHBOX", nCurrentIndex).Value & "          " & cTotale, 0, 10, False)
@@ -955,7 +959,7 @@ Public Class frmCashGloryV2Command
                     End If
 
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, MsgBoxStyle.Critical)
                 End Try
 
             End If
@@ -1102,7 +1106,7 @@ Public Class frmCashGloryV2Command
     Private Sub btnNClear_Click(sender As Object, e As EventArgs) Handles btnNClear.Click
 
         If dgPrelievo.CurrentCell IsNot Nothing AndAlso dgPrelievo.CurrentCell.ColumnIndex = 2 Then
-            dgPrelievo.CurrentCell.Value = String.Empty
+            dgPrelievo.CurrentCell.Value = Nothing
         End If
 
     End Sub
@@ -1132,7 +1136,7 @@ Public Class frmCashGloryV2Command
 
             clsCash = New CashType()
             clsCash.type = 2
-            clsCash.Denomination = New DenominationType(nObjectToPrelieveCount) {}
+            clsCash.Denomination = New DenominationType(nObjectToPrelieveCount - 1) {}
             nTotal = 0.0
 
             For nCurrentIndex = 0 To dgPrelievo.Rows.Count - 1
@@ -1171,7 +1175,7 @@ Public Class frmCashGloryV2Command
                 End If
 
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
 
             ' The panel closes and polling resumes whether the cash-out succeeded or threw.
