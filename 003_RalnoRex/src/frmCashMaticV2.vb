@@ -11,6 +11,8 @@ Public Class frmCashMaticV2
 
 
         If e.KeyCode = Keys.Escape Then
+            tTimer.Enabled = False
+            cCashmatic.cmCancelPayment()
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
 
         End If
@@ -75,6 +77,12 @@ Public Class frmCashMaticV2
 
         ' Ends when the amount is covered or the machine reports no transaction (id 0).
         If (dValoreInserito >= m_ValoreDaPagare) Or cTransazione.data.id = 0 Then
+            tTimer.Enabled = False
+
+            If dValoreInserito < m_ValoreDaPagare Then
+                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                Exit Sub
+            End If
 
             lblLog.Visible = True
             lblLog.Text = "°°° TRANSAZIONE CONCLUSA °°°"
