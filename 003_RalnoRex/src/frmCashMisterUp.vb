@@ -7,6 +7,8 @@ Public Class frmCashMisterUp
     Private Sub frmCashMisterUp_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.Escape Then
+            tTimer.Enabled = False
+            MisterUpAnnulla()
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
         End If
 
@@ -16,7 +18,7 @@ Public Class frmCashMisterUp
             m_dtPagamenti.Columns.Add("Totale", Type.GetType("System.Decimal"))
             m_dtPagamenti.Columns.Add("Resto", Type.GetType("System.Decimal"))
             Dim IdPagamento As Integer = getPagamentoByCodice("MISTERUP", False)
-            m_dtPagamenti.Rows.Add(New Object() {IdPagamento, FormatNumber(m_ValoreDaPagare, 2), FormatNumber(2, 2)})
+            m_dtPagamenti.Rows.Add(New Object() {IdPagamento, FormatNumber(m_ValoreDaPagare, 2), FormatNumber(0, 2)})
             Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub
@@ -96,9 +98,12 @@ Public Class frmCashMisterUp
 
     Private Sub btnChiudi_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnChiudi.Click
         ' The machine is told to cancel only after the operator confirms.
+        tTimer.Enabled = False
         If MsgBoxExt("Attenzione, vuoi annullare l'operazione in corso?", False, False, False, Nothing, "") = Windows.Forms.DialogResult.OK Then
             MisterUpAnnulla()
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Else
+            tTimer.Enabled = True
         End If
     End Sub
 End Class
