@@ -187,8 +187,9 @@ Public Class frmCashMultiSafePay
                 Dim status As String = data("status").ToString().ToLower()
 
                 Me.Cursor = Cursors.Default
-                ' Polling stops at the first response where success is true. Only "completed"
-                ' counts as approved, and every other status goes to the error branch.
+                ' Polling continues while the order is still "initialized" and stops at any other
+                ' status. Only "completed" counts as approved, and every other status goes to the error branch.
+                If status = "initialized" Then Exit Sub
                 Me.tTimerPay.Enabled = False
 
                 If status = "completed" Then
