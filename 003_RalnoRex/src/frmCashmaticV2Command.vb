@@ -46,7 +46,16 @@ Public Class frmCashmaticV2Command
     End Sub
 
     Private Function AcceptAllCertifications(ByVal sender As Object, ByVal certificate As System.Security.Cryptography.X509Certificates.X509Certificate, ByVal chain As System.Security.Cryptography.X509Certificates.X509Chain, ByVal sslPolicyErrors As Net.Security.SslPolicyErrors) As Boolean
-        Return True
+        If sslPolicyErrors = Net.Security.SslPolicyErrors.None Then
+            Return True
+        End If
+        Dim req As HttpWebRequest = TryCast(sender, HttpWebRequest)
+        If req IsNot Nothing AndAlso m_cashmatic_ip <> String.Empty AndAlso
+            (String.Equals(req.RequestUri.Host, m_cashmatic_ip, StringComparison.OrdinalIgnoreCase) OrElse
+             String.Equals(req.RequestUri.Authority, m_cashmatic_ip, StringComparison.OrdinalIgnoreCase)) Then
+            Return True
+        End If
+        Return False
     End Function
 
     Private Sub getLivelli()
