@@ -139,7 +139,7 @@ Partial Public Class frmCassa
         Else
 
             ' Cerco nella tabella dei barcode
-            CompilaArticolo = CompilaArticoloEdicola(sBarcode)
+            CompilaArticolo = CompilaArticoloEdicola(Replace(sBarcode, "''", "'"))
 
             ' -1 means a scratch card was paid out, so only 0 counts as an unknown barcode.
             If CompilaArticolo = 0 And bolMessage = True Then
@@ -210,7 +210,6 @@ Partial Public Class frmCassa
 
         ' An empty code skips everything and returns 0.
         If sBarcode <> String.Empty Then
-            sBarcode = Replace(sBarcode, "'", "''")
             ' The full code is kept and stored on the row, since sBarcode is cut to 4 characters
             ' below.
             oIngresso = sBarcode
@@ -231,7 +230,7 @@ Partial Public Class frmCassa
             Else
 
                 ' Prendo i primi 4 caratteri come barcode
-                sBarcode = Mid(sBarcode, 1, 4)
+                sBarcode = Replace(Mid(sBarcode, 1, 4), "'", "''")
 
                 rsArticoli = getDataTable("SELECT Articoli.id_sys, Articoli.articolo, Articoli.listino1, " _
                                         & " Articoli.listino2, Articoli.listino3, Articoli.richiedi_quantita, " _
@@ -287,6 +286,7 @@ Partial Public Class frmCassa
 
     Private Sub dgArticoli_CellPainting(sender As Object, e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles dgArticoli.CellPainting
         Dim sfCentrato As StringFormat = New StringFormat()
+        Dim foreBrush As SolidBrush = New SolidBrush(e.CellStyle.ForeColor)
 
         ' The Tag is a "|"-separated record: 0 article id, 1 name, 2 price, 9 and 10 a second
         ' caption and its value, 11 a marker text, 12 availability, 13 a flag. A Tag with more
@@ -376,12 +376,13 @@ Partial Public Class frmCassa
                     mia_altezza)
 
                 e.Graphics.FillRectangle(backBrush, backRect)
+                backBrush.Dispose()
 
-                e.Graphics.DrawString(sValue.ToUpper, m_Font_Articolo, New SolidBrush(Color.Black), backRect, sfCentrato)
+                e.Graphics.DrawString(sValue.ToUpper, m_Font_Articolo, Brushes.Black, backRect, sfCentrato)
 
             Else
 
-                e.Graphics.DrawString(sValue, m_Font_Articolo, New SolidBrush(e.CellStyle.ForeColor), e.CellBounds, sfCentrato)
+                e.Graphics.DrawString(sValue, m_Font_Articolo, foreBrush, e.CellBounds, sfCentrato)
             End If
 
             If sT(9).ToString <> String.Empty Then
@@ -392,9 +393,9 @@ Partial Public Class frmCassa
 
                 ' The value of field 10 is added to the caption only when it is above zero.
                 If Val(sT(10).ToString) > 0 Then
-                    e.Graphics.DrawString(sT(9).ToString.ToUpper & " " & sT(10).ToString, m_Font_Vino, New SolidBrush(e.CellStyle.ForeColor), e.CellBounds, sfCentrato)
+                    e.Graphics.DrawString(sT(9).ToString.ToUpper & " " & sT(10).ToString, m_Font_Vino, foreBrush, e.CellBounds, sfCentrato)
                 Else
-                    e.Graphics.DrawString(sT(9).ToString.ToUpper, m_Font_Vino, New SolidBrush(e.CellStyle.ForeColor), e.CellBounds, sfCentrato)
+                    e.Graphics.DrawString(sT(9).ToString.ToUpper, m_Font_Vino, foreBrush, e.CellBounds, sfCentrato)
                 End If
 
             End If
@@ -411,7 +412,7 @@ Partial Public Class frmCassa
                     ' Availability goes in a 40×20 box, 5 px in from the top-right corner.
                     Dim backRect As New Rectangle(e.CellBounds.Right - 45, e.CellBounds.Top + 5, 40, 20)
 
-                    e.Graphics.DrawString(sT(12).ToString, m_Font_Disponibilita, New SolidBrush(e.CellStyle.ForeColor), backRect, sfCentrato)
+                    e.Graphics.DrawString(sT(12).ToString, m_Font_Disponibilita, foreBrush, backRect, sfCentrato)
 
                 End If
             End If
@@ -437,8 +438,12 @@ Partial Public Class frmCassa
             ' The 8 px pen is centred on the cell edge, so about half of it falls inside the cell.
             Dim p As New Pen(Color.FromArgb(235, 240, 245), 8)
             e.Graphics.DrawRectangle(p, e.CellBounds)
+            p.Dispose()
 
         End If
+
+        foreBrush.Dispose()
+        sfCentrato.Dispose()
 
         e.Handled = True
     End Sub
