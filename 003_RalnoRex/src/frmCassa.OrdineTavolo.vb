@@ -213,7 +213,7 @@ Partial Public Class frmCassa
                         Dim m_idFormato As Long = 0, m_idCombinazione As Long = 0, m_idComponente As Long = 0, m_idArticolo As Long = Val(dtArt.Rows(i).Item("id_for").ToString)
                         If (( _
                                     getFormatoArticolo(m_idArticolo, m_idFormato, m_idCombinazione, m_idComponente) = True)) Then
-                            Call SalvaMovimentiArticoli("S", Now, id_sys, "ORDINE", m_idFormato, "", 0D, m_idComponente, m_idCombinazione, "", "", 0, "", False, "", True, "", 0)
+                            Call SalvaMovimentiArticoli("S", Now, objDb.sqlID, "ORDINE", m_idFormato, "", 0D, m_idComponente, m_idCombinazione, "", "", 0, "", False, "", True, "", 0)
                         End If
                     End If
                 Else
