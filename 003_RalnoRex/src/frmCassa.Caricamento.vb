@@ -102,7 +102,7 @@ Partial Public Class frmCassa
             m_Font_Articolo = New Font(m_Font_Articolo.FontFamily.Name, m_FontSizeGrid, FontStyle.Bold)
         Else
 
-            m_Font_Articolo = New Font(m_Font_Articolo.FontFamily.Name, m_FontSizeGrid, FontStyle.Bold)
+            m_Font_Articolo = New Font(m_Font_Articolo.FontFamily.Name, m_FontSizeGrid, FontStyle.Regular)
         End If
 
         ' Prices use a font one point smaller than articles, for example 12 gives 11.
@@ -425,8 +425,8 @@ Partial Public Class frmCassa
         Dim myCmd As New SqlClient.SqlCommand
         Dim DbRead As SqlClient.SqlDataReader
         Dim sQta As String = String.Empty, nReparto As Integer = 0
-        ' With On Error Resume Next, a failing row or field does not stop the load.
-        On Error Resume Next
+        ' A failing query, row or field stops the load and leaves an empty, read-only order.
+        On Error GoTo ErrCompilaDocumento
         ' The grid and total are cleared before the id check, so an id of 0 leaves an empty order
         ' at zero.
         dgArticoliOrdinati.Rows.Clear()
@@ -463,6 +463,14 @@ Partial Public Class frmCassa
         DbRead.Close() : myCmd.Dispose()
         ' The total is computed only after every row has been added.
         CalcolaTotale()
+        Exit Sub
+ErrCompilaDocumento:
+        If DbRead IsNot Nothing AndAlso Not DbRead.IsClosed Then DbRead.Close()
+        myCmd.Dispose()
+        dgArticoliOrdinati.Rows.Clear()
+        lblTotale.Text = FormatCurrency("0", 2)
+        btnMovimenti.Enabled = False : btnDivisioneConti.Enabled = False : btnPagamenti.Enabled = False : btnInviaComanda.Enabled = False : btnAnnullaComanda.Enabled = False
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
 End Class
