@@ -60,7 +60,7 @@ Partial Public Class frmCassa
 
         If My.Computer.Keyboard.ShiftKeyDown Then
             ' Shift-click opens the grid context menu instead of adding the item.
-            mnuGrid.Show(PointToClient(MousePosition))
+            mnuGrid.Show(MousePosition)
             Exit Sub
         End If
 
@@ -215,7 +215,7 @@ Partial Public Class frmCassa
                         Exit Sub
                     End If
 
-                    If ArticoliMenuGiorno2.Rows.Count < 0 Then
+                    If ArticoliMenuGiorno2.Rows.Count = 0 Then
                         Exit Sub
                     End If
 
@@ -298,7 +298,7 @@ Partial Public Class frmCassa
                     Exit Sub
                 End If
 
-                If pArticoli.Rows.Count < 0 Then
+                If pArticoli.Rows.Count = 0 Then
                     Exit Sub
                 End If
 
@@ -396,10 +396,10 @@ Partial Public Class frmCassa
 
                         If dgArticoliOrdinati.Item("id_sys", n).Value = "0" Then
 
-                            ' Ids -1 and -4 are variants, which are never merged into an existing
-                            ' row.
+                            ' Ids -1, -4 and below are variants, which are never merged into an
+                            ' existing row.
                             If idArticolo = -1 Then Exit For
-                            If idArticolo = -4 Then Exit For
+                            If idArticolo <= -4 Then Exit For
 
                             If idArticolo = dgArticoliOrdinati.Item("id_art", n).Value Then
                                 dgArticoliOrdinati.Item("Quantita", n).Value += 1
