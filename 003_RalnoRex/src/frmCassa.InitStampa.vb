@@ -340,7 +340,7 @@ Partial Public Class frmCassa
                 ' in this run.
                 If StampaTraining(False, False, 0, Nothing) = True Then
 
-                    If m_ID_Tavolo_Selezionato >= 0 And dgArticoliOrdinati.RowCount = 0 And m_modulo_kiosk = False And m_tipo_invio_da_cassa = String.Empty Then
+                    If m_ID_Tavolo_Selezionato > 0 And dgArticoliOrdinati.RowCount = 0 And m_modulo_kiosk = False And m_tipo_invio_da_cassa = String.Empty Then
 
                         'attendiamo che la stampante lavori
                         Thread.Sleep(100)
