@@ -162,6 +162,13 @@ Partial Public Class frmCassa
 
             If bolCustom Then
 
+                If My.Settings.StampaProgressivo = 2 Then
+                    Call saveProgressivoRep(dtRigheArticoli)
+                End If
+
+                Me.btnStampaScontrino.Enabled = True
+                Me.Cursor = Cursors.Default
+
                 Return True
 
             Else
