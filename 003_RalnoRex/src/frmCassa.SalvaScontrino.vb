@@ -31,7 +31,7 @@ Partial Public Class frmCassa
 
         'Stampa scontrino richiesta articolo al cliente
         If ControllaStampaScontrino(dgArticoliOrdinati) = False Then
-            If _TipoMovimento = "TIC" Then
+            If sTipo = "TIC" Then
                 NumeroScontrino = getNumeroScontrino(connDB, Today, sTipo)
             Else
                 NumeroScontrino = 0
@@ -40,13 +40,6 @@ Partial Public Class frmCassa
             ' When the check passes, a number is drawn from today's sequence for this document
             ' type.
             NumeroScontrino = getNumeroScontrino(connDB, Today, sTipo)
-        End If
-
-        ' Re-saving an existing document rewrites its lines and payments from scratch, so the old
-        ' ones are deleted first.
-        If m_id_document > 0 Then
-            ExecuteQuery("DELETE FROM Documenti_Item WHERE id_rif=" & m_id_document, True, Nothing)
-            ExecuteQuery("DELETE FROM Documenti_Pagamenti WHERE id_doc=" & m_id_document, True, Nothing)
         End If
 
         ' With this setting, internal tickets always record the first payment type in the list.
@@ -118,6 +111,13 @@ Partial Public Class frmCassa
         End If
 
         nID_Documento = dbSalvaScontrino.sqlID
+
+        ' Re-saving an existing document rewrites its lines and payments from scratch, so the old
+        ' ones are deleted first.
+        If m_id_document > 0 Then
+            ExecuteQuery("DELETE FROM Documenti_Item WHERE id_rif=" & m_id_document, True, Nothing)
+            ExecuteQuery("DELETE FROM Documenti_Pagamenti WHERE id_doc=" & m_id_document, True, Nothing)
+        End If
         ' The voucher leftover is computed from the header total before payments and vouchers are
         ' saved.
         _oReturnData = ControllaRestoBuoniPasto(m_dtTicket, nID_Documento, _nTotale)
@@ -134,6 +134,7 @@ Partial Public Class frmCassa
             ' The first row with no article ends the loop, so no row after it is saved.
             If row("id_art").ToString = String.Empty Then Exit For 'Nothing da scodare
 
+            nART_QUANTITA_RICHIESTA = 0
             If IsNumeric(row("QntRichiesta").ToString) Then nART_QUANTITA_RICHIESTA = CDec(row("QntRichiesta").ToString)
             If nART_QUANTITA_RICHIESTA > 0 Then
                 dblQuantita = nART_QUANTITA_RICHIESTA
@@ -214,6 +215,13 @@ Partial Public Class frmCassa
 
             dbSalvaScontrino.sqlInsert(False)
 
+            ' A failed line insert returns Nothing. Lines already inserted stay saved, and
+            ' m_id_document is not reset.
+            If dbSalvaScontrino.sqlErrorNumber <> 0 Then
+                MsgBox(dbSalvaScontrino.sqlErrorDescription, MsgBoxStyle.Critical)
+                Return Nothing
+            End If
+
             ' Stock movements and the paid state are written only for a new document, so re-saving
             ' does not move stock twice. A positive quantity is an "S" movement, zero or less a
             ' "C" movement.
@@ -229,13 +237,6 @@ Partial Public Class frmCassa
                     SalvaMovimentiArticoli("C", Now, NumeroScontrino, _TipoMovimento, row("id_art").ToString, "", 0, row("prezzo").ToString, dblQuantita, "", "", 0, sTipo, True, "", True, "", 0)
                 End If
                 setStatoPagato(row("id_sys").ToString, Val(row("QntSaldo").ToString), row("prezzo").ToString) 'Setta lo stato PAGATO dell'articolo su db
-            End If
-
-            ' A failed line insert returns Nothing. Lines already inserted stay saved, and
-            ' m_id_document is not reset.
-            If dbSalvaScontrino.sqlErrorNumber <> 0 Then
-                MsgBox(dbSalvaScontrino.sqlErrorDescription, MsgBoxStyle.Critical)
-                Return Nothing
             End If
         Next
 
