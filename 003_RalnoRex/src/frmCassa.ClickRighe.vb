@@ -16,12 +16,13 @@ Partial Public Class frmCassa
         Dim nRowIndex As Integer = 0
         Dim nArticolo_modificato As Integer = 0
         Dim bolSboccoTurnoProduzione As Boolean = False
+        ' With no row selected there is nothing to edit.
+        If dgArticoliOrdinati.SelectedRows.Count = 0 Then Exit Sub
+        ' With On Error Resume Next, a failing statement is skipped and the handler carries on.
         On Error Resume Next
-        ' With On Error Resume Next, a failing statement is skipped and the handler carries on, so
-        ' when no row is selected nRowIndex stays 0 and the first row is used.
         nRowIndex = dgArticoliOrdinati.SelectedRows.Item(0).Index
         ' Rows with an empty id_art cannot be edited from here.
-        If dgArticoliOrdinati.Item("id_art", nRowIndex).Value.ToString = String.Empty Then Exit Sub
+        If Convert.ToString(dgArticoliOrdinati.Item("id_art", nRowIndex).Value) = String.Empty Then Exit Sub
         ' Once the table is in state "S" (paid), no row may change.
         If m_TavoloStato = "S" Then
             MsgBoxExt("Attenzione, non è possibile modificare articoli dopo il pagamento!", False, False, False, Nothing, "")
