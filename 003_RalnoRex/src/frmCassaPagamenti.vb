@@ -46,7 +46,7 @@ Partial Public Class frmCassaPagamenti
     Declare Auto Function SetParent Lib "user32.dll" (ByVal hWndChild As IntPtr, ByVal hWndNewParent As IntPtr) As Int32
     Declare Auto Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal Msg As Int32, ByVal wParam As Int32, ByVal lParam As Int32) As Int32
     Declare Function SetForegroundWindow Lib "user32.dll" Alias "SetForegroundWindow" _
-   (ByRef hWnd As IntPtr) As Boolean
+   (ByVal hWnd As IntPtr) As Boolean
 
     Public Sub New()
         InitializeComponent()
