@@ -20,18 +20,19 @@ Partial Public Class frmCategorie
         If e.KeyCode = Keys.F2 Then 'aggiorna iva articoli sottocategoria
             If n_sottocategoria > 0 Then
                 Dim strIva As String = InputBox("Inserire aliquota iva da aggiornare per gli articoli:", "")
+                strIva = strIva.Replace(",", ".")
                 If Val(strIva) > 0 Then
                     If MsgBox("Vuoi aggiornare l'iva alla sottocategoria " & txtSottoCategoria.Text & vbCrLf & vbCrLf & "Con aliquota: " & strIva, vbYesNo + vbQuestion) = vbYes Then
                         ' Rates map to fiscal departments: 10 gives 1, 4 gives 2, 22 gives 3. Any
                         ' other rate leaves n_reparto at 0, and 0 is what gets written.
-                        If CDbl(strIva) = 10 Then n_reparto = 1
-                        If CDbl(strIva) = 4 Then n_reparto = 2
-                        If CDbl(strIva) = 22 Then n_reparto = 3
+                        If Val(strIva) = 10 Then n_reparto = 1
+                        If Val(strIva) = 4 Then n_reparto = 2
+                        If Val(strIva) = 22 Then n_reparto = 3
                         If CDbl(strIva) = 0 Then n_reparto = 4
                         ' Invariant culture keeps the decimal point a dot whatever the locale. For
                         ' example, an input of "5,5" on an Italian system becomes 5.5 and is
                         ' written as "5.5".
-                        mdlGenerale.ExecuteQuery("UPDATE Articoli  SET iva=" & CDbl(strIva).ToString(CultureInfo.InvariantCulture) & ", Reparto_Fiscale=" & n_reparto & " WHERE id_sca=" & n_sottocategoria, True, Nothing)
+                        mdlGenerale.ExecuteQuery("UPDATE Articoli  SET iva=" & Val(strIva).ToString(CultureInfo.InvariantCulture) & ", Reparto_Fiscale=" & n_reparto & " WHERE id_sca=" & n_sottocategoria, True, Nothing)
 
                     End If
                 End If
