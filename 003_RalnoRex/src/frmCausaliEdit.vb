@@ -47,9 +47,9 @@ Public Class frmCausaliEdit
     Private Sub Compila()
         Dim sqlCmd As New Data.SqlClient.SqlCommand
         Dim sqlDR As Data.SqlClient.SqlDataReader
-        ' Any error here moves on to the next statement, so a failed read leaves the defaults in
-        ' place.
-        On Error Resume Next
+        ' Any error here is reported and saving is disabled, so a failed read cannot be saved over
+        ' the record.
+        On Error GoTo ErroreLettura
 
         sqlCmd.Connection = connDB
 
@@ -68,6 +68,12 @@ Public Class frmCausaliEdit
         End If
         txtCausale.Focus()
         sqlDR.Close()
+        sqlCmd.Dispose()
+        Exit Sub
+ErroreLettura:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
+        btnSalva.Enabled = False
+        If sqlDR IsNot Nothing Then sqlDR.Close()
         sqlCmd.Dispose()
     End Sub
 
