@@ -49,9 +49,9 @@ Public Class frmChiusuraTurno
 
         Dim sSQL As String = String.Empty
 
-        ' Every step below keeps going after an error, so the success message and DialogResult.OK
-        ' are reached even when the update, the print or the insert fails.
-        On Error Resume Next
+        ' An error in any step below, or a failed update or insert (clsSqlDB shows its own
+        ' message), skips the success message and DialogResult.OK.
+        On Error GoTo ErrChiusuraTurno
 
         m_result_chiusura_turno = getNumeroChiusuraTurno(connDB)
 
@@ -73,7 +73,7 @@ Public Class frmChiusuraTurno
         If My.Settings.Multicassa > 0 Then
             objDB.sqlSetWhere("id_cassa", My.Settings.CassaID, clsSqlDB.sqlTipoDati.Numerico)
         End If
-        objDB.sqlUpdate(False)
+        If Not objDB.sqlUpdate(False) Then Exit Sub
 
         ' The open documents are already stamped at this point, and this call passes the new
         ' number on to getTotaleTurnoCassa. Moving it above the update, or below the insert,
@@ -97,7 +97,7 @@ Public Class frmChiusuraTurno
             objDB.sqlSetField("CT_BuoniPasto", 0, clsSqlDB.sqlTipoDati.Numerico)
             objDB.sqlSetField("CT_Dichiarato", lblTotale.Text, clsSqlDB.sqlTipoDati.Numerico)
             objDB.sqlSetField("CT_Sbilancio", m_result_sbilancio, clsSqlDB.sqlTipoDati.Numerico)
-            objDB.sqlInsert(False)
+            If Not objDB.sqlInsert(False) Then Exit Sub
         End If
 
         dtPrelievi.Dispose()
@@ -106,6 +106,10 @@ Public Class frmChiusuraTurno
         MsgBoxExt("Comando chiusura turno eseguito con successo.", True, False, False, Nothing, "")
 
         DialogResult = Windows.Forms.DialogResult.OK
+        Exit Sub
+
+ErrChiusuraTurno:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
 
     End Sub
 
@@ -172,7 +176,7 @@ Public Class frmChiusuraTurno
         If sTipoStampantePreconto = "Driver Windows 80mm" Or sTipoStampantePreconto = "Stampante di Reparto" Then
             StampaChiusuraTurnoDriver(sInizioTurno, dtPrelievi, dtVersamenti)
         End If
-        If sTipoStampantePreconto = "Registratore di Cassa" Then If UCase(sTipoRegistratore.Contains("MICRELEC ETHERNET")) Then StampaChiusuraTurno_MICRELEC_ETHERNET(sInizioTurno, dtPrelievi, dtVersamenti)
+        If sTipoStampantePreconto = "Registratore di Cassa" Then If UCase(sTipoRegistratore).Contains("MICRELEC ETHERNET") Then StampaChiusuraTurno_MICRELEC_ETHERNET(sInizioTurno, dtPrelievi, dtVersamenti)
 
     End Sub
 
@@ -269,9 +273,9 @@ Public Class frmChiusuraTurno
             objPrint.PrintRow("", 0, 10, False, 0, False, "") 'Riga vuota
             objPrint.PrintRow("Totale Dichiarato: " & FormatNumber(lblTotale.Text, 2), 0, 10, True, 0, False, "") 'Totale
             objPrint.PrintRow("", 0, 10, False, 0, False, "") 'Riga vuota
-            ' This is the only place m_result_sbilancio is set, and the insert into
+            ' m_result_sbilancio is set here and on the register path, and the insert into
             ' Documenti_Chiusure reads it afterwards, so printing has to run before that insert.
-            ' If the total is under 1 or the register path runs, the field keeps its earlier value
+            ' If neither path computes it, the field keeps its earlier value
             ' (0 on a fresh form). Example: declared 150,50 against 160,00 gives -9,50.
             m_result_sbilancio = CDec(lblTotale.Text) - getTotaleTurnoCassa(CInt(m_result_chiusura_turno))
             If m_result_sbilancio <> 0 Then
@@ -379,8 +383,9 @@ Public Class frmChiusuraTurno
             objRegCassa.NoFiscalPrintRow("Carte di Credito: " & FormatNumber(txtCartaCredito.Text, 2), 0) 'Carte di Credito
             objRegCassa.NoFiscalPrintRow("", 0) 'Riga vuota
             objRegCassa.NoFiscalPrintRow("Totale Dichiarato: " & FormatNumber(lblTotale.Text, 2), 0) 'Totale
-            ' The result stays in a local and never reaches m_result_sbilancio.
+            ' The result is also kept in m_result_sbilancio for the close row.
             dTotaleTurnoCassa = CDec(lblTotale.Text) - getTotaleTurnoCassa(CInt(m_result_chiusura_turno))
+            m_result_sbilancio = dTotaleTurnoCassa
             If dTotaleTurnoCassa <> 0 Then
                 ' Math.Abs drops the sign, so a shortfall of -9,50 prints as 9,50. The driver
                 ' receipt prints it signed.
