@@ -253,6 +253,7 @@ Partial Public Class frmClienti
         End If
 
         If sqlDB.sqlErrorNumber <> 0 Then
+            Me.Cursor = Cursors.Default
             MsgAlert(sqlDB.sqlErrorDescription, "error", False, False)
             Exit Sub
         End If
