@@ -48,6 +48,11 @@ Partial Public Class frmClienti
         ' The sheet is looked up by name here, whereas getClientiFromFileExcelSeldedex takes the
         ' first sheet.
         Dim objSheet = objWorkBook.Worksheets("Foglio1")
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Critical)
+            objAppExcel.Quit()
+            Return Nothing
+        End If
 
         Cursor = Cursors.WaitCursor
         Refresh()
@@ -91,7 +96,7 @@ Partial Public Class frmClienti
 
                 ' Recipient codes shorter than 6 characters are replaced with seven zeros; longer
                 ' ones are kept as read.
-                If pCodice_Destinatario.Length < 6 Then pCodice_Destinatario = "0000000"
+                If Len(pCodice_Destinatario) < 6 Then pCodice_Destinatario = "0000000"
 
                 pPEC = .Range("Z" & r).Value
                 pNote = .Range("O" & r).Value
@@ -155,6 +160,11 @@ Partial Public Class frmClienti
             If r.Item("id").ToString <> String.Empty Then db.sqlSetField("GuidCloud", r.Item("id").ToString, clsSqlDB.sqlTipoDati.Testo)
 
             db.sqlInsert(False)
+            If db.sqlErrorNumber <> 0 Then
+                Cursor = Cursors.Default
+                MsgBox(db.sqlErrorDescription, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
 
             ' The movement needs the customer's id, so the row just inserted is looked up again by
             ' its card number.
@@ -176,9 +186,10 @@ Partial Public Class frmClienti
                 db.sqlSetField("punti", 0, clsSqlDB.sqlTipoDati.Numerico)
 
                 db.sqlInsert(False)
-                ' Only the movement insert is checked; on error the import stops there and
+                ' The customer and movement inserts are checked; on error the import stops there and
                 ' customers written for earlier rows stay in the database.
                 If db.sqlErrorNumber <> 0 Then
+                    Cursor = Cursors.Default
                     MsgBox(db.sqlErrorDescription, MsgBoxStyle.Critical)
                     Exit Sub
                 End If
@@ -227,6 +238,7 @@ Partial Public Class frmClienti
         dat.Columns.Add("Note")
 
         Dim objAppExcel = CreateObject("Excel.Application")
+        Try
         Dim objWorkBooks = objAppExcel.Workbooks
         Dim objWorkBook = objWorkBooks.Open(strfileName, , False)
         Dim objSheet = objWorkBook.Worksheets(1)
@@ -288,9 +300,11 @@ Partial Public Class frmClienti
             Next r
 
         End With
-        objAppExcel.Quit()
-        objAppExcel = Nothing
         objSheet = Nothing
+        Finally
+            objAppExcel.Quit()
+        End Try
+        objAppExcel = Nothing
         Return dat
     End Function
 
