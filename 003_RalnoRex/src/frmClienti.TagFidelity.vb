@@ -181,7 +181,7 @@ Partial Public Class frmClienti
     End Function
 
     Private Sub CompilaTag(ByVal sTag As String)
-        Dim i As Integer = 0, sArray() As String
+        Dim i As Integer = 0, sArray() As String = {sTag}
 
         If sTag.Contains(",") Then sArray = Split(sTag, ",")
         ' This split runs second, so when both separators are present the semicolon wins. For
