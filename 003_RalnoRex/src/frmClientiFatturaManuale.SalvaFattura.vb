@@ -95,6 +95,7 @@ Partial Public Class frmClientiFatturaManuale
         End If
         If oDB.sqlErrorNumber <> 0 Then
             MsgBox(oDB.sqlErrorDescription, MsgBoxStyle.Critical)
+            Exit Sub
         Else
             txtID.Text = oDB.sqlID
         End If
@@ -122,7 +123,7 @@ Partial Public Class frmClientiFatturaManuale
             ' row with the same rate, or 0 when none matches.
             If m_modulo_contabilita Then
                 'recupero l'iva
-                Dim aRows() As DataRow = oTableIva.Select("iva=" & nIva & "")
+                Dim aRows() As DataRow = oTableIva.Select("iva=" & nIva.ToString(System.Globalization.CultureInfo.InvariantCulture) & "")
                 If aRows.Length > 0 Then
                     oDB.sqlSetField("iva", nIva, clsSqlDB.sqlTipoDati.Numerico)
                     oDB.sqlSetField("id_iva", aRows(0)("id_sys").ToString, clsSqlDB.sqlTipoDati.Numerico)
@@ -199,20 +200,22 @@ Partial Public Class frmClientiFatturaManuale
                 'salvo i movimenti contabili
                 If oTableContabilita.Rows.Count > 0 Then
                     SalvaMovimentiContabili()
-                    SalvaScadenziario()
+                    If Not m_bErroreMC Then SalvaScadenziario()
                 End If
             End If
             If m_Tipo = "N" Then
                 'salvo i movimenti contabili
                 If oTableContabilita.Rows.Count > 0 Then
                     SalvaMovimentiContabili()
-                    SalvaScadenziario()
+                    If Not m_bErroreMC Then SalvaScadenziario()
                 End If
             End If
         End If
     End Sub
+    Private m_bErroreMC As Boolean = False
     Private Sub SalvaMovimentiContabili()
         Dim oDB As New clsSqlDB
+        m_bErroreMC = False
         Dim nRow As Integer = 0
         Dim nid_Mc As Integer = 0
         Dim nReg_Numero As Integer = 0
@@ -283,7 +286,9 @@ Partial Public Class frmClientiFatturaManuale
             oDB.sqlInsert(False)
             If oDB.sqlErrorNumber <> 0 Then
                 MsgBox(oDB.sqlErrorDescription, MsgBoxStyle.Critical)
-                ' Rows already inserted stay, and the causale link below is skipped.
+                ' Rows already inserted are removed, and the causale link below is skipped.
+                EliminaMC()
+                m_bErroreMC = True
                 Exit Sub
             Else
                 Dim id_sys As Integer = oDB.sqlID
