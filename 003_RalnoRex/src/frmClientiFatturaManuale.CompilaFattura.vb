@@ -28,10 +28,11 @@ Partial Public Class frmClientiFatturaManuale
     Private Sub CompilaFattura(Optional ByVal bolNewDocument As Boolean = False)
 
         Dim cmdDoc As New SqlCommand
-        Dim rsDoc As SqlClient.SqlDataReader
+        Dim rsDoc As SqlClient.SqlDataReader = Nothing
 
         Dim lngID As Long = 0
         Dim strSDI_UUID As String = String.Empty
+        Dim dblIDRif As Double = Val(txtID.Text)
 
         'COMPILAZIONE DOCUMENTO
         cmdDoc.Connection = connDB
@@ -41,6 +42,7 @@ Partial Public Class frmClientiFatturaManuale
                              "LEFT JOIN Documenti_Pagamenti ON Documenti.id_sys=Documenti_Pagamenti.id_doc  " & _
                              "LEFT JOIN Tipo_Pagamenti ON Documenti_Pagamenti.CodicePagamento=Tipo_Pagamenti.Codice  " & _
                              "WHERE Documenti.id_sys='" & Val(txtID.Text) & "'"
+        Try
         rsDoc = cmdDoc.ExecuteReader()
         If rsDoc.Read Then
 
@@ -133,7 +135,7 @@ Partial Public Class frmClientiFatturaManuale
         'RIGHE ARTICOLI
         dgArticoli.Rows.Clear()
 
-        cmdDoc.CommandText = "SELECT Documenti_Item.*,Articoli.Iva, Articoli.Barcode,Articoli.UM AS UmArticolo, Articoli.prezzoA, Articoli.Listino1 AS prezzoV,Articoli.Articolo FROM Documenti_Item LEFT JOIN Articoli ON Documenti_Item.id_art=Articoli.id_sys WHERE Documenti_Item.Id_rif='" & Val(txtID.Text) & "' ORDER BY Documenti_Item.Id_sys"
+        cmdDoc.CommandText = "SELECT Documenti_Item.*,Articoli.Iva, Articoli.Barcode,Articoli.UM AS UmArticolo, Articoli.prezzoA, Articoli.Listino1 AS prezzoV,Articoli.Articolo FROM Documenti_Item LEFT JOIN Articoli ON Documenti_Item.id_art=Articoli.id_sys WHERE Documenti_Item.Id_rif='" & dblIDRif & "' ORDER BY Documenti_Item.Id_sys"
         rsDoc = cmdDoc.ExecuteReader()
         While rsDoc.Read
 
@@ -220,6 +222,9 @@ Partial Public Class frmClientiFatturaManuale
 
         rsDoc.Close()
         cmdDoc.Dispose()
+        Finally
+            If rsDoc IsNot Nothing Then rsDoc.Close()
+        End Try
 
         dtData.Select()
     End Sub
@@ -242,6 +247,7 @@ Partial Public Class frmClientiFatturaManuale
                           " FROM Movimenti_Contabili, Conti_Economici " & _
                           " WHERE Movimenti_Contabili.Conto=Conti_Economici.Codice AND Movimenti_Contabili.Reg_Guid='" & Replace(sMC_GUID, "'", "''") & "' ORDER BY Ordine", "Table", Nothing, True)
         For Each dr As DataRow In dt.Rows
+            strDare = String.Empty : strCosto = String.Empty : strRicavo = String.Empty
             ' A positive Dare goes to the cost column and a positive Avere to the revenue column.
             ' If both are positive, Avere wins because it is checked last.
             If dr!Dare > 0 Then
