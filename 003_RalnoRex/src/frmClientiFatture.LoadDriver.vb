@@ -204,6 +204,7 @@ Partial Public Class frmClientiFatture
             pd.PrinterSettings.PrinterName = My.Settings.StampanteFattura
 
             If getStatusPrint(My.Settings.StampanteFattura) <> String.Empty Then
+                pd.Dispose()
                 Return False
             End If
         End If
@@ -254,12 +255,12 @@ Partial Public Class frmClientiFatture
             pd.PrinterSettings.PrinterName = My.Settings.StampanteFattura
         End If
 
-        ' Pages of 17 rows: 20 rows give 20 / 17 = 1.176, rounded up to 2 pages. The round-up only
-        ' fires when the current culture writes decimals with a comma; an exact multiple such as
+        ' Pages of 17 rows: 20 rows give 20 / 17 = 1.176, rounded up to 2 pages. Any fractional
+        ' part rounds up; an exact multiple such as
         ' 34 rows stays at 2.
         m_PageStampaCount = mDataTableOrdine.Rows.Count / 17
 
-        If InStr(CStr(m_PageStampaCount), ",") > 0 Then
+        If m_PageStampaCount > Int(m_PageStampaCount) Then
             m_PageStampaCount = Int(m_PageStampaCount) + 1
         End If
 
@@ -304,6 +305,7 @@ Partial Public Class frmClientiFatture
         ' unchanged.
         strPath = StampaFatturaVenditaPDF(CLng(Val(txtID.Text)), "", False, False)
         If strPath = String.Empty Then
+            myProcess.Dispose()
             Return False
         End If
 
@@ -317,6 +319,7 @@ Partial Public Class frmClientiFatture
         Catch ex As Exception
             MsgBoxExt(ex.Message, True, False, False, Nothing, "")
         End Try
+        myProcess.Dispose()
         ' DialogResult is set to OK even when opening the file fails.
         Me.DialogResult = DialogResult.OK
         Return True
@@ -329,7 +332,7 @@ Partial Public Class frmClientiFatture
         If EPSONFPFattura(EpsonFP, mDataTableOrdine, txtNumero.Text, txtData.Text, txtCognome.Text & " " & txtNome.Text, txtIndirizzo.Text, txtCap.Text & "-" & txtCittà.Text & "-" & txtProvincia.Text, txtPartitaIva.Text, txtCodFiscale.Text, 10, CDec(txtImponibile.Text), CDec(txtIva.Text), CDec(txtTotale.Text), sTavolo) = False Then
             strMessage = "Errore nella Stampa della Fattura!"
             getLanguage("key_message_error_stamp_fatt", strMessage, strMessage, False)
-            frmMsgBox.ShowDialog()
+            MsgBoxExt(strMessage, True, False, False, Nothing, "")
         End If
         Return True
 
