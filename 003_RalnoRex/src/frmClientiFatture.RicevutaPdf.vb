@@ -357,7 +357,7 @@ Partial Public Class frmClientiFatture
             cell = New iTextSharp.text.Cell
             ' The notes cell stays in the first column beside the amount rows, while each
             ' following pair of cells fills the other two columns.
-            cell.Rowspan = 4
+            cell.Rowspan = 3
             cell.AddElement(New Paragraph(Me.txtNote.Text, fontdef3))
             tablet.AddCell(cell)
 
@@ -413,6 +413,10 @@ Partial Public Class frmClientiFatture
             ' The "OPEN" verb starts whatever program Windows associates with .pdf files.
             p1.StartInfo.Verb = "OPEN"
             p1.Start()
+        Else
+            rs.Close()
+            sqlCmd.Dispose()
+            pdfDoc.Close()
         End If
 
     End Sub
@@ -529,6 +533,8 @@ Partial Public Class frmClientiFatture
                 tablet.AddCell(cell)
 
                 pdfDoc.Add(tablet)
+                ' A JPEG logo is read from the file only when the table is added.
+                File.Delete(tmpFile)
                 pdfDoc.Add(New Paragraph("", arial8N))
 
             End If
