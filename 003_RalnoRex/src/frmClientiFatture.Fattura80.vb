@@ -184,6 +184,11 @@ Partial Public Class frmClientiFatture
                 Exit For
             End If
 
+            descArt = String.Empty
+            curQuantita = Nothing
+            strPrezzo = String.Empty
+            strImporto = String.Empty
+
             descArt = FormatArticolo(mDataTableOrdine.Rows(i).Item("articolo").ToString, 22, True, True, False)
 
             If mDataTableOrdine.Rows(i).Item("quantita").ToString <> String.Empty Then
@@ -351,6 +356,15 @@ Partial Public Class frmClientiFatture
             MsgBox(Err.Description, MsgBoxStyle.Critical)
             Err.Clear()
         End If
+
+        mfontPiccolo.Dispose()
+        mfontMedioPiccolo.Dispose()
+        mfontMedioPiccoloGrassetto.Dispose()
+        mfontPiccoloGrassetto.Dispose()
+        mfontGrassetto.Dispose()
+        mfontMedioIntestazione.Dispose()
+        mfontMiniGrassetto.Dispose()
+        strFormat.Dispose()
 
     End Sub
 End Class
