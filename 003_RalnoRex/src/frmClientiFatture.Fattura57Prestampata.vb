@@ -82,10 +82,15 @@ Partial Public Class frmClientiFatture
         Cmd.CommandText = "SELECT *  FROM clienti WHERE  id_sys='" & Val(txtIdCliente.Text) & "'"
         Rs = Cmd.ExecuteReader
         ' Without a matching customer the sub ends here, so no order lines, totals or VAT block
-        ' are printed. The error check at the end is also skipped.
+        ' are printed. Any error raised so far is reported before it ends.
         If Rs.Read = False Then
             Rs.Close()
             Cmd.Dispose()
+            pRilascia(DrawFormat, FontL18, FontL22, FontLegge, FontL16, fontTotale, FontL28)
+            If Err.Number Then
+                MsgBox(Err.Description, MsgBoxStyle.Critical)
+                Err.Clear()
+            End If
             Exit Sub
         Else
             Intestazione = "Spett. " & Rs("Cognome").ToString & " " & _
@@ -219,6 +224,7 @@ Partial Public Class frmClientiFatture
         e.Graphics.DrawString("RICEVUTA FISCALE - FATTURA (Ric. Fisc.)", FontLegge, Brushes.Black, 100, y, DrawFormat)
         y += 10
         e.Graphics.DrawString("D.M. 30/3/92 - Art. 12. comma 6 - Legge 30/12/91 n.413", FontL16, Brushes.Black, 100, y, DrawFormat)
+        pRilascia(DrawFormat, FontL18, FontL22, FontLegge, FontL16, fontTotale, FontL28)
 
         ' Err.Number is nonzero after any error above. Reaching this point means the page was
         ' printed, possibly with parts missing.
@@ -358,6 +364,7 @@ Partial Public Class frmClientiFatture
         If m_PageStampa = 1 Then Conta = 0
         If m_PageStampa = 2 Then Conta = 17
         If m_PageStampa = 3 Then Conta = 34
+        If m_PageStampa > 3 Then Conta = (m_PageStampa - 1) * 17
 
         For k = Conta To mDataTableOrdine.Rows.Count - 1 Step 1
             ContaR += 1
@@ -495,6 +502,7 @@ Partial Public Class frmClientiFatture
         End If
         Rs.Close()
         Cmd.Dispose()
+        pRilascia(DrawFormat, FontIntestazione, FontNRFatturaCliente, FontL8, FontL14, fontElenco, FontREPARTI, FontC7, FontC6)
 
 
         If Err.Number Then
@@ -571,6 +579,12 @@ Partial Public Class frmClientiFatture
         rivenditore.Dispose()
 
 
+    End Sub
+
+    Private Shared Sub pRilascia(ByVal ParamArray Oggetti() As IDisposable)
+        For Each o As IDisposable In Oggetti
+            If o IsNot Nothing Then o.Dispose()
+        Next
     End Sub
 
 #End Region
