@@ -1169,7 +1169,7 @@ Partial Class frmClientiFatture
         'txtCUP
         '
         Me.txtCUP.BackColor = System.Drawing.Color.White
-        Me.txtCUP.CharacterCasing = System.Windows.Forms.CharacterCasing.Lower
+        Me.txtCUP.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.txtCUP.Font = New System.Drawing.Font("Verdana", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtCUP.Location = New System.Drawing.Point(135, 41)
         Me.txtCUP.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
