@@ -229,11 +229,11 @@ Public Class frmClientiFidelityCard
         ' A payment whose name is SOSPESO is always returned as 6, whatever its id in the list.
         If getPagamento(cmbTipoPagamento.SelectedValue, True).ToString.ToUpper = "SOSPESO" Then m_result_tipo_pagamento = 6
         ' The chosen payment is stored as the default for the next time this dialog opens.
-        My.Settings.FidelityScontoAPagare = m_result_tipo_pagamento
+        My.Settings.FidelityScontoAPagare = cmbTipoPagamento.SelectedValue
         My.Settings.Save()
 
         m_result_tipo_documento = sTipo
-        m_result_fidelity_card_saldo = (CDbl(txtFidelityCardCreditoDopo.Text) - m_result_fidelity_scarico_punti)
+        m_result_fidelity_card_saldo = CDbl(txtFidelityCardCreditoDopo.Text)
         ' Points are earned on the total minus the cashback. Example: a total of 30, cashback of 5
         ' and FidelityCardPunti 1 give 25 points.
         m_result_fidelity_punti = Fix((m_totale_documento - m_result_fidelity_credito_euro) * My.Settings.FidelityCardPunti)
@@ -282,7 +282,7 @@ Public Class frmClientiFidelityCard
             ' Both boxes are recomputed from m_totale_documento, not from the displayed total, so
             ' the discount is applied once.
             txtFidelityCardCreditoDopo.Text = CDbl(txtFidelityCardCreditoDopo.Text) - m_result_fidelity_scarico_punti
-            txtFidelityCardCredito.Text = CInt((m_totale_documento - m_result_fidelity_credito_euro) * My.Settings.FidelityCardPunti)
+            txtFidelityCardCredito.Text = Fix((m_totale_documento - m_result_fidelity_credito_euro) * My.Settings.FidelityCardPunti)
 
             txtTotaleDaPagare.BackColor = Color.LightYellow
             txtFidelityCardCreditoDopo.BackColor = Color.LightYellow
