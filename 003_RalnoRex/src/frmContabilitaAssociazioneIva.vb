@@ -160,10 +160,11 @@ Public Class frmContabilitaAssociazioneIva
 
       For i = 0 To dgDati.SelectedRows.Count - 1
         Dim lngId As Long = dgDati.SelectedRows.Item(i).Cells("id_sys").Value
-        ' The grid cell changes only when the UPDATE succeeds. Updated rows stay visible under
+        ' The grid cells change only when the UPDATE succeeds. Updated rows stay visible under
         ' "Senza Iva" until the next reload.
         If ExecuteQuery("UPDATE documenti_item SET iva='" & CType(tmpTxtIvaOut.Text, Integer) & "', id_iva='" & tmpTxtIdOut.Text.Replace("'", "''") & "' WHERE id_sys=" & Val(lngId), True, Nothing) = True Then
           dgDati.SelectedRows.Item(i).Cells("id_iva").Value = tmpTxtIdOut.Text
+          dgDati.SelectedRows.Item(i).Cells("iva").Value = CType(tmpTxtIvaOut.Text, Integer)
         End If
       Next
 
