@@ -3,16 +3,22 @@ Imports System.Data.SqlClient
 Public Class frmContabilitaPagamentiIncassi
     Public m_Tipo As String = ""
     Public m_IdDestinatario As Long = 0
+    Private m_bSincronizzaPaga As Boolean = False
 
     Private Sub frmCassaPrelievi_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+
+    Private Sub frmCassaPrelievi_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        txtCodiceDestinatario.Clear()
+        txtDestinatario.Clear()
     End Sub
 
     Private Sub frmCassaPrelievi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         uiFormatForm(Me, True, False)
         ' Si allinea al linguaggio del programma
         SetLanguage()
-        ' Both close buttons clear these boxes, so the next Load on the same instance runs the
+        ' Every way of closing clears these boxes, so the next Load on the same instance runs the
         ' setup and the queries again.
         If txtCodiceDestinatario.Text = "" Then
             txtCodiceDestinatario.Clear()
@@ -221,7 +227,7 @@ Public Class frmContabilitaPagamentiIncassi
     End Sub
 
     Private Sub dgScadenziario_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgScadenziario.CellValueChanged
-        If e.ColumnIndex = dgScadenziario.Columns("Paga").Index Then
+        If e.ColumnIndex = dgScadenziario.Columns("Paga").Index AndAlso Not m_bSincronizzaPaga Then
             If dgScadenziario.Item("Paga", e.RowIndex).Value = True Then
                 dgScadenziario.Item("ImportoPagato", e.RowIndex).Value = dgScadenziario.Item("Importo", e.RowIndex).Value
             Else
@@ -232,11 +238,13 @@ Public Class frmContabilitaPagamentiIncassi
             ' The two columns keep each other in step. An amount equal to the residual ticks Paga,
             ' and any other amount unticks it. For example, with a residual of 100, entering 40
             ' leaves the row unticked but adds 40 to the total.
+            m_bSincronizzaPaga = True
             If dgScadenziario.Item("ImportoPagato", e.RowIndex).Value = dgScadenziario.Item("Importo", e.RowIndex).Value Then
                 dgScadenziario.Item("Paga", e.RowIndex).Value = True
             Else
                 dgScadenziario.Item("Paga", e.RowIndex).Value = False
             End If
+            m_bSincronizzaPaga = False
         End If
         getTotale()
     End Sub
