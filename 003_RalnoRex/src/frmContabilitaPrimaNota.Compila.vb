@@ -27,7 +27,7 @@ Partial Public Class frmContabilitaPrimaNota
         ' Rows are 1-based here, so i - 1 is the grid row, and the last grid row is never touched.
         ' The fill stops at the first row whose id_mov is already set.
         For i = 1 To dgMC.RowCount - 1
-            If dgMC.Item("id_mov", i - 1).Value.ToString <> String.Empty Then Exit For
+            If Convert.ToString(dgMC.Item("id_mov", i - 1).Value) <> String.Empty Then Exit For
             sTipoConto = dgMC.Item("Tipo2", i - 1).Value
             'Il valore va inserito nella prima riga di media complessità
             If i = 1 Then
@@ -477,7 +477,7 @@ Partial Public Class frmContabilitaPrimaNota
                         ' below it, so the row being typed into is RowCount - 2 here, not RowCount
                         ' - 1 as in CellClick. Adding a row then lets SelezionaMC treat it as new
                         ' and default it to Dare.
-                        If e.RowIndex = dgMC.RowCount - 2 Then
+                        If e.RowIndex = dgMC.RowCount - 2 AndAlso Convert.ToString(dgMC.Item("id_con", e.RowIndex).Value) = String.Empty Then
                             dgMC.Rows.Add()
                             SelezionaMC(e.RowIndex, sKey)
                         Else
