@@ -103,7 +103,7 @@ Public Class frmContabilitaScadenziario
 
 
         ' Round-tripping through ShortDate drops the time of day. The dates then go into the SQL
-        ' text as culture-formatted strings, and BETWEEN includes both ends.
+        ' text as yyyyMMdd strings, and BETWEEN includes both ends.
         m_dal = FormatDateTime(dtData1.Value, DateFormat.ShortDate)
         m_al = FormatDateTime(dtData2.Value, DateFormat.ShortDate)
 
@@ -124,7 +124,7 @@ Public Class frmContabilitaScadenziario
             & " FROM scadenziario, Documenti, clienti, Tipo_Pagamenti " _
             & " WHERE scadenziario.id_rif=Documenti.id_sys AND (scadenziario.tab_rif='FATVEN' OR scadenziario.tab_rif='NCVVEN') " _
             & " AND Documenti.id_cli=clienti.id_sys AND Documenti.tipoPagamento=Tipo_Pagamenti.Codice " _
-            & " AND scadenziario.data BETWEEN '" & m_dal & "' AND '" & m_al & "'"
+            & " AND scadenziario.data BETWEEN '" & m_dal.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & m_al.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
         ' Indexes follow the designer items: 0 "No" keeps open balances, 1 "Si" keeps settled
         ' ones, and 2 "Tutti" adds no filter.
@@ -233,7 +233,7 @@ Public Class frmContabilitaScadenziario
             & " FROM scadenziario, Documenti, fornitori, Tipo_Pagamenti" _
             & " WHERE scadenziario.id_rif=Documenti.id_sys AND (scadenziario.tab_rif='FATACQ' OR scadenziario.tab_rif='NCAACQ')" _
             & " AND Documenti.id_for=fornitori.id_sys AND Documenti.tipoPagamento=Tipo_Pagamenti.Codice " _
-            & " AND scadenziario.data BETWEEN '" & m_dal & "' AND '" & m_al & "'"
+            & " AND scadenziario.data BETWEEN '" & m_dal.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & m_al.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
         If cmbPagato.SelectedIndex = 0 Then
             m_select = m_select & " AND (scadenziario.importo - scadenziario.ImportoPagato) <> 0 "
@@ -406,7 +406,8 @@ Public Class frmContabilitaScadenziario
         Dim m_id_doc As Long = 0
         Dim m_check As Boolean = False
 
-        ' Errors are ignored row by row, and nothing reports an update that failed.
+        ' Errors are skipped row by row. sqlUpdate and UpdateTotaleDocumento each show a message
+        ' for an update that fails, and the loop goes on with the next document.
         On Error Resume Next
 
         For m_indice = 0 To dgDati.RowCount - 1
@@ -449,7 +450,7 @@ Public Class frmContabilitaScadenziario
 
     Private Sub dtData1_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles dtData1.Validating
 
-        If dtData1.Focused Then
+        If Not e.Cancel Then
             Me.Compila()
         End If
 
