@@ -30,8 +30,19 @@ Partial Public Class frmDashLogin
         ' #######################################################
 
         Dim dt As DataTable = IxreRagetCategorieFromFileExcel(fileName)
+        Dim dtarticoli As DataTable = IxreRagetArticoliFromFileExcel(fileName)
+        Dim dtdistinta As DataTable = IxreRagetDistintaFromFileExcel(fileName)
+
+        ' Nothing is cleared unless the workbook could be read.
+        If dt Is Nothing OrElse dt.Rows.Count = 0 OrElse dtarticoli Is Nothing OrElse dtarticoli.Rows.Count = 0 OrElse dtdistinta Is Nothing Then
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            MsgBox("Impossibile leggere il file Excel selezionato.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+
         Dim xSQL As New clsSqlDB
         Dim xPos As Integer = 0
+        Dim xErrori As Integer = 0
         Dim xPosFiglio As Integer = 0
 
         Dim connettoreAttuale As Collection = New Collection
@@ -41,7 +52,7 @@ Partial Public Class frmDashLogin
         ' Resetto la colonna Identity per la ricostruzione delle Categorie
         ExecuteQuery("DBCC CHECKIDENT('Categorie', RESEED, 1)", True, Nothing)
 
-        ' All three tables are emptied before any sheet is read. Reseeding makes new ids start
+        ' All three tables are emptied after all sheets are read. Reseeding makes new ids start
         ' from the seed instead of continuing from the old rows.
         ExecuteQuery("DELETE FROM Articoli", True, Nothing)
         ExecuteQuery("DBCC CHECKIDENT('Articoli', RESEED, 1)", True, Nothing)
@@ -117,8 +128,6 @@ Partial Public Class frmDashLogin
         ' Lettura da Foglio Excel delle ARTICOLI
         ' #######################################################
 
-        Dim dtarticoli As DataTable = IxreRagetArticoliFromFileExcel(fileName)
-
         For Each row As DataRow In dtarticoli.Rows
 
             xSQL = New clsSqlDB
@@ -162,7 +171,10 @@ Partial Public Class frmDashLogin
             xSQL.sqlSetField("ivaA", "10", clsSqlDB.sqlTipoDati.Numerico)
 
             ' When all four sheet prices are zero, the item asks for a quantity at sale. An empty
-            ' or non-numeric price cell makes CDec raise an exception here.
+            ' price cell counts as zero; a non-numeric one makes CDec raise an exception here.
+            For Each col As String In New String() {"Listino1", "Listino2", "Listino3", "Listino4"}
+                If row.Item(col).ToString.Trim = String.Empty Then row.Item(col) = "0"
+            Next
             If CDec(row.Item("Listino1").ToString) = 0 And CDec(row.Item("Listino2").ToString) = 0 And CDec(row.Item("Listino3").ToString) = 0 And CDec(row.Item("Listino4").ToString) = 0 Then
                 ' Richiedi la quantita
                 xSQL.sqlSetField("richiedi_quantita", "1", clsSqlDB.sqlTipoDati.Numerico)
@@ -210,6 +222,9 @@ Partial Public Class frmDashLogin
 
             ' Inserisco
             xSQL.sqlInsert(False)
+            If xSQL.sqlErrorNumber <> 0 Then
+                xErrori = xErrori + 1
+            End If
 
             xSQL = Nothing
 
@@ -218,8 +233,6 @@ Partial Public Class frmDashLogin
         ' ##########################################
         ' Import Legami Inventario
         ' ##########################################
-
-        Dim dtdistinta As DataTable = IxreRagetDistintaFromFileExcel(fileName)
 
         For Each row As DataRow In dtdistinta.Rows
 
@@ -241,6 +254,9 @@ Partial Public Class frmDashLogin
             xSQL.sqlSetField("Prezzo", "0", clsSqlDB.sqlTipoDati.Numerico)
             xSQL.sqlSetField("Prezzo_Meno", "0", clsSqlDB.sqlTipoDati.Numerico)
             xSQL.sqlInsert(False)
+            If xSQL.sqlErrorNumber <> 0 Then
+                xErrori = xErrori + 1
+            End If
 
             xSQL = Nothing
 
@@ -254,18 +270,23 @@ Partial Public Class frmDashLogin
         ' The wait cursor set at the start is restored only here, after all three phases.
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
-        MsgBox("Importazione Articoli eseguita con successo!", MsgBoxStyle.Information)
+        If xErrori = 0 Then
+            MsgBox("Importazione Articoli eseguita con successo!", MsgBoxStyle.Information)
+        Else
+            MsgBox("Importazione Articoli completata con " & xErrori & " errori.", MsgBoxStyle.Exclamation)
+        End If
 
     End Sub
     ''' <summary>
     ''' Reads columns A to F of sheet "Classificazione_categorie" into a table. Returns Nothing when
-    ''' no file name is given.
+    ''' no file name is given or the sheet cannot be read.
     ''' </summary>
     Function IxreRagetCategorieFromFileExcel(sFile As String) As DataTable
 
-        ' Each failing statement is skipped and execution continues, so errors here never reach
-        ' the caller.
+        ' Each failing statement is skipped and execution continues; any error makes the
+        ' function return Nothing.
         On Error Resume Next
+        Err.Clear()
 
         If sFile = String.Empty Then Exit Function
 
@@ -308,14 +329,23 @@ Partial Public Class frmDashLogin
 
         Next
 
+        Dim letturaOk As Boolean = (Err.Number = 0)
+
+        objWb.Close(False)
         objEx.Quit()
         objWb.Dispose()
         objWs.Dispose()
+        System.Runtime.InteropServices.Marshal.ReleaseComObject(objWs)
+        System.Runtime.InteropServices.Marshal.ReleaseComObject(objWb)
+        System.Runtime.InteropServices.Marshal.ReleaseComObject(objEx)
 
         objEx = Nothing
         objWb = Nothing
         objWs = Nothing
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
 
+        If Not letturaOk Then Return Nothing
         Return dt
 
     End Function
@@ -339,6 +369,7 @@ Partial Public Class frmDashLogin
             dt.Columns.Add(sColonna)
         Next
         On Error Resume Next
+        Err.Clear()
         Dim objEx As Object = CreateObject("Excel.Application")
         Dim objWb As Object = objEx.Workbooks.Open(sFile, , False)
         Dim objWs As Object = objWb.Worksheets(sFoglio)
@@ -350,6 +381,7 @@ Partial Public Class frmDashLogin
             dt.Rows.Add(oRiga)
         Next
         objEx.Quit()
+        If Err.Number <> 0 Then Return Nothing
         Return dt
     End Function
 
