@@ -50,8 +50,8 @@ Public Class frmDashPrenotazioniTavoli
         ' Empty names keep the ToUpper calls in the footer from failing.
         If m_Attivita_Nome Is Nothing Then m_Attivita_Nome = String.Empty
         If m_Login_Name Is Nothing Then m_Login_Name = String.Empty
-        ' With no login type the user is treated as "A" and all buttons and menus stay visible.
-        If m_Login_Type Is Nothing Then m_Login_Type = "A"
+        ' With no login type the user is not treated as "A" and the restricted buttons and menus are hidden.
+        If m_Login_Type Is Nothing Then m_Login_Type = String.Empty
 
         If m_Login_Type <> "A" Then
             ' è un utente tradizionale ( cameriere o direzione )
