@@ -66,9 +66,13 @@ Public Class frmExportRalveRix
         ' Documents go first. Items and payments build their GuidCloud from id_rif and id_doc in
         ' the same "key_id" format, so they match a document's GuidCloud when those fields hold
         ' that document's id_sys.
-        ExportRalveRixDocumenti()
-        ExportRalveRixDocumentiItem()
-        ExportRalveRixPagamenti()
+        Try
+            ExportRalveRixDocumenti()
+            ExportRalveRixDocumentiItem()
+            ExportRalveRixPagamenti()
+        Finally
+            connRemoteDB.Close()
+        End Try
 
         MsgBoxExt("Esportazione dati terminata con successo!", True, True, False, Nothing, "")
 
@@ -347,7 +351,7 @@ Public Class frmExportRalveRix
                 lblLogTitolo.Refresh()
                 pBar.Value += 1
             Else
-                SetLog("ERROR DOCUMENTI_PAGAMENTI ID " & id_doc)
+                SetLog("ERROR DOCUMENTI_PAGAMENTI ID " & id_sys)
             End If
 
         Next
