@@ -110,7 +110,7 @@ Partial Class frmFisckalyAde
         '
         Me.txtAdePassword.BackColor = System.Drawing.Color.White
         Me.txtAdePassword.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtAdePassword.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtAdePassword.CharacterCasing = System.Windows.Forms.CharacterCasing.Normal
         Me.txtAdePassword.Font = New System.Drawing.Font("Verdana", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtAdePassword.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(55, Byte), Integer), CType(CType(80, Byte), Integer))
         Me.txtAdePassword.Location = New System.Drawing.Point(10, 224)
