@@ -93,12 +93,12 @@ Partial Public Class frmFornitoriFatturaManuale
 
     Private Sub dgArticoli_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgArticoli.CellDoubleClick
 
-        If dgArticoli.CurrentRow.Index < 0 Then
+        If dgArticoli.CurrentRow Is Nothing OrElse e.RowIndex < 0 Then
             Exit Sub
         End If
 
         'Richiamo maschera articolo
-        On Error Resume Next
+        Try
         If e.ColumnIndex = dgArticoli.Columns("CodiceArticolo").Index Then
             ' The import dialog opens only for rows with no catalogue code. Rows that are already
             ' linked are never re-linked from here.
@@ -141,6 +141,9 @@ Partial Public Class frmFornitoriFatturaManuale
                 frmArticoli.Dispose()
             End If
         End If
+        Catch ex As Exception
+            MsgBoxExt(ex.Message, False, False, False, Nothing, "")
+        End Try
     End Sub
 
     ''' <summary>
