@@ -97,6 +97,7 @@ Partial Public Class frmFornitoriFatturaManuale
 
         If oDB.sqlErrorNumber <> 0 Then
             MsgBox(oDB.sqlErrorDescription, MsgBoxStyle.Critical)
+            Exit Sub
         Else
             txtID.Text = CStr(oDB.sqlID)
         End If
