@@ -63,6 +63,13 @@ Public Class frmGestioneEmailAddUser
 
         'ESEGUO COMANDO
         Dim reader As SqlDataReader = Comm.ExecuteReader
+        If Err.Number <> 0 Then
+            MsgBoxExt("Attenzione, impossibile leggere i dati del contatto!", False, False, False, Nothing)
+            Comm.Dispose()
+            Conn.Dispose()
+            Me.DialogResult = Windows.Forms.DialogResult.No
+            Exit Sub
+        End If
 
         ' Under On Error Resume Next, a column that fails to convert, such as a NULL, leaves its
         ' box as it was and the next line still runs.
