@@ -73,7 +73,7 @@ Public Class frmGestioneMessaggi
         dt.Columns.Add("id_sys")
         dt.Columns.Add("reparto")
 
-        While rs.Read()
+        While Err.Number = 0 AndAlso rs.Read()
             dt.LoadDataRow(New Object() {rs("id_sys"), rs("reparto")}, True)
         End While
 
@@ -116,7 +116,7 @@ Public Class frmGestioneMessaggi
         dt.Columns.Add("id_sys")
         dt.Columns.Add("Messaggio")
 
-        While rs.Read()
+        While Err.Number = 0 AndAlso rs.Read()
             dt.LoadDataRow(New Object() {rs("id_sys"), rs("Messaggio")}, True)
         End While
 
