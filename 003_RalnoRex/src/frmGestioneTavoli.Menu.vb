@@ -111,9 +111,8 @@ Partial Public Class frmGestioneTavoli
 
     Private Sub btnMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMenu.Click
 
-        ' The mouse position is in screen coordinates and is converted to form coordinates for the
-        ' menu.
-        mnuGrid.Show(PointToClient(MousePosition))
+        ' The mouse position is in screen coordinates, as the menu expects.
+        mnuGrid.Show(MousePosition)
 
     End Sub
 
@@ -173,6 +172,8 @@ Partial Public Class frmGestioneTavoli
 
     Private Sub getRealTimeCall()
 
+        Do
+
         Dim QueryResult As String = String.Empty
         Dim StringOutput As String = String.Empty
         Dim KeyCall As String = String.Empty
@@ -187,17 +188,18 @@ Partial Public Class frmGestioneTavoli
 
             Catch ex As Exception
 
-                Exit Sub
+                System.Threading.Thread.Sleep(2500)
+                Continue Do
 
             End Try
 
-            ' The response is unescaped, and its first and last characters are dropped before the
-            ' JSON is parsed.
-            StringOutput = System.Text.RegularExpressions.Regex.Unescape(QueryResult)
-            StringOutput = StringOutput.Remove(0, 1)
-            StringOutput = StringOutput.Remove(StringOutput.Length - 1, 1)
-
             Try
+
+                ' The response is unescaped, and its first and last characters are dropped before the
+                ' JSON is parsed.
+                StringOutput = System.Text.RegularExpressions.Regex.Unescape(QueryResult)
+                StringOutput = StringOutput.Remove(0, 1)
+                StringOutput = StringOutput.Remove(StringOutput.Length - 1, 1)
 
                 ' Members are resolved at run time; a missing member raises an exception, which is
                 ' caught below.
@@ -245,12 +247,12 @@ Partial Public Class frmGestioneTavoli
 
             End If
 
-            ' Polls every 2.5 seconds by calling itself again, until the URL setting is emptied.
+            ' Polls every 2.5 seconds, until the URL setting is emptied.
             System.Threading.Thread.Sleep(2500)
 
-            getRealTimeCall()
-
         End If
+
+        Loop While My.Settings.UrlTelefonCall <> String.Empty
 
     End Sub
 
