@@ -135,6 +135,8 @@ Partial Public Class frmGestioneTavoli
             ' Documenti_Item row nor a stock movement.
             If nRow("id_art").ToString = String.Empty Then Exit For
             '
+            nQtaScarico = 0
+            If nRow("QuantitaScarico").ToString <> String.Empty Then nQtaScarico = CDec(nRow("QuantitaScarico").ToString)
             If nQtaScarico > 0 Then
                 nQta = nQtaScarico
             Else
@@ -146,7 +148,8 @@ Partial Public Class frmGestioneTavoli
                 nQta = CDec(nRow("Quantita").ToString)
             End If
             '
-            nQuantita = Val(nRow("Quantita").ToString)
+            nQuantita = 0
+            If nRow("Quantita").ToString <> String.Empty Then nQuantita = CDec(nRow("Quantita").ToString)
             '
             'x ora lo settio a 1
             If nQuantita <= 0 Then nQuantita = 1
@@ -308,7 +311,7 @@ Partial Public Class frmGestioneTavoli
             ' Orders whose GuidCloud is WSIMPACT get an "A-" prefixed progressive. Others print
             ' the stored text as is, and only when it is a positive number.
             If Val(sProgressivoGiornaliero) > 0 Then
-                oRegCassa.FiscalPrintRowNoFiscal("PROGRESSIVO A-" & Format(Val(sProgressivoGiornaliero), "4"))
+                oRegCassa.FiscalPrintRowNoFiscal("PROGRESSIVO A-" & Format(Val(sProgressivoGiornaliero), "0"))
             End If
         Else
             If Val(sProgressivoGiornaliero) > 0 Then
