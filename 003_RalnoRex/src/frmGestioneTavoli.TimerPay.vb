@@ -21,6 +21,7 @@ Partial Public Class frmGestioneTavoli
                     Me.Refresh()
                 End If
 
+                Try
                 For Each row As DataRow In dt.Rows
                     createPagamentoOnLine(CLng(row("id_sys")))
                 Next
@@ -31,8 +32,10 @@ Partial Public Class frmGestioneTavoli
                     Me.Refresh()
                 End If
 
+                Finally
                 tTimer.Enabled = True
                 tTimerPay.Enabled = True
+                End Try
             End If
         End If
     End Sub
