@@ -46,7 +46,7 @@ Public Class frmImportCeiSystems
         End If
 
         ' Disabled so that a second click cannot start a parallel import. The form closes when the
-        ' import ends, so it is never re-enabled.
+        ' import ends, and the button comes back only when the import fails.
         Me.btnImporta.Enabled = False
 
         ImportCeiSystems()
@@ -67,12 +67,12 @@ Public Class frmImportCeiSystems
     End Sub
 
     ''' <summary>
-    ''' An error raised inside the called import ends that call early. Execution then resumes here:
-    ''' the bar is filled, the message is shown and the form closes.
+    ''' An error raised inside the called import ends that call early and is shown to the user.
+    ''' Only a completed import fills the bar, shows the success message and closes the form.
     ''' </summary>
     Private Function ImportCeiSystems() As Boolean
 
-        On Error Resume Next
+        On Error GoTo ErroreImport
 
         ImportCeiArticoli()
 
@@ -82,6 +82,12 @@ Public Class frmImportCeiSystems
         MsgBox("Importazione terminata con successo!", MsgBoxStyle.Information)
 
         Me.Close()
+        Exit Function
+
+ErroreImport:
+        txtLog.Text &= Now & " - Errore " & Err.Description & vbNewLine
+        MsgBox("Importazione non completata: " & Err.Description, MsgBoxStyle.Critical)
+        Me.btnImporta.Enabled = True
     End Function
     ''' <summary>
     ''' Replaces Articoli. Department and printer links are resolved against tables already
@@ -172,7 +178,7 @@ Public Class frmImportCeiSystems
                 Dim nSubCategoria As Long
                 nSubCategoria = getCategoriaFromName(oRow("reparto").ToString, False)
                 If nSubCategoria = 0 Then
-                    AddCategoryNew(oRow("reparto").ToString, nFamiglia, 999)
+                    nSubCategoria = AddCategoryNew(oRow("reparto").ToString, nFamiglia, 999)
                     rsCategoria = getDataTable("SELECT * FROM CATEGORIE", "Table", Nothing, True)
                 End If
 
@@ -985,11 +991,11 @@ Public Class frmImportCeiSystems
             ' below.
             Dim dataDoc As Date = oRow("Data").ToString
 
-            ' The key joins the document's date and time, formatted "ddMMyyhhmmss", with its
+            ' The key joins the document's date and time, formatted "ddMMyyHHmmss", with its
             ' number. For example, 05/03/2024 09:07:09 with document 12 gives "050324090709_12".
             ' Header rows with the same key are imported once, and later ones are skipped without
             ' a log entry.
-            Dim keyChiusura As String = dataDoc.ToString("ddMMyyhhmmss") & "_" & oRow("NumeroDocumento").ToString
+            Dim keyChiusura As String = dataDoc.ToString("ddMMyyHHmmss") & "_" & oRow("NumeroDocumento").ToString
 
             ' Progress only advances for the first row of each key. The bar can therefore stop
             ' short of its Maximum when keys repeat.
@@ -1042,10 +1048,10 @@ Public Class frmImportCeiSystems
                 ocn.sqlSetField("Totale", nTotale, clsSqlDB.sqlTipoDati.Numerico)
 
                 If nChiusura = 0 Then
-                    ' Until a closing number exists, year, month and day are concatenated without
-                    ' padding. For example, 5 March 2024 gives 202435 and 25 December 2024 gives
-                    ' 20241225.
-                    ocn.sqlSetField("ChiusuraCassa", CDate(oRow("Data")).Year & CDate(oRow("Data")).Month & CDate(oRow("Data")).Day, clsSqlDB.sqlTipoDati.Numerico)
+                    ' Until a closing number exists, year, month and day are concatenated with
+                    ' two-digit month and day. For example, 5 March 2024 gives 20240305 and
+                    ' 25 December 2024 gives 20241225.
+                    ocn.sqlSetField("ChiusuraCassa", CDate(oRow("Data")).ToString("yyyyMMdd"), clsSqlDB.sqlTipoDati.Numerico)
                 Else
                     ocn.sqlSetField("ChiusuraCassa", nChiusura, clsSqlDB.sqlTipoDati.Numerico)
                 End If
