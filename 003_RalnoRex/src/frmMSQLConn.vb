@@ -19,12 +19,11 @@ Public NotInheritable Class frmMSQLConn
     End Sub
     Private refreshThread As Thread = New Thread(New ThreadStart(AddressOf RefreshForm))
     Private Sub RefreshForm()
-        If refreshThread.ThreadState Then
+        Do While refreshThread.ThreadState = ThreadState.Running AndAlso Not pBar.IsDisposed
             ' Runs on refreshThread, so the repaint is queued to the UI thread.
             pBar.BeginInvoke(New MethodInvoker(Sub() pBar.Refresh()))
             Thread.Sleep(250)
-            Call RefreshForm()
-        End If
+        Loop
     End Sub
     ''' <summary>
     ''' Enabled at 1000 ms in the designer, so the first tick closes the form.
