@@ -45,8 +45,10 @@ Public Class frmMarketingQrCode
         Dim oWa As New clsWaRalveRix
         oQr = oWa.getQrCode
 
+        Dim oOldQr As Image = Me.picQrCode.BackgroundImage
         Me.picQrCode.BackgroundImage = Nothing          'CLEAR IMAGE FROM DESIGNER
         Me.picQrCode.BackgroundImage = oQr
+        If oOldQr IsNot Nothing AndAlso oOldQr IsNot oQr Then oOldQr.Dispose()
         Me.picQrCode.Refresh()
 
         Me.Cursor = Cursors.Default
