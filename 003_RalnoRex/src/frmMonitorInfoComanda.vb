@@ -260,10 +260,11 @@ Public Class frmMonitorInfoComanda
                     m_card.OrderTime = tDataOra
                     m_card.OrderCloseComanda = True
 
-                    ' OrderRemote is only ever set to True here, never back to False.
+                    ' OrderRemote follows the client guid of each order processed.
                     If oRow("ClientGuid").ToString <> String.Empty Then
                         m_card.OrderRemote = True
-
+                    Else
+                        m_card.OrderRemote = False
                     End If
 
                     m_card.Width = My.Settings.KitchenMonitorCardWidth
@@ -286,7 +287,7 @@ Public Class frmMonitorInfoComanda
                             m_card.pTop.BackColor = m_back_color_3
                     End Select
 
-                    m_card.lblTotQuantità.Left -= 20
+                    If i = 1 Then m_card.lblTotQuantità.Left -= 20
                     m_card.picLogo.Visible = False
 
                     m_card.Dock = System.Windows.Forms.DockStyle.Fill
