@@ -28,7 +28,7 @@ Public Class frmPalmari
     Private Sub frmPalmari_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim dttPalmare As DataTable
 
-        On Error Resume Next
+        On Error GoTo ErrLoad
 
         ' Fill the user list first so that setting SelectedValue below can match a loaded entry.
         Call CompilaUtenti(cmbUtente, False, False)
@@ -56,6 +56,11 @@ Public Class frmPalmari
         End If
 
         dttPalmare.Dispose()
+        Exit Sub
+
+ErrLoad:
+        MsgBoxExt(Err.Description, "error", False, False, Nothing, "")
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
 
     End Sub
 
