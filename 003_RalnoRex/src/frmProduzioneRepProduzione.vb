@@ -216,7 +216,7 @@ Public Class frmProduzioneRepProduzione
         If (txtArticolo.Text <> String.Empty) Then strFiltroSottoTitolo += " | Ordine " + txtArticolo.Text
         If (txtCliente.Text <> String.Empty) Then strFiltroSottoTitolo += " | Cliente " + txtCliente.Text
 
-        If (cmbRaggruppamento.SelectedIndex = 0) Then
+        If (cmbRaggruppamento.SelectedIndex = 0) Or (cmbRaggruppamento.SelectedIndex = 2) Then
             Call StampaGrid(dgDati, strTitolo, "Data " & dtDataDal.Value & " - " & dtDataAl.Value & strFiltroSottoTitolo, New Single() {6.0, 20.0, 6.0, 6.0, 0}, True, True, True, 0, False, False, True)
         Else
             Call StampaGrid(dgDati, strTitolo, "Data " & dtDataDal.Value & " - " & dtDataAl.Value & strFiltroSottoTitolo, New Single() {20.0, 6.0, 20.0, 6.0, 6.0, 0}, True, True, True, 0, False, False, True)
