@@ -192,7 +192,7 @@ Partial Public Class frmReportArticoli
             'SE SELEZIONO SCARICHI CON QUANTITA' DIVERSO DA ZERO ALLORA METTO "ESCLUDI GLI IMPORTI MINORI O UGUALI A ZERO" ("NON" SELEZIONATO) E METTO "ESCLUDI VARIANTI" (NO)
             If cmbScarichiZero.SelectedIndex = 1 Then
                 cmbImportiMaggiorizero.SelectedIndex = 0
-                cmbVarianti.SelectedIndex = 0
+                cmbVarianti.SelectedIndex = 1
             End If
             InitCompila()
         End If
