@@ -140,7 +140,7 @@ Public Class frmReportAsporto
                 "LEFT JOIN Clienti ON Tavoli_Ordini.id_asp = Clienti.id_sys " & _
                 "WHERE (Tavoli_Ordini.tipo_asporto='C' OR Tavoli_Ordini.tipo_asporto='R')"
 
-        SQL = SQL & " AND Tavoli_Ordini.Data BETWEEN '" & CType(dtDataDal.Value, String) & "' AND  '" & CType(dtDataAl.Value, String) & "'"
+        SQL = SQL & " AND Tavoli_Ordini.Data >= '" & dtDataDal.Value.Date.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND Tavoli_Ordini.Data < '" & dtDataAl.Value.Date.AddDays(1).ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
         ' These indexes follow the designer's item order of cmbPagato: 1 is "No" (stato 'A') and 2
         ' is "Si" (stato 'D'). Reordering the items changes the filter.
