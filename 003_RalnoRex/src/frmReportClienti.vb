@@ -160,7 +160,7 @@ Public Class frmReportClienti
         End If
         ' Aggiunta condizione per ricerca in range date
         If IsDate(txtDataDal.Text) And IsDate(txtDataAl.Text) Then
-            sBaseSQL = sBaseSQL & " AND Documenti.Data BETWEEN " & "'" & txtDataDal.Text & " 00:00:00" & "'" & " AND " & "'" & txtDataAl.Text & " 23:59:59" & "' "
+            sBaseSQL = sBaseSQL.Replace("ON Clienti.id_sys = Documenti.id_cli ", "ON Clienti.id_sys = Documenti.id_cli AND Documenti.Data BETWEEN " & "'" & txtDataDal.Text & " 00:00:00" & "'" & " AND " & "'" & txtDataAl.Text & " 23:59:59" & "' ")
         End If
         sBaseSQL = sBaseSQL & " GROUP BY Clienti.id_sys, Clienti.cognome, Clienti.Nome, Clienti.Citta, Clienti.Provincia, Clienti.Telefono, Clienti.PartitaIva, Clienti.NTessera, Clienti.Password, Clienti.ScadenzaFidelityCard"
         sBaseSQL = sBaseSQL & " ORDER BY SUM(Documenti.Totale) DESC, Clienti.Cognome, Clienti.Nome"
