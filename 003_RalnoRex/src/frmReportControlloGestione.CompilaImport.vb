@@ -160,19 +160,21 @@ Partial Public Class frmReportControlloGestione
 
         ' COUNT(Quantita) counts item lines, not units: three lines of 10 units each give 3. Lines
         ' with zero or negative quantity or amount are left out.
-        strSQL = "SELECT Documenti_item.id_art, Documenti_item.Articolo, COUNT(Documenti_item.Quantita) As Conteggio, SUM(Documenti_item.Importo) As Totale " & _
+        strSQL = "SELECT Categorie.id_sys, Categorie.Descrizione As Categoria, COUNT(Documenti_item.Quantita) As Conteggio, SUM(Documenti_item.Importo) As Totale " & _
             " FROM Documenti INNER JOIN Fornitori On Documenti.id_for=Fornitori.id_sys" & _
             " INNER JOIN Documenti_item On Documenti.id_sys =Documenti_item.id_rif" & _
+            " INNER JOIN Articoli On Documenti_item.id_art=Articoli.id_sys" & _
+            " INNER JOIN Categorie On Articoli.id_sca=Categorie.id_sys" & _
             " WHERE Documenti_item.Quantita>0 AND Documenti_item.Importo>0"
         strSQL &= " AND Documenti.Data BETWEEN '" & FormatDateTime(txtDataDal.Value, DateFormat.ShortDate) & "' AND '" & FormatDateTime(txtDataAl.Value, DateFormat.ShortDate) & "'"
-        strSQL &= " GROUP BY Documenti_item.id_art, Documenti_item.Articolo ORDER BY SUM(Documenti_item.Importo) DESC"
+        strSQL &= " GROUP BY Categorie.id_sys, Categorie.Descrizione ORDER BY SUM(Documenti_item.Importo) DESC"
 
         dtTable = getDataTable(strSQL, "Table", Nothing, True)
 
         Me.dgCostiReparti.Rows.Clear()
         For Each Elemento In dtTable.Rows
-            dgCostiReparti.Rows.Add(Elemento.Item("id_art"), _
-                                            Elemento.Item("Articolo").ToString.ToUpper, _
+            dgCostiReparti.Rows.Add(Elemento.Item("id_sys"), _
+                                            Elemento.Item("Categoria").ToString.ToUpper, _
                                             Elemento.Item("Conteggio").ToString, _
                                             FormatCurrency(Elemento.Item("Totale"), 2))
             dTotale += Elemento.Item("totale")
@@ -247,6 +249,7 @@ Partial Public Class frmReportControlloGestione
         Files = OpenFileDialog1.FileNames
         OpenFileDialog1.Dispose()
 
+        Try
         For intCount = 0 To Files.Length - 1
             Dim strFile As String
 
@@ -282,6 +285,9 @@ Partial Public Class frmReportControlloGestione
                 End If
             End If
         Next
+        Finally
+            wClient.Dispose()
+        End Try
 
         If blnSave = True Then
             Compila()
