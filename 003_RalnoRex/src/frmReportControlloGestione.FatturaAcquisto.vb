@@ -89,7 +89,7 @@ Partial Public Class frmReportControlloGestione
 
 
             Dim m As Integer = 0
-            Dim DatiRiepilogo As XmlNodeList = xml.GetElementsByTagName("DatiRiepilogo")
+            Dim DatiRiepilogo As XmlNodeList = DirectCast(nodes.Item(i), XmlElement).GetElementsByTagName("DatiRiepilogo")
 
             For m = 0 To DatiRiepilogo.Count - 1
                 Dim sSpese As String
@@ -190,7 +190,7 @@ Partial Public Class frmReportControlloGestione
 
             If i_id = 0 Then Return i_id
 
-            nodes = xml.GetElementsByTagName("DettaglioLinee")
+            nodes = DirectCast(nodes.Item(i), XmlElement).GetElementsByTagName("DettaglioLinee")
             Dim sCodiceFornitore As String
             Dim sDescrizione As String
             Dim sPrezzoUnitario As String
@@ -239,7 +239,7 @@ Partial Public Class frmReportControlloGestione
                 ' 25.00 / 12.50 gives 2.
                 If sQuantita = String.Empty And Val(sPrezzoUnitario) > 0 Then
                     If Val(sPrezzoUnitario) > 0 Then
-                        sQuantita = CDec(sImporto / sPrezzoUnitario)
+                        sQuantita = CDec(CDec(sImporto.Replace(".", ",")) / CDec(sPrezzoUnitario.Replace(".", ",")))
                     End If
                 End If
 
@@ -341,6 +341,7 @@ Partial Public Class frmReportControlloGestione
                 End If
 
             Next
+            nodes = xml.GetElementsByTagName("FatturaElettronicaBody")
 
             ' One payment row per body, for the full document total. The document itself stays
             ' marked as not paid.
