@@ -189,10 +189,10 @@ Partial Public Class frmReportControlloGestione
         If e.RowIndex >= 0 Then
             ' Val returns 0 for an empty or non-numeric id, which counts as False. Rows without a
             ' document id therefore open nothing.
-            If Val(dgCostiPos.Item("id_fac", e.RowIndex).Value) Then
+            If Val(DirectCast(sender, System.Windows.Forms.DataGridView).Item("id_fac", e.RowIndex).Value) Then
 
                 Dim frmTmp As New frmFornitoriFatturaManuale
-                frmTmp.m_Id_DOC = CLng(dgCostiPos.Item("id_fac", e.RowIndex).Value)
+                frmTmp.m_Id_DOC = CLng(DirectCast(sender, System.Windows.Forms.DataGridView).Item("id_fac", e.RowIndex).Value)
                 frmTmp.ShowDialog()
                 frmTmp.Dispose()
 
