@@ -24,6 +24,7 @@ Partial Public Class frmReportFatturePA
         ' exception before anything is written.
         XmlDoc.LoadXml(RowInvoice("sdi_xml"))
         XmlItem = XmlDoc.GetElementsByTagName("FatturaElettronicaBody")
+        Dim XmlBodies As XmlNodeList = XmlItem
 
         '-RECUPERA DATI FORNITORE -
         If RowInvoice("partita_iva_fornitore").ToString = String.Empty Then
@@ -55,7 +56,8 @@ Partial Public Class frmReportFatturePA
         End If
 
         ' Each body produces its own header, lines and payment record.
-        For i = 0 To XmlItem.Count - 1
+        For i = 0 To XmlBodies.Count - 1
+            XmlItem = XmlBodies
 
 
             Dim cNumeroDocumento As String = getValueNode(XmlItem.Item(i).ChildNodes(), "DatiGenerali", "DatiGeneraliDocumento", "Numero")
@@ -76,7 +78,7 @@ Partial Public Class frmReportFatturePA
             Dim nSDITipoPagamento As Integer
 
             'CICLO CHE CALCOLA IL TOTALE IVA E IL TOTALE NETTO DIVIDENDO PER RIEPILOGO IVA
-            Dim DetTrnRep As XmlNodeList = XmlDoc.GetElementsByTagName("DatiRiepilogo")
+            Dim DetTrnRep As XmlNodeList = CType(XmlBodies.Item(i), XmlElement).GetElementsByTagName("DatiRiepilogo")
             ' Net is ImponibileImporto plus SpeseAccessorie, and VAT is the sum of Imposta. For
             ' example, summaries 100.00/22.00 and 50.00/5.00 give net 150 and VAT 27.
             For nDetTrnRep = 0 To DetTrnRep.Count - 1
@@ -166,7 +168,7 @@ Partial Public Class frmReportFatturePA
             End If
 
             '-INSERIMENTO DI DETTAGLIO LINEE DOCUMENTO
-            XmlItem = XmlDoc.GetElementsByTagName("DettaglioLinee")
+            XmlItem = CType(XmlBodies.Item(i), XmlElement).GetElementsByTagName("DettaglioLinee")
             ' Loaded once for all lines and read only when the accounting module is active.
             Dim Rst As DataTable = getDataTable("SELECT * FROM Reparti_Iva", "Table", Nothing, True)
             Dim Rws() As DataRow
@@ -186,24 +188,25 @@ Partial Public Class frmReportFatturePA
                 Dim cAliquotaIvaDett As String = getValueNode(XmlItem.Item(nChildNodeCount).ChildNodes(), "AliquotaIVA", "", "")
                 'LEGGO ANCHE GLI SCONTI/MAGGIORAZIONI
                 Dim cScontoMaggiorazione As String = getValueNode(XmlItem.Item(nChildNodeCount).ChildNodes(), "ScontoMaggiorazione", "", "Importo")
+                Dim nSegnoSconto As Decimal = If(getValueNode(XmlItem.Item(nChildNodeCount).ChildNodes(), "ScontoMaggiorazione", "", "Tipo") = "MG", -1D, 1D)
                 ' Amount form: the discount is subtracted from the unit price, so 10.00 - 1.50 =
                 ' 8.50.
                 If cScontoMaggiorazione <> String.Empty Then
-                    dPrezzoUnitario = (CDec(dPrezzoUnitario.Replace(".", ",")) - CDec(cScontoMaggiorazione.Replace(".", ","))).ToString
+                    dPrezzoUnitario = (CDec(dPrezzoUnitario.Replace(".", ",")) - nSegnoSconto * CDec(cScontoMaggiorazione.Replace(".", ","))).ToString
                 End If
                 'ora leggo secondo formato Percentuale
                 If cScontoMaggiorazione = String.Empty Then
                     cScontoMaggiorazione = getValueNode(XmlItem.Item(nChildNodeCount).ChildNodes(), "ScontoMaggiorazione", "", "Percentuale")
                     If cScontoMaggiorazione <> "" Then
-                        dPrezzoUnitario = (CDec(dPrezzoUnitario.Replace(".", ",")) - CDec(dPrezzoUnitario.Replace(".", ",") * Convert.ToDouble(CDec(cScontoMaggiorazione.Replace(".", ","))) / 100)).ToString
+                        dPrezzoUnitario = (CDec(dPrezzoUnitario.Replace(".", ",")) - nSegnoSconto * CDec(dPrezzoUnitario.Replace(".", ",") * Convert.ToDouble(CDec(cScontoMaggiorazione.Replace(".", ","))) / 100)).ToString
                     End If
                 End If
 
                 ' With no quantity given, it is derived as total / unit price, so 25.00 / 5.00
                 ' gives 5. Val reads dot decimals.
-                If dQuantita = String.Empty And Val(dPrezzoUnitario) > 0 Then
-                    If Val(dPrezzoUnitario) > 0 Then
-                        dQuantita = CStr(CDec(dPrezzoTotale / dPrezzoUnitario))
+                If dQuantita = String.Empty And Val(dPrezzoUnitario.Replace(",", ".")) > 0 Then
+                    If Val(dPrezzoUnitario.Replace(",", ".")) > 0 Then
+                        dQuantita = CStr(CDec(dPrezzoTotale.Replace(".", ",")) / CDec(dPrezzoUnitario.Replace(".", ",")))
                     End If
                 End If
 
