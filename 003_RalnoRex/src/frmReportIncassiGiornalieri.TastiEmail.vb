@@ -19,10 +19,12 @@ Partial Public Class frmReportIncassiGiornalieri
         End If
 
         If e.KeyCode = Keys.F10 Then
-            ' A failed authorisation check always forces training mode off and leaves without
-            ' refreshing, so an unauthorised F10 press can only turn it off.
+            ' A failed authorisation check always forces training mode off, resets the title and
+            ' refreshes, so an unauthorised F10 press can only turn it off.
             If Not getAutorizzazioneUtente(m_Key_Fun_VisualizzaTraining, False, True) Then
                 bolTraining = False
+                lblTitolo.ForeColor = System.Drawing.Color.FromArgb(0, 0, 0)
+                InitCompila()
                 Exit Sub
             End If
             ' Each authorised F10 press toggles training mode, then the report is rebuilt with the
