@@ -9,10 +9,9 @@ Public Class frmReportMance
         If Not bolFirstOpen Then
             uiFormatForm(Me, True, False)
 
-            ' The literal is day/month order, so it converts only under a day-first short date
-            ' culture; under month-first, "31/12" does not convert.
-            dtData1.Value = FormatDateTime(CDate("01/01/" & Today.Year), DateFormat.ShortDate)
-            dtData2.Value = FormatDateTime(CDate("31/12/" & Today.Year), DateFormat.ShortDate)
+            ' The default range covers the whole current year, whatever the short date culture.
+            dtData1.Value = New Date(Today.Year, 1, 1)
+            dtData2.Value = New Date(Today.Year, 12, 31)
             Compila()
         End If
         bolFirstOpen = True
@@ -182,6 +181,7 @@ Public Class frmReportMance
 
     Private Sub dgDati_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDati.CellDoubleClick
         'VISUALIZZO UNO O PIU' SCONTRINI CHE GLI APPARTENGONO... 
+        If e.RowIndex < 0 Then Exit Sub
         On Error Resume Next
         Dim lst_scontrino As New frmScontrinoSconti
         lst_scontrino.m_mance = True
