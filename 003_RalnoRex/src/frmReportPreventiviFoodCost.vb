@@ -75,7 +75,7 @@ Public Class frmReportPreventiviFoodCost
         sqlQuery = "SET CONCAT_NULL_YIELDS_NULL  OFF; " & _
                    "SELECT Preventivi.id_sys, Preventivi.Data, Preventivi.Numero, Preventivi.Oggetto, " & _
                    " (Cognome + ' ' + Nome) AS Cliente, Preventivi.ModalitaPagamento, Preventivi.Stato, " & _
-                   " Preventivi.Acconto, 0 AS Costi, Preventivi.Totale FROM Preventivi, Clienti " & _
+                   " Preventivi.Acconto, 0.0 AS Costi, Preventivi.Totale FROM Preventivi, Clienti " & _
                    "WHERE Preventivi.id_cli=clienti.id_sys " & _
                    "AND Preventivi.id_sys IN (" & strIdPreventivi & ")"
 
@@ -91,8 +91,9 @@ Public Class frmReportPreventiviFoodCost
             miorow("Costi") = getCostiPreventivo(miorow("id_sys"))
 
             ' Margin as a percentage of cost, not of revenue: Totale 150 and Costi 100 give (100 -
-            ' 15000 / 100) * -1 = 50%. Costi of 0 makes the division fail.
-            Dim dblMarginePerc As Decimal = (100 - ((miorow("Totale") * 100) / miorow("Costi"))) * -1
+            ' 15000 / 100) * -1 = 50%. Costi of 0 leaves the percentage at 0.
+            Dim dblMarginePerc As Decimal = 0
+            If miorow("Costi") <> 0 Then dblMarginePerc = (100 - ((miorow("Totale") * 100) / miorow("Costi"))) * -1
 
             ' Values follow the column order of dgPreventivi. imgPdf is not passed, so it keeps
             ' the column's image.
@@ -176,6 +177,11 @@ Public Class frmReportPreventiviFoodCost
             End Try
         Next
 
+        If sqlQuery = String.Empty Then
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
+
         ' Removes the trailing ", ".
         sqlQuery = Mid(sqlQuery, 1, sqlQuery.Length - 2)
 
@@ -188,7 +194,7 @@ Public Class frmReportPreventiviFoodCost
         dtListaMag = getDataTable("SELECT Preventivi_Item.id_art, " & _
                                      "Articoli.Articolo, Articoli.Disponibilita, " & _
                                      "SUM(Preventivi_Item.Quantita) As Quantita, " & _
-                                     "SUM(Articoli.PrezzoA) As PrezzoA, " & _
+                                     "MAX(Articoli.PrezzoA) As PrezzoA, " & _
                                      "Articoli.Um " & _
                                      "FROM Preventivi_Item " & _
                                      "INNER JOIN Articoli On Preventivi_Item.id_art = Articoli.Id_sys " & _
@@ -227,7 +233,7 @@ Public Class frmReportPreventiviFoodCost
         dtListaScarico = getDataTable("SELECT Articoli_Legami_Scarico.id_art, " & _
                                          "Articoli.Articolo, Articoli.Disponibilita, " & _
                                          "SUM(Preventivi_Item.Quantita * Articoli_Legami_Scarico.Quantita) As Quantita, " & _
-                                         "SUM(Articoli.PrezzoA) As PrezzoA, " & _
+                                         "MAX(Articoli.PrezzoA) As PrezzoA, " & _
                                          "Articoli.Um " & _
                                          "FROM Preventivi_Item " & _
                                          "INNER JOIN Articoli_Legami_Scarico On Preventivi_Item.id_art = Articoli_Legami_Scarico.id_rif " & _
