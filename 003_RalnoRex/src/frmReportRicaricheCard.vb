@@ -36,7 +36,8 @@ Public Class frmReportRicaricheCard
         Dim decTotale As Decimal = 0
         'eseguo la ricerca
         strSQL = "SELECT * FROM Clienti_Movimenti, Clienti WHERE Clienti_Movimenti.id_cli=Clienti.id_sys " _
-               & "AND Clienti_Movimenti.Data BETWEEN '" & dtData1.Value & "' AND  '" & dtData2.Value.AddDays(1) & "' " _
+               & "AND Clienti_Movimenti.Data >= '" & dtData1.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' " _
+               & "AND Clienti_Movimenti.Data < '" & dtData2.Value.AddDays(1).ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' " _
                & "AND Clienti_Movimenti.Importo>0 "
         'filtro per ralverix webapp
         If Trim(getAttivitaPartitaIva()) = "01234567890" And bolWebAppFilter Then
