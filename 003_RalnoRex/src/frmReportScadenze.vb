@@ -77,6 +77,7 @@ Partial Public Class frmReportScadenze
         SQL.CommandText &= " ORDER BY Magazzino_Articoli.Scadenza"
 
         Dr = SQL.ExecuteReader
+        Try
         ' The grid is cleared only after the query has run, so if ExecuteReader throws, the
         ' previous rows stay on screen.
         dgDati.Rows.Clear()
@@ -92,8 +93,10 @@ Partial Public Class frmReportScadenze
                             Dr("Quantita").ToString, _
                             Dr("Disponibilita").ToString)
         Loop
-        Dr.Close()
-        SQL.Dispose()
+        Finally
+            Dr.Close()
+            SQL.Dispose()
+        End Try
     End Sub
 
 #End Region
