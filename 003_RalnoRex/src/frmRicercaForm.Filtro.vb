@@ -24,7 +24,7 @@ Partial Public Class frmRicercaForm
         ' exists, e.g. Tag "Descrizione" with "pa" gives "Descrizione Like '%pa%'".
         If txtFilter1.Text <> String.Empty Then
             If m_filter = String.Empty Then
-                m_filter += txtFilter1.Tag & " Like '%" & txtFilter1.Text & "%'"
+                m_filter += txtFilter1.Tag & " Like '%" & txtFilter1.Text.Replace("'", "''") & "%'"
             Else
                 m_filter += " AND " & txtFilter1.Tag & " LIKE '%" & txtFilter1.Text & "%'"
             End If
@@ -62,7 +62,11 @@ Partial Public Class frmRicercaForm
                         m_filter += txtFilter3.Tag & " LIKE '%" & txtFilter3.Text & "%'"
                     End If
                 Else
-                    m_filter += " AND " & txtFilter3.Tag & " LIKE '%" & txtFilter3.Text & "%'"
+                    If txtFilter3.Tag = "Numero" Then
+                        m_filter += " AND " & txtFilter3.Tag & " = " & Val(txtFilter3.Text) & ""
+                    Else
+                        m_filter += " AND " & txtFilter3.Tag & " LIKE '%" & txtFilter3.Text & "%'"
+                    End If
                 End If
             End If
 
