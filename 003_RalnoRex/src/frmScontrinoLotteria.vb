@@ -80,14 +80,23 @@ Public Class frmScontrinoLotteria
 
         If spBarcode.BytesToRead > 0 Then
 
-            Dim stringaMessaggio As String = getValueToClear(spBarcode.ReadExisting.ToString)
+            Dim sRicevuto As String = spBarcode.ReadExisting.ToString
+            Dim stringaMessaggio As String = getValueToClear(sRicevuto)
+            Dim bTerminato As Boolean = sRicevuto.IndexOfAny(New Char() {ControlChars.Cr, ControlChars.Lf}) >= 0
 
-            txtBarcode.Text = txtBarcode.Text & stringaMessaggio
-            ' Only an 8-character total confirms on its own; 11 or 16-character codes still need
-            ' Enter or CONFERMA.
-            If txtBarcode.Text.Length = 8 Then
-                btnConferma_Click(sender, e)
-            End If
+            Try
+                Me.BeginInvoke(New MethodInvoker(
+                    Sub()
+                        txtBarcode.Text = txtBarcode.Text & stringaMessaggio
+                        ' Only an 8-character total confirms on its own, once the scanner's line
+                        ' terminator arrives; 11 or 16-character codes still need Enter or CONFERMA.
+                        If txtBarcode.Text.Length = 8 AndAlso bTerminato Then
+                            btnConferma_Click(sender, e)
+                        End If
+                    End Sub))
+            Catch ex As InvalidOperationException
+                'DO NOTHING
+            End Try
         End If
 
     End Sub
