@@ -92,7 +92,7 @@ Module mdlCashMisterUp
 
         ' The text is "I" plus two decimals with a dot, whatever the culture; 12.5 is written as
         ' I12.50.
-        sValore = "I" & FormatNumber(nValore, 2)
+        sValore = "I" & FormatNumber(nValore, 2, , , TriState.False)
         sValore = sValore.Replace(",", ".")
 
         MisterUpSendTotale = CreteTextFile(m_FolderCashMisterUp & "ingresso.txt", sValore)
@@ -121,17 +121,17 @@ Module mdlCashMisterUp
         ' missing, or a line does not parse, the value stays at -1 and the function returns -1.
         importo_inserito_decimal = FormatNumber(sLine, 2)
 
-        sLine = sReader.ReadLine.ToUpper
+        sLine = UCase(sReader.ReadLine)
         sLine = Replace(sLine, "R", "")
         sLine = Replace(sLine, ".", ",")
         importo_resto_decimal = FormatNumber(sLine, 2)
 
-        sLine = sReader.ReadLine.ToUpper
+        sLine = UCase(sReader.ReadLine)
         sLine = Replace(sLine, "M", "")
         sLine = Replace(sLine, ".", ",")
         importo_mancata_erogazione_decimal = FormatNumber(sLine, 2)
 
-        sLine = sReader.ReadLine.ToUpper
+        sLine = UCase(sReader.ReadLine)
         m_pagamento = sLine
 
         inserito = importo_inserito_decimal
