@@ -145,7 +145,7 @@ Partial Module mdlGenerale
                 icon_table_prenotato = My.Resources.s6_sky
                 icon_table_in_corso = My.Resources.s6_orange
                 icon_table_richiesta_conto = My.Resources.s6_blue
-                icon_table_stampato_preconto = My.Resources.s5_violet
+                icon_table_stampato_preconto = My.Resources.s6_violet
                 icon_table_turno_in_corso = My.Resources.s6_yellow
                 icon_table_unione = My.Resources.s6_grey
                 icon_table_timer = My.Resources.s6_orange
