@@ -88,7 +88,7 @@ Partial Module mdlPrint
 
             End If
 
-            Dim sDatiFornitore As String = nome & vbCrLf & oDatiFornitore.Elements("Sede").Elements("Indirizzo").Value.ToUpper & vbCrLf & oDatiFornitore.Elements("Sede").Elements("CAP").Value.ToUpper & " " & oDatiFornitore.Elements("Sede").Elements("Comune").Value.ToUpper & " (" & oDatiFornitore.Elements("Sede").Elements("Provincia").Value.ToUpper & ")" & vbCrLf & vbCrLf & sCodFis.ToUpper
+            Dim sDatiFornitore As String = nome & vbCrLf & oDatiFornitore.Elements("Sede").Elements("Indirizzo").Value.ToUpper & vbCrLf & If(oDatiFornitore.Elements("Sede").Elements("CAP").Value, String.Empty).ToUpper & " " & oDatiFornitore.Elements("Sede").Elements("Comune").Value.ToUpper & " (" & If(oDatiFornitore.Elements("Sede").Elements("Provincia").Value, String.Empty).ToUpper & ")" & vbCrLf & vbCrLf & sCodFis.ToUpper
 
             c = New Cell
             c.Border = 0
@@ -143,7 +143,7 @@ Partial Module mdlPrint
 
             End If
 
-            Dim sDatiCliente As String = nome_cliente & vbCrLf & oDatiCliente.Elements("Sede").Elements("Indirizzo").Value.ToUpper & vbCrLf & oDatiCliente.Elements("Sede").Elements("CAP").Value.ToUpper & " " & oDatiCliente.Elements("Sede").Elements("Comune").Value.ToUpper & " (" & oDatiCliente.Elements("Sede").Elements("Provincia").Value.ToUpper & ")" & vbCrLf & vbCrLf & sCodFis_cliente.ToUpper
+            Dim sDatiCliente As String = nome_cliente & vbCrLf & oDatiCliente.Elements("Sede").Elements("Indirizzo").Value.ToUpper & vbCrLf & If(oDatiCliente.Elements("Sede").Elements("CAP").Value, String.Empty).ToUpper & " " & oDatiCliente.Elements("Sede").Elements("Comune").Value.ToUpper & " (" & If(oDatiCliente.Elements("Sede").Elements("Provincia").Value, String.Empty).ToUpper & ")" & vbCrLf & vbCrLf & sCodFis_cliente.ToUpper
 
             c = New Cell
             c.Border = 0
