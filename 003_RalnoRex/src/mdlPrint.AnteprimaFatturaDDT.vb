@@ -22,7 +22,7 @@ Module mdlPrint
         ' Spaces, date slashes and time colons are replaced because they are not valid, or not
         ' wanted, in a file name. The seconds in the time keep two runs for the same customer
         ' apart.
-        Dim sPathFile As String = m_Local_Dir_Temp & "sospesi_" & Replace(getCliente(nIdCliente, False).ToLower.Trim, " ", "_") & "_" & Replace(Today, "/", "_") & "_" & Replace(TimeOfDay, ":", "_") & ".pdf"
+        Dim sPathFile As String = m_Local_Dir_Temp & "sospesi_" & Replace(String.Join("_", getCliente(nIdCliente, False).ToLower.Trim.Split(Path.GetInvalidFileNameChars())), " ", "_") & "_" & Replace(Today, "/", "_") & "_" & Replace(TimeOfDay, ":", "_") & ".pdf"
         Dim oProcess As New Process
         Dim oDoc As New iTextSharp.text.Document(PageSize.A4, 20, 20, 10, 10)
         ' The file is created before On Error Resume Next, so a bad path or a locked file raises
@@ -187,6 +187,7 @@ Module mdlPrint
         PDFTable.AddCell(oCelle)
 
         For Each oRow As DataRow In oTableDocumenti.Rows
+            nQta = 0 : sArticolo = String.Empty : sPrezzoUnitario = String.Empty : sImporto = String.Empty
             nQta = CDec(oRow.Item("Quantita").ToString)
             sArticolo = oRow.Item("Articolo").ToString
             ' FormatNumber uses the current culture, so decimal and group separators follow the
