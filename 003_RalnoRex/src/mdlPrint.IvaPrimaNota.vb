@@ -90,27 +90,27 @@ Partial Module mdlPrint
         ' total.
         If aliq0 <> 0 Then
 
-            oTable.Rows.Add(0, aliq0, ivaOri0, aliq0)
+            oTable.Rows.Add(0, aliq0, ivaOri0, aliq0 + ivaOri0)
         End If
 
         If aliq4 <> 0 Then
 
-            oTable.Rows.Add(4, aliq4, ivaOri4, aliq4)
+            oTable.Rows.Add(4, aliq4, ivaOri4, aliq4 + ivaOri4)
         End If
 
         If aliq5 <> 0 Then
 
-            oTable.Rows.Add(5, aliq5, ivaOri5, aliq5)
+            oTable.Rows.Add(5, aliq5, ivaOri5, aliq5 + ivaOri5)
         End If
 
         If aliq10 <> 0 Then
 
-            oTable.Rows.Add(10, aliq10, ivaOri10, aliq10)
+            oTable.Rows.Add(10, aliq10, ivaOri10, aliq10 + ivaOri10)
         End If
 
         If aliq22 <> 0 Then
 
-            oTable.Rows.Add(22, aliq22, ivaOri22, aliq22)
+            oTable.Rows.Add(22, aliq22, ivaOri22, aliq22 + ivaOri22)
         End If
 
         Return oTable
