@@ -556,6 +556,10 @@ Partial Module mdlPrint
 			oCell.HorizontalAlignment = 2
 			tbOutput.AddCell(oCell)
 
+			oCell = New Cell()
+			oCell.AddElement(New Paragraph(String.Empty, pdfFont))
+			tbOutput.AddCell(oCell)
+
 			' The taxable and tax totals are summed only from the VAT summary rows, not from the
 			' item rows above.
 			nTot_imponibile = nTot_imponibile + dri!imponibile
@@ -596,7 +600,7 @@ Partial Module mdlPrint
 
 		' Left blank for the handwritten date and signature, beside the amount rows.
 		oCell = New Cell()
-		oCell.Rowspan = 4
+		oCell.Rowspan = 3
 		oCell.AddElement(New Paragraph(String.Empty, pdfFont))
 		tbOutput.AddCell(oCell)
 
@@ -658,6 +662,7 @@ Partial Module mdlPrint
 			prc.Start()
 
 		End If
+		prc.Dispose()
 
 		' The path is returned whether or not the file was opened.
 		Return strpath
