@@ -169,6 +169,9 @@ Partial Module mdlPrint
         ' The loop stops at the first row with an empty id_doc. Any rows after it are ignored.
         For Each oRow As DataRow In oTableDocumenti.Rows
             If oRow("id_doc").ToString = String.Empty Then Exit For
+            strDescrizione = String.Empty
+            strPrezzo = String.Empty
+            strImporto = String.Empty
             ' A row with a positive total is printed as a document reference. A row with zero or a
             ' negative total has its Numero printed as article text.
             If CDec(oRow("Totale").ToString) > 0 Then
@@ -372,7 +375,7 @@ Partial Module mdlPrint
 
 
         objCell = New iTextSharp.text.Cell()
-        objCell.Rowspan = 4
+        objCell.Rowspan = 3
         objCell.AddElement(New Paragraph("", pdfFont))
         objTable.AddCell(objCell)
 
