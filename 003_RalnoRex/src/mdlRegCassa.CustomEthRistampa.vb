@@ -26,7 +26,7 @@ Partial Module mdlRegCassa
         Dim totaleRighe As Decimal = 0
 
 
-        On Error Resume Next
+        On Error GoTo ErrRistampa
 
 
         sSQL = "SELECT Documenti_Item.id_art, Documenti.Data, Documenti.Ora, Documenti.id_tav, Documenti.Numero, Documenti.Totale, Documenti_Item.Articolo, Documenti_Item.Quantita, " & _
@@ -117,6 +117,10 @@ Partial Module mdlRegCassa
 
 
         prtScontrino.NoFiscalClose()
+        Exit Sub
+
+ErrRistampa:
+        MsgBoxExt(Err.Description)
     End Sub
 
 
