@@ -26,6 +26,7 @@ Partial Module mdlRegCassa
 
             Err.Clear()
             cSerialPort.Open()
+            Try
 
             ' Lowercase "j" here and uppercase "J" after the last line bracket the quoted lines,
             ' each of which ends in "@".
@@ -55,7 +56,7 @@ Partial Module mdlRegCassa
                 sPrezzo = CDec(dtScontrino.Rows(i)("quantita")) * CDec(sPrezzo)
 
                 ' A zero total leaves the amount blank, so the row prints as text only.
-                If Val(sPrezzo) = 0 Then
+                If CDec(sPrezzo) = 0 Then
                     sPrezzo = String.Empty
                 End If
                 If Val(dtScontrino.Rows(i)("id_art").ToString) > 0 Then
@@ -96,7 +97,9 @@ Partial Module mdlRegCassa
             ' The display is updated through the still-open port, so this must come before Close.
             ' It shows sTotale as passed, unformatted.
             Call CUSTOMSetDisplay(cSerialPort, "TOTALE PRECONTO", "EURO " & sTotale & "          ")
-            cSerialPort.Close()
+            Finally
+                If cSerialPort.IsOpen Then cSerialPort.Close()
+            End Try
 
         End If
 
@@ -108,7 +111,7 @@ Partial Module mdlRegCassa
         Dim nImportoArticolo As Decimal = 0
         Dim sDescrizione As String = String.Empty
         Dim i As Integer = 0
-        Dim nQta As Integer = 0
+        Dim nQta As Decimal = 0
         Dim nReparto As Integer = 0
         Dim nSconto As Decimal = 0
 
@@ -157,7 +160,7 @@ Partial Module mdlRegCassa
             If mDataTableArticoli.Rows(i)("id_art").ToString = String.Empty Then Exit For
             sDescrizione = CUSTOMgetDescrizioneArticolo(mDataTableArticoli.Rows(i)("articolo").ToString, 24, False)
             If IsNumeric(mDataTableArticoli.Rows(i)("quantita").ToString) Then
-                ' Assigning to an Integer rounds a fractional quantity to a whole number.
+                ' A fractional quantity is kept as it is.
                 nQta = mDataTableArticoli.Rows(i)("quantita").ToString
             Else
                 nQta = 1
@@ -274,6 +277,7 @@ Partial Module mdlRegCassa
                         cSerialPort.Write(Chr(34) & sDescrizione & Chr(34) & nQnt & "*" & sPrezzo.ToString & "H" & nReparto & "R")
                     Else
                         nSconto = nSconto + Math.Abs(CDec(dtScontrino.Rows(i)("importo").ToString))
+                        sDescrizioneSconto = sDescrizione
                     End If
                 End If
             Else
@@ -290,10 +294,10 @@ Partial Module mdlRegCassa
         If nSconto > 0 Then
             Thread.Sleep(100)
             cSerialPort.Write("=00" & Replace(Math.Abs(nSconto), ",", "") & "H4M")
-            ' sDescrizione still holds the last row read in the loop, not a discount row. It is
+            ' sDescrizioneSconto holds the description of the last discount row. It is
             ' printed after the discount unless it reads "SCONTO".
-            If sDescrizione.ToUpper <> "SCONTO" Then
-                cSerialPort.Write(Chr(34) & sDescrizione & Chr(34) & commandFine)
+            If sDescrizioneSconto.ToUpper <> "SCONTO" Then
+                cSerialPort.Write(Chr(34) & sDescrizioneSconto & Chr(34) & commandFine)
             End If
         End If
 
@@ -402,6 +406,7 @@ Partial Module mdlRegCassa
                         cSerialPort.Write(Chr(34) & sDescrizione & Chr(34) & nQnt & "*" & sPrezzo.ToString & "H" & nReparto & "R")
                     Else
                         nSconto = nSconto + Math.Abs(CDec(dtScontrino.Rows(i)("importo").ToString))
+                        sDescrizioneSconto = sDescrizione
                     End If
                 End If
             Else
@@ -415,8 +420,8 @@ Partial Module mdlRegCassa
         If nSconto > 0 Then
             Thread.Sleep(100)
             cSerialPort.Write("=00" & Replace(Math.Abs(nSconto), ",", "") & "H4M")
-            If sDescrizione.ToUpper <> "SCONTO" Then
-                cSerialPort.Write(Chr(34) & sDescrizione & Chr(34) & commandFine)
+            If sDescrizioneSconto.ToUpper <> "SCONTO" Then
+                cSerialPort.Write(Chr(34) & sDescrizioneSconto & Chr(34) & commandFine)
             End If
         End If
 
