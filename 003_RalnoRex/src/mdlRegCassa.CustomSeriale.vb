@@ -135,7 +135,7 @@ Partial Module mdlRegCassa
                 'Ex:  =00200% 
                 'Ex:  =00011K -> Sconto a percentuale -11%
 
-                System.Threading.Thread.Sleep(25) : .Write("=00" & Replace(Math.Abs(nImportoSconto), ", ", "") & "H4M")
+                System.Threading.Thread.Sleep(25) : .Write("=00" & Replace(Math.Abs(nImportoSconto).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture), ".", "") & "H4M")
 
             End If
 
@@ -530,7 +530,7 @@ Partial Module mdlRegCassa
 
             .Close()
 
-            Return True
+            Return (Err.Number = 0)
 
         End With
 
