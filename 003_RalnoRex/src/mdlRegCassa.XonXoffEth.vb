@@ -371,7 +371,7 @@ Partial Module mdlRegCassa
         If sClienteCodiceFiscale <> String.Empty And sClienteCodiceFiscale <> sClientePartitaIva Then oReg.NoFiscalPrintRow("C. FIS: " & sClienteCodiceFiscale)
         oReg.NoFiscalPrintRow("CODICE SDI: " & sClienteCodiceSDI)
         oReg.NoFiscalPrintRow("")
-        oReg.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & Today)
+        oReg.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & sDataFattura)
         oReg.NoFiscalPrintRow("")
 
         For i = 0 To dtScontrino.Rows.Count - 1
