@@ -63,7 +63,7 @@ Partial Module mdlRegCassa
 
                         ' The quantity string is converted to Integer with rounding to even, so
                         ' 1.5 prints as 2 and 2.5 as 2.
-                        objRegCassa.FiscalPrintRowSell(CType(dtScontrino.Rows(nRow).Item("quantita").ToString, Integer), dtScontrino.Rows(nRow).Item("articolo").ToString, dtScontrino.Rows(nRow).Item("prezzo").ToString, 0, 1, False, True)
+                        objRegCassa.FiscalPrintRowSell(CType(dtScontrino.Rows(nRow).Item("quantita").ToString, Integer), dtScontrino.Rows(nRow).Item("articolo").ToString, dtScontrino.Rows(nRow).Item("prezzo").ToString, 0, nRepartoFiscale, False, True)
 
                     Else
                         'viene scalato dall'incassato
