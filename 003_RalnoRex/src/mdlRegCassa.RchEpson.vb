@@ -42,7 +42,7 @@ Partial Module mdlRegCassa
         End If
         mReg.NoFiscalPrintRow("CODICE SDI: " & sClienteCodiceSDI, 2)
         mReg.NoFiscalPrintRow("", 0)
-        mReg.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & CStr(Today), 0, True)
+        mReg.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & sDataFattura, 0, True)
         mReg.NoFiscalPrintRow("", 0)
 
         For nIndice = 0 To dtScontrino.Rows.Count - 1
@@ -59,7 +59,7 @@ Partial Module mdlRegCassa
             End If
 
             'Controllo sulla quantita' e sull'importo
-            If CInt(nQuantita) > 0 And CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString) <> 0 Then
+            If nQuantita > 0 And CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString) <> 0 Then
 
                 nRepartoIva = Val(dtScontrino.Rows(nIndice).Item("RepartoFiscale").ToString)
 
@@ -194,15 +194,17 @@ Partial Module mdlRegCassa
             sPrezzoArticolo = Math.Abs(CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString))
 
             'Se c'e' stata la modifica del prezzo allora il totale TOT riassume si deve spostare su articolo, quantita e prezzo
-            If CInt(nQuantita) = 0 And CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString) <> 0 Then
+            If nQuantita = 0 And CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString) <> 0 Then
                 ' A row with zero quantity but a price is sold as quantity 1. Its importo is
                 ' overwritten with the price, and that change stays in the caller's table.
                 nQuantita = 1
                 dtScontrino.Rows(nIndice).Item("importo") = dtScontrino.Rows(nIndice).Item("prezzo")
             End If
+            ' A fraction of a unit, such as half a kilo, is sold as one unit at its line total.
+            If nQuantita <> Math.Truncate(nQuantita) Then nQuantita = 1 : sPrezzoArticolo = Math.Abs(CDec(dtScontrino.Rows(nIndice).Item("importo").ToString))
 
             'Controllo sulla quantita' e sull'importo
-            If CInt(nQuantita) > 0 And CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString) <> 0 Or My.Settings.StampaPrecontoPrezziZero = 1 Then
+            If nQuantita > 0 And CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString) <> 0 Or My.Settings.StampaPrecontoPrezziZero = 1 Then
 
                 ' Any row gets here when StampaPrecontoPrezziZero is 1, because And binds before
                 ' Or in the test above.
