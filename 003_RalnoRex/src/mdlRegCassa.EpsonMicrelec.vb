@@ -151,7 +151,7 @@ Partial Module mdlRegCassa
         oRegistratore.NoFiscalPrintRow("CODICE SDI: " & sClienteCodiceSDI, 2, 2)
 
         oRegistratore.NoFiscalPrintRow("", 0, 1)
-        oRegistratore.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & Today, 0, 2)
+        oRegistratore.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & sDataFattura, 0, 2)
         oRegistratore.NoFiscalPrintRow("", 0, 1)
 
         For n = 0 To dtScontrino.Rows.Count - 1
@@ -425,7 +425,7 @@ Partial Module mdlRegCassa
 
 
         If sTavolo <> String.Empty Then
-            Dim sPrenotazione As String = getDatiPrenotazione(m_ID_Tavolo_Selezionato, False)
+            Dim sPrenotazione As String = getDatiPrenotazione(If(nTavoloID > 0, nTavoloID, m_ID_Tavolo_Selezionato), False)
             If sPrenotazione = String.Empty Then
                 oRegistratore.NoFiscalPrintRow("", 0)
                 oRegistratore.NoFiscalPrintRow(sTavolo.ToUpper, 0)
