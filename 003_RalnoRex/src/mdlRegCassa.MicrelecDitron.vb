@@ -35,7 +35,7 @@ Partial Module mdlRegCassa
         End If
         Call oMicrel.NoFiscalPrintRow("CODICE SDI: " & sClienteCodiceSDI, 2)
         Call oMicrel.NoFiscalPrintRow("", 0)
-        Call oMicrel.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & Today.ToString("dd-MM-yyyy"), 0)
+        Call oMicrel.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & sDataFattura, 0)
         Call oMicrel.NoFiscalPrintRow("", 0)
 
         ' inserisco righe scontrino
