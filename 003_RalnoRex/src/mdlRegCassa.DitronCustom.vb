@@ -134,6 +134,8 @@ Partial Module mdlRegCassa
 
         oRegCassa.NoFiscalOpen()
 
+        Try
+
         For nRD = 0 To dtScontrino.Rows.Count - 1
 
             ' The cover count is checked before the id_art test, so any row whose description
@@ -223,7 +225,9 @@ Partial Module mdlRegCassa
             oRegCassa.NoFiscalPrintRow("", 0, 1)
         End If
 
-        oRegCassa.NoFiscalClose()
+        Finally
+            oRegCassa.NoFiscalClose()
+        End Try
 
     End Sub
 
