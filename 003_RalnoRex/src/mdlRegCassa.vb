@@ -124,12 +124,12 @@ Partial Module mdlRegCassa
 
         End If
 
-        If axEpson.PortIsOpen Then axEpson.PortClose()
-
         ' The printer is reset only when some step returned a nonzero code.
         If sStringaTotale <> String.Empty Then
             axEpson.opResetPrinter("1")
         End If
+
+        If axEpson.PortIsOpen Then axEpson.PortClose()
 
         If Err.Number <> 0 Then
             MsgBox(Err.Description, vbCritical)
@@ -241,6 +241,7 @@ Partial Module mdlRegCassa
                 dImporto = FormatNumber(dgArticoli.Item("importo", i).Value, 2)
                 If dgArticoli.Item("QntRichiesta", i).Value > 0 Then
                     dPrezzo = dImporto
+                    nQnt_Decimal = 1
                 End If
 
                 ' Decimal to string uses the current culture. The comma is turned into the dot the
@@ -281,7 +282,7 @@ Partial Module mdlRegCassa
         ' = 2" line follows. For example, "20,00" gives "CHIUS T=1,IMP=20.00".
         sDITRON = sDITRON & "CHIUS T=" & CInt("1")
 
-        If nTotPagato > 0 Then
+        If nTotPagato <> String.Empty AndAlso nTotPagato > 0 Then
             sDITRON = sDITRON & ",IMP=" & nTotPagato.Replace(",", ".") & vbNewLine
             sDITRON = sDITRON & "CHIUS T = 2"
         End If
@@ -295,10 +296,11 @@ Partial Module mdlRegCassa
         If Err.Number Then
 
             MsgBox(Err.Description, vbCritical)
+            Return False
 
         End If
 
-        ' Returns True even when the file could not be written. The error is only shown.
+        ' Returns True only when no error occurred while building or writing the file.
         Return True
 
     End Function
@@ -360,6 +362,13 @@ Partial Module mdlRegCassa
         sCommand.Dispose()
         dbReader.Close()
         sConnString.Dispose()
+
+        If Err.Number Then
+            Dim nErrore As Integer = Err.Number
+            Dim sErrore As String = Err.Description
+            On Error GoTo 0
+            Err.Raise(nErrore, , sErrore)
+        End If
 
     End Sub
 
@@ -437,13 +446,13 @@ Partial Module mdlRegCassa
         Next i
 
         ' The closing record "2" carries the paid amount, or 0 when none is given.
-        If nTotPagato = 0 Then
+        If nTotPagato = String.Empty OrElse nTotPagato = 0 Then
 
             sDataProcess = sDataProcess & "2" & Chr(nASCIIN) & "1" & Chr(nASCIIN) & "0" & Chr(nASCIIN) & Chr(nASCIIN) & Chr(nASCIIN) & Chr(nASCIIN) & Chr(nASCIIN) & Chr(nASCIIN)
 
         Else
 
-            sDataProcess = sDataProcess & "2" & Chr(nASCIIN) & "1" & Chr(nASCIIN) & nTotPagato & Chr(nASCIIN) & Chr(nASCIIN) & Chr(nASCIIN) & Chr(nASCIIN) & Chr(nASCIIN) & Chr(nASCIIN)
+            sDataProcess = sDataProcess & "2" & Chr(nASCIIN) & "1" & Chr(nASCIIN) & nTotPagato.Replace(",", ".") & Chr(nASCIIN) & Chr(nASCIIN) & Chr(nASCIIN) & Chr(nASCIIN) & Chr(nASCIIN) & Chr(nASCIIN)
 
         End If
 
@@ -451,6 +460,7 @@ Partial Module mdlRegCassa
 
         If Err.Number Then
             MsgBox(Err.Description, vbCritical)
+            Return False
         End If
 
         Return True
