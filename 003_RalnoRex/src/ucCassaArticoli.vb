@@ -106,7 +106,7 @@ Public Class ucCassaArticoli
     Public Property articolo_icon As Image
         Get
 
-            Return picImage.BackgroundImage
+            Return picImage.Image
         End Get
         Set(ByVal value As Image)
             ' The picture box is shown even for images 10 px wide or less, which leaves the
@@ -145,6 +145,7 @@ Public Class ucCassaArticoli
         '
         Dim g As Graphics = Graphics.FromImage(bmpNew)
         g.DrawImage(imgSource, 0, 0, bmpNew.Width + 1, bmpNew.Height + 1)
+        g.Dispose()
         Return bmpNew
 
     End Function
