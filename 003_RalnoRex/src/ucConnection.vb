@@ -62,6 +62,8 @@ Public Class ucConnection
                 pState.BackgroundImage = My.Resources.connect_ok
                 If m_CardState = 2 Then
                     Me.Visible = False
+                Else
+                    Me.Visible = True
                 End If
 
             End If
