@@ -21,7 +21,7 @@ Public Class ucDay
             Dim nr As Integer = m_Data.DayOfWeek
             ' DayOfWeek gives Sunday as 0, but WeekdayName takes 1 to 7, so Sunday becomes 7.
             If (nr = 0) Then nr = 7
-            lblGiornoDesc.Text = WeekdayName(nr, True, FirstDayOfWeek.System).ToUpper()
+            lblGiornoDesc.Text = WeekdayName(nr, True, FirstDayOfWeek.Monday).ToUpper()
         End Set
     End Property
 
