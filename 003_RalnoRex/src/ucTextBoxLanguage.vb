@@ -99,7 +99,7 @@ Public Class ucTextBoxLanguage
         End Get
         Set(ByVal Value As String)
             mText_IT = Value
-            If mText_Current = "IT" Then
+            If cmbLanguage.Text.ToUpper = "IT" Then
                 txtArticolo.Text = mText_IT
             End If
         End Set
