@@ -176,7 +176,7 @@ Partial Public Class frmArticoli
         End Select
 
         ' Negative stock shows red.
-        If Val(txtDisponibilità.Text) < 0 Then txtDisponibilità.ForeColor = Color.FromArgb(192, 0, 0) Else txtDisponibilità.ForeColor = Color.Green
+        If DecimaleDB(txtDisponibilità.Text) < 0 Then txtDisponibilità.ForeColor = Color.FromArgb(192, 0, 0) Else txtDisponibilità.ForeColor = Color.Green
         ' Minimum stock above current stock shows red. For example, a minimum of 5 with 3
         ' available is red.
         If DecimaleDB(txtQntScortaMin.Text) > DecimaleDB(txtDisponibilità.Text) Then txtQntScortaMin.ForeColor = Color.FromArgb(192, 0, 0) Else txtQntScortaMin.ForeColor = Color.Green
