@@ -232,7 +232,7 @@ Partial Public Class frmArticoli
         c.sqlSetField("allergeni", txtAllergeni.Text, clsSqlDB.sqlTipoDati.Testo)
         c.sqlSetField("um", cmbUM.Text, clsSqlDB.sqlTipoDati.Testo)
         c.sqlSetField("richiedi_quantita", cmbTipoArticolo.SelectedIndex, clsSqlDB.sqlTipoDati.Numerico)
-        c.sqlSetField("QntScortaMinima", Val(txtQntScortaMin.Text), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("QntScortaMinima", DecimaleDB(txtQntScortaMin.Text), clsSqlDB.sqlTipoDati.Numerico)
         c.sqlSetField("visibile", cmbVisibileCassa.SelectedIndex = 1, clsSqlDB.sqlTipoDati.Booleano)
         c.sqlSetField("visibile_cliente", cmbSincroMenuKiosk.SelectedIndex, clsSqlDB.sqlTipoDati.Numerico)
         c.sqlSetField("Sincronizza", cmbSincroDeliveryTakeAway.SelectedIndex, clsSqlDB.sqlTipoDati.Numerico)
