@@ -70,6 +70,8 @@ Public Class BackOfficeTests
         Dim nCarico As Long = Documento("C", nArt, 10)
         Assert.Equal(10D, CDec(Valore("SELECT SUM(quantita) FROM Magazzino_Articoli WHERE id_art=" & nArt & " AND Id_rif=" & nCarico)))
         Assert.Equal(15D, CDec(Valore("SELECT Totale FROM Magazzino_Documenti WHERE id_sys=" & nCarico)))
+        ' Taxable and VAT add up to the total: 12,30 + 2,70.
+        Assert.Equal(2.7D, CDec(Valore("SELECT Iva FROM Magazzino_Documenti WHERE id_sys=" & nCarico)))
 
         Dim nScarico As Long = Documento("S", nArt, 4)
         Assert.Equal(-4D, CDec(Valore("SELECT SUM(quantita) FROM Magazzino_Articoli WHERE id_art=" & nArt & " AND Id_rif=" & nScarico)))
