@@ -96,7 +96,7 @@ Public Class BackofficeListeTests
     <Fact>
     Public Sub ArticoloTieneLaStampante()
         Dim nStampante As Long = BackOfficeTests.Inserisci("Stampanti", "reparto", "FORNO")
-        Dim nArt As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "CALZONE", "Listino1", 8D, "iva", 10D, "StampanteReparto", CDec(nStampante), "StampanteReparto2", 0D)
+        Dim nArt As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "CALZONE", "Listino1", 8D, "iva", 10D, "StampanteReparto", CDec(nStampante), "StampanteReparto2", 0D, "QntScortaMinima", 2.5D)
         Dim frm As New frmArticoli
         frm.txtID.Text = nArt
         frm.Show()
@@ -106,6 +106,7 @@ Public Class BackofficeListeTests
         frm.Dispose()
         Assert.Equal(nStampante, CLng(Valore("SELECT StampanteReparto FROM Articoli WHERE id_sys=" & nArt)))
         Assert.Equal(0, CInt(Valore("SELECT StampanteReparto2 FROM Articoli WHERE id_sys=" & nArt)))
+        Assert.Equal(2.5D, CDec(Valore("SELECT QntScortaMinima FROM Articoli WHERE id_sys=" & nArt)))
     End Sub
 
     <Fact>
