@@ -125,5 +125,7 @@ Public Class BackofficeListeTests
         BackOfficeTests.Premi(frm, "btnOk_Click")
         frm.Dispose()
         Assert.Equal(6D, CDec(Valore("SELECT quantita FROM Magazzino_Articoli WHERE id_art=" & nArt)))
+        ' The taxable amount is the line's, as the total: 6 × 5,00.
+        Assert.Equal(30D, CDec(Valore("SELECT Imponibile FROM Magazzino_Documenti WHERE id_sys=(SELECT Id_rif FROM Magazzino_Articoli WHERE id_art=" & nArt & ")")))
     End Sub
 End Class
