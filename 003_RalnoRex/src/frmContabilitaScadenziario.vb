@@ -458,7 +458,7 @@ Public Class frmContabilitaScadenziario
 
     Private Sub dtData2_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles dtData2.Validating
 
-        If dtData2.Focused Then
+        If Not e.Cancel Then
 
             ' If the end date is earlier than the start, the start is pulled back to it, so the
             ' queried range is never inverted. Changing dtData1 does not adjust dtData2.
