@@ -271,11 +271,10 @@ Public Class frmAI
         Dim dtFrom As Date = CDate(FormatDateTime(Today.AddDays(-30), DateFormat.ShortDate))
         Dim dtTo As Date = CDate(FormatDateTime(Today, DateFormat.ShortDate))
         If dtFrom = Today And dtTo = Today Then
-            ' The dates are written as text in the current culture's short date format, so the
-            ' database must read that format.
-            strSQL = strSQL & " AND Documenti.Data BETWEEN '" & CStr(dtFrom) & "' AND  '" & CStr(dtTo) & "'"
+            ' The dates are written as yyyyMMdd text, which the database reads in any date format.
+            strSQL = strSQL & " AND Documenti.Data BETWEEN '" & dtFrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & dtTo.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
         Else
-            strSQL = strSQL & " AND Documenti.Data BETWEEN '" & CStr(dtFrom) & "' AND  '" & CStr(dtTo) & "'"
+            strSQL = strSQL & " AND Documenti.Data BETWEEN '" & dtFrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & dtTo.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
         End If
         strSQL = strSQL & " AND Documenti.Note<>'NOCONTAB'"
         strSQL = strSQL & " AND Documenti.tipoDocumento<>'DEL' AND Documenti.tipoDocumento<>'FAC' AND Documenti.tipoDocumento<>'VER' AND Documenti.tipoDocumento<>'PRE'"

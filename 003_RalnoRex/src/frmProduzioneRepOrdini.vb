@@ -65,9 +65,8 @@ Public Class frmProduzioneRepOrdini
                  " INNER JOIN Documenti_item ON Documenti.id_sys=Documenti_item.id_rif" & _
                  " WHERE Documenti.tipoDocumento='ODL' " & _
                  " AND Documenti_Item.id_art >0 AND Documenti.id_cli >0"
-        ' BETWEEN includes both ends; the dates are written into the text in the current culture's
-        ' format.
-        strSQL &= " AND Documenti.data_consegna BETWEEN '" & Me.dtDataDal.Value & "' AND  '" & Me.dtDataAl.Value & "'"
+        ' BETWEEN includes both ends; the dates are written into the text as yyyyMMdd HH:mm:ss.
+        strSQL &= " AND Documenti.data_consegna BETWEEN '" & Me.dtDataDal.Value.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & Me.dtDataAl.Value.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
         If Me.txtCliente.Text <> String.Empty Then
             ' Tag holds the customer id set by the picker; the filter applies only while a name is
             ' shown.

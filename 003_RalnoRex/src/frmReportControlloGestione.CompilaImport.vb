@@ -15,7 +15,7 @@ Partial Public Class frmReportControlloGestione
         ' leaves out documents whose id_for matches no supplier.
         strSQL = "SELECT Documenti.id_for, Fornitori.RagioneSociale AS Fornitore, COUNT(Documenti.id_sys) As Conteggio, SUM(Documenti.Totale) As Totale " & _
             " FROM Documenti INNER JOIN Fornitori On Documenti.id_for=Fornitori.id_sys" & _
-            " WHERE Documenti.Data BETWEEN '" & FormatDateTime(txtDataDal.Value, DateFormat.ShortDate) & "' AND '" & FormatDateTime(txtDataAl.Value, DateFormat.ShortDate) & "'" & _
+            " WHERE Documenti.Data BETWEEN '" & txtDataDal.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & txtDataAl.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'" & _
             " GROUP BY Documenti.id_for, Fornitori.RagioneSociale ORDER BY SUM(Documenti.Totale) DESC"
 
         dtTable = getDataTable(strSQL, "Table", Nothing, True)
@@ -166,7 +166,7 @@ Partial Public Class frmReportControlloGestione
             " INNER JOIN Articoli On Documenti_item.id_art=Articoli.id_sys" & _
             " INNER JOIN Categorie On Articoli.id_sca=Categorie.id_sys" & _
             " WHERE Documenti_item.Quantita>0 AND Documenti_item.Importo>0"
-        strSQL &= " AND Documenti.Data BETWEEN '" & FormatDateTime(txtDataDal.Value, DateFormat.ShortDate) & "' AND '" & FormatDateTime(txtDataAl.Value, DateFormat.ShortDate) & "'"
+        strSQL &= " AND Documenti.Data BETWEEN '" & txtDataDal.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & txtDataAl.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
         strSQL &= " GROUP BY Categorie.id_sys, Categorie.Descrizione ORDER BY SUM(Documenti_item.Importo) DESC"
 
         dtTable = getDataTable(strSQL, "Table", Nothing, True)
@@ -202,7 +202,7 @@ Partial Public Class frmReportControlloGestione
             " FROM Documenti INNER JOIN Fornitori On Documenti.id_for=Fornitori.id_sys" & _
             " INNER JOIN Documenti_item On Documenti.id_sys =Documenti_item.id_rif" & _
             " WHERE Documenti_item.Quantita>0 AND Documenti_item.Importo>0"
-        strSQL &= " AND Documenti.Data BETWEEN '" & FormatDateTime(txtDataDal.Value, DateFormat.ShortDate) & "' AND '" & FormatDateTime(txtDataAl.Value, DateFormat.ShortDate) & "'"
+        strSQL &= " AND Documenti.Data BETWEEN '" & txtDataDal.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & txtDataAl.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
         strSQL &= " GROUP BY Documenti_item.id_art, Documenti_item.Articolo ORDER BY SUM(Documenti_item.Importo) DESC"
 
         dtTable = getDataTable(strSQL, "Table", Nothing, True)

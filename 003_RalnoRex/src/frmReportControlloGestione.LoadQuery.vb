@@ -114,7 +114,7 @@ Partial Public Class frmReportControlloGestione
 
         If bolEscludiDate = False Then
 
-            strSQL = strSQL & " AND Documenti.ChiusuraCassaData BETWEEN '" & dataDal & "' AND  '" & dataAl & "'"
+            strSQL = strSQL & " AND Documenti.ChiusuraCassaData BETWEEN '" & dataDal.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & dataAl.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
         End If
 
@@ -209,7 +209,7 @@ Partial Public Class frmReportControlloGestione
 
         Dim MySQL As String = "SELECT Documenti.id_sys, Documenti.data, Documenti.id_for, Fornitori.RagioneSociale, Documenti.totale FROM Documenti INNER JOIN Fornitori ON Documenti.id_for=Fornitori.id_sys"
 
-        MySQL = MySQL & " WHERE Documenti.Data BETWEEN '" & FormatDateTime(txtDataDal.Value, DateFormat.ShortDate) & "' AND '" & FormatDateTime(txtDataAl.Value, DateFormat.ShortDate) & "'"
+        MySQL = MySQL & " WHERE Documenti.Data BETWEEN '" & txtDataDal.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & txtDataAl.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
         MySQL = MySQL & " ORDER BY Data DESC, id_sys DESC"
 

@@ -141,7 +141,7 @@ Partial Public Class frmReportIncassiGiornalieri
         ' number selects documents by closure instead, and the date range is not added to the
         ' query.
         If nNumeroChiusuraFiscale <= 0 Then
-            strSQL = strSQL & " AND Documenti.Data BETWEEN '" & dtGiorno1 & "' AND  '" & dtGiorno2 & "'"
+            strSQL = strSQL & " AND Documenti.Data BETWEEN '" & dtGiorno1.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & dtGiorno2.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
             If cmbChiusuraFiscale.SelectedIndex = 0 Then
                 ' Index 0 keeps only documents in no till or shift closure, and index 1 only
                 ' closed ones. Any other index adds no closure filter.
