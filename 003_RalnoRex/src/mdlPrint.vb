@@ -14,10 +14,10 @@ Partial Module mdlPrint
     ''' </summary>
     Public Sub StampaAnteprimaFatturaFormatoPDF(ByVal nIdCliente As Long, ByRef oTableDocumenti As DataTable, Optional bolDettaglio As Boolean = False)
 
-        ' Spaces in the customer name become underscores, and so do the "/" and ":" from the date
-        ' and time, because those characters cannot appear in a Windows file name. The time part
-        ' keeps the names of repeated prints distinct.
-        Dim strFilePdf As String = m_Local_Dir_Temp & "sospesi_" & Replace(getCliente(nIdCliente, False).ToLower.Trim, " ", "_") & "_" & Replace(Today, "/", "_") & "_" & Replace(TimeOfDay, ":", "_") & ".pdf"
+        ' Spaces and characters not allowed in a file name in the customer name become underscores,
+        ' and so do the "/" and ":" from the date and time, because those characters cannot appear
+        ' in a Windows file name. The time part keeps the names of repeated prints distinct.
+        Dim strFilePdf As String = m_Local_Dir_Temp & "sospesi_" & Replace(String.Join("_", getCliente(nIdCliente, False).ToLower.Trim.Split(Path.GetInvalidFileNameChars())), " ", "_") & "_" & Replace(Today, "/", "_") & "_" & Replace(TimeOfDay, ":", "_") & ".pdf"
         Dim myProcess As New Process()
 
         Dim objDoc As iTextSharp.text.Document, objPara As iTextSharp.text.Paragraph
