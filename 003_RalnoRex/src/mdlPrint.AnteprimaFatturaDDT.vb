@@ -361,7 +361,7 @@ Module mdlPrint
         ' Empty annotations area in the first column. The label and value cells that follow fill
         ' the other two columns.
         oCelle = New iTextSharp.text.Cell
-        oCelle.Rowspan = 4
+        oCelle.Rowspan = 3
         oCelle.AddElement(New Paragraph("", pdfFont))
         PDFTable.AddCell(oCelle)
 

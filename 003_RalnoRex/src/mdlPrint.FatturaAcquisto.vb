@@ -551,7 +551,7 @@ Partial Module mdlPrint
 
         cella = New Cell()
         ' The note cell occupies the first column beside the total rows.
-        cella.Rowspan = 4
+        cella.Rowspan = 3
         cella.AddElement(New Paragraph(CStr(dtb.Rows(0).Item("note")), pdfFont))
         tabella.AddCell(cella)
 

@@ -819,7 +819,7 @@ Partial Module mdlPrint
 
         cel = New Cell()
         ' The notes cell spans the label/value rows of the totals to its right.
-        cel.Rowspan = 4
+        cel.Rowspan = 3
         cel.AddElement(New Paragraph(CStr(dtb.Rows(0)("note")), pdfFont))
         tab.AddCell(cel)
 

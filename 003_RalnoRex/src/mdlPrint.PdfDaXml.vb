@@ -402,7 +402,7 @@ Partial Module mdlPrint
         oCella.BackgroundColor = colSfondoTab
         pPiePagina.AddCell(oCella)
         oCella = New Cell
-        oCella.Rowspan = 4
+        oCella.Rowspan = 3
         oCella.AddElement(New Paragraph(xPathBody.<DatiGenerali>.<DatiGeneraliDocumento>.<Causale>.Value, pdfFont))
         pPiePagina.AddCell(oCella)
         oCella = New Cell

@@ -525,7 +525,7 @@ Partial Module mdlPrint
         myCell = New Cell
         ' This empty cell spans the rows below and leaves the first column free for the
         ' handwritten date and signature.
-        myCell.Rowspan = 4
+        myCell.Rowspan = 3
         myCell.AddElement(New Paragraph(String.Empty, pdfFont))
         tabPrevItem.AddCell(myCell)
         myCell = New Cell
