@@ -474,6 +474,7 @@ Partial Module mdlGenerale
             MyProcess.StartInfo.Verb = "OPEN"
             MyProcess.Start()
         End If
+        MyProcess.Dispose()
 
 
         'ripristino cursore
@@ -601,6 +602,7 @@ Partial Module mdlGenerale
         ' Unlike the register, the menu file is always opened after it is saved.
         MyProcess.StartInfo.Verb = "OPEN"
         MyProcess.Start()
+        MyProcess.Dispose()
 
         dt.Dispose()
 

@@ -169,6 +169,7 @@ Partial Module mdlGenerale
             objProc.StartInfo.Verb = "OPEN"
             objProc.Start()
         End If
+        objProc.Dispose()
 
         Return StrFilePdf
 
@@ -392,6 +393,7 @@ Partial Module mdlGenerale
             objProc.Start()
 
         End If
+        objProc.Dispose()
 
         ' The cursor is restored only after the file has been opened.
         dGrid.Parent.Cursor = Cursors.Default
@@ -553,6 +555,7 @@ Partial Module mdlGenerale
             objProc.StartInfo.Verb = "OPEN"
             objProc.Start()
         End If
+        objProc.Dispose()
 
         Return StrFilePdf
 

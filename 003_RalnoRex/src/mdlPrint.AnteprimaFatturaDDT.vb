@@ -413,6 +413,7 @@ Module mdlPrint
         oProcess.StartInfo.FileName = sPathFile
         oProcess.StartInfo.Verb = "OPEN"
         oProcess.Start()
+        oProcess.Dispose()
 
     End Sub
     ''' <summary>

@@ -932,6 +932,7 @@ Partial Module mdlPrint
             proc.StartInfo.Verb = "OPEN"
             proc.Start()
         End If
+        proc.Dispose()
 
         Return sNomeFile
     End Function

@@ -857,6 +857,7 @@ Partial Module mdlPrint
             rptProcess.StartInfo.Verb = "PRINT"
             rptProcess.Start()
         End If
+        rptProcess.Dispose()
         ' The path is returned even when statements were skipped by the error handler.
         Return sNomePDF
     End Function

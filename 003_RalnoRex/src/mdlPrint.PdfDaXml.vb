@@ -449,6 +449,7 @@ Partial Module mdlPrint
             myProcess.StartInfo.Verb = "OPEN"
             myProcess.Start()
         End If
+        myProcess.Dispose()
 
         ' The path is returned whether or not the PDF was opened.
         StampaPDFDaXml = sNome

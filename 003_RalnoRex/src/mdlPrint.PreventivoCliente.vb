@@ -575,6 +575,7 @@ Partial Module mdlPrint
             spfd.StartInfo.Verb = "OPEN"
             spfd.Start()
         End If
+        spfd.Dispose()
 
         ' The path is returned whether or not the file was opened.
         Return m_pha_Pdf_Stampa

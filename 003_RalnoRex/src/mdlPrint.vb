@@ -428,6 +428,7 @@ Partial Module mdlPrint
         myProcess.StartInfo.FileName = strFilePdf
         myProcess.StartInfo.Verb = "OPEN"
         myProcess.Start()
+        myProcess.Dispose()
     End Sub
 
 End Module
