@@ -165,4 +165,29 @@ Public Class ReportTests
             Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Documenti", False, Nothing)
         End Try
     End Sub
+    ''' <summary>An e-invoice file with two bodies, imported from the management-control report.</summary>
+    <Fact>
+    Public Sub ControlloGestioneImportaUnLottoDiDueFatture()
+        Dim sCorpo As String = "<FatturaElettronicaBody><DatiGenerali><DatiGeneraliDocumento><TipoDocumento>TD01</TipoDocumento><Data>2026-01-10</Data><Numero>{0}</Numero></DatiGeneraliDocumento></DatiGenerali>" &
+            "<DatiBeniServizi><DettaglioLinee><Descrizione>{0}</Descrizione><Quantita>1.00</Quantita><PrezzoUnitario>{1}</PrezzoUnitario><PrezzoTotale>{1}</PrezzoTotale><AliquotaIVA>10.00</AliquotaIVA></DettaglioLinee>" &
+            "<DatiRiepilogo><AliquotaIVA>10.00</AliquotaIVA><ImponibileImporto>{1}</ImponibileImporto><Imposta>{2}</Imposta></DatiRiepilogo></DatiBeniServizi></FatturaElettronicaBody>"
+        Dim dt As New DataTable
+        For Each sColonna As String In {"sdi_xml", "sdi_guid", "partita_iva_fornitore", "data"}
+            dt.Columns.Add(sColonna)
+        Next
+        dt.Rows.Add("<FatturaElettronica><FatturaElettronicaHeader><CedentePrestatore><DatiAnagrafici><IdFiscaleIVA><IdCodice>09876543210</IdCodice></IdFiscaleIVA>" &
+                    "<Anagrafica><Denominazione>LATTERIA DEL LOTTO</Denominazione></Anagrafica></DatiAnagrafici></CedentePrestatore></FatturaElettronicaHeader>" &
+                    String.Format(sCorpo, "LOTTO1", "100.00", "10.00") & String.Format(sCorpo, "LOTTO2", "50.00", "5.00") & "</FatturaElettronica>", "lotto.xml", "", "")
+        Using frm As New frmReportControlloGestione
+            BackOfficeTests.Premi(frm, "SaveReceivingInvoice", aArgomenti:={dt.Rows(0), "lotto.xml"})
+        End Using
+        ' Each body is a document of its own, with its own amounts and its own line.
+        For Each r As Object() In {New Object() {"LOTTO1", 100D, 10D}, New Object() {"LOTTO2", 50D, 5D}}
+            Dim nDoc As Long = CLng(BackOfficeTests.Valore("SELECT id_sys FROM Documenti WHERE sdi_uuid='lotto.xml' AND Note='" & r(0) & "'"))
+            Assert.Equal(CDec(r(1)), CDec(BackOfficeTests.Valore("SELECT Imponibile FROM Documenti WHERE id_sys=" & nDoc)))
+            Assert.Equal(CDec(r(2)), CDec(BackOfficeTests.Valore("SELECT Iva FROM Documenti WHERE id_sys=" & nDoc)))
+            Assert.Equal(1, CInt(BackOfficeTests.Valore("SELECT COUNT(*) FROM Documenti_Item WHERE id_rif=" & nDoc)))
+            Assert.Equal(CStr(r(0)), CStr(BackOfficeTests.Valore("SELECT Articolo FROM Documenti_Item WHERE id_rif=" & nDoc)))
+        Next
+    End Sub
 End Class
