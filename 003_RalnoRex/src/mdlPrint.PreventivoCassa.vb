@@ -239,6 +239,7 @@ Partial Module mdlPrint
 
 		For Each dr As DataRow In oTableArticoli.Rows
 
+			nQuantita = 0 : sPrezzo = String.Empty : sImporto = String.Empty
 			sArticoloBase = dr!Articolo.ToString
 			' The unit and the 10% VAT rate are the same on every row, whatever the DataTable
 			' holds.
@@ -247,7 +248,7 @@ Partial Module mdlPrint
 
 			If dr.Item("quantita").ToString <> String.Empty Then
 				' A value that is not a number makes this assignment fail. The error is skipped,
-				' so nQuantita keeps the value from the previous row.
+				' so nQuantita stays 0 and is shown as 1 below.
 				nQuantita = CType(dr.Item("quantita").ToString, Decimal)
 			Else
 				nQuantita = 1 'Qta fissa a 1
