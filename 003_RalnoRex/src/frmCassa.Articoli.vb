@@ -459,6 +459,7 @@ Partial Public Class frmCassa
 
             Dim p As New Pen(Color.FromArgb(235, 240, 245), 8)
             e.Graphics.DrawRectangle(p, e.CellBounds)
+            p.Dispose()
 
             e.Handled = True
 
