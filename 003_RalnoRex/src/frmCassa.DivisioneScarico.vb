@@ -382,17 +382,16 @@ Partial Public Class frmCassa
             'ESEGUE
             sqlDB.sqlInsert(False)
 
-            sTipoDocumento = "TICKET"
-            ' The stock movement is booked before the item insert error is checked, so a failed
-            ' row still leaves its movement. The passed sTipoDocumento is overwritten, and every
-            ' movement here is recorded as TICKET.
-            SalvaMovimentiArticoli("S", Now, lNumeroDocumento, sTipoDocumento, CLng(row("id_art")), "", 0D, 0D, dblImporto, "", "", 0L, "TIC", False, "", True, "", 0L)
-
             'VERIFICA NUMERO ERRORE
             If sqlDB.sqlErrorNumber <> 0 Then
                 MsgBox(sqlDB.sqlErrorDescription, MsgBoxStyle.Critical)
                 Exit Sub
             End If
+
+            sTipoDocumento = "TICKET"
+            ' The passed sTipoDocumento is overwritten, and every movement here is recorded as
+            ' TICKET.
+            SalvaMovimentiArticoli("S", Now, lNumeroDocumento, sTipoDocumento, CLng(row("id_art")), "", 0D, 0D, dblImporto, "", "", 0L, "TIC", False, "", True, "", 0L)
         Next
 
     End Sub
