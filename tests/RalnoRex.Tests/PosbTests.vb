@@ -177,6 +177,35 @@ Public Class PosbTests
     End Sub
 
     ''' <summary>
+    ''' With the register as the pre-bill printer (its model set in mixed case), CHIUSURA TURNO prints
+    ''' there and saves the shortfall as well: 18,50 declared against 20,00 taken.
+    ''' </summary>
+    <Fact>
+    Public Sub ChiusuraTurnoSulRegistratoreSalvaLoSbilancio()
+        Sql("DELETE FROM Documenti; INSERT INTO Documenti (tipoDocumento, Totale, ChiusuraTurno) VALUES ('SCO', 20, 0)")
+        Dim oSettings As Global.RalnoRex.My.MySettings = Global.RalnoRex.My.MySettings.Default
+        Dim nGestione As Integer = oSettings.GestioneCompletaCassa, sPreconto As String = oSettings.StampaPreconto, sRegistratore As String = oSettings.RegistratoreCassa
+        oSettings.GestioneCompletaCassa = 2
+        oSettings.StampaPreconto = "Registratore di Cassa"
+        oSettings.RegistratoreCassa = "Micrelec Ethernet"
+        Try
+            Using f As New frmChiusuraTurno
+                f.Show()
+                Risponditore.Ctl(Of TextBox)(f, "txtContanti").Text = "18,50"
+                Risponditore.Ctl(Of Label)(f, "lblTotale").Text = "18,50"
+                m_Utente.Premi("frmMsgBox", "btnOK")
+                Risponditore.Ctl(Of Button)(f, "btnChiusuraTurno").PerformClick()
+                Assert.True(m_Utente.Finito)
+            End Using
+            Assert.Equal(-1.5D, CDec(Valore("SELECT CT_Sbilancio FROM Documenti_Chiusure WHERE Tipo='CT'")))
+        Finally
+            oSettings.GestioneCompletaCassa = nGestione
+            oSettings.StampaPreconto = sPreconto
+            oSettings.RegistratoreCassa = sRegistratore
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The MOD-PRE tile opens the day's bookings split into lunch and dinner with their covers;
     ''' a booking for today put on its table shows the table as booked, with the booking's data.
     ''' </summary>
