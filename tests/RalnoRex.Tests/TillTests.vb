@@ -172,6 +172,34 @@ Public Class TillTests
     End Sub
 
     ''' <summary>
+    ''' A training ticket of the non-fiscal department alone (no fiscal receipt due) still takes the next
+    ''' ticket number.
+    ''' </summary>
+    <Fact>
+    Public Sub TrainingDelRepartoNonFiscaleNumerato()
+        Dim oSettings As Global.RalnoRex.My.MySettings = Global.RalnoRex.My.MySettings.Default
+        Dim nTicket As Integer = oSettings.GestioneTicket, sNonFiscale As Object = Leggi("m_StampaRepartoNonFiscale")
+        Try
+            oSettings.GestioneTicket = 1
+            Sql("INSERT INTO Tipo_Pagamenti (Codice, Descrizione, Tipo) VALUES ('1', 'CONTANTI', 'P')")
+            Using f As frmCassa = Cassa()
+                Sql("UPDATE Articoli SET reparto_fiscale=0")
+                Dim dgCategorie As DataGridView = Risponditore.Ctl(Of DataGridView)(f, "dgCategorie")
+                ClickCella(dgCategorie, dgCategorie.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Descrizione").Value.ToString = "PIZZE").Cells("Descrizione"))
+                ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
+                Imposta("m_StampaRepartoNonFiscale", "1")
+                m_Utente.Premi("frmMsgBox", "btnOK")
+                Risponditore.Clicca(Risponditore.Ctl(Of Button)(f, "btnStampaTraining"))
+                Assert.True(m_Utente.Finito)
+            End Using
+            Assert.Equal("1", Valore("SELECT Numero FROM Documenti WHERE tipoDocumento='TIC'"))
+        Finally
+            oSettings.GestioneTicket = nTicket
+            Imposta("m_StampaRepartoNonFiscale", sNonFiscale)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' MOVIMENTI > CHIUSURA TURNO at the till opened from the main panel, 10,00 declared against
     ''' 7,00 taken: the shift closes with its declaration, then the cashier is logged out with the
     ''' till and the panel closed, for the login to ask for a PIN.
