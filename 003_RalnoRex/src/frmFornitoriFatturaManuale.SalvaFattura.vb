@@ -168,7 +168,7 @@ Partial Public Class frmFornitoriFatturaManuale
             If oTableContabilita.Rows.Count > 0 Then
                 'Aggiorno la Contabilità
                 SalvaMovimentiContabili()
-                SalvaScadenziario()
+                If Not m_bErroreMC Then SalvaScadenziario()
             End If
         End If
 
@@ -177,8 +177,10 @@ Partial Public Class frmFornitoriFatturaManuale
 
     End Sub
 
+    Private m_bErroreMC As Boolean = False
     Private Sub SalvaMovimentiContabili()
         Dim oDB As New clsSqlDB()
+        m_bErroreMC = False
         Dim i As Integer = 0
         Dim nID_mov As Integer = 0
         Dim nNumero_MC As Integer = 0
@@ -249,10 +251,12 @@ Partial Public Class frmFornitoriFatturaManuale
             oDB.sqlSetField("Id_Utente", m_Login_Id, clsSqlDB.sqlTipoDati.Numerico)
             oDB.sqlInsert(False)
 
-            ' The loop stops at the first failed insert. Rows already inserted stay in place, and
+            ' The loop stops at the first failed insert. Rows already inserted are removed, and
             ' the Documenti update below is not reached.
             If oDB.sqlErrorNumber <> 0 Then
                 MsgBox(oDB.sqlErrorDescription, MsgBoxStyle.Critical)
+                EliminaMC()
+                m_bErroreMC = True
                 Exit Sub
             Else
                 nID_mov = CInt(oDB.sqlID)
