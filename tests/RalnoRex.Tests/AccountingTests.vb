@@ -147,4 +147,32 @@ Public Class AccountingTests
         Assert.Contains("<PrezzoTotale>44.00</PrezzoTotale>", sXml)
         Assert.Contains("<ImportoTotaleDocumento>44", sXml)
     End Sub
+
+    ''' <summary>
+    ''' Rows at 22% and 10%: one summary block a rate, and an amount over a thousand written with
+    ''' no thousands separator.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaPARiepilogaOgniAliquota()
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Attività", False, Nothing)
+        Inserisci("Attività", "Ragione", "OSTERIA DEL PONTE", "PartitaIva", "02345678901")
+        Inserisci("Tipo_Pagamenti", "Codice", "B8", "Descrizione", "BONIFICO")
+        Dim nCli As Long = Inserisci("Clienti", "Cognome", "TRATTORIA", "Nome", "LUIGI", "PartitaIva", "01234567897", "CodiceUfficio", "ABC1234")
+        Dim nBanchetto As Long = Inserisci("Articoli", "Articolo", "BANCHETTO", "iva", 22D)
+        Dim nAcqua As Long = Inserisci("Articoli", "Articolo", "ACQUA", "iva", 10D)
+        Dim nFat As Long = Inserisci("Documenti", "tipoDocumento", "FAT", "Numero", 906, "id_cli", nCli, "Imponibile", 1010D, "Iva", 221D, "Totale", 1231D)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti SET Data='" & Today.ToString("dd/MM/yyyy") & "' WHERE id_sys=" & nFat, False, Nothing)
+        Inserisci("Documenti_Pagamenti", "id_doc", nFat, "CodicePagamento", "B8", "Importo", 1231D)
+        Inserisci("Documenti_Item", "id_rif", nFat, "id_art", nBanchetto, "Articolo", "BANCHETTO", "Quantita", 1D, "prezzo", 1220D)
+        Inserisci("Documenti_Item", "id_rif", nFat, "id_art", nAcqua, "Articolo", "ACQUA", "Quantita", 1D, "prezzo", 11D)
+        Dim sXml As String
+        Try
+            sXml = Chiama("mdlGenerale", "getXmlFatturaElettronica", nFat.ToString, False, False).ToString
+        Finally
+            Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Attività", False, Nothing)
+        End Try
+        Assert.Contains("<PrezzoTotale>1220.00</PrezzoTotale>", sXml)
+        Dim aRiepilogo = Xml.Linq.XDocument.Parse(sXml).Descendants("DatiRiepilogo").Select(Function(r) r.Element("AliquotaIVA").Value & " " & r.Element("ImponibileImporto").Value & " " & r.Element("Imposta").Value)
+        Assert.Equal({"22.00 1000.00 220.00", "10.00 10.00 1.00"}, aRiepilogo.ToArray)
+    End Sub
 End Class
