@@ -64,6 +64,26 @@ Public Class InvoiceTests
         Assert.Equal("18,03 3,97 22,00 18,03", Testata(FatturaDaOrdine(nArt, nVino, "0", 4, True)))
     End Sub
 
+    <Fact>
+    Public Sub NotaDiCreditoCopiaLeRigheDellaFattura()
+        Dim nCli As Long = BackOfficeTests.Inserisci("Clienti", "Cognome", "NERI", "Nome", "ANNA")
+        Dim nArt As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "TIRAMISU", "Um", "PZ", "Listino1", 5D, "iva", 10D)
+        Dim nFat As Long = BackOfficeTests.Inserisci("Documenti", "tipoDocumento", "FAT", "Numero", 31, "id_cli", nCli, "IvaArticoli", 1, "Pagato", 0, "Imponibile", 9.09D, "Iva", 0.91D, "Totale", 10D)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti SET Data='" & Today.ToString("dd/MM/yyyy") & "' WHERE id_sys=" & nFat, False, Nothing)
+        BackOfficeTests.Inserisci("Documenti_Item", "id_rif", nFat, "id_art", nArt, "Articolo", "TIRAMISU", "Quantita", 2D, "Prezzo", 5D, "Importo", 10D)
+        ' A credit note opened from an invoice is a new document that starts with the invoice's rows.
+        Dim frm As New frmClientiFatturaManuale
+        frm.m_Tipo = "N"
+        frm.m_id_fatt_nota_credito = nFat
+        frm.Show()
+        Dim sID As String = frm.txtID.Text
+        Dim aRighe As List(Of String) = frm.dgArticoli.Rows.Cast(Of DataGridViewRow).Where(Function(o) Not o.IsNewRow).Select(Function(o) o.Cells("Descrizione").Value.ToString).ToList
+        frm.Close()
+        frm.Dispose()
+        Assert.Equal(String.Empty, sID)
+        Assert.Equal({"TIRAMISU"}, aRighe)
+    End Sub
+
     ' A till order of those rows invoiced to VERDI SRL: the discount, then the type, then split
     ' payment (for a public office, whose code has 6 characters).
     Private Function FatturaDaOrdine(nArt As Long, nVino As Long, sSconto As String, nTipo As Integer, bolSplit As Boolean) As Long
