@@ -190,6 +190,12 @@ Partial Public Class frmClientiFatture
 
                     SalvaFattura()
 
+                    ' A failed header insert leaves no id, and nothing more is written.
+                    If txtID.Text = String.Empty Then
+                        Me.Cursor = Cursors.Default
+                        Exit Sub
+                    End If
+
                     ' On a reprint only the invoice header is inserted. Articles, references and
                     ' the discount item are not saved again.
                     If Not m_RistampaFattura Then
