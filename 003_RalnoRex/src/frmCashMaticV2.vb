@@ -44,10 +44,13 @@ Public Class frmCashMaticV2
     End Sub
 
     Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudi.Click
+        tTimer.Enabled = False
         If MsgBoxExt("Attenzione, vuoi annullare l'operazione in corso?", False, False, False, Nothing, "") = Windows.Forms.DialogResult.OK Then
             cCashmatic.cmCancelPayment()
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
 
+        Else
+            tTimer.Enabled = True
         End If
     End Sub
 
