@@ -61,6 +61,7 @@ Public Class frmCashMaticV2
         Dim dValoreInserito As Decimal = 0
 
         Dim cTransazione As clsApiCashmatic.cmCurrentPayment = cCashmatic.cmActiveTransaction()
+        If cTransazione Is Nothing Then Exit Sub
 
         If cTransazione.data.inserted > 0 Then
             ' The machine reports cents: 1250 becomes 12.50.
