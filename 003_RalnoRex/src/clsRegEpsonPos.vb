@@ -174,7 +174,7 @@ Public Class clsRegEpsonPos
             If bolShowError Then
                 If MsgBoxExt("Controllare lo stato e la comunicazione della stampante fiscale!" + vbCrLf + vbCrLf + "Vuoi rilanciare il comando in corso?", False, False, False, Nothing, "") = DialogResult.OK Then
                     'Rilancio Comando
-                    SendWebServer()
+                    Return SendWebServer()
                 End If
             End If
 
