@@ -452,7 +452,7 @@ Public Class frmCashGloryV2Command
 
                     nDenominationRows = e.Result.Cash(0).Denomination
 
-                    If nDenominationRows.GetLength(0) > 1 Then
+                    If nDenominationRows.GetLength(0) > 0 Then
 
                         For nCurrentIndex = 0 To (nDenominationRows.GetLength(0) - 1)
 
