@@ -236,9 +236,7 @@ Public Class frmCashGloryV2
 
         If e.Result.Cash(0).type = 4 Then
             objDenomination = e.Result.Cash(0).Denomination
-            ' The levels are shown only when more than one denomination is returned. A
-            ' single-entry array is skipped.
-            If objDenomination.GetLength(0) > 1 Then
+            If objDenomination.GetLength(0) > 0 Then
 
                 For i = 0 To objDenomination.GetLength(0) - 1
 
