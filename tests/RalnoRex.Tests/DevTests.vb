@@ -163,6 +163,24 @@ Public Class DevTests
     End Sub
 
     <Fact>
+    Public Sub CashmaticEscAnnullaIlPagamentoSullaMacchina()
+        Using cm As New StandIn("Cashmatic"), oUtente As New Risponditore
+            Tipo_Pagamento("94", "Cashmatic Esc", "127.0.0.1", New Uri(cm.Url).Port.ToString)
+            Chiama("mdlGenerale", "OpenConnection", True, False)
+            ' The customer puts in 10 euro of 12,50 due, then the cashier presses Escape.
+            oUtente.Quando("frmCashMaticV2", Sub(f)
+                                                 Using wc As New WebClient
+                                                     wc.UploadString(cm.Url & "insert?value=1000", "")
+                                                 End Using
+                                                 GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {New KeyEventArgs(Keys.Escape)})
+                                             End Sub)
+            Assert.False(Chiama("mdlCashMatic", "cashmaticInitPagamentoApi", 12.5D, New DataTable, "94"))
+            ' The machine no longer takes money for the sale.
+            Assert.Equal("cancelled", New clsApiCashmatic("94").cmActiveTransaction().data.status)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub GloryIncassaIlPagamentoEScriveLaRiga()
         Using g As New StandIn("GloryBrueBox"), oUtente As New Risponditore
             Tipo_Pagamento("93", "GLORYAPI", "127.0.0.1", New Uri(g.Url).Port.ToString)
