@@ -133,7 +133,7 @@ Public Class ucTextBoxLanguage
         End Get
         Set(ByVal Value As String)
             mText_EN = Value
-            If mText_Current = "EN" Then
+            If cmbLanguage.Text.ToUpper = "EN" Then
                 txtArticolo.Text = mText_EN
             End If
         End Set
@@ -145,7 +145,7 @@ Public Class ucTextBoxLanguage
         End Get
         Set(ByVal Value As String)
             mText_DE = Value
-            If mText_Current = "DE" Then
+            If cmbLanguage.Text.ToUpper = "DE" Then
                 txtArticolo.Text = mText_DE
             End If
         End Set
@@ -157,7 +157,7 @@ Public Class ucTextBoxLanguage
         End Get
         Set(ByVal Value As String)
             mText_FR = Value
-            If mText_Current = "FR" Then
+            If cmbLanguage.Text.ToUpper = "FR" Then
                 txtArticolo.Text = mText_FR
             End If
         End Set
@@ -169,7 +169,7 @@ Public Class ucTextBoxLanguage
         End Get
         Set(ByVal Value As String)
             mText_ES = Value
-            If mText_Current = "ES" Then
+            If cmbLanguage.Text.ToUpper = "ES" Then
                 txtArticolo.Text = mText_ES
             End If
         End Set
