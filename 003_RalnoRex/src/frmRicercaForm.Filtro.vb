@@ -35,13 +35,13 @@ Partial Public Class frmRicercaForm
                 If txtFilter2.Tag = "Data" Then
                     m_filter += txtFilter2.Tag & "= '" & txtFilter2.Text & "'"
                 Else
-                    m_filter += txtFilter2.Tag & " LIKE '%" & txtFilter2.Text & "%'"
+                    m_filter += txtFilter2.Tag & " LIKE '%" & txtFilter2.Text.Replace("'", "''") & "%'"
                 End If
             Else
                 If txtFilter2.Tag = "Data" Then
                     m_filter += " AND " & txtFilter2.Tag & "= '" & txtFilter2.Text & "'"
                 Else
-                    m_filter += " AND " & txtFilter2.Tag & " LIKE '%" & txtFilter2.Text & "%'"
+                    m_filter += " AND " & txtFilter2.Tag & " LIKE '%" & txtFilter2.Text.Replace("'", "''") & "%'"
                 End If
             End If
         End If
@@ -59,13 +59,13 @@ Partial Public Class frmRicercaForm
                     If txtFilter3.Tag = "Numero" Then
                         m_filter += txtFilter3.Tag & " = " & Val(txtFilter3.Text) & ""
                     Else
-                        m_filter += txtFilter3.Tag & " LIKE '%" & txtFilter3.Text & "%'"
+                        m_filter += txtFilter3.Tag & " LIKE '%" & txtFilter3.Text.Replace("'", "''") & "%'"
                     End If
                 Else
                     If txtFilter3.Tag = "Numero" Then
                         m_filter += " AND " & txtFilter3.Tag & " = " & Val(txtFilter3.Text) & ""
                     Else
-                        m_filter += " AND " & txtFilter3.Tag & " LIKE '%" & txtFilter3.Text & "%'"
+                        m_filter += " AND " & txtFilter3.Tag & " LIKE '%" & txtFilter3.Text.Replace("'", "''") & "%'"
                     End If
                 End If
             End If
@@ -85,13 +85,13 @@ Partial Public Class frmRicercaForm
                     If txtFilter4.Text.ToUpper = "NOT NULL" Then
                         m_filter += txtFilter4.Tag & " <>''"
                     Else
-                        m_filter += txtFilter4.Tag & " LIKE '%" & txtFilter4.Text & "%'"
+                        m_filter += txtFilter4.Tag & " LIKE '%" & txtFilter4.Text.Replace("'", "''") & "%'"
                     End If
                 Else
                     If txtFilter4.Text.ToUpper = "NOT NULL" Then
                         m_filter += " AND " & txtFilter4.Tag & " <>''"
                     Else
-                        m_filter += " AND " & txtFilter4.Tag & " LIKE '%" & txtFilter4.Text & "%'"
+                        m_filter += " AND " & txtFilter4.Tag & " LIKE '%" & txtFilter4.Text.Replace("'", "''") & "%'"
                     End If
                 End If
             End If
