@@ -184,6 +184,7 @@ Partial Public Class frmRicercaForm
     End Sub
     Private Sub dgView_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgView.CellDoubleClick
         ' Double-click returns a record only when the key is TAB_CAS, in any letter case.
+        If e.RowIndex < 0 Then Exit Sub
         If m_key.ToUpper = "TAB_CAS" Then
             Try
                 m_result_id = dgView("id", e.RowIndex).Value
