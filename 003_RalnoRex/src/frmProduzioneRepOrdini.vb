@@ -26,9 +26,8 @@ Public Class frmProduzioneRepOrdini
             lblConnection.Text = MSQL_Name
         End If
         setLanguage()
-        ' CDate parses with the current culture, so these strings assume a day-first date format.
-        Me.dtDataDal.Value = CDate("01/01/" & Date.Today.Year)
-        Me.dtDataAl.Value = CDate("31/12/" & Date.Today.Year)
+        Me.dtDataDal.Value = New Date(Date.Today.Year, 1, 1)
+        Me.dtDataAl.Value = New Date(Date.Today.Year, 12, 31)
         ' Setting these indexes raises SelectedIndexChanged, but the handlers reload only when the
         ' combo has focus, so Load runs no query.
         Me.cmbPiattaforma.SelectedIndex = 0
