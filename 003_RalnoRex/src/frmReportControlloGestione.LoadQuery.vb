@@ -33,9 +33,7 @@ Partial Public Class frmReportControlloGestione
 
         setLanguage()
 
-        ' CDate parses this text with the current culture, so it gives the first of the month only
-        ' where short dates read day first.
-        txtDataDal.Value = CDate("01/" & Today.Month & "/" & Today.Year)
+        txtDataDal.Value = New Date(Today.Year, Today.Month, 1)
         ' First of next month minus one day is the last day of this month, e.g. 01/02 becomes
         ' 01/03 and then 28/02 or 29/02.
         txtDataAl.Value = txtDataDal.Value.AddMonths(1)
