@@ -190,4 +190,25 @@ Public Class ReportTests
             Assert.Equal(CStr(r(0)), CStr(BackOfficeTests.Valore("SELECT Articolo FROM Documenti_Item WHERE id_rif=" & nDoc)))
         Next
     End Sub
+
+    <Fact>
+    Public Sub PreventiviFoodCostTieneICentesimiDeiCosti()
+        Dim nCliente As Long = BackOfficeTests.Inserisci("Clienti", "Cognome", "Verdi", "Nome", "Lia")
+        Dim nFarina As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "FARINA", "PrezzoA", 2.25D, "Disponibilita", 10D)
+        Dim nPreventivo As Long = BackOfficeTests.Inserisci("Preventivi", "id_cli", CDec(nCliente), "Numero", 1D, "Data", Today.ToShortDateString, "Totale", 10D)
+        BackOfficeTests.Inserisci("Preventivi_Item", "id_pre", CDec(nPreventivo), "id_art", CDec(nFarina), "Quantita", 2D)
+        BackOfficeTests.Inserisci("Preventivi_Item", "id_pre", CDec(nPreventivo), "id_art", CDec(nFarina), "Quantita", 1D)
+        Dim frm As New frmReportPreventiviFoodCost With {.m_id_preventivi = CStr(nPreventivo)}
+        Try
+            frm.Show()
+            Aggiorna(frm)
+            ' Three units at 2.25 over two lines cost 6.75, on the quote and in the stock analysis.
+            Assert.Equal(FormatCurrency(6.75, 2), frm.dgPreventivi.Rows(0).Cells("Costi").Value)
+            frm.tabPreventivo.SelectedIndex = 1
+            Assert.Equal(FormatCurrency(6.75, 2), frm.dgMagazzino.Rows(1).Cells("MagCosto").Value)
+        Finally
+            frm.Close()
+            frm.Dispose()
+        End Try
+    End Sub
 End Class
