@@ -211,4 +211,29 @@ Public Class ReportTests
             frm.Dispose()
         End Try
     End Sub
+    <Fact>
+    Public Sub ScadenzeLascianoLiberaLaConnessione()
+        Dim frm As New frmReportScadenze
+        Dim nArticolo As Long = 0
+        Try
+            frm.Show()
+            Dim nFornitore As Long = BackOfficeTests.Inserisci("Fornitori", "RagioneSociale", "Latteria Sole")
+            Dim nDocumento As Long = BackOfficeTests.Inserisci("Magazzino_Documenti", "id_des", CDec(nFornitore))
+            nArticolo = BackOfficeTests.Inserisci("Articoli", "Articolo", "MOZZARELLA")
+            ' A load expiring today, entered without a sale price.
+            BackOfficeTests.Inserisci("Magazzino_Articoli", "Id_rif", CDec(nDocumento), "id_art", CDec(nArticolo), "quantita", 4D, "prezzoA", 1.5D, "Scadenza", Today.ToShortDateString)
+            Try
+                frm.GetType.GetMethod("Compila", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, Nothing)
+            Catch ex As TargetInvocationException
+            End Try
+            ' The shared connection still runs the next query.
+            Using cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM Fornitori", Leggi("connDB"))
+                Assert.True(CInt(cmd.ExecuteScalar()) > 0)
+            End Using
+        Finally
+            Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Magazzino_Articoli WHERE id_art=" & nArticolo, False, Nothing)
+            frm.Close()
+            frm.Dispose()
+        End Try
+    End Sub
 End Class
