@@ -74,7 +74,7 @@ Public Class frmProduzioneRepProduzione
             " WHERE Magazzino_Articoli.id_art = Articoli.id_sys " &
             " AND  Magazzino_Articoli.TipoMovimento = 'PRO' " &
             " AND Magazzino_Articoli.id_art >0" &
-            " AND Magazzino_Articoli.Data BETWEEN '" & dtDataDal.Value & "' AND  '" & dtDataAl.Value & " 23:59'"
+            " AND Magazzino_Articoli.Data BETWEEN '" & dtDataDal.Value.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & dtDataAl.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & " 23:59'"
             ' Internal production is read from stock movements, which have no customer or channel.
             ' Only the article filter applies, and GROUP BY is appended here, so this query stays
             ' out of the block below.
@@ -91,7 +91,7 @@ Public Class frmProduzioneRepProduzione
 
 
         If (cmbRaggruppamento.SelectedIndex < 2) Then
-            strSQL &= " AND Documenti_Item.data_produzione BETWEEN '" & dtDataDal.Value & "' AND  '" & dtDataAl.Value & "'"
+            strSQL &= " AND Documenti_Item.data_produzione BETWEEN '" & dtDataDal.Value.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & dtDataAl.Value.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
             If (txtCliente.Text <> String.Empty) Then strSQL &= " AND ((Clienti.Cognome + ' ' + Clienti.Nome) LIKE '%" & txtCliente.Text.Replace("'", "''") & "%')"
             If (txtArticolo.Text <> String.Empty) Then strSQL &= " AND (Documenti_Item.Articolo LIKE '%" & txtArticolo.Text.Replace("'", "''") & "%')"
             ' Index 0 means all channels and adds no condition. Indexes 1 to 3 match Canale values

@@ -123,9 +123,9 @@ Partial Public Class frmReportArticoli
         ' Index 0 filters on the document date and any other index on the fiscal closing date.
         ' BETWEEN includes both end dates.
         If cmbChiusuraFiscale.SelectedIndex = 0 Then
-            risp = risp & " AND Documenti.Data BETWEEN '" & data1 & "' AND  '" & data2 & "'"
+            risp = risp & " AND Documenti.Data BETWEEN '" & data1.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & data2.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
         Else
-            risp = risp & " AND Documenti.ChiusuraCassaData BETWEEN '" & data1 & "' AND  '" & data2 & "'"
+            risp = risp & " AND Documenti.ChiusuraCassaData BETWEEN '" & data1.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & data2.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
         End If
 
         risp = risp & " AND Documenti.tipoDocumento<>'FAC'"

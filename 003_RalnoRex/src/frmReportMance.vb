@@ -101,9 +101,9 @@ Public Class frmReportMance
         Dim data1 As Date = FormatDateTime(dtData1.Value, DateFormat.ShortDate)
         Dim data2 As Date = FormatDateTime(dtData2.Value, DateFormat.ShortDate)
 
-        ' The dates go in as text in the current short date format, so the database must read that
-        ' same format. BETWEEN includes both end days.
-        strSQL &= " AND Documenti.ChiusuraCassaData BETWEEN '" & data1 & "' AND  '" & data2 & "'"
+        ' The dates go in as yyyyMMdd text, which the database reads in any date format. BETWEEN
+        ' includes both end days.
+        strSQL &= " AND Documenti.ChiusuraCassaData BETWEEN '" & data1.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & data2.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
         strSQL &= " AND Documenti.tipoDocumento<>'DEL'"
         strSQL &= " AND Documenti.tipoDocumento<>'FAC'"
