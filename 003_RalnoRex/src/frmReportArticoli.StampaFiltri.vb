@@ -79,11 +79,11 @@ Partial Public Class frmReportArticoli
     End Sub
 
     Private Sub txtOraDal_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtOraDal.Validating
-        If txtOraDal.Focused Then InitCompila()
+        If Not e.Cancel Then InitCompila()
     End Sub
 
     Private Sub txtOraAl_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtOraAl.Validating
-        If txtOraAl.Focused Then InitCompila()
+        If Not e.Cancel Then InitCompila()
     End Sub
 
     Private Sub btnTastiera_Click(sender As Object, e As EventArgs) Handles btnTastiera.Click
