@@ -20,10 +20,9 @@ Public Class frmContabilitaScadenziario
         If bolFirstOpen = False Then
             uiFormatForm(Me, True, False)
 
-            ' The default range is the first to the last day of the current year. The date string
-            ' is day-first and is parsed with the current culture.
-            dtData1.Value = CDate(FormatDateTime(CDate("01/01/" & Today.Year), DateFormat.GeneralDate))
-            dtData2.Value = CDate(FormatDateTime(CDate("31/12/" & Today.Year), DateFormat.GeneralDate))
+            ' The default range is the first to the last day of the current year.
+            dtData1.Value = New Date(Today.Year, 1, 1)
+            dtData2.Value = New Date(Today.Year, 12, 31)
 
             cmbTipoScadenziario.SelectedIndex = 0
             cmbPagato.SelectedIndex = 0
