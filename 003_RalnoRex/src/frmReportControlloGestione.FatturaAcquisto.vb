@@ -219,26 +219,28 @@ Partial Public Class frmReportControlloGestione
                 sImporto = getValueNode(nodes.Item(ik).ChildNodes, "PrezzoTotale")
                 sIva = getValueNode(nodes.Item(ik).ChildNodes, "AliquotaIVA")
 
-                ' An absolute discount takes priority and is subtracted from the unit price.
-                ' Otherwise a percentage is applied. For example, 10.00 at 15 gives 8.50.
+                ' An absolute discount takes priority and is subtracted from the unit price (a
+                ' surcharge, type MG, is added). Otherwise a percentage is applied. For example,
+                ' 10.00 at 15 gives 8.50.
                 Dim sSconto As String = getValueNode(nodes.Item(ik).ChildNodes, "ScontoMaggiorazione", "", "Importo")
+                Dim nSegnoSconto As Decimal = If(getValueNode(nodes.Item(ik).ChildNodes, "ScontoMaggiorazione", "", "Tipo") = "MG", -1D, 1D)
 
                 If sSconto <> String.Empty Then
-                    sPrezzoUnitario = (CDec(sPrezzoUnitario.Replace(".", ",")) - CDec(sSconto.Replace(".", ","))).ToString
+                    sPrezzoUnitario = (CDec(sPrezzoUnitario.Replace(".", ",")) - nSegnoSconto * CDec(sSconto.Replace(".", ","))).ToString
                 End If
                 If sSconto = String.Empty Then
                     sSconto = getValueNode(nodes.Item(ik).ChildNodes, "ScontoMaggiorazione", "", "Percentuale")
 
                     If sSconto <> "" Then
-                        sPrezzoUnitario = (CDec(sPrezzoUnitario.Replace(".", ",")) - CDec(sPrezzoUnitario.Replace(".", ",") * CDec(sSconto.Replace(".", ",")) / 100)).ToString
+                        sPrezzoUnitario = (CDec(sPrezzoUnitario.Replace(".", ",")) - nSegnoSconto * CDec(sPrezzoUnitario.Replace(".", ",") * CDec(sSconto.Replace(".", ",")) / 100)).ToString
                     End If
 
                 End If
 
                 ' A missing quantity is derived as line total divided by unit price. For example,
                 ' 25.00 / 12.50 gives 2.
-                If sQuantita = String.Empty And Val(sPrezzoUnitario) > 0 Then
-                    If Val(sPrezzoUnitario) > 0 Then
+                If sQuantita = String.Empty And Val(sPrezzoUnitario.Replace(",", ".")) > 0 Then
+                    If Val(sPrezzoUnitario.Replace(",", ".")) > 0 Then
                         sQuantita = CDec(CDec(sImporto.Replace(".", ",")) / CDec(sPrezzoUnitario.Replace(".", ",")))
                     End If
                 End If
