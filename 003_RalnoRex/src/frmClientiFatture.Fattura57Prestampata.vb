@@ -274,7 +274,7 @@ Partial Public Class frmClientiFatture
 
         adoRs = Trovato.ExecuteReader
 
-        Do While adoRs.Read = True
+        Do While adoRs IsNot Nothing AndAlso adoRs.Read = True
 
             Articolo = FormatArticolo("M* " & adoRs("Articolo").ToString, 16, False, True, False)
 
@@ -549,7 +549,7 @@ Partial Public Class frmClientiFatture
 
         adoRs = Trovato.ExecuteReader
 
-        Do While adoRs.Read = True
+        Do While adoRs IsNot Nothing AndAlso adoRs.Read = True
 
             Articolo = FormatArticolo("M* " & adoRs("Articolo").ToString, 18, False, True, False)
 
