@@ -353,6 +353,7 @@ Public Class clsFatturaPA
             ApriAllegato.StartInfo.FileName = m_Local_Dir_Fatture_Pa
             ApriAllegato.StartInfo.Verb = "OPEN"
             ApriAllegato.Start()
+            ApriAllegato.Dispose()
         End If
 
         ' The XML is returned whether or not a file was written.

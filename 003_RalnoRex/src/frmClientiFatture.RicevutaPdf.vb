@@ -413,6 +413,7 @@ Partial Public Class frmClientiFatture
             ' The "OPEN" verb starts whatever program Windows associates with .pdf files.
             p1.StartInfo.Verb = "OPEN"
             p1.Start()
+            p1.Dispose()
         Else
             rs.Close()
             sqlCmd.Dispose()
