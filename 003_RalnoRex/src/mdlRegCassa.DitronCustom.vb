@@ -42,7 +42,7 @@ Partial Module mdlRegCassa
         End If
         oRegCassa.NoFiscalPrintRow("CODICE SDI: " & sClienteCodiceSDI, 2)
         oRegCassa.NoFiscalPrintRow("", 0)
-        oRegCassa.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & Today(), 0)
+        oRegCassa.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & sDataFattura, 0)
         oRegCassa.NoFiscalPrintRow("", 0)
 
         For nRD = 0 To dtScontrino.Rows.Count - 1
@@ -468,8 +468,7 @@ Partial Module mdlRegCassa
         End If
         oRegCassa.NoFiscalPrintRow("CODICE SDI: " & sClienteCodiceSDI, 2, 2)
         oRegCassa.NoFiscalPrintRow("", 0, 1)
-        ' The printed date is the current day.
-        oRegCassa.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & Today(), 0, 2)
+        oRegCassa.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & sDataFattura, 0, 2)
         oRegCassa.NoFiscalPrintRow("", 0, 1)
 
         For nRD = 0 To dtScontrino.Rows.Count - 1
