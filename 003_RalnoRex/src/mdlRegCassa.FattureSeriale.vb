@@ -245,8 +245,7 @@ Partial Module mdlRegCassa
         If sClienteCodiceFiscale <> String.Empty And sClienteCodiceFiscale <> sClientePartitaIva Then
             cSerialPort.Write(Chr(34) & "C.FIS: " & sClienteCodiceFiscale & Chr(34) & "@38F")
         End If
-        ' The printed date is Today in the current culture, not sDataFattura.
-        cSerialPort.Write(Chr(34) & "FATTURA N." & nNumeroFattura & " DEL " & Today & Chr(34) & "@38F")
+        cSerialPort.Write(Chr(34) & "FATTURA N." & nNumeroFattura & " DEL " & sDataFattura & Chr(34) & "@38F")
         ' An invoice number of 123 is sent as "00123".
         cSerialPort.Write(Chr(34) & Format(nNumeroFattura, "00000") & Chr(34) & "101M")
 
