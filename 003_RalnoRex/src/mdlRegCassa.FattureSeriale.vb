@@ -38,8 +38,8 @@ Partial Module mdlRegCassa
                 If dtScontrino.Rows(i)("id_art").ToString = String.Empty Then Exit For
 
                 sPrezzo = CDec(dtScontrino.Rows(i)("prezzo").ToString)
-                ' When QntRichiesta is non-zero, importo replaces prezzo, and it is still
-                ' multiplied by quantita below.
+                ' When QntRichiesta is non-zero, importo replaces prezzo and is not multiplied by
+                ' quantita below.
                 If CDec(dtScontrino.Rows(i)("QntRichiesta").ToString) <> 0 Then sPrezzo = CDec(dtScontrino.Rows(i)("importo").ToString)
                 ' This writes back into the caller's table. A non-numeric quantity becomes "1" for
                 ' a positive price and "0" otherwise, so zero or negative rows print with no
@@ -53,7 +53,7 @@ Partial Module mdlRegCassa
                 End If
                 ' Decimal keeps the scale: quantity 2 times price "3,50" gives "7,00" under a
                 ' comma-separator culture.
-                sPrezzo = CDec(dtScontrino.Rows(i)("quantita")) * CDec(sPrezzo)
+                If CDec(dtScontrino.Rows(i)("QntRichiesta").ToString) = 0 Then sPrezzo = CDec(dtScontrino.Rows(i)("quantita")) * CDec(sPrezzo)
 
                 ' A zero total leaves the amount blank, so the row prints as text only.
                 If CDec(sPrezzo) = 0 Then
