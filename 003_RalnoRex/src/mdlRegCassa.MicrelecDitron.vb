@@ -54,9 +54,8 @@ Partial Module mdlRegCassa
                 nQt = 1
             End If
 
-            ' CInt rounds to even, so a quantity of 0.5 becomes 0 and the row is skipped, while
-            ' 1.5 counts as 2. Rows priced at zero are skipped too.
-            If (CInt(nQt) > 0) And (CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString) <> 0) Then
+            ' Rows priced at zero are skipped.
+            If (nQt > 0) And (CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString) <> 0) Then
                 nReparto = CInt(Val(dtScontrino.Rows(nIndice).Item("RepartoFiscale").ToString))
 
                 ' Val of an empty or non-numeric department gives 0, so rows without a fiscal
