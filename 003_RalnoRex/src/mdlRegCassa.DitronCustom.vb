@@ -290,14 +290,16 @@ Partial Module mdlRegCassa
 
             ' A zero quantity with a non-zero price is treated as one unit, and the row's importo
             ' is overwritten with the price in the caller's table.
-            If Convert.ToInt32(sQuantita) = 0 And CDec(dtScontrino.Rows(nRD)("prezzo").ToString) <> 0 Then
+            If sQuantita = 0 And CDec(dtScontrino.Rows(nRD)("prezzo").ToString) <> 0 Then
                 sQuantita = 1
                 dtScontrino.Rows(nRD)("importo") = dtScontrino.Rows(nRD)("prezzo")
             End If
+            ' A fraction of a unit, such as half a kilo, is sold as one unit at its line total.
+            If sQuantita <> Math.Truncate(sQuantita) Then sQuantita = 1 : sImporto = Math.Abs(CDec(dtScontrino.Rows(nRD)("importo").ToString))
 
             ' And binds tighter than Or, so StampaPrecontoPrezziZero = 1 lets every row through,
             ' including zero-quantity and zero-price rows.
-            If Convert.ToInt32(sQuantita) > 0 And CDec(dtScontrino.Rows(nRD)("prezzo").ToString) <> 0 Or My.Settings.StampaPrecontoPrezziZero = 1 Then
+            If sQuantita > 0 And CDec(dtScontrino.Rows(nRD)("prezzo").ToString) <> 0 Or My.Settings.StampaPrecontoPrezziZero = 1 Then
                 nReparto = Val(dtScontrino.Rows(nRD)("RepartoFiscale").ToString)
                 If nReparto > 0 Then
                     If CDec(dtScontrino.Rows(nRD)("prezzo").ToString) >= 0 Then
