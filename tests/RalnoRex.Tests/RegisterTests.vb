@@ -151,4 +151,18 @@ Public Class RegisterTests
         Assert.Contains("PIZZA MARGHERITA  2 X 5.00  REP.1  10.00", Carta())
         Assert.Matches("^" & Today.ToString("dd/MM/yyyy") & ";\d\d:\d\d;1;1$", Valore("SELECT EcrResult FROM Documenti WHERE ChiusuraCassa=0"))
     End Sub
+
+    ''' <summary>
+    ''' Half a kilo at 10,00 the kilo is charged 5,00 on the Epson register, as one unit at the
+    ''' row's total, not a whole unit at the kilo price.
+    ''' </summary>
+    <Fact>
+    Public Sub ScontrinoEpsonMezzoChiloAlPrezzoDellaRiga()
+        Stampante("dotnet", """{0}/EpsonPrinter/bin/Debug/EpsonPrinter.dll"" --port {1}")
+        Dim oDoc As ValueType = Nothing
+        Dim dt As DataTable = Scontrino(oDoc)
+        dt.Rows.Add(3, "Mortadella", CStr(0.5D), "10", "5", 1)
+        Assert.True(Chiama("mdlRegCassa", "EPSON_ETHScontrino", dt, 1L, 0D, "", 0L, Nothing, "", oDoc, 0L, "", 1, 0L, "", ""))
+        Assert.Contains("MORTADELLA  1 X 5.00  REP.1  5.00", Carta())
+    End Sub
 End Class
