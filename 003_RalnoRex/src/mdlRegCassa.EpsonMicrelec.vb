@@ -275,6 +275,8 @@ Partial Module mdlRegCassa
             End If
             'INSERITO ABSOLUTO IN DATA 03/09/2023
             sPrezzoDettaglio = Math.Abs(CDec(dtScontrino.Rows(n).Item("prezzo").ToString))
+            ' A fraction of a unit, such as half a kilo, is sold as one unit at its line total.
+            If nPrezzoDettaglio <> Math.Truncate(nPrezzoDettaglio) Then nPrezzoDettaglio = 1 : sPrezzoDettaglio = Math.Abs(CDec(dtScontrino.Rows(n).Item("importo").ToString))
             If CInt(nPrezzoDettaglio) > 0 And CDec(dtScontrino.Rows(n).Item("prezzo").ToString) <> 0 Then
                 'RILEVO IL REPARTO DA UTILIZZARE
                 n_reparto = Val(dtScontrino.Rows(n).Item("RepartoFiscale").ToString)

@@ -277,8 +277,10 @@ Partial Module mdlRegCassa
             End If
 
             sPrezzo = Math.Abs(CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString))
+            ' A fraction of a unit, such as half a kilo, is sold as one unit at its line total.
+            If nQt <> Math.Truncate(nQt) Then nQt = 1 : sPrezzo = Math.Abs(CDec(dtScontrino.Rows(nIndice).Item("importo").ToString))
 
-            ' A quantity that rounds to zero with a non-zero price is sold as one unit. Importo in
+            ' A quantity of zero with a non-zero price is sold as one unit. Importo in
             ' the caller's table is overwritten with the unit price, so the change outlives this
             ' call.
             If CInt(nQt) = 0 And CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString) <> 0 Then

@@ -45,10 +45,11 @@ Partial Module mdlRegCassa
             ' Despite its name, this holds the absolute unit price as text. It is the price sent
             ' for positive rows.
             sPrezzoNegativo = Math.Abs(CDec(dtScontrino.Rows(ciclo).Item("prezzo").ToString))
+            ' A fraction of a unit, such as half a kilo, is sold as one unit at its line total.
+            If nRowQ <> Math.Truncate(nRowQ) Then nRowQ = 1 : sPrezzoNegativo = Math.Abs(CDec(dtScontrino.Rows(ciclo).Item("importo").ToString))
 
-            ' CInt uses banker's rounding, so a quantity of 0.5 counts as 0. Such a row with a
-            ' nonzero price is printed as one unit, and its importo is overwritten with the unit
-            ' price.
+            ' A row of quantity 0 with a nonzero price is printed as one unit, and its importo is
+            ' overwritten with the unit price.
             If CInt(nRowQ) = 0 And CDec(dtScontrino.Rows(ciclo).Item("prezzo").ToString) <> 0 Then
                 nRowQ = 1
                 dtScontrino.Rows(ciclo).Item("importo") = dtScontrino.Rows(ciclo).Item("prezzo")

@@ -178,14 +178,15 @@ Partial Module mdlRegCassa
             'IMPOSTA LA QUANTITA
             If IsNumeric(dtScontrino.Rows(nRow).Item("quantita").ToString) = True Then nQuantita = CDec(dtScontrino.Rows(nRow).Item("quantita").ToString) Else nQuantita = 1
             sPrezzo = Math.Abs(CDec(dtScontrino.Rows(nRow).Item("prezzo").ToString))
+            ' A fraction of a unit, such as half a kilo, is sold as one unit at its line total.
+            If nQuantita <> Math.Truncate(nQuantita) Then nQuantita = 1 : sPrezzo = Math.Abs(CDec(dtScontrino.Rows(nRow).Item("importo").ToString))
 
 
             'LE VOCI CHE ENTRANO CON PREZZO 0 LE FACICO ENTRARE UNA QTA
             'MA NON STAMPARLE
             If Convert.ToInt32(nQuantita) = 0 And CDec(dtScontrino.Rows(nRow).Item("prezzo").ToString) <> 0 Then
                 ' A row with quantity 0 and a non-zero price is sold as one unit, and its importo
-                ' in the caller's DataTable is overwritten with prezzo. Convert.ToInt32 rounds to
-                ' even, so 0.4 and 0.5 both count as 0 here and become 1.
+                ' in the caller's DataTable is overwritten with prezzo.
                 nQuantita = 1
                 'MODIFICO L'IMPORTO IN MODO CHE VENGA MEMORIZZATO CORRETTAMENTE
                 dtScontrino.Rows(nRow).Item("importo") = dtScontrino.Rows(nRow).Item("prezzo")
