@@ -203,16 +203,14 @@ Partial Public Class frmGestioneTavoli
             '
             oSQL.sqlInsert(False)
             '
-            Call SalvaMovimentiArticoli("S", Now, nNumDocumento, sCAUdoc, nRow("id_art").ToString, "", 0, nRow("prezzo").ToString, nQta, "", "", 0, sTipoDoc, False, "", True, "", 0)
-            '
             If oSQL.sqlErrorNumber <> 0 Then
-                ' This check runs after SalvaMovimentiArticoli, so that row's stock movement is
-                ' already written, and the header, payment and earlier items stay saved when it
-                ' returns Nothing.
+                ' The header, payment and earlier items stay saved when it returns Nothing.
                 MsgBox(oSQL.sqlErrorDescription, MsgBoxStyle.Critical)
                 createScontrino = Nothing
                 Exit Function
             End If
+            '
+            Call SalvaMovimentiArticoli("S", Now, nNumDocumento, sCAUdoc, nRow("id_art").ToString, "", 0, nRow("prezzo").ToString, nQta, "", "", 0, sTipoDoc, False, "", True, "", 0)
         Next
         '
         oSQL = Nothing
