@@ -335,7 +335,7 @@ Partial Module mdlRegCassa
 
         dbReader = sCommand.ExecuteReader
 
-        While dbReader.Read
+        While dbReader IsNot Nothing AndAlso dbReader.Read
 
             ' The "M* " prefix marks menu components on the receipt. Each one uses its own fiscal
             ' department, while ordinary rows always use department 1.
