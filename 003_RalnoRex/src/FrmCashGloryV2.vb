@@ -150,9 +150,12 @@ Public Class frmCashGloryV2
 
     Private Sub clsBrueBoxService_ChangeOperationCompleted(ByVal sender As Object, ByVal e As com.glory.fcc.service.ChangeOperationCompletedEventArgs) Handles clsBrueBoxService.ChangeOperationCompleted
 
-        ' A failed async completion is ignored. The form stays open and the poll timer keeps
-        ' running.
+        ' A failed async completion stops the poll timer and shows the error.
         If Not IsNothing(e.Error) Then
+            Me.tTimerPay.Enabled = False
+            Me.picStatus.BackColor = Color.Red
+            Me.lblLog.Text = e.Error.Message.ToString.ToUpper
+            Me.lblLog.Visible = True
             Exit Sub
         End If
 
@@ -219,6 +222,12 @@ Public Class frmCashGloryV2
         Dim monete As Decimal = 0
         Dim banconote As Decimal = 0
 
+        If Not IsNothing(e.Error) Then
+            Me.picStatus.BackColor = Color.Red
+            Me.lblLog.Text = e.Error.Message.ToString.ToUpper
+            Exit Sub
+        End If
+
         ' A non-zero result leaves here before InitPay, so the payment never starts and the form
         ' waits for the cashier.
         If e.Result.result <> 0 Then
@@ -227,9 +236,7 @@ Public Class frmCashGloryV2
 
         If e.Result.Cash(0).type = 4 Then
             objDenomination = e.Result.Cash(0).Denomination
-            ' The levels are shown only when more than one denomination is returned. A
-            ' single-entry array is skipped.
-            If objDenomination.GetLength(0) > 1 Then
+            If objDenomination.GetLength(0) > 0 Then
 
                 For i = 0 To objDenomination.GetLength(0) - 1
 

@@ -11,6 +11,8 @@ Public Class frmCashMaticV2
 
 
         If e.KeyCode = Keys.Escape Then
+            tTimer.Enabled = False
+            cCashmatic.cmCancelPayment()
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
 
         End If
@@ -42,10 +44,13 @@ Public Class frmCashMaticV2
     End Sub
 
     Private Sub btnChiudi_Click(sender As Object, e As EventArgs) Handles btnChiudi.Click
+        tTimer.Enabled = False
         If MsgBoxExt("Attenzione, vuoi annullare l'operazione in corso?", False, False, False, Nothing, "") = Windows.Forms.DialogResult.OK Then
             cCashmatic.cmCancelPayment()
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
 
+        Else
+            tTimer.Enabled = True
         End If
     End Sub
 
@@ -56,6 +61,7 @@ Public Class frmCashMaticV2
         Dim dValoreInserito As Decimal = 0
 
         Dim cTransazione As clsApiCashmatic.cmCurrentPayment = cCashmatic.cmActiveTransaction()
+        If cTransazione Is Nothing Then Exit Sub
 
         If cTransazione.data.inserted > 0 Then
             ' The machine reports cents: 1250 becomes 12.50.
@@ -75,6 +81,12 @@ Public Class frmCashMaticV2
 
         ' Ends when the amount is covered or the machine reports no transaction (id 0).
         If (dValoreInserito >= m_ValoreDaPagare) Or cTransazione.data.id = 0 Then
+            tTimer.Enabled = False
+
+            If dValoreInserito < m_ValoreDaPagare Then
+                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                Exit Sub
+            End If
 
             lblLog.Visible = True
             lblLog.Text = "°°° TRANSAZIONE CONCLUSA °°°"

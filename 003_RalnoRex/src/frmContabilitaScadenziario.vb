@@ -20,10 +20,9 @@ Public Class frmContabilitaScadenziario
         If bolFirstOpen = False Then
             uiFormatForm(Me, True, False)
 
-            ' The default range is the first to the last day of the current year. The date string
-            ' is day-first and is parsed with the current culture.
-            dtData1.Value = CDate(FormatDateTime(CDate("01/01/" & Today.Year), DateFormat.GeneralDate))
-            dtData2.Value = CDate(FormatDateTime(CDate("31/12/" & Today.Year), DateFormat.GeneralDate))
+            ' The default range is the first to the last day of the current year.
+            dtData1.Value = New Date(Today.Year, 1, 1)
+            dtData2.Value = New Date(Today.Year, 12, 31)
 
             cmbTipoScadenziario.SelectedIndex = 0
             cmbPagato.SelectedIndex = 0
@@ -103,7 +102,7 @@ Public Class frmContabilitaScadenziario
 
 
         ' Round-tripping through ShortDate drops the time of day. The dates then go into the SQL
-        ' text as culture-formatted strings, and BETWEEN includes both ends.
+        ' text as yyyyMMdd strings, and BETWEEN includes both ends.
         m_dal = FormatDateTime(dtData1.Value, DateFormat.ShortDate)
         m_al = FormatDateTime(dtData2.Value, DateFormat.ShortDate)
 
@@ -124,7 +123,7 @@ Public Class frmContabilitaScadenziario
             & " FROM scadenziario, Documenti, clienti, Tipo_Pagamenti " _
             & " WHERE scadenziario.id_rif=Documenti.id_sys AND (scadenziario.tab_rif='FATVEN' OR scadenziario.tab_rif='NCVVEN') " _
             & " AND Documenti.id_cli=clienti.id_sys AND Documenti.tipoPagamento=Tipo_Pagamenti.Codice " _
-            & " AND scadenziario.data BETWEEN '" & m_dal & "' AND '" & m_al & "'"
+            & " AND scadenziario.data BETWEEN '" & m_dal.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & m_al.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
         ' Indexes follow the designer items: 0 "No" keeps open balances, 1 "Si" keeps settled
         ' ones, and 2 "Tutti" adds no filter.
@@ -233,7 +232,7 @@ Public Class frmContabilitaScadenziario
             & " FROM scadenziario, Documenti, fornitori, Tipo_Pagamenti" _
             & " WHERE scadenziario.id_rif=Documenti.id_sys AND (scadenziario.tab_rif='FATACQ' OR scadenziario.tab_rif='NCAACQ')" _
             & " AND Documenti.id_for=fornitori.id_sys AND Documenti.tipoPagamento=Tipo_Pagamenti.Codice " _
-            & " AND scadenziario.data BETWEEN '" & m_dal & "' AND '" & m_al & "'"
+            & " AND scadenziario.data BETWEEN '" & m_dal.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & m_al.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
         If cmbPagato.SelectedIndex = 0 Then
             m_select = m_select & " AND (scadenziario.importo - scadenziario.ImportoPagato) <> 0 "
@@ -406,7 +405,8 @@ Public Class frmContabilitaScadenziario
         Dim m_id_doc As Long = 0
         Dim m_check As Boolean = False
 
-        ' Errors are ignored row by row, and nothing reports an update that failed.
+        ' Errors are skipped row by row. sqlUpdate and UpdateTotaleDocumento each show a message
+        ' for an update that fails, and the loop goes on with the next document.
         On Error Resume Next
 
         For m_indice = 0 To dgDati.RowCount - 1
@@ -449,7 +449,7 @@ Public Class frmContabilitaScadenziario
 
     Private Sub dtData1_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles dtData1.Validating
 
-        If dtData1.Focused Then
+        If Not e.Cancel Then
             Me.Compila()
         End If
 
@@ -457,7 +457,7 @@ Public Class frmContabilitaScadenziario
 
     Private Sub dtData2_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles dtData2.Validating
 
-        If dtData2.Focused Then
+        If Not e.Cancel Then
 
             ' If the end date is earlier than the start, the start is pulled back to it, so the
             ' queried range is never inverted. Changing dtData1 does not adjust dtData2.

@@ -26,9 +26,8 @@ Public Class frmProduzioneRepOrdini
             lblConnection.Text = MSQL_Name
         End If
         setLanguage()
-        ' CDate parses with the current culture, so these strings assume a day-first date format.
-        Me.dtDataDal.Value = CDate("01/01/" & Date.Today.Year)
-        Me.dtDataAl.Value = CDate("31/12/" & Date.Today.Year)
+        Me.dtDataDal.Value = New Date(Date.Today.Year, 1, 1)
+        Me.dtDataAl.Value = New Date(Date.Today.Year, 12, 31)
         ' Setting these indexes raises SelectedIndexChanged, but the handlers reload only when the
         ' combo has focus, so Load runs no query.
         Me.cmbPiattaforma.SelectedIndex = 0
@@ -65,9 +64,8 @@ Public Class frmProduzioneRepOrdini
                  " INNER JOIN Documenti_item ON Documenti.id_sys=Documenti_item.id_rif" & _
                  " WHERE Documenti.tipoDocumento='ODL' " & _
                  " AND Documenti_Item.id_art >0 AND Documenti.id_cli >0"
-        ' BETWEEN includes both ends; the dates are written into the text in the current culture's
-        ' format.
-        strSQL &= " AND Documenti.data_consegna BETWEEN '" & Me.dtDataDal.Value & "' AND  '" & Me.dtDataAl.Value & "'"
+        ' BETWEEN includes both ends; the dates are written into the text as yyyyMMdd HH:mm:ss.
+        strSQL &= " AND Documenti.data_consegna BETWEEN '" & Me.dtDataDal.Value.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & Me.dtDataAl.Value.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
         If Me.txtCliente.Text <> String.Empty Then
             ' Tag holds the customer id set by the picker; the filter applies only while a name is
             ' shown.

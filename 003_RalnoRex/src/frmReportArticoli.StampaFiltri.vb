@@ -79,11 +79,11 @@ Partial Public Class frmReportArticoli
     End Sub
 
     Private Sub txtOraDal_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtOraDal.Validating
-        If txtOraDal.Focused Then InitCompila()
+        If Not e.Cancel Then InitCompila()
     End Sub
 
     Private Sub txtOraAl_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtOraAl.Validating
-        If txtOraAl.Focused Then InitCompila()
+        If Not e.Cancel Then InitCompila()
     End Sub
 
     Private Sub btnTastiera_Click(sender As Object, e As EventArgs) Handles btnTastiera.Click
@@ -123,9 +123,9 @@ Partial Public Class frmReportArticoli
         ' Index 0 filters on the document date and any other index on the fiscal closing date.
         ' BETWEEN includes both end dates.
         If cmbChiusuraFiscale.SelectedIndex = 0 Then
-            risp = risp & " AND Documenti.Data BETWEEN '" & data1 & "' AND  '" & data2 & "'"
+            risp = risp & " AND Documenti.Data BETWEEN '" & data1.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & data2.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
         Else
-            risp = risp & " AND Documenti.ChiusuraCassaData BETWEEN '" & data1 & "' AND  '" & data2 & "'"
+            risp = risp & " AND Documenti.ChiusuraCassaData BETWEEN '" & data1.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & data2.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
         End If
 
         risp = risp & " AND Documenti.tipoDocumento<>'FAC'"
@@ -192,7 +192,7 @@ Partial Public Class frmReportArticoli
             'SE SELEZIONO SCARICHI CON QUANTITA' DIVERSO DA ZERO ALLORA METTO "ESCLUDI GLI IMPORTI MINORI O UGUALI A ZERO" ("NON" SELEZIONATO) E METTO "ESCLUDI VARIANTI" (NO)
             If cmbScarichiZero.SelectedIndex = 1 Then
                 cmbImportiMaggiorizero.SelectedIndex = 0
-                cmbVarianti.SelectedIndex = 0
+                cmbVarianti.SelectedIndex = 1
             End If
             InitCompila()
         End If

@@ -33,9 +33,7 @@ Partial Public Class frmReportControlloGestione
 
         setLanguage()
 
-        ' CDate parses this text with the current culture, so it gives the first of the month only
-        ' where short dates read day first.
-        txtDataDal.Value = CDate("01/" & Today.Month & "/" & Today.Year)
+        txtDataDal.Value = New Date(Today.Year, Today.Month, 1)
         ' First of next month minus one day is the last day of this month, e.g. 01/02 becomes
         ' 01/03 and then 28/02 or 29/02.
         txtDataAl.Value = txtDataDal.Value.AddMonths(1)
@@ -114,7 +112,7 @@ Partial Public Class frmReportControlloGestione
 
         If bolEscludiDate = False Then
 
-            strSQL = strSQL & " AND Documenti.ChiusuraCassaData BETWEEN '" & dataDal & "' AND  '" & dataAl & "'"
+            strSQL = strSQL & " AND Documenti.ChiusuraCassaData BETWEEN '" & dataDal.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND  '" & dataAl.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
         End If
 
@@ -209,7 +207,7 @@ Partial Public Class frmReportControlloGestione
 
         Dim MySQL As String = "SELECT Documenti.id_sys, Documenti.data, Documenti.id_for, Fornitori.RagioneSociale, Documenti.totale FROM Documenti INNER JOIN Fornitori ON Documenti.id_for=Fornitori.id_sys"
 
-        MySQL = MySQL & " WHERE Documenti.Data BETWEEN '" & FormatDateTime(txtDataDal.Value, DateFormat.ShortDate) & "' AND '" & FormatDateTime(txtDataAl.Value, DateFormat.ShortDate) & "'"
+        MySQL = MySQL & " WHERE Documenti.Data BETWEEN '" & txtDataDal.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & txtDataAl.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "'"
 
         MySQL = MySQL & " ORDER BY Data DESC, id_sys DESC"
 

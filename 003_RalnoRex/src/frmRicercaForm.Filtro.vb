@@ -24,7 +24,7 @@ Partial Public Class frmRicercaForm
         ' exists, e.g. Tag "Descrizione" with "pa" gives "Descrizione Like '%pa%'".
         If txtFilter1.Text <> String.Empty Then
             If m_filter = String.Empty Then
-                m_filter += txtFilter1.Tag & " Like '%" & txtFilter1.Text & "%'"
+                m_filter += txtFilter1.Tag & " Like '%" & txtFilter1.Text.Replace("'", "''") & "%'"
             Else
                 m_filter += " AND " & txtFilter1.Tag & " LIKE '%" & txtFilter1.Text & "%'"
             End If
@@ -35,13 +35,13 @@ Partial Public Class frmRicercaForm
                 If txtFilter2.Tag = "Data" Then
                     m_filter += txtFilter2.Tag & "= '" & txtFilter2.Text & "'"
                 Else
-                    m_filter += txtFilter2.Tag & " LIKE '%" & txtFilter2.Text & "%'"
+                    m_filter += txtFilter2.Tag & " LIKE '%" & txtFilter2.Text.Replace("'", "''") & "%'"
                 End If
             Else
                 If txtFilter2.Tag = "Data" Then
                     m_filter += " AND " & txtFilter2.Tag & "= '" & txtFilter2.Text & "'"
                 Else
-                    m_filter += " AND " & txtFilter2.Tag & " LIKE '%" & txtFilter2.Text & "%'"
+                    m_filter += " AND " & txtFilter2.Tag & " LIKE '%" & txtFilter2.Text.Replace("'", "''") & "%'"
                 End If
             End If
         End If
@@ -59,10 +59,14 @@ Partial Public Class frmRicercaForm
                     If txtFilter3.Tag = "Numero" Then
                         m_filter += txtFilter3.Tag & " = " & Val(txtFilter3.Text) & ""
                     Else
-                        m_filter += txtFilter3.Tag & " LIKE '%" & txtFilter3.Text & "%'"
+                        m_filter += txtFilter3.Tag & " LIKE '%" & txtFilter3.Text.Replace("'", "''") & "%'"
                     End If
                 Else
-                    m_filter += " AND " & txtFilter3.Tag & " LIKE '%" & txtFilter3.Text & "%'"
+                    If txtFilter3.Tag = "Numero" Then
+                        m_filter += " AND " & txtFilter3.Tag & " = " & Val(txtFilter3.Text) & ""
+                    Else
+                        m_filter += " AND " & txtFilter3.Tag & " LIKE '%" & txtFilter3.Text.Replace("'", "''") & "%'"
+                    End If
                 End If
             End If
 
@@ -81,13 +85,13 @@ Partial Public Class frmRicercaForm
                     If txtFilter4.Text.ToUpper = "NOT NULL" Then
                         m_filter += txtFilter4.Tag & " <>''"
                     Else
-                        m_filter += txtFilter4.Tag & " LIKE '%" & txtFilter4.Text & "%'"
+                        m_filter += txtFilter4.Tag & " LIKE '%" & txtFilter4.Text.Replace("'", "''") & "%'"
                     End If
                 Else
                     If txtFilter4.Text.ToUpper = "NOT NULL" Then
                         m_filter += " AND " & txtFilter4.Tag & " <>''"
                     Else
-                        m_filter += " AND " & txtFilter4.Tag & " LIKE '%" & txtFilter4.Text & "%'"
+                        m_filter += " AND " & txtFilter4.Tag & " LIKE '%" & txtFilter4.Text.Replace("'", "''") & "%'"
                     End If
                 End If
             End If
@@ -180,6 +184,7 @@ Partial Public Class frmRicercaForm
     End Sub
     Private Sub dgView_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgView.CellDoubleClick
         ' Double-click returns a record only when the key is TAB_CAS, in any letter case.
+        If e.RowIndex < 0 Then Exit Sub
         If m_key.ToUpper = "TAB_CAS" Then
             Try
                 m_result_id = dgView("id", e.RowIndex).Value

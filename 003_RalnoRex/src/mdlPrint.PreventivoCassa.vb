@@ -239,6 +239,7 @@ Partial Module mdlPrint
 
 		For Each dr As DataRow In oTableArticoli.Rows
 
+			nQuantita = 0 : sPrezzo = String.Empty : sImporto = String.Empty
 			sArticoloBase = dr!Articolo.ToString
 			' The unit and the 10% VAT rate are the same on every row, whatever the DataTable
 			' holds.
@@ -247,7 +248,7 @@ Partial Module mdlPrint
 
 			If dr.Item("quantita").ToString <> String.Empty Then
 				' A value that is not a number makes this assignment fail. The error is skipped,
-				' so nQuantita keeps the value from the previous row.
+				' so nQuantita stays 0 and is shown as 1 below.
 				nQuantita = CType(dr.Item("quantita").ToString, Decimal)
 			Else
 				nQuantita = 1 'Qta fissa a 1
@@ -556,6 +557,10 @@ Partial Module mdlPrint
 			oCell.HorizontalAlignment = 2
 			tbOutput.AddCell(oCell)
 
+			oCell = New Cell()
+			oCell.AddElement(New Paragraph(String.Empty, pdfFont))
+			tbOutput.AddCell(oCell)
+
 			' The taxable and tax totals are summed only from the VAT summary rows, not from the
 			' item rows above.
 			nTot_imponibile = nTot_imponibile + dri!imponibile
@@ -596,7 +601,7 @@ Partial Module mdlPrint
 
 		' Left blank for the handwritten date and signature, beside the amount rows.
 		oCell = New Cell()
-		oCell.Rowspan = 4
+		oCell.Rowspan = 3
 		oCell.AddElement(New Paragraph(String.Empty, pdfFont))
 		tbOutput.AddCell(oCell)
 
@@ -658,6 +663,7 @@ Partial Module mdlPrint
 			prc.Start()
 
 		End If
+		prc.Dispose()
 
 		' The path is returned whether or not the file was opened.
 		Return strpath

@@ -14,10 +14,10 @@ Partial Module mdlPrint
     ''' </summary>
     Public Sub StampaAnteprimaFatturaFormatoPDF(ByVal nIdCliente As Long, ByRef oTableDocumenti As DataTable, Optional bolDettaglio As Boolean = False)
 
-        ' Spaces in the customer name become underscores, and so do the "/" and ":" from the date
-        ' and time, because those characters cannot appear in a Windows file name. The time part
-        ' keeps the names of repeated prints distinct.
-        Dim strFilePdf As String = m_Local_Dir_Temp & "sospesi_" & Replace(getCliente(nIdCliente, False).ToLower.Trim, " ", "_") & "_" & Replace(Today, "/", "_") & "_" & Replace(TimeOfDay, ":", "_") & ".pdf"
+        ' Spaces and characters not allowed in a file name in the customer name become underscores,
+        ' and so do the "/" and ":" from the date and time, because those characters cannot appear
+        ' in a Windows file name. The time part keeps the names of repeated prints distinct.
+        Dim strFilePdf As String = m_Local_Dir_Temp & "sospesi_" & Replace(String.Join("_", getCliente(nIdCliente, False).ToLower.Trim.Split(Path.GetInvalidFileNameChars())), " ", "_") & "_" & Replace(Today, "/", "_") & "_" & Replace(TimeOfDay, ":", "_") & ".pdf"
         Dim myProcess As New Process()
 
         Dim objDoc As iTextSharp.text.Document, objPara As iTextSharp.text.Paragraph
@@ -169,6 +169,9 @@ Partial Module mdlPrint
         ' The loop stops at the first row with an empty id_doc. Any rows after it are ignored.
         For Each oRow As DataRow In oTableDocumenti.Rows
             If oRow("id_doc").ToString = String.Empty Then Exit For
+            strDescrizione = String.Empty
+            strPrezzo = String.Empty
+            strImporto = String.Empty
             ' A row with a positive total is printed as a document reference. A row with zero or a
             ' negative total has its Numero printed as article text.
             If CDec(oRow("Totale").ToString) > 0 Then
@@ -372,7 +375,7 @@ Partial Module mdlPrint
 
 
         objCell = New iTextSharp.text.Cell()
-        objCell.Rowspan = 4
+        objCell.Rowspan = 3
         objCell.AddElement(New Paragraph("", pdfFont))
         objTable.AddCell(objCell)
 
@@ -425,6 +428,7 @@ Partial Module mdlPrint
         myProcess.StartInfo.FileName = strFilePdf
         myProcess.StartInfo.Verb = "OPEN"
         myProcess.Start()
+        myProcess.Dispose()
     End Sub
 
 End Module

@@ -42,7 +42,7 @@ Partial Module mdlRegCassa
         End If
         oRegCassa.NoFiscalPrintRow("CODICE SDI: " & sClienteCodiceSDI, 2)
         oRegCassa.NoFiscalPrintRow("", 0)
-        oRegCassa.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & Today(), 0)
+        oRegCassa.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & sDataFattura, 0)
         oRegCassa.NoFiscalPrintRow("", 0)
 
         For nRD = 0 To dtScontrino.Rows.Count - 1
@@ -134,6 +134,8 @@ Partial Module mdlRegCassa
 
         oRegCassa.NoFiscalOpen()
 
+        Try
+
         For nRD = 0 To dtScontrino.Rows.Count - 1
 
             ' The cover count is checked before the id_art test, so any row whose description
@@ -223,7 +225,9 @@ Partial Module mdlRegCassa
             oRegCassa.NoFiscalPrintRow("", 0, 1)
         End If
 
-        oRegCassa.NoFiscalClose()
+        Finally
+            oRegCassa.NoFiscalClose()
+        End Try
 
     End Sub
 
@@ -286,14 +290,16 @@ Partial Module mdlRegCassa
 
             ' A zero quantity with a non-zero price is treated as one unit, and the row's importo
             ' is overwritten with the price in the caller's table.
-            If Convert.ToInt32(sQuantita) = 0 And CDec(dtScontrino.Rows(nRD)("prezzo").ToString) <> 0 Then
+            If sQuantita = 0 And CDec(dtScontrino.Rows(nRD)("prezzo").ToString) <> 0 Then
                 sQuantita = 1
                 dtScontrino.Rows(nRD)("importo") = dtScontrino.Rows(nRD)("prezzo")
             End If
+            ' A fraction of a unit, such as half a kilo, is sold as one unit at its line total.
+            If sQuantita <> Math.Truncate(sQuantita) Then sQuantita = 1 : sImporto = Math.Abs(CDec(dtScontrino.Rows(nRD)("importo").ToString))
 
             ' And binds tighter than Or, so StampaPrecontoPrezziZero = 1 lets every row through,
             ' including zero-quantity and zero-price rows.
-            If Convert.ToInt32(sQuantita) > 0 And CDec(dtScontrino.Rows(nRD)("prezzo").ToString) <> 0 Or My.Settings.StampaPrecontoPrezziZero = 1 Then
+            If sQuantita > 0 And CDec(dtScontrino.Rows(nRD)("prezzo").ToString) <> 0 Or My.Settings.StampaPrecontoPrezziZero = 1 Then
                 nReparto = Val(dtScontrino.Rows(nRD)("RepartoFiscale").ToString)
                 If nReparto > 0 Then
                     If CDec(dtScontrino.Rows(nRD)("prezzo").ToString) >= 0 Then
@@ -464,8 +470,7 @@ Partial Module mdlRegCassa
         End If
         oRegCassa.NoFiscalPrintRow("CODICE SDI: " & sClienteCodiceSDI, 2, 2)
         oRegCassa.NoFiscalPrintRow("", 0, 1)
-        ' The printed date is the current day.
-        oRegCassa.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & Today(), 0, 2)
+        oRegCassa.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & sDataFattura, 0, 2)
         oRegCassa.NoFiscalPrintRow("", 0, 1)
 
         For nRD = 0 To dtScontrino.Rows.Count - 1

@@ -151,7 +151,7 @@ Partial Module mdlRegCassa
         oRegistratore.NoFiscalPrintRow("CODICE SDI: " & sClienteCodiceSDI, 2, 2)
 
         oRegistratore.NoFiscalPrintRow("", 0, 1)
-        oRegistratore.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & Today, 0, 2)
+        oRegistratore.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & sDataFattura, 0, 2)
         oRegistratore.NoFiscalPrintRow("", 0, 1)
 
         For n = 0 To dtScontrino.Rows.Count - 1
@@ -275,6 +275,8 @@ Partial Module mdlRegCassa
             End If
             'INSERITO ABSOLUTO IN DATA 03/09/2023
             sPrezzoDettaglio = Math.Abs(CDec(dtScontrino.Rows(n).Item("prezzo").ToString))
+            ' A fraction of a unit, such as half a kilo, is sold as one unit at its line total.
+            If nPrezzoDettaglio <> Math.Truncate(nPrezzoDettaglio) Then nPrezzoDettaglio = 1 : sPrezzoDettaglio = Math.Abs(CDec(dtScontrino.Rows(n).Item("importo").ToString))
             If CInt(nPrezzoDettaglio) > 0 And CDec(dtScontrino.Rows(n).Item("prezzo").ToString) <> 0 Then
                 'RILEVO IL REPARTO DA UTILIZZARE
                 n_reparto = Val(dtScontrino.Rows(n).Item("RepartoFiscale").ToString)
@@ -425,7 +427,7 @@ Partial Module mdlRegCassa
 
 
         If sTavolo <> String.Empty Then
-            Dim sPrenotazione As String = getDatiPrenotazione(m_ID_Tavolo_Selezionato, False)
+            Dim sPrenotazione As String = getDatiPrenotazione(If(nTavoloID > 0, nTavoloID, m_ID_Tavolo_Selezionato), False)
             If sPrenotazione = String.Empty Then
                 oRegistratore.NoFiscalPrintRow("", 0)
                 oRegistratore.NoFiscalPrintRow(sTavolo.ToUpper, 0)

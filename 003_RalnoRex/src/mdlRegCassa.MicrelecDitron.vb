@@ -35,7 +35,7 @@ Partial Module mdlRegCassa
         End If
         Call oMicrel.NoFiscalPrintRow("CODICE SDI: " & sClienteCodiceSDI, 2)
         Call oMicrel.NoFiscalPrintRow("", 0)
-        Call oMicrel.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & Today.ToString("dd-MM-yyyy"), 0)
+        Call oMicrel.NoFiscalPrintRow("FATTURA N." & nNumeroFattura & " DEL " & sDataFattura, 0)
         Call oMicrel.NoFiscalPrintRow("", 0)
 
         ' inserisco righe scontrino
@@ -54,9 +54,8 @@ Partial Module mdlRegCassa
                 nQt = 1
             End If
 
-            ' CInt rounds to even, so a quantity of 0.5 becomes 0 and the row is skipped, while
-            ' 1.5 counts as 2. Rows priced at zero are skipped too.
-            If (CInt(nQt) > 0) And (CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString) <> 0) Then
+            ' Rows priced at zero are skipped.
+            If (nQt > 0) And (CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString) <> 0) Then
                 nReparto = CInt(Val(dtScontrino.Rows(nIndice).Item("RepartoFiscale").ToString))
 
                 ' Val of an empty or non-numeric department gives 0, so rows without a fiscal
@@ -278,8 +277,10 @@ Partial Module mdlRegCassa
             End If
 
             sPrezzo = Math.Abs(CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString))
+            ' A fraction of a unit, such as half a kilo, is sold as one unit at its line total.
+            If nQt <> Math.Truncate(nQt) Then nQt = 1 : sPrezzo = Math.Abs(CDec(dtScontrino.Rows(nIndice).Item("importo").ToString))
 
-            ' A quantity that rounds to zero with a non-zero price is sold as one unit. Importo in
+            ' A quantity of zero with a non-zero price is sold as one unit. Importo in
             ' the caller's table is overwritten with the unit price, so the change outlives this
             ' call.
             If CInt(nQt) = 0 And CDec(dtScontrino.Rows(nIndice).Item("prezzo").ToString) <> 0 Then

@@ -96,7 +96,7 @@ Public Class BackofficeListeTests
     <Fact>
     Public Sub ArticoloTieneLaStampante()
         Dim nStampante As Long = BackOfficeTests.Inserisci("Stampanti", "reparto", "FORNO")
-        Dim nArt As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "CALZONE", "Listino1", 8D, "iva", 10D, "StampanteReparto", CDec(nStampante), "StampanteReparto2", 0D)
+        Dim nArt As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "CALZONE", "Listino1", 8D, "iva", 10D, "StampanteReparto", CDec(nStampante), "StampanteReparto2", 0D, "QntScortaMinima", 2.5D)
         Dim frm As New frmArticoli
         frm.txtID.Text = nArt
         frm.Show()
@@ -106,6 +106,7 @@ Public Class BackofficeListeTests
         frm.Dispose()
         Assert.Equal(nStampante, CLng(Valore("SELECT StampanteReparto FROM Articoli WHERE id_sys=" & nArt)))
         Assert.Equal(0, CInt(Valore("SELECT StampanteReparto2 FROM Articoli WHERE id_sys=" & nArt)))
+        Assert.Equal(2.5D, CDec(Valore("SELECT QntScortaMinima FROM Articoli WHERE id_sys=" & nArt)))
     End Sub
 
     <Fact>
@@ -124,5 +125,7 @@ Public Class BackofficeListeTests
         BackOfficeTests.Premi(frm, "btnOk_Click")
         frm.Dispose()
         Assert.Equal(6D, CDec(Valore("SELECT quantita FROM Magazzino_Articoli WHERE id_art=" & nArt)))
+        ' The taxable amount is the line's, as the total: 6 × 5,00.
+        Assert.Equal(30D, CDec(Valore("SELECT Imponibile FROM Magazzino_Documenti WHERE id_sys=(SELECT Id_rif FROM Magazzino_Articoli WHERE id_art=" & nArt & ")")))
     End Sub
 End Class
