@@ -476,8 +476,8 @@ Public Class frmMonitorComande
     Public Sub getSortDataPrint(ByRef oTable As DataTable)
         Dim sIdCat As String = String.Empty
         Dim sCat_sca As String = String.Empty
-        Dim sIdCatRE As String = String.Empty
-        Dim sCat_scaRE As String = String.Empty
+        Dim sCategoria As String = String.Empty
+        Dim sArticoloPo As String = String.Empty
         Dim sIdCatPo As String = String.Empty
         Dim sCat_scaPo As String = String.Empty
 
@@ -487,46 +487,46 @@ Public Class frmMonitorComande
         ' depends on the incoming order by id_tav, Turno and so on. Blanks before any filled row
         ' get an empty string, or 0 through Val(""). On Error Resume Next skips any statement that
         ' fails, for example on a missing column.
-        For Each nRowTest As DataRow In oTable.Rows
+        For Each oRow As DataRow In oTable.Rows
 
-            If nRowTest.Item("id_cat").ToString = String.Empty Then
-                nRowTest.Item("id_cat") = sIdCat
+            If oRow.Item("id_cat").ToString = String.Empty Then
+                oRow.Item("id_cat") = sIdCat
             Else
-                sIdCat = nRowTest.Item("id_cat")
+                sIdCat = oRow.Item("id_cat")
             End If
-            If nRowTest.Item("categoria").ToString = String.Empty Then
-                nRowTest.Item("categoria") = sIdCatRE
+            If oRow.Item("categoria").ToString = String.Empty Then
+                oRow.Item("categoria") = sCategoria
             Else
-                sIdCatRE = nRowTest.Item("categoria")
-            End If
-
-            If nRowTest.Item("id_sca").ToString = String.Empty Then
-                nRowTest.Item("id_sca") = sCat_sca
-            Else
-                sCat_sca = nRowTest.Item("id_sca")
+                sCategoria = oRow.Item("categoria")
             End If
 
-            If nRowTest.Item("posizioneCategoria").ToString = String.Empty Then
-                nRowTest.Item("posizioneCategoria") = Val(sIdCatPo)
+            If oRow.Item("id_sca").ToString = String.Empty Then
+                oRow.Item("id_sca") = sCat_sca
             Else
-                sIdCatPo = Val(nRowTest.Item("posizioneCategoria"))
+                sCat_sca = oRow.Item("id_sca")
             End If
 
-            If nRowTest.Item("posizioneSottocategoria").ToString = String.Empty Then
-                nRowTest.Item("posizioneSottocategoria") = Val(sCat_scaPo)
+            If oRow.Item("posizioneCategoria").ToString = String.Empty Then
+                oRow.Item("posizioneCategoria") = Val(sIdCatPo)
             Else
-                sCat_scaPo = Val(nRowTest.Item("posizioneSottocategoria"))
+                sIdCatPo = Val(oRow.Item("posizioneCategoria"))
             End If
 
-            If nRowTest.Item("posizioneArticolo").ToString = String.Empty Then
-                nRowTest.Item("posizioneArticolo") = Val(sCat_scaRE)
+            If oRow.Item("posizioneSottocategoria").ToString = String.Empty Then
+                oRow.Item("posizioneSottocategoria") = Val(sCat_scaPo)
             Else
-                sCat_scaRE = Val(nRowTest.Item("posizioneArticolo"))
+                sCat_scaPo = Val(oRow.Item("posizioneSottocategoria"))
             End If
 
-            If Val(nRowTest.Item("MenuGiorno").ToString > 1) Then
-                nRowTest.Item("Articolo") = "(M) " & nRowTest.Item("Articolo")
-                If nRowTest.Item("NoteStampa").ToString <> String.Empty Then nRowTest.Item("NoteStampa") = "(M) " & nRowTest.Item("NoteStampa")
+            If oRow.Item("posizioneArticolo").ToString = String.Empty Then
+                oRow.Item("posizioneArticolo") = Val(sArticoloPo)
+            Else
+                sArticoloPo = Val(oRow.Item("posizioneArticolo"))
+            End If
+
+            If Val(oRow.Item("MenuGiorno").ToString > 1) Then
+                oRow.Item("Articolo") = "(M) " & oRow.Item("Articolo")
+                If oRow.Item("NoteStampa").ToString <> String.Empty Then oRow.Item("NoteStampa") = "(M) " & oRow.Item("NoteStampa")
             End If
         Next
 
