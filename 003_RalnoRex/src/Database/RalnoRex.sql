@@ -734,21 +734,21 @@ CREATE TABLE Utenti_Presenze_Log (
     Stato  int NULL
 );
 
--- POS (tables and till): a table's amount, opening time, turns sent and RFID tag, kept by
+-- Tables and till: a table's amount, opening time, turns sent and RFID tag, kept by
 -- setStatoTavolo / setImportoTavolo / setTurnoCountTavolo (mdlGenerale.Pos.vb).
 ALTER TABLE Tavoli ADD Importo decimal(18,4) NULL;
 ALTER TABLE Tavoli ADD OraApertura nvarchar(8) NULL;
 ALTER TABLE Tavoli ADD TurnoCount int NULL;
 ALTER TABLE Tavoli ADD RFID nvarchar(255) NULL;
 
--- DEV (cash machines, outside services, imports)
+-- Cash machines, outside services, imports.
 CREATE TABLE Casse_Automatiche_Livelli (
     id_cassa          int NOT NULL PRIMARY KEY,
     Livelli           nvarchar(max) NULL,
     DataAggiornamento datetime NULL
 );
 
--- Back office (BO): a booking's customer, read by the customer's bookings report.
+-- Back office: a booking's customer, read by the customer's bookings report.
 ALTER TABLE Prenotazioni ADD id_cli int NULL;
 -- Category names per language (frmTraduzioneLista).
 CREATE TABLE Categorie_Traduzioni (
@@ -757,7 +757,7 @@ CREATE TABLE Categorie_Traduzioni (
     Lingua      nvarchar(255) NULL,
     Descrizione nvarchar(255) NULL
 );
--- Back office, second part (BO2): a quote's rows as the quote screen writes them and its printer
+-- Back office: a quote's rows as the quote screen writes them and its printer
 -- reads them, and the quote's notes, taxable and VAT.
 ALTER TABLE Preventivi ADD Note nvarchar(4000) NULL;
 ALTER TABLE Preventivi ADD Imponibile decimal(18,4) NULL;
@@ -771,7 +771,7 @@ ALTER TABLE Preventivi_Item ADD Iva decimal(18,4) NULL;
 ALTER TABLE Preventivi_Item ADD Sconto decimal(18,4) NULL;
 ALTER TABLE Preventivi_Item ADD Importo decimal(18,4) NULL;
 
--- POSB (tables, bookings, fiscal register): a booking's day, time, guests, contact, table and
+-- Tables, bookings, fiscal register: a booking's day, time, guests, contact, table and
 -- state (0 to confirm, 1 confirmed, 2 arrived, 3 cancelled, 4 no show), kept by frmPrenotazioni;
 -- the register's answer for a receipt (UpdateEcrResult).
 ALTER TABLE Prenotazioni ADD Data datetime NULL;
@@ -785,11 +785,11 @@ ALTER TABLE Prenotazioni ADD id_usr int NULL;
 ALTER TABLE Prenotazioni ADD Note nvarchar(1000) NULL;
 ALTER TABLE Prenotazioni ADD Stato int NULL;
 ALTER TABLE Documenti ADD EcrResult nvarchar(255) NULL;
--- PRN2 (printers): a predefined message belongs to a department printer (frmStampanti).
+-- Printers: a predefined message belongs to a department printer (frmStampanti).
 ALTER TABLE Messaggi_Predefiniti ADD id_rep int NULL;
--- PRN2: the quote PDF's VAT summary reads each row's note (getDataTableIvaFatturaManuale).
+-- Printing: the quote PDF's VAT summary reads each row's note (getDataTableIvaFatturaManuale).
 ALTER TABLE Preventivi_Item ADD Note nvarchar(255) NULL;
--- POSA (till): the payments of a table kept by the payments window (frmCassaPagamenti: gruppo,
+-- Till: the payments of a table kept by the payments window (frmCassaPagamenti: gruppo,
 -- codice, quantita, tipo_pagamento, importo, codice_rientro, guid_pagamento).
 ALTER TABLE tavoli_pagamenti ADD codice nvarchar(255) NULL;
 ALTER TABLE tavoli_pagamenti ADD quantita decimal(18,4) NULL;
