@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports RalnoRex
 
 ''' <summary>
-''' Printing set-up and documents (PRN2): the department printers screen, against the SQL Server
+''' Printing set-up and documents: the department printers screen, against the SQL Server
 ''' stand-in.
 ''' </summary>
 <Collection("SqlServer")>
