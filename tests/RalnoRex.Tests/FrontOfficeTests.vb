@@ -9,7 +9,7 @@ Imports RalnoRex
 ''' modules, against the SQL Server stand-in (and the fiscal printer stand-in for the receipt).
 ''' </summary>
 <Collection("SqlServer")>
-Public Class PosbTests
+Public Class FrontOfficeTests
     Implements IDisposable
 
     Private ReadOnly m_Utente As New Risponditore

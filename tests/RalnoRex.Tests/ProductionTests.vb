@@ -5,7 +5,7 @@ Imports RalnoRex
 ''' production cockpit, quotes, delivery notes and the accounting entry.
 ''' </summary>
 <Collection("SqlServer")>
-Public Class BackOffice2Tests
+Public Class ProductionTests
     Private ReadOnly Fixture As SqlServerFixture
 
     Public Sub New(f As SqlServerFixture)

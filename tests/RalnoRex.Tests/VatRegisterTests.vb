@@ -4,7 +4,7 @@ Imports RalnoRex
 ''' The production cockpit's VAT register print against the SQL Server stand-in.
 ''' </summary>
 <Collection("SqlServer")>
-Public Class VofficeTests
+Public Class VatRegisterTests
     Private ReadOnly Fixture As SqlServerFixture
 
     Public Sub New(f As SqlServerFixture)

@@ -34,7 +34,7 @@ End Class
 ''' to the waiters, the payment types that address the cash machines.
 ''' </summary>
 <Collection("SqlServer")>
-Public Class DevTests
+Public Class DevicesServicesTests
     Private ReadOnly Fixture As SqlServerFixture
 
     Public Sub New(f As SqlServerFixture)
