@@ -183,8 +183,7 @@ namespace BelveZo.ViewModels
         PaymentViewModel GetViewModel(Payment payment)
         {
             var paymentUpdate = new PaymentUpdateUseCase(_paymentsService);
-            PaymentViewModel viewModel = new PaymentViewModel(payment, _imageDownloadService, paymentUpdate);
-            return viewModel;
+            return new PaymentViewModel(payment, _imageDownloadService, paymentUpdate);
         }
 
         private IEnumerable<PaymentViewModel> GetViewModels(IEnumerable<Payment> payments, SerialDisposable rows)
