@@ -463,7 +463,7 @@ Public Class clsApiCashmatic
     ''' Payload of the active transaction response. The denomination lists are Object() so any
     ''' element shape deserializes without a matching class.
     ''' </summary>
-    Public Class Data2
+    Public Class cmCurrentPaymentData
         Public Property id() As Integer
             Get
                 Return m_id
@@ -628,15 +628,15 @@ Public Class clsApiCashmatic
         End Property
         Private m_message As String
 
-        Public Property data() As Data2
+        Public Property data() As cmCurrentPaymentData
             Get
                 Return m_data
             End Get
-            Set(value As Data2)
+            Set(value As cmCurrentPaymentData)
                 m_data = value
             End Set
         End Property
-        Private m_data As Data2
+        Private m_data As cmCurrentPaymentData
     End Class
 #End Region
 End Class
