@@ -404,7 +404,7 @@ Partial Public Class frmClientiFatture
 
         End If
 
-        ' With index 1 selected the code must be exactly 7 characters.
+        ' With index 1 ("NO", no split payment) the code must be exactly 7 characters.
         If cmbSplitPayment.SelectedIndex = 1 Then
 
             If txtCodiceDestinatario.TextLength <> 7 Then
@@ -412,7 +412,7 @@ Partial Public Class frmClientiFatture
                 Return False
             End If
         Else
-            ' Outside split payment the code must be 6 or 7 characters and not all zeros. So
+            ' With split payment ("SI") the code must be 6 or 7 characters and not all zeros. So
             ' "0000000" is rejected here even after the codice fiscale check above passes.
             If (txtCodiceDestinatario.TextLength <> 6 And txtCodiceDestinatario.TextLength <> 7) Or (txtCodiceDestinatario.Text = "000000" Or txtCodiceDestinatario.Text = "0000000") Then
                 mdlGenerale.MsgBoxExt("Attenzione, codice destinatario errato." & vbCrLf & vbCrLf & "Controllare la lunghezza (6-7 caratteri) del codice destinatario!", False, False, False, Nothing, "")
