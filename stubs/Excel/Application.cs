@@ -72,6 +72,9 @@ namespace ExcelStandIn
                 ?? throw new ArgumentException("The workbook has no sheet " + name);
         }
 
+        /// <summary>Excel's Close(SaveChanges): the stand-in reads only, so there is nothing to save.</summary>
+        public void Close(object SaveChanges = null) => file.Dispose();
+
         public void Dispose() => file.Dispose();
     }
 
