@@ -100,8 +100,10 @@ Partial Public Class frmCassa
                 Else
                     With dtOrder.Rows(aRigaTrovata)
                         ' Quantities add up and importo is recomputed from the new total, e.g. 1 +
-                        ' 2 at 3.50 gives quantita 3 and importo 10.50.
+                        ' 2 at 3.50 gives quantita 3 and importo 10.50. quantitaScarico adds what the
+                        ' row would unload alone: its quantita when QntRichiesta is not numeric.
                         .Item("quantita") += CDec(dtOrdine.Item("Quantita", xCont).Value)
+                        If Not IsNumeric(dtOrdine.Item("QntRichiesta", xCont).Value) Then .Item("quantitaScarico") += CDec(dtOrdine.Item("Quantita", xCont).Value)
                         dtOrder.Rows(aRigaTrovata)("prezzo") = dtOrdine.Item("Prezzo", xCont).Value
                         dtOrder.Rows(aRigaTrovata)("importo") = CDec(dtOrder.Rows(aRigaTrovata)("quantita")) * CDec(dtOrdine.Item("Prezzo", xCont).Value)
                     End With

@@ -83,6 +83,23 @@ Public Class TillTests
     End Sub
 
     ''' <summary>
+    ''' A table's order folds identical plain rows into one line: the stock unload (quantitaScarico)
+    ''' follows the summed quantity where no requested quantity is given, and stays 0 (unload the
+    ''' quantity) where it is 0.
+    ''' </summary>
+    <Fact>
+    Public Sub OrdineTavoloRaggruppaRigheUgualiConLoScarico()
+        Using f As New frmCassa
+            Dim dg As DataGridView = Risponditore.Ctl(Of DataGridView)(f, "dgArticoliOrdinati")
+            For Each oRiga As Object() In {New Object() {"MARGHERITA", Nothing}, New Object() {"MARGHERITA", Nothing}, New Object() {"DIAVOLA", "0"}, New Object() {"DIAVOLA", "0"}}
+                dg.Rows.Add("0", 1, 1, oRiga(0), FormatNumber(6, 2), FormatNumber(6, 2), False, "", oRiga(1), "0", "1", "0", "1T", Now, "", False, Nothing, "", "0P")
+            Next
+            Dim dt As DataTable = GetType(frmCassa).GetMethod("RaggruppaArticoliOrdinati", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {dg})
+            Assert.Equal({"MARGHERITA 2 2", "DIAVOLA 2 0"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("articolo") & " " & r("quantita") & " " & r("quantitaScarico")).ToArray)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' DIVIDI CONTO in two shares: each share is a receipt with the payment type chosen for it, the
     ''' second settles the bill, and the till takes the next receipt.
     ''' </summary>
