@@ -100,29 +100,39 @@ Public Class TillTests
     End Sub
 
     ''' <summary>
-    ''' DIVIDI CONTO in two shares: each share is a receipt with the payment type chosen for it, the
-    ''' second settles the bill, and the till takes the next receipt.
+    ''' DIVIDI CONTO in two shares: each share is a receipt with the payment type chosen for it and
+    ''' (StampaProgressivo 2) its daily department number, the second settles the bill, and the till
+    ''' takes the next receipt.
     ''' </summary>
     <Fact>
     Public Sub DivisioneContoInDueQuoteSaldaIlConto()
         Sql("INSERT INTO Tipo_Pagamenti (Codice, Descrizione, Tipo) VALUES ('1', 'CONTANTI', 'P'), ('2', 'CARTA DI CREDITO', 'P')")
-        Using f As frmCassa = Cassa()
-            ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
-            ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
-            Dim Campo = Function(d As Form, sNome As String) GetType(frmCassaDivisioneConti).GetProperty(sNome, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(d)
-            m_Utente.Quando("frmCassaDivisioneConti", Sub(d)
-                                                          CType(Campo(d, "txtPersone"), TextBox).Text = "2"
-                                                          CType(Campo(d, "btnOk"), Button).PerformClick()
-                                                      End Sub)
-            m_Utente.Quando("frmCassaDivisioneConti", Sub(d)
-                                                          CType(Campo(d, "cmbTipoPagamento"), ComboBox).SelectedIndex = 1
-                                                          CType(Campo(d, "btnOk"), Button).PerformClick()
-                                                      End Sub)
-            Risponditore.Clicca(Risponditore.Ctl(Of Button)(f, "btnDivisioneConti"))
-            Assert.True(m_Utente.Finito)
-            Assert.Equal("1=" & FormatNumber(8, 2) & " 2=" & FormatNumber(8, 2), Pagamenti())
-            Assert.True(Risponditore.Ctl(Of Button)(f, "btnStampaScontrino").Enabled)
-        End Using
+        Dim oSettings As Global.RalnoRex.My.MySettings = Global.RalnoRex.My.MySettings.Default
+        Dim nProgressivo As Integer = oSettings.StampaProgressivo
+        oSettings.StampaProgressivo = 2
+        Try
+            Using f As frmCassa = Cassa()
+                ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
+                ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
+                Dim Campo = Function(d As Form, sNome As String) GetType(frmCassaDivisioneConti).GetProperty(sNome, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(d)
+                m_Utente.Quando("frmCassaDivisioneConti", Sub(d)
+                                                              CType(Campo(d, "txtPersone"), TextBox).Text = "2"
+                                                              CType(Campo(d, "btnOk"), Button).PerformClick()
+                                                          End Sub)
+                m_Utente.Quando("frmCassaDivisioneConti", Sub(d)
+                                                              CType(Campo(d, "cmbTipoPagamento"), ComboBox).SelectedIndex = 1
+                                                              CType(Campo(d, "btnOk"), Button).PerformClick()
+                                                          End Sub)
+                Risponditore.Clicca(Risponditore.Ctl(Of Button)(f, "btnDivisioneConti"))
+                Assert.True(m_Utente.Finito)
+                Assert.Equal("1=" & FormatNumber(8, 2) & " 2=" & FormatNumber(8, 2), Pagamenti())
+                Assert.True(Risponditore.Ctl(Of Button)(f, "btnStampaScontrino").Enabled)
+            End Using
+            Assert.Equal("2", Valore("SELECT COUNT(*) FROM Progressivi"))
+        Finally
+            oSettings.StampaProgressivo = nProgressivo
+            Sql("DELETE FROM Progressivi")
+        End Try
     End Sub
 
     ''' <summary>
