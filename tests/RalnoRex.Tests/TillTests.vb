@@ -83,29 +83,56 @@ Public Class TillTests
     End Sub
 
     ''' <summary>
-    ''' DIVIDI CONTO in two shares: each share is a receipt with the payment type chosen for it, the
-    ''' second settles the bill, and the till takes the next receipt.
+    ''' A table's order folds identical plain rows into one line: the stock unload (quantitaScarico)
+    ''' follows the summed quantity where no requested quantity is given, and stays 0 (unload the
+    ''' quantity) where it is 0.
+    ''' </summary>
+    <Fact>
+    Public Sub OrdineTavoloRaggruppaRigheUgualiConLoScarico()
+        Using f As New frmCassa
+            Dim dg As DataGridView = Risponditore.Ctl(Of DataGridView)(f, "dgArticoliOrdinati")
+            For Each oRiga As Object() In {New Object() {"MARGHERITA", Nothing}, New Object() {"MARGHERITA", Nothing}, New Object() {"DIAVOLA", "0"}, New Object() {"DIAVOLA", "0"}}
+                dg.Rows.Add("0", 1, 1, oRiga(0), FormatNumber(6, 2), FormatNumber(6, 2), False, "", oRiga(1), "0", "1", "0", "1T", Now, "", False, Nothing, "", "0P")
+            Next
+            Dim dt As DataTable = GetType(frmCassa).GetMethod("RaggruppaArticoliOrdinati", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {dg})
+            Assert.Equal({"MARGHERITA 2 2", "DIAVOLA 2 0"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("articolo") & " " & r("quantita") & " " & r("quantitaScarico")).ToArray)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' DIVIDI CONTO in two shares: each share is a receipt with the payment type chosen for it and
+    ''' (StampaProgressivo 2) its daily department number, the second settles the bill, and the till
+    ''' takes the next receipt.
     ''' </summary>
     <Fact>
     Public Sub DivisioneContoInDueQuoteSaldaIlConto()
         Sql("INSERT INTO Tipo_Pagamenti (Codice, Descrizione, Tipo) VALUES ('1', 'CONTANTI', 'P'), ('2', 'CARTA DI CREDITO', 'P')")
-        Using f As frmCassa = Cassa()
-            ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
-            ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
-            Dim Campo = Function(d As Form, sNome As String) GetType(frmCassaDivisioneConti).GetProperty(sNome, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(d)
-            m_Utente.Quando("frmCassaDivisioneConti", Sub(d)
-                                                          CType(Campo(d, "txtPersone"), TextBox).Text = "2"
-                                                          CType(Campo(d, "btnOk"), Button).PerformClick()
-                                                      End Sub)
-            m_Utente.Quando("frmCassaDivisioneConti", Sub(d)
-                                                          CType(Campo(d, "cmbTipoPagamento"), ComboBox).SelectedIndex = 1
-                                                          CType(Campo(d, "btnOk"), Button).PerformClick()
-                                                      End Sub)
-            Risponditore.Clicca(Risponditore.Ctl(Of Button)(f, "btnDivisioneConti"))
-            Assert.True(m_Utente.Finito)
-            Assert.Equal("1=" & FormatNumber(8, 2) & " 2=" & FormatNumber(8, 2), Pagamenti())
-            Assert.True(Risponditore.Ctl(Of Button)(f, "btnStampaScontrino").Enabled)
-        End Using
+        Dim oSettings As Global.RalnoRex.My.MySettings = Global.RalnoRex.My.MySettings.Default
+        Dim nProgressivo As Integer = oSettings.StampaProgressivo
+        oSettings.StampaProgressivo = 2
+        Try
+            Using f As frmCassa = Cassa()
+                ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
+                ClickCella(Risponditore.Ctl(Of DataGridView)(f, "dgArticoli"), Tile(f, "DIAVOLA"))
+                Dim Campo = Function(d As Form, sNome As String) GetType(frmCassaDivisioneConti).GetProperty(sNome, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(d)
+                m_Utente.Quando("frmCassaDivisioneConti", Sub(d)
+                                                              CType(Campo(d, "txtPersone"), TextBox).Text = "2"
+                                                              CType(Campo(d, "btnOk"), Button).PerformClick()
+                                                          End Sub)
+                m_Utente.Quando("frmCassaDivisioneConti", Sub(d)
+                                                              CType(Campo(d, "cmbTipoPagamento"), ComboBox).SelectedIndex = 1
+                                                              CType(Campo(d, "btnOk"), Button).PerformClick()
+                                                          End Sub)
+                Risponditore.Clicca(Risponditore.Ctl(Of Button)(f, "btnDivisioneConti"))
+                Assert.True(m_Utente.Finito)
+                Assert.Equal("1=" & FormatNumber(8, 2) & " 2=" & FormatNumber(8, 2), Pagamenti())
+                Assert.True(Risponditore.Ctl(Of Button)(f, "btnStampaScontrino").Enabled)
+            End Using
+            Assert.Equal("2", Valore("SELECT COUNT(*) FROM Progressivi"))
+        Finally
+            oSettings.StampaProgressivo = nProgressivo
+            Sql("DELETE FROM Progressivi")
+        End Try
     End Sub
 
     ''' <summary>
