@@ -81,8 +81,8 @@ namespace FiscalPrinter
 
                 letturaincorso = true;
 
-                // This loop has no timeout or sleep. It spins until an ETX-terminated frame or a
-                // leading NAK arrives, so a device that goes silent keeps it busy waiting forever.
+                // This loop spins until an ETX-terminated frame or a leading NAK arrives, or until
+                // the shared 45-second budget runs out.
                 while (letturaincorso) //ciclo di RX della risposta
                 {
                     if (RXUdpClient.Available > 0)
@@ -134,6 +134,10 @@ namespace FiscalPrinter
                             WaitRispostaComandoUDP = false;
                             RXbufferUDP = "";
                         }
+                    }
+                    else if (this.isTimeout(timedSend, TOUTACK_MILLISECONDS))
+                    {
+                        return false;
                     }
                 }
                 // The loop only breaks when the reply is not NAK or ERR. An ERR value is never set

@@ -160,6 +160,35 @@ namespace FiscalPrinter.Tests
         }
 
         [Fact]
+        public void ReadingTheTakingsXmlOverUdpEndsWhenTheRequestIsLost()
+        {
+            // A relay on 127.0.0.3 passes the datagrams between the client and the stand-in on
+            // 127.0.0.2, but loses the XML request (1/98/), as a network or a silent printer would.
+            int port = StandIn.FreePort();
+            IPEndPoint client = null;
+            using (var printer = new StandIn("--udp 127.0.0.2 " + port))
+            using (var relay = new UdpClient())
+            using (var toPrinter = new UdpClient(new IPEndPoint(IPAddress.Parse("127.0.0.3"), 0)))
+            {
+                relay.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, true);
+                relay.Client.Bind(new IPEndPoint(IPAddress.Parse("127.0.0.3"), port));
+                Relay(() => { var from = new IPEndPoint(IPAddress.Any, 0); var d = relay.Receive(ref from); client = from;
+                              if (!System.Text.Encoding.ASCII.GetString(d).StartsWith("\x02" + "1/98/")) toPrinter.Send(d, d.Length, "127.0.0.2", port); });
+                Relay(() => { var from = new IPEndPoint(IPAddress.Any, 0); var d = toPrinter.Receive(ref from); relay.Send(d, d.Length, client); });
+                var fp = new FiscalPrinterClient { Dest = FiscalPrinterClient.PortTypeEnum.UDP, TCPAddress = "127.0.0.3", TCPPort = port, TimeoutReply = 5000 };
+                Assert.True(fp.InitCommunication(out string reply), reply);
+                Assert.True(fp.PrintAllCMD("3/S/CAFFE/CAFFE/1/1.20/1/0/\r\n5/1/1.20/CONTANTI//0/\r\n", false));
+                var read = System.Threading.Tasks.Task.Run(() => fp.ReadXMLcorrispetticoPerZ(1));
+                Assert.True(read.Wait(60000) && !read.Result, "a lost request must end the read");
+                Assert.Contains("RX z/1//3/", printer.Output);
+                fp.CloseCommunication();
+            }
+        }
+
+        static void Relay(Action pass) =>
+            new Thread(() => { try { while (true) pass(); } catch (SocketException) { } catch (ObjectDisposedException) { } }) { IsBackground = true }.Start();
+
+        [Fact]
         public void ReprintByDateFindsTheReceiptOfThatDayOnly()
         {
             int port = StandIn.FreePort();
