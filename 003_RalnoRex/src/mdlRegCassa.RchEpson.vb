@@ -110,7 +110,7 @@ Partial Module mdlRegCassa
         End If
 
         ' With no payment rows, the single payment given by nIdPagamento is printed without an
-        ' amount. Otherwise one line per row carries that row's Totale.
+        ' amount. Otherwise one line per row carries that row's payment and Totale.
         If dtPagamenti Is Nothing OrElse dtPagamenti.Rows.Count = 0 Then
             sRepartoIVA = CStr(nIdPagamento)
             mReg.NoFiscalPrintRow("", 0)
@@ -119,7 +119,7 @@ Partial Module mdlRegCassa
         Else
             For Each row As DataRow In dtPagamenti.Rows
                 mReg.NoFiscalPrintRow("", 0)
-                mReg.NoFiscalPrintRow("PAGAMENTO: " & mdlGenerale.getPagamento(sRepartoIVA) & " " & FormatCurrency(row("Totale").ToString, 2), 0)
+                mReg.NoFiscalPrintRow("PAGAMENTO: " & mdlGenerale.getPagamento(row("Codice").ToString) & " " & FormatCurrency(row("Totale").ToString, 2), 0)
             Next
         End If
 
