@@ -112,9 +112,9 @@ Partial Module mdlRegCassa
         Else
             For Each oRow As DataRow In dtPagamenti.Rows
                 Call oMicrel.NoFiscalPrintRow("", 0)
-                ' One line per payment row, with its Totale formatted as currency in the current
-                ' culture.
-                Call oMicrel.NoFiscalPrintRow("PAGAMENTO: " & getPagamento(sPagamento, True) & " " & FormatCurrency(oRow("Totale").ToString, 2), 0)
+                ' One line per payment row, with its own payment and its Totale formatted as
+                ' currency in the current culture.
+                Call oMicrel.NoFiscalPrintRow("PAGAMENTO: " & getPagamento(oRow("Codice").ToString, True) & " " & FormatCurrency(oRow("Totale").ToString, 2), 0)
             Next
         End If
 
