@@ -434,7 +434,7 @@ Partial Module mdlRegCassa
         End If
 
         ' With no payment table, the payment name comes from nIdPagamento. Otherwise every row
-        ' prints the name for sIdPagamento together with that row's Totale.
+        ' prints its own payment's name together with its Totale.
         If dtPagamenti Is Nothing OrElse dtPagamenti.Rows.Count = 0 Then
             sIdPagamento = nIdPagamento
             Thread.Sleep(100)
@@ -444,7 +444,7 @@ Partial Module mdlRegCassa
             For Each oRPagamento As DataRow In dtPagamenti.Rows
                 Thread.Sleep(100)
                 oReg.NoFiscalPrintRow("")
-                oReg.NoFiscalPrintRow("PAGAMENTO: " & mdlGenerale.getPagamento(sIdPagamento, True) & " " & FormatCurrency(oRPagamento.Item("Totale").ToString))
+                oReg.NoFiscalPrintRow("PAGAMENTO: " & mdlGenerale.getPagamento(oRPagamento.Item("Codice").ToString, True) & " " & FormatCurrency(oRPagamento.Item("Totale").ToString))
             Next
         End If
 
