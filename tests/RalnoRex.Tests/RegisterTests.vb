@@ -93,6 +93,27 @@ Public Class RegisterTests
     End Sub
 
     ''' <summary>
+    ''' The invoice copy on the RCH, Micrelec and XON/XOFF registers names each payment line by the
+    ''' type of its own payment: 10,00 cash and 5,00 by card.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaConIlTipoDiOgniPagamento()
+        Sql("INSERT INTO Tipo_Pagamenti (Codice, Descrizione) VALUES ('1', 'CONTANTI'); INSERT INTO Tipo_Pagamenti (Codice, Descrizione) VALUES ('2', 'CARTA DI CREDITO')")
+        Stampante("mono", """{0}/FiscalPrinter/bin/Debug/FiscalPrinterStub.exe"" --tcp {1}")
+        Dim dtPagamenti As New DataTable
+        dtPagamenti.Columns.Add("Codice") : dtPagamenti.Columns.Add("Totale", GetType(Decimal)) : dtPagamenti.Columns.Add("Resto", GetType(Decimal))
+        dtPagamenti.Rows.Add("1", 10D, 0D)
+        dtPagamenti.Rows.Add("2", 5D, 0D)
+        For Each sDriver As String In {"RCH_ETHFattura", "MICRELEC_ETHFattura", "XONXOFF_ETHFattura"}
+            SyncLock m_Carta : m_Carta.Clear() : End SyncLock
+            Dim oDoc As ValueType = Nothing
+            Assert.True(Chiama("mdlRegCassa", sDriver, Scontrino(oDoc), 15D, 1L, "01/03/2025", "ROSSI SRL", "VIA ROMA 1", "00100 ROMA", "01234567890", "", "0000000", dtPagamenti, 1, "", ""))
+            Assert.Matches("PRINT PAGAMENTO: CONTANTI .*10,00", Carta())
+            Assert.Matches("PRINT PAGAMENTO: CARTA DI CREDITO .*5,00", Carta())
+        Next
+    End Sub
+
+    ''' <summary>
     ''' The takings screen's fiscal closing prints the Z report on the register and gives the open
     ''' documents the closing's number and date, as the management reports read them.
     ''' </summary>
