@@ -33,8 +33,8 @@ Public Class frmExportRalveRix
 
         Remote_Server = My.Settings.Remote_Server
         Remote_Database = "CloudExportDb"
-        Remote_User = "sa"
-        Remote_Password = "<password>"
+        Remote_User = My.Settings.Remote_User
+        Remote_Password = My.Settings.Remote_Password
 
         ' The connection string is built only for keys containing "sync_dn_" (any case). For any
         ' other key it stays empty, Open throws, and the catch below shows the message and closes

@@ -677,6 +677,16 @@ Namespace My
             End Set
         End Property
 
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")>
+        Public Property Remote_Password() As String
+            Get
+                Return CType(Me("Remote_Password"), String)
+            End Get
+            Set(value As String)
+                Me("Remote_Password") = value
+            End Set
+        End Property
+
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("203.0.113.10,1793")>
         Public Property Remote_Server() As String
             Get
@@ -684,6 +694,16 @@ Namespace My
             End Get
             Set(value As String)
                 Me("Remote_Server") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")>
+        Public Property Remote_User() As String
+            Get
+                Return CType(Me("Remote_User"), String)
+            End Get
+            Set(value As String)
+                Me("Remote_User") = value
             End Set
         End Property
 
