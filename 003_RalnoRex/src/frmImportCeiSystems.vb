@@ -443,8 +443,9 @@ ErroreImport:
         pBar.Maximum = rs.Rows.Count
         pBar.Value = 0
 
-        ' A support account is inserted before the source operators. The ID returned by its insert
-        ' becomes m_login_import, which owns every imported document.
+        ' A support account is inserted before the source operators. It has no PIN, so no one logs
+        ' in with it. The ID returned by its insert becomes m_login_import, which owns every
+        ' imported document.
         ocn = New clsSqlDB
         ocn.sqlConnection = connDB
         ocn.sqlTable = sTable
@@ -452,8 +453,8 @@ ErroreImport:
         ocn.sqlSetField("cognome", "SUPPORTO", clsSqlDB.sqlTipoDati.Testo)
         ocn.sqlSetField("nome", "TECNICO", clsSqlDB.sqlTipoDati.Testo)
         ocn.sqlSetField("utente", "ADMIN", clsSqlDB.sqlTipoDati.Testo)
-        ocn.sqlSetField("password", "0000", clsSqlDB.sqlTipoDati.Testo)
-        ocn.sqlSetField("CodicePalmare", "0000", clsSqlDB.sqlTipoDati.Testo)
+        ocn.sqlSetField("password", "", clsSqlDB.sqlTipoDati.Testo)
+        ocn.sqlSetField("CodicePalmare", "", clsSqlDB.sqlTipoDati.Testo)
         ocn.sqlSetField("Rfid", "", clsSqlDB.sqlTipoDati.Testo)
         ocn.sqlSetField("tipo", "A", clsSqlDB.sqlTipoDati.Testo)
         ocn.sqlSetField("Moduli", "K01;K02;K03;K04;K05;K06;K07;K08;K09;K10;K11;K12;K13;K14;K15;K16;K17;K18;K64;K19;K20;K21;K22;K23;K30;K51;K52;K53;K54;K31;K32;K33;K34;K50;K44;K35;K36;K37;K38;K39;K40;K41;K42;K45;K43;K60;K46;K49;K47;K48;K55;K56;K57;K58;K59;K61;K62;K63;K65;", clsSqlDB.sqlTipoDati.Testo)

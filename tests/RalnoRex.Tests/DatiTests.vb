@@ -110,4 +110,15 @@ Public Class DatiTests
         Assert.Equal(6L, Chiama("mdlGenerale", "getNumeroDocumento", connDB, "Documenti", "numero", "data", 2031, "FAT", "A"))
         Assert.Equal(1L, Chiama("mdlGenerale", "getNumeroDocumento", connDB, "Documenti", "numero", "data", 2031, "FAT", "C"))
     End Sub
+
+    <Fact>
+    Public Sub ImportOperatoriAccountSupportoSenzaPinFisso()
+        ' Mono has no Access driver: the operators' source reads no row, so the import makes the
+        ' support account alone.
+        Using frm As New frmImportCeiSystems
+            BackOfficeTests.Premi(frm, "ImportPosMasterOperatori", DialogResult.OK, {Nothing})
+        End Using
+        Assert.Equal(1, Tabella("SELECT * FROM Utenti WHERE utente='ADMIN'").Rows.Count)
+        Assert.Equal(0, Tabella("SELECT * FROM Utenti WHERE password='0000' OR CodicePalmare='0000'").Rows.Count)
+    End Sub
 End Class
