@@ -464,7 +464,7 @@ ErroreImport:
         ocn.sqlSetField("Telefono", "+39 0123 456789", clsSqlDB.sqlTipoDati.Testo)
         ocn.sqlSetField("Email", "info@assistenza.example", clsSqlDB.sqlTipoDati.Testo)
 
-        m_login_import = ocn.sqlInsert(False)
+        If ocn.sqlInsert(False) Then m_login_import = ocn.sqlID
 
         For Each oRow As DataRow In rs.Rows
             nCount += 1

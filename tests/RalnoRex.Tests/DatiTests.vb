@@ -115,10 +115,13 @@ Public Class DatiTests
     Public Sub ImportOperatoriAccountSupportoSenzaPinFisso()
         ' Mono has no Access driver: the operators' source reads no row, so the import makes the
         ' support account alone.
+        Dim nProprietario As Long
         Using frm As New frmImportCeiSystems
             BackOfficeTests.Premi(frm, "ImportPosMasterOperatori", DialogResult.OK, {Nothing})
+            nProprietario = CLng(GetType(frmImportCeiSystems).GetField("m_login_import", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm))
         End Using
-        Assert.Equal(1, Tabella("SELECT * FROM Utenti WHERE utente='ADMIN'").Rows.Count)
+        ' The documents imported next are the support account's.
+        Assert.Equal(CLng(Tabella("SELECT id_sys FROM Utenti WHERE utente='ADMIN'").Rows(0)(0)), nProprietario)
         Assert.Equal(0, Tabella("SELECT * FROM Utenti WHERE password='0000' OR CodicePalmare='0000'").Rows.Count)
     End Sub
 End Class
