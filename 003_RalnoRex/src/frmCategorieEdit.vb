@@ -692,7 +692,7 @@ Public Class frmCategorieEdit
 
         ' The read-only Distinta Base column is edited through frmVarianti for the clicked row's
         ' id_var. After OK the grid reloads on the returned id.
-        If e.ColumnIndex = Me.dgVarianti.Columns("Articolo").Index Then
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = Me.dgVarianti.Columns("Articolo").Index Then
             prod_da_ric = dgVarianti("id_var", e.RowIndex).Value.ToString
             Dim result As DialogResult
 

@@ -94,6 +94,15 @@ Public Class BackofficeListeTests
     End Sub
 
     <Fact>
+    Public Sub VariantiClicSullIntestazioneArticolo()
+        Dim frm As New frmCategorieEdit
+        frm.Show()
+        BackOfficeTests.Premi(frm, "dgVarianti_CellClick", DialogResult.Cancel, {frm.dgVarianti, New DataGridViewCellEventArgs(frm.dgVarianti.Columns("Articolo").Index, -1)})
+        frm.Close()
+        frm.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub ArticoloTieneLaStampante()
         Dim nStampante As Long = BackOfficeTests.Inserisci("Stampanti", "reparto", "FORNO")
         Dim nArt As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "CALZONE", "Listino1", 8D, "iva", 10D, "StampanteReparto", CDec(nStampante), "StampanteReparto2", 0D, "QntScortaMinima", 2.5D)
