@@ -731,17 +731,18 @@ Public Class frmCategorieEdit
         If e.KeyCode = Keys.F2 Then
             If id_sca > 0 Then
                 Dim strIva As String = InputBox("Inserire aliquota iva da aggiornare per gli articoli:")
+                strIva = strIva.Replace(",", ".")
                 If Val(strIva) > 0 Then
                     If MsgBox("Vuoi aggiornare l'iva alla sottocategoria " & txtSottocategoria.Text & vbCrLf & vbCrLf & "Con aliquota: " & strIva, MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                         ' Categorie fiscali
-                        If strIva = 10 Then rip_fisc = 1
-                        If strIva = 4 Then rip_fisc = 2
-                        If strIva = 22 Then rip_fisc = 3
+                        If Val(strIva) = 10 Then rip_fisc = 1
+                        If Val(strIva) = 4 Then rip_fisc = 2
+                        If Val(strIva) = 22 Then rip_fisc = 3
                         If strIva = 0 Then rip_fisc = 4
                         ' The rate maps to a fiscal department: 10→1, 4→2, 22→3, 0→4, and any
-                        ' other rate →0. Val reads only a dot as the decimal separator, and the
-                        ' invariant format writes it back with a dot. For example, "5.5" gives
-                        ' iva=5.5 and Reparto_Fiscale=0.
+                        ' other rate →0. A comma is read as a dot, and the invariant format writes
+                        ' it back with a dot. For example, "5,5" or "5.5" gives iva=5.5 and
+                        ' Reparto_Fiscale=0.
                         ExecuteQuery("UPDATE Articoli " & _
                                      " SET iva=" & Val(strIva).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", Reparto_Fiscale=" & rip_fisc & _
                                      " WHERE id_sca=" & id_sca, True, Nothing)

@@ -94,6 +94,28 @@ Public Class BackofficeListeTests
     End Sub
 
     <Fact>
+    Public Sub AliquotaConLaVirgolaSuGliArticoliDellaSottocategoria()
+        Dim nSca As Long = BackOfficeTests.Inserisci("Categorie", "Descrizione", "DOLCI", "id_rif", 1D)
+        Dim nArt As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "TIRAMISU", "id_sca", CDec(nSca), "iva", 22D)
+        Dim frm As New frmCategorieEdit With {.m_ID = nSca}
+        frm.Show()
+        ' F2 asks the rate, typed as on an Italian keyboard, then the confirmation, answered Yes.
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o IsNot frm AndAlso o.Modal).ToList
+                                   Dim txt = f.Controls.OfType(Of TextBox).FirstOrDefault
+                                   If txt IsNot Nothing Then txt.Text = "5,5"
+                                   f.DialogResult = If(txt IsNot Nothing, DialogResult.OK, DialogResult.Yes)
+                               Next
+                           End Sub
+        t.Start()
+        GetType(frmCategorieEdit).GetMethod("frmCategorie_KeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm, New KeyEventArgs(Keys.F2)})
+        t.Dispose()
+        frm.Dispose()
+        Assert.Equal(5.5D, CDec(Valore("SELECT iva FROM Articoli WHERE id_sys=" & nArt)))
+    End Sub
+
+    <Fact>
     Public Sub VariantiClicSullIntestazioneArticolo()
         Dim frm As New frmCategorieEdit
         frm.Show()
