@@ -110,4 +110,18 @@ Public Class DatiTests
         Assert.Equal(6L, Chiama("mdlGenerale", "getNumeroDocumento", connDB, "Documenti", "numero", "data", 2031, "FAT", "A"))
         Assert.Equal(1L, Chiama("mdlGenerale", "getNumeroDocumento", connDB, "Documenti", "numero", "data", 2031, "FAT", "C"))
     End Sub
+
+    <Fact>
+    Public Sub ImportOperatoriAccountSupportoSenzaPinFisso()
+        ' Mono has no Access driver: the operators' source reads no row, so the import makes the
+        ' support account alone.
+        Dim nProprietario As Long
+        Using frm As New frmImportCeiSystems
+            BackOfficeTests.Premi(frm, "ImportPosMasterOperatori", DialogResult.OK, {Nothing})
+            nProprietario = CLng(GetType(frmImportCeiSystems).GetField("m_login_import", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm))
+        End Using
+        ' The documents imported next are the support account's.
+        Assert.Equal(CLng(Tabella("SELECT id_sys FROM Utenti WHERE utente='ADMIN'").Rows(0)(0)), nProprietario)
+        Assert.Equal(0, Tabella("SELECT * FROM Utenti WHERE password='0000' OR CodicePalmare='0000'").Rows.Count)
+    End Sub
 End Class
