@@ -68,11 +68,11 @@ Partial Module mdlPrint
             ' XML amounts use a dot for decimals. Swapping it for a comma makes CDec and the
             ' string-to-number conversions read them under a comma-decimal culture.
             Dim sPrz As String = n.Elements("PrezzoUnitario").Value.Replace(".", ",")
-            Dim sQt As String = n.Elements("Quantita").Value.Replace(".", ",")
+            Dim sQt As String = If(n.Elements("Quantita").Value, String.Empty).Replace(".", ",")
             ' When Quantita is absent, quantity is derived as PrezzoTotale / PrezzoUnitario. For
             ' example, 30,00 / 10,00 gives 3.
-            If sQt = "" And Val(sPrz) > 0 Then
-                If Val(sPrz) > 0 Then
+            If sQt = "" And CDec(sPrz) > 0 Then
+                If CDec(sPrz) > 0 Then
                     sQt = CDec(n.Elements("PrezzoTotale").Value.Replace(".", ",") / sPrz)
                 End If
             End If
@@ -83,7 +83,8 @@ Partial Module mdlPrint
 
             sPrz = xPrez.ToString
 
-            dtOrdini.Rows.Add(sQt, n.Elements("Descrizione").Value, sPrz, sPrz * sQt)
+            ' A line with no quantity and no price, such as a descriptive one, amounts to zero.
+            dtOrdini.Rows.Add(sQt, n.Elements("Descrizione").Value, sPrz, sPrz * If(sQt = "", 0, CDec(sQt)))
         Next
         Dim sTxtFooter As String = "Assolve gli obblighi di cui all'articolo 62, comma 1, del decreto legge 24 gennaio 2012, n.1, convertito, con modificazioni, dalla legge 24 marzo 2012, n. 27"
 

@@ -166,6 +166,42 @@ Public Class StampaTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' An e-invoice's lines without the optional quantity: the quantity comes from the line total, and
+    ''' a descriptive line with no price amounts to zero.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaPdfDaXmlConRigheSenzaQuantita()
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Attività", False, Nothing)
+        Inserisci("Attività", "Ragione", "OSTERIA DEL PONTE", "PartitaIva", "02345678901")
+        Dim nCli As Long = Inserisci("Clienti", "Cognome", "TRATTORIA", "Nome", "LUIGI", "PartitaIva", "01234567897", "CodiceUfficio", "ABC1234")
+        Dim nFat As Long = Inserisci("Documenti", "tipoDocumento", "FAT", "Numero", 907, "id_cli", nCli, "Imponibile", 10D, "Iva", 2.2D, "Totale", 12.2D)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti SET Data='" & Today.ToString("dd/MM/yyyy") & "' WHERE id_sys=" & nFat, False, Nothing)
+        Inserisci("Tipo_Pagamenti", "Codice", "B7", "Descrizione", "BONIFICO")
+        Inserisci("Documenti_Pagamenti", "id_doc", nFat, "CodicePagamento", "B7", "Importo", 12.2D)
+        Inserisci("Documenti_Item", "id_rif", nFat, "Articolo", "RIGA", "Quantita", 1D, "prezzo", 12.2D, "iva", 22D)
+        Dim oXml As Xml.Linq.XDocument = Xml.Linq.XDocument.Parse(Chiama("mdlGenerale", "getXmlFatturaElettronica", nFat.ToString, False, False).ToString)
+        Dim oRiga As Xml.Linq.XElement = oXml.Descendants("DettaglioLinee").First
+        For Each a As String() In {({"CAFFE", "0.50", "1.00"}), ({"VINO", "10.00", "30.00"}), ({"SERVIZIO AL TAVOLO", "0.00", "0.00"})}
+            Dim r As New Xml.Linq.XElement(oRiga)
+            r.Element("Quantita").Remove()
+            r.Element("Descrizione").Value = a(0)
+            r.Element("PrezzoUnitario").Value = a(1)
+            r.Element("PrezzoTotale").Value = a(2)
+            r.Element("AliquotaIVA").Value = "22.00"
+            oRiga.AddBeforeSelf(r)
+        Next
+        oRiga.Remove()
+        Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(sDir)
+
+        Dim sTesto As String = TestoPdf(Chiama("mdlPrint", "StampaPDFDaXml", oXml.ToString, sDir, False, False))
+        ' 2 × 0,50 and 3 × 10,00, each printed with its 22% VAT: 1,22 and 36,60.
+        For Each s As String In {"CAFFE", "(2)", FormatNumber(1.22, 2), "VINO", "(3)", FormatNumber(36.6, 2), "SERVIZIO AL TAVOLO"}
+            Assert.Contains(s, sTesto)
+        Next
+    End Sub
+
     <Fact>
     Public Sub ProduzioneDaOrdiniPerClienteApreGliOrdini()
         Dim nCliente As Long = Inserisci("Clienti", "Cognome", "Neri", "Nome", "Paola")
