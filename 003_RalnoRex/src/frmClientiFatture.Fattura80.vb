@@ -3,10 +3,13 @@ Imports System.Data.SqlClient
 Partial Public Class frmClientiFatture
     Inherits System.Windows.Forms.Form
 
+    ' The first order row of the page being printed.
+    Private m_RigaFattura80 As Integer
+
     ''' <summary>
-    ''' PrintPage handler that draws the whole invoice top to bottom, with iY as the running
-    ''' vertical position. HasMorePages is never set, so everything lands on one page, and a long
-    ''' item list runs past the bottom edge.
+    ''' PrintPage handler that draws the invoice top to bottom, with iY as the running vertical
+    ''' position. A page that fills up goes on with the next rows on a new page, under the same
+    ''' heading; the totals and the VAT table follow the last row.
     ''' </summary>
     Private Sub pStampaFattura(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
@@ -176,7 +179,17 @@ Partial Public Class frmClientiFatture
         e.Graphics.DrawString("PREZZO", mfontGrassetto, Brushes.Black, 170, iY)
         e.Graphics.DrawString("IMPORTO", mfontGrassetto, Brushes.Black, 225, iY)
 
-        For i = 0 To mDataTableOrdine.Rows.Count - 1
+        ' The rows stop where the room the totals and the VAT table take begins. Mono draws a
+        ' printer page in points, while it gives the page bounds in hundredths of an inch.
+        Dim nFondo As Single = e.MarginBounds.Bottom * If(Type.GetType("Mono.Runtime") Is Nothing, 1, 72 / 100) - 250
+
+        For i = m_RigaFattura80 To mDataTableOrdine.Rows.Count - 1
+
+            If iY > nFondo And i > m_RigaFattura80 Then
+                m_RigaFattura80 = i
+                e.HasMorePages = True
+                GoTo FinePagina
+            End If
 
             ' The list stops at the first row with an empty id_art, and any rows after it are
             ' never printed.
@@ -246,6 +259,8 @@ Partial Public Class frmClientiFatture
             End If
 
         Next
+
+        m_RigaFattura80 = 0
 
         ' The note is printed only when it contains # or @.
         If txtNote.Text.Contains("#") Or txtNote.Text.Contains("@") Then
@@ -350,6 +365,7 @@ Partial Public Class frmClientiFatture
         ' strFormat, so the text is left-aligned at x = 5.
         e.Graphics.DrawString("CORRISPETTIVO IVA INCLUSA - ORA STAMPA " & Now, mfontPiccoloGrassetto, Brushes.Black, 5, iY)
 
+FinePagina:
         ' Under On Error Resume Next, a failing statement is skipped and drawing goes on. Only the
         ' error still held in Err is shown here, once per page.
         If Err.Number <> 0 Then

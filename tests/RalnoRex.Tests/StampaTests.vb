@@ -202,6 +202,40 @@ Public Class StampaTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' An invoice on the 80 mm Windows driver (here the CUPS PDF queue of stubs/CupsPdf) whose rows
+    ''' don't fit on one page goes on over a second one.
+    ''' </summary>
+    <Fact>
+    Public Sub Fattura80mmSuPiuPagine()
+        Dim sCartella As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim aPrima As String() = If(IO.Directory.Exists(sCartella), IO.Directory.GetFiles(sCartella), {})
+        Dim oUtente As Object = Leggi("m_Login_User")
+        Imposta("m_Login_User", "ADMIN")
+        Using frm As New frmClientiFatture
+            frm.mDataTableOrdine = New DataTable
+            For Each sColonna As String In {"id_art", "articolo", "quantita", "prezzo", "importo", "Variante", "QntRichiesta", "iva"}
+                frm.mDataTableOrdine.Columns.Add(sColonna)
+            Next
+            For i As Integer = 1 To 70
+                frm.mDataTableOrdine.Rows.Add(i, "PIATTO " & i, 1, FormatNumber(2, 2), FormatNumber(2, 2), "False", 0, 10)
+            Next
+            frm.Show()
+            frm.txtTotale.Text = FormatNumber(140, 2)
+            Assert.True(GetType(frmClientiFatture).GetMethod("StampaFatturaDRIVER80", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {""}))
+        End Using
+        Imposta("m_Login_User", oUtente)
+        ' Other jobs may print meanwhile, and a file may still be being written.
+        Dim Pagine = Function(f As String)
+                         Try
+                             Return New iTextSharp.text.pdf.PdfReader(f).NumberOfPages
+                         Catch ex As Exception
+                             Return 0
+                         End Try
+                     End Function
+        Assert.True(Threading.SpinWait.SpinUntil(Function() IO.Directory.Exists(sCartella) AndAlso IO.Directory.GetFiles(sCartella).Except(aPrima).Any(Function(f) Pagine(f) > 1), 30000))
+    End Sub
+
     <Fact>
     Public Sub ProduzioneDaOrdiniPerClienteApreGliOrdini()
         Dim nCliente As Long = Inserisci("Clienti", "Cognome", "Neri", "Nome", "Paola")
