@@ -418,6 +418,7 @@ Partial Public Class frmClientiFatture
             rs.Close()
             sqlCmd.Dispose()
             pdfDoc.Close()
+            fsPdf.Close()
         End If
 
     End Sub

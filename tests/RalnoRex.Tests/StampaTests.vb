@@ -236,6 +236,22 @@ Public Class StampaTests
         Assert.True(Threading.SpinWait.SpinUntil(Function() IO.Directory.Exists(sCartella) AndAlso IO.Directory.GetFiles(sCartella).Except(aPrima).Any(Function(f) Pagine(f) > 1), 30000))
     End Sub
 
+    ''' <summary>
+    ''' A receipt for a customer id with no row in Clienti: the PDF is left closed, so it can be
+    ''' written again, and the connection takes the next query.
+    ''' </summary>
+    <Fact>
+    Public Sub RicevutaSenzaClienteLasciaLiberiFileEConnessione()
+        Using frm As New frmClientiFatture
+            frm.Show()
+            frm.txtIdCliente.Text = "987654"
+            frm.StampaRicevutaClienti()
+        End Using
+        Using fs As New IO.FileStream(Leggi("m_Local_Dir_Temp") & "ric_cli.pdf", IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
+        End Using
+        Assert.Equal(0, CInt(BackOfficeTests.Valore("SELECT COUNT(*) FROM Clienti WHERE id_sys=987654")))
+    End Sub
+
     <Fact>
     Public Sub ProduzioneDaOrdiniPerClienteApreGliOrdini()
         Dim nCliente As Long = Inserisci("Clienti", "Cognome", "Neri", "Nome", "Paola")
