@@ -593,7 +593,7 @@ Partial Module mdlGenerale
         oTabella.BorderColor = oColorGrigio_2
 
         'Evidenzio che l'header andrà replicato in ogni pagina di stampa
-        oTabella.LastHeaderRow = 1
+        oTabella.LastHeaderRow = 0
 
         'Larghezza colonne
         If Not (sWidth Is Nothing) Then

@@ -252,6 +252,30 @@ Public Class StampaTests
         Assert.Equal(0, CInt(BackOfficeTests.Valore("SELECT COUNT(*) FROM Clienti WHERE id_sys=987654")))
     End Sub
 
+    ''' <summary>
+    ''' A query's table over several pages repeats its heading on each, and no data row with it.
+    ''' </summary>
+    <Fact>
+    Public Sub TabellaDaQueryRipeteLIntestazione()
+        For i As Integer = 1 To 90
+            Inserisci("Articoli", "Articolo", "TABRIGA" & i.ToString("000"))
+        Next
+        Dim oTabella As iTextSharp.text.Table = Chiama("mdlGenerale", "StampaDataTableT", "SELECT Articolo AS Voce FROM Articoli WHERE Articolo LIKE 'TABRIGA%' ORDER BY Articolo", Nothing)
+        Dim sFile As String = IO.Path.Combine(Fixture.Cartella, "tabella.pdf")
+        Dim oDoc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
+        Using fs As New IO.FileStream(sFile, IO.FileMode.Create)
+            iTextSharp.text.pdf.PdfWriter.GetInstance(oDoc, fs)
+            oDoc.Open()
+            oDoc.Add(oTabella)
+            oDoc.Close()
+        End Using
+        Dim r As New iTextSharp.text.pdf.PdfReader(sFile)
+        Dim sPagina2 As String = Text.Encoding.GetEncoding(1252).GetString(r.GetPageContent(2))
+        r.Close()
+        Assert.Contains("(VOCE)", sPagina2)
+        Assert.DoesNotContain("(TABRIGA001)", sPagina2)
+    End Sub
+
     <Fact>
     Public Sub ProduzioneDaOrdiniPerClienteApreGliOrdini()
         Dim nCliente As Long = Inserisci("Clienti", "Cognome", "Neri", "Nome", "Paola")
