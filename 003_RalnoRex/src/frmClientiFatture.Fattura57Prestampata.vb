@@ -7,8 +7,11 @@ Partial Public Class frmClientiFatture
 
 #Region "FATTURA 57MM"
 
+    ' The first order row of the 57 mm page being printed.
+    Private m_RigaFattura57 As Integer
+
     ''' <summary>
-    ''' The whole invoice is printed on one 57 mm page, so a long order is not split across pages.
+    ''' The invoice on 57 mm pages: a long order goes on over the next page, under the same heading.
     ''' </summary>
     Private Sub pStampaFattura57(ByVal sender As System.Object, _
        ByVal e As System.Drawing.Printing.PrintPageEventArgs)
@@ -116,7 +119,16 @@ Partial Public Class frmClientiFatture
         e.Graphics.DrawString("Prz. U.", FontL18, Brushes.Black, 125, y)
         e.Graphics.DrawString("Totale", FontL18, Brushes.Black, 168, y)
 
-        For k = 0 To mDataTableOrdine.Rows.Count - 1 Step 1
+        ' The rows stop where the room the totals and the VAT table take begins. Mono draws a
+        ' printer page in points, while it gives the page bounds in hundredths of an inch.
+        Dim nFondo As Single = e.MarginBounds.Bottom * If(Type.GetType("Mono.Runtime") Is Nothing, 1, 72 / 100) - 250
+
+        For k = m_RigaFattura57 To mDataTableOrdine.Rows.Count - 1 Step 1
+            If y > nFondo And k > m_RigaFattura57 Then
+                m_RigaFattura57 = k
+                e.HasMorePages = True
+                GoTo FinePagina
+            End If
             ' A row with an empty id_art ends the list. Any rows after it are not printed.
             If mDataTableOrdine.Rows(k)("id_art").ToString = String.Empty Then Exit For
 
@@ -172,6 +184,7 @@ Partial Public Class frmClientiFatture
             End If
 
         Next
+        m_RigaFattura57 = 0
 
 
         DrawFormat.Alignment = StringAlignment.Far
@@ -224,6 +237,7 @@ Partial Public Class frmClientiFatture
         e.Graphics.DrawString("RICEVUTA FISCALE - FATTURA (Ric. Fisc.)", FontLegge, Brushes.Black, 100, y, DrawFormat)
         y += 10
         e.Graphics.DrawString("D.M. 30/3/92 - Art. 12. comma 6 - Legge 30/12/91 n.413", FontL16, Brushes.Black, 100, y, DrawFormat)
+FinePagina:
         pRilascia(DrawFormat, FontL18, FontL22, FontLegge, FontL16, fontTotale, FontL28)
 
         ' Err.Number is nonzero after any error above. Reaching this point means the page was

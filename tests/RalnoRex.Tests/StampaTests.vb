@@ -203,11 +203,13 @@ Public Class StampaTests
     End Sub
 
     ''' <summary>
-    ''' An invoice on the 80 mm Windows driver (here the CUPS PDF queue of stubs/CupsPdf) whose rows
-    ''' don't fit on one page goes on over a second one.
+    ''' An invoice on the 80 mm or 57 mm Windows driver (here the CUPS PDF queue of stubs/CupsPdf)
+    ''' whose rows don't fit on one page goes on over a second one.
     ''' </summary>
-    <Fact>
-    Public Sub Fattura80mmSuPiuPagine()
+    <Theory>
+    <InlineData("StampaFatturaDRIVER80")>
+    <InlineData("StampaFatturaDRIVER57")>
+    Public Sub FatturaSuRotoloSuPiuPagine(sStampa As String)
         Dim sCartella As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim aPrima As String() = If(IO.Directory.Exists(sCartella), IO.Directory.GetFiles(sCartella), {})
         Dim oUtente As Object = Leggi("m_Login_User")
@@ -221,8 +223,10 @@ Public Class StampaTests
                 frm.mDataTableOrdine.Rows.Add(i, "PIATTO " & i, 1, FormatNumber(2, 2), FormatNumber(2, 2), "False", 0, 10)
             Next
             frm.Show()
+            frm.txtIdCliente.Text = CStr(Inserisci("Clienti", "Cognome", "ROSSI", "Nome", "ANNA"))
             frm.txtTotale.Text = FormatNumber(140, 2)
-            Assert.True(GetType(frmClientiFatture).GetMethod("StampaFatturaDRIVER80", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {""}))
+            Dim m As MethodInfo = GetType(frmClientiFatture).GetMethod(sStampa, BindingFlags.Instance Or BindingFlags.NonPublic)
+            Assert.True(m.Invoke(frm, m.GetParameters.Select(Function(o) o.DefaultValue).ToArray))
         End Using
         Imposta("m_Login_User", oUtente)
         ' Other jobs may print meanwhile, and a file may still be being written.
