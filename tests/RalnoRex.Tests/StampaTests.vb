@@ -219,8 +219,9 @@ Public Class StampaTests
             For Each sColonna As String In {"id_art", "articolo", "quantita", "prezzo", "importo", "Variante", "QntRichiesta", "iva"}
                 frm.mDataTableOrdine.Columns.Add(sColonna)
             Next
+            Dim nArt As Long = Inserisci("Articoli", "Articolo", "PIATTO", "Listino1", 2, "iva", 10)
             For i As Integer = 1 To 70
-                frm.mDataTableOrdine.Rows.Add(i, "PIATTO " & i, 1, FormatNumber(2, 2), FormatNumber(2, 2), "False", 0, 10)
+                frm.mDataTableOrdine.Rows.Add(nArt, "PIATTO " & i, 1, FormatNumber(2, 2), FormatNumber(2, 2), "False", 0, 10)
             Next
             frm.Show()
             frm.txtIdCliente.Text = CStr(Inserisci("Clienti", "Cognome", "ROSSI", "Nome", "ANNA"))
@@ -262,9 +263,10 @@ Public Class StampaTests
     <Fact>
     Public Sub TabellaDaQueryRipeteLIntestazione()
         For i As Integer = 1 To 90
-            Inserisci("Articoli", "Articolo", "TABRIGA" & i.ToString("000"))
+            Inserisci("Messaggi_Predefiniti", "Messaggio", "TABRIGA" & i.ToString("000"))
         Next
-        Dim oTabella As iTextSharp.text.Table = Chiama("mdlGenerale", "StampaDataTableT", "SELECT Articolo AS Voce FROM Articoli WHERE Articolo LIKE 'TABRIGA%' ORDER BY Articolo", Nothing)
+        Dim oTabella As iTextSharp.text.Table = Chiama("mdlGenerale", "StampaDataTableT", "SELECT Messaggio AS Voce FROM Messaggi_Predefiniti WHERE Messaggio LIKE 'TABRIGA%' ORDER BY Messaggio", Nothing)
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Messaggi_Predefiniti WHERE Messaggio LIKE 'TABRIGA%'", False, Nothing)
         Dim sFile As String = IO.Path.Combine(Fixture.Cartella, "tabella.pdf")
         Dim oDoc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
         Using fs As New IO.FileStream(sFile, IO.FileMode.Create)
