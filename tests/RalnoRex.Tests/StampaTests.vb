@@ -166,6 +166,122 @@ Public Class StampaTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' An e-invoice's lines without the optional quantity: the quantity comes from the line total, and
+    ''' a descriptive line with no price amounts to zero.
+    ''' </summary>
+    <Fact>
+    Public Sub FatturaPdfDaXmlConRigheSenzaQuantita()
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Attività", False, Nothing)
+        Inserisci("Attività", "Ragione", "OSTERIA DEL PONTE", "PartitaIva", "02345678901")
+        Dim nCli As Long = Inserisci("Clienti", "Cognome", "TRATTORIA", "Nome", "LUIGI", "PartitaIva", "01234567897", "CodiceUfficio", "ABC1234")
+        Dim nFat As Long = Inserisci("Documenti", "tipoDocumento", "FAT", "Numero", 907, "id_cli", nCli, "Imponibile", 10D, "Iva", 2.2D, "Totale", 12.2D)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti SET Data='" & Today.ToString("dd/MM/yyyy") & "' WHERE id_sys=" & nFat, False, Nothing)
+        Inserisci("Tipo_Pagamenti", "Codice", "B7", "Descrizione", "BONIFICO")
+        Inserisci("Documenti_Pagamenti", "id_doc", nFat, "CodicePagamento", "B7", "Importo", 12.2D)
+        Inserisci("Documenti_Item", "id_rif", nFat, "Articolo", "RIGA", "Quantita", 1D, "prezzo", 12.2D, "iva", 22D)
+        Dim oXml As Xml.Linq.XDocument = Xml.Linq.XDocument.Parse(Chiama("mdlGenerale", "getXmlFatturaElettronica", nFat.ToString, False, False).ToString)
+        Dim oRiga As Xml.Linq.XElement = oXml.Descendants("DettaglioLinee").First
+        For Each a As String() In {({"CAFFE", "0.50", "1.00"}), ({"VINO", "10.00", "30.00"}), ({"SERVIZIO AL TAVOLO", "0.00", "0.00"})}
+            Dim r As New Xml.Linq.XElement(oRiga)
+            r.Element("Quantita").Remove()
+            r.Element("Descrizione").Value = a(0)
+            r.Element("PrezzoUnitario").Value = a(1)
+            r.Element("PrezzoTotale").Value = a(2)
+            r.Element("AliquotaIVA").Value = "22.00"
+            oRiga.AddBeforeSelf(r)
+        Next
+        oRiga.Remove()
+        Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(sDir)
+
+        Dim sTesto As String = TestoPdf(Chiama("mdlPrint", "StampaPDFDaXml", oXml.ToString, sDir, False, False))
+        ' 2 × 0,50 and 3 × 10,00, each printed with its 22% VAT: 1,22 and 36,60.
+        For Each s As String In {"CAFFE", "(2)", FormatNumber(1.22, 2), "VINO", "(3)", FormatNumber(36.6, 2), "SERVIZIO AL TAVOLO"}
+            Assert.Contains(s, sTesto)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' An invoice on the 80 mm or 57 mm Windows driver (here the CUPS PDF queue of stubs/CupsPdf)
+    ''' whose rows don't fit on one page goes on over a second one.
+    ''' </summary>
+    <Theory>
+    <InlineData("StampaFatturaDRIVER80")>
+    <InlineData("StampaFatturaDRIVER57")>
+    Public Sub FatturaSuRotoloSuPiuPagine(sStampa As String)
+        Dim sCartella As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim aPrima As String() = If(IO.Directory.Exists(sCartella), IO.Directory.GetFiles(sCartella), {})
+        Dim oUtente As Object = Leggi("m_Login_User")
+        Imposta("m_Login_User", "ADMIN")
+        Using frm As New frmClientiFatture
+            frm.mDataTableOrdine = New DataTable
+            For Each sColonna As String In {"id_art", "articolo", "quantita", "prezzo", "importo", "Variante", "QntRichiesta", "iva"}
+                frm.mDataTableOrdine.Columns.Add(sColonna)
+            Next
+            Dim nArt As Long = Inserisci("Articoli", "Articolo", "PIATTO", "Listino1", 2, "iva", 10)
+            For i As Integer = 1 To 70
+                frm.mDataTableOrdine.Rows.Add(nArt, "PIATTO " & i, 1, FormatNumber(2, 2), FormatNumber(2, 2), "False", 0, 10)
+            Next
+            frm.Show()
+            frm.txtIdCliente.Text = CStr(Inserisci("Clienti", "Cognome", "ROSSI", "Nome", "ANNA"))
+            frm.txtTotale.Text = FormatNumber(140, 2)
+            Dim m As MethodInfo = GetType(frmClientiFatture).GetMethod(sStampa, BindingFlags.Instance Or BindingFlags.NonPublic)
+            Assert.True(m.Invoke(frm, m.GetParameters.Select(Function(o) o.DefaultValue).ToArray))
+        End Using
+        Imposta("m_Login_User", oUtente)
+        ' Other jobs may print meanwhile, and a file may still be being written.
+        Dim Pagine = Function(f As String)
+                         Try
+                             Return New iTextSharp.text.pdf.PdfReader(f).NumberOfPages
+                         Catch ex As Exception
+                             Return 0
+                         End Try
+                     End Function
+        Assert.True(Threading.SpinWait.SpinUntil(Function() IO.Directory.Exists(sCartella) AndAlso IO.Directory.GetFiles(sCartella).Except(aPrima).Any(Function(f) Pagine(f) > 1), 30000))
+    End Sub
+
+    ''' <summary>
+    ''' A receipt for a customer id with no row in Clienti: the PDF is left closed, so it can be
+    ''' written again, and the connection takes the next query.
+    ''' </summary>
+    <Fact>
+    Public Sub RicevutaSenzaClienteLasciaLiberiFileEConnessione()
+        Using frm As New frmClientiFatture
+            frm.Show()
+            frm.txtIdCliente.Text = "987654"
+            frm.StampaRicevutaClienti()
+        End Using
+        Using fs As New IO.FileStream(Leggi("m_Local_Dir_Temp") & "ric_cli.pdf", IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
+        End Using
+        Assert.Equal(0, CInt(BackOfficeTests.Valore("SELECT COUNT(*) FROM Clienti WHERE id_sys=987654")))
+    End Sub
+
+    ''' <summary>
+    ''' A query's table over several pages repeats its heading on each, and no data row with it.
+    ''' </summary>
+    <Fact>
+    Public Sub TabellaDaQueryRipeteLIntestazione()
+        For i As Integer = 1 To 90
+            Inserisci("Messaggi_Predefiniti", "Messaggio", "TABRIGA" & i.ToString("000"))
+        Next
+        Dim oTabella As iTextSharp.text.Table = Chiama("mdlGenerale", "StampaDataTableT", "SELECT Messaggio AS Voce FROM Messaggi_Predefiniti WHERE Messaggio LIKE 'TABRIGA%' ORDER BY Messaggio", Nothing)
+        Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Messaggi_Predefiniti WHERE Messaggio LIKE 'TABRIGA%'", False, Nothing)
+        Dim sFile As String = IO.Path.Combine(Fixture.Cartella, "tabella.pdf")
+        Dim oDoc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
+        Using fs As New IO.FileStream(sFile, IO.FileMode.Create)
+            iTextSharp.text.pdf.PdfWriter.GetInstance(oDoc, fs)
+            oDoc.Open()
+            oDoc.Add(oTabella)
+            oDoc.Close()
+        End Using
+        Dim r As New iTextSharp.text.pdf.PdfReader(sFile)
+        Dim sPagina2 As String = Text.Encoding.GetEncoding(1252).GetString(r.GetPageContent(2))
+        r.Close()
+        Assert.Contains("(VOCE)", sPagina2)
+        Assert.DoesNotContain("(TABRIGA001)", sPagina2)
+    End Sub
+
     <Fact>
     Public Sub ProduzioneDaOrdiniPerClienteApreGliOrdini()
         Dim nCliente As Long = Inserisci("Clienti", "Cognome", "Neri", "Nome", "Paola")
