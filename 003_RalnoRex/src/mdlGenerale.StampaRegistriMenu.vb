@@ -108,7 +108,7 @@ Partial Module mdlGenerale
         myTable.Width = 100
         myTable.BorderColor = Bianco
         'setta qui, sennò mette anche il cell padding
-        myTable.LastHeaderRow = 1
+        myTable.LastHeaderRow = 0
 
         'se lo sweith si è discostato da quello nullo
         If Not sWidth Is Nothing Then myTable.Widths = sWidth
@@ -151,7 +151,7 @@ Partial Module mdlGenerale
 
 
             'ripeti intestazione
-            myTable.LastHeaderRow = 1
+            myTable.LastHeaderRow = 0
 
             bolBold = False
             bolRigaGialla = False

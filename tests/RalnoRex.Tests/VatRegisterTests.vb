@@ -18,7 +18,8 @@ Public Class VatRegisterTests
     ''' less 2,00: 4,55 and 0,45), or, as the invoice prints it, all at the rate its type forces:
     ''' exempt (2) 20,00 and 0,00 at 0%, Iva 22 (4) 16,39 and 3,61 at 22%. The period totals add
     ''' up those rows: 40,99 and 9,01 at 22%, 71,90 and 10,10 in all, where the unrounded sums
-    ''' would give 40,98, 9,02, 71,89 and 10,11.
+    ''' would give 40,98, 9,02, 71,89 and 10,11. A register over several pages repeats its
+    ''' heading alone on each page, not its first invoice.
     ''' </summary>
     <Fact>
     Public Sub RegistroIvaScorporaLImportoIntero()
@@ -31,6 +32,12 @@ Public Class VatRegisterTests
         For Each sCifra As String In {"12,30", "2,70", "FA/77", "4,55", "0,45", "20,00", "16,39", "3,61", "40,99", "9,01", "71,90", "10,10"}
             Assert.Contains(sCifra, sTesto)
         Next
+        For i As Integer = 1 To 60
+            Documento("FAT", 9300 + i, "", New Date(2003, 3, 1), 0, 15, 22)
+        Next
+        sTesto = Stampa(False, 2003)
+        Assert.Contains("9360", sTesto)
+        Assert.Equal(1, Text.RegularExpressions.Regex.Matches(sTesto, "9301").Count)
     End Sub
 
     ''' <summary>
