@@ -14,9 +14,9 @@ Partial Module mdlPrint
 
     ''' <summary>
     ''' Builds the PDF for the document with id_sys = nIdFattura and returns its full path, or an
-    ''' empty string when no such document exists. sPath is used as a plain prefix, so it must end
-    ''' with a folder separator. bolODL switches the file prefix to "odl_" and the total label to
-    ''' "TOTALE ORDINE".
+    ''' empty string when no such document exists or its file can't be written. sPath is used as a
+    ''' plain prefix, so it must end with a folder separator. bolODL switches the file prefix to
+    ''' "odl_" and the total label to "TOTALE ORDINE".
     ''' </summary>
     Public Function StampaFatturaVenditaPDF(ByVal nIdFattura As Long, Optional ByVal sPath As String = "", Optional ByVal bolOpenPDF As Boolean = True, Optional ByVal bolODL As Boolean = False) As String
         Dim sNomeFile As String = String.Empty
@@ -64,6 +64,8 @@ Partial Module mdlPrint
         ' FileMode.Create overwrites an existing file, so printing the same document again
         ' replaces the earlier PDF.
         Dim fsPdf As New FileStream(sNomeFile, FileMode.Create)
+        ' A file that can't be written, e.g. still open in a viewer, is no PDF to return or open.
+        If fsPdf Is Nothing Then Return String.Empty
         PdfWriter.GetInstance(doc, fsPdf)
 
         Dim par As New Paragraph()

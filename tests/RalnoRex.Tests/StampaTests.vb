@@ -164,6 +164,10 @@ Public Class StampaTests
         For Each s As String In {"VERDI ANNA", "FATTURA DI VENDITA", "20/05/2026", "PRANZO DI LAVORO COMPLETO", "30,00", "ALIQUOTA 10 %", "3,00", "33,00"}
             Assert.Contains(s, sTesto)
         Next
+        ' Printed again while a viewer still holds the PDF, no path comes back.
+        Using New IO.FileStream(sFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+            Assert.Equal("", Chiama("mdlPrint", "StampaFatturaVenditaPDF", nFattura, sDir, False, False))
+        End Using
     End Sub
 
     ''' <summary>
