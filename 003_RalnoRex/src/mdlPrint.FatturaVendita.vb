@@ -280,7 +280,8 @@ Partial Module mdlPrint
 
 
             ' The rate starts from the article's rate, and a rate stored on the row overrides it.
-            ' When both are zero, nIva keeps its earlier value.
+            ' When both are zero, nIva stays 0 for the rules below.
+            nIva = 0
             If Val(dtr("id_art").ToString) > 0 Then
                 nIva = CInt(Val(dtr("Aliquota").ToString))
             End If

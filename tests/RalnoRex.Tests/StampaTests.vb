@@ -168,6 +168,14 @@ Public Class StampaTests
         Using New IO.FileStream(sFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
             Assert.Equal("", Chiama("mdlPrint", "StampaFatturaVenditaPDF", nFattura, sDir, False, False))
         End Using
+
+        ' A line with no article and no rate, after one at 22%, takes the 10% of such lines.
+        Dim nSeconda As Long = Inserisci("Documenti", "tipoDocumento", "FAT", "Numero", 13, "id_cli", nCliente, "Totale", 7, "TipoFatturazione", 0)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti SET Data='20/05/2026', IvaArticoli=1 WHERE id_sys=" & nSeconda, False, Nothing)
+        Inserisci("Documenti_Item", "id_rif", nSeconda, "id_art", 0, "Articolo", "Vino rosso", "Quantita", 1, "Prezzo", 5, "Importo", 5, "Iva", 22)
+        Inserisci("Documenti_Item", "id_rif", nSeconda, "id_art", 0, "Articolo", "Servizio al tavolo", "Quantita", 1, "Prezzo", 2, "Importo", 2, "Iva", 0)
+        sTesto = TestoPdf(Chiama("mdlPrint", "StampaFatturaVenditaPDF", nSeconda, sDir, False, False)).ToUpper
+        Assert.Matches("\(SERVIZIO AL TAVOLO\)[^(]*\(10%\)", sTesto)
     End Sub
 
     ''' <summary>
