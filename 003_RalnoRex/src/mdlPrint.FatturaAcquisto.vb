@@ -26,8 +26,8 @@ Partial Module mdlPrint
 
         Dim dtb As DataTable
         dtb = getDataTable("SELECT Documenti.* FROM Documenti WHERE Documenti.id_sys=" & nIdFattura, "Table", Nothing, True)
-        ' A missing document returns an empty string and creates no file. Otherwise the path is
-        ' returned.
+        ' A missing document returns an empty string and creates no file, as does a file that
+        ' can't be written. Otherwise the path is returned.
         If dtb.Rows.Count = 0 Then
             MsgBox("Attenzione, la fattura da stampare non esiste!", MsgBoxStyle.Exclamation)
             Return String.Empty
@@ -81,6 +81,8 @@ Partial Module mdlPrint
         ' FileMode.Create replaces any existing file with the same name. myDoc.Close writes the
         ' document and releases the stream.
         Dim fsPdf As New FileStream(sDir, FileMode.Create)
+        ' A file that can't be written, e.g. still open in a viewer, is no PDF to return or open.
+        If fsPdf Is Nothing Then Return String.Empty
         PdfWriter.GetInstance(myDoc, fsPdf)
 
         'variabili

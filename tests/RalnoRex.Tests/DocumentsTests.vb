@@ -79,6 +79,10 @@ Public Class DocumentsTests
         Assert.StartsWith(Leggi("m_Local_Dir_Temp") & "fac_", sPdf)
         Assert.EndsWith("_2025_88-C.pdf", sPdf)
         Assert.True(IO.File.Exists(sPdf))
+        ' Printed again while a viewer still holds the PDF, no path comes back.
+        Using New IO.FileStream(sPdf, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+            Assert.Equal("", Chiama("mdlPrint", "StampaFatturaAcquistoPDF", nId, "", False, False))
+        End Using
     End Sub
 
     ''' <summary>
