@@ -266,8 +266,9 @@ Partial Module mdlPrint
             ' A line with no unit of measure shows "PZ".
             If sUM = String.Empty Then sUM = "PZ"
             ' The VAT rate is chosen in order: the linked article's Aliquota, then the row's own
-            ' iva if above zero. iIva2 is not reset per row, so a row that supplies neither keeps
-            ' the rate of the row before it.
+            ' iva if above zero. iIva2 starts at 0 on each row, so a row that supplies neither
+            ' goes by the rules below, not by the rate of the row before it.
+            iIva2 = 0
             If Val(pRow("id_art").ToString) > 0 Then
                 iIva2 = Val(pRow("Aliquota").ToString)
             End If

@@ -179,6 +179,24 @@ Public Class StampaTests
     End Sub
 
     ''' <summary>
+    ''' A customer order's sheet: a line with no article and no rate, after one at 22%, takes the
+    ''' 10% of such lines.
+    ''' </summary>
+    <Fact>
+    Public Sub OrdineProduzionePdf()
+        Dim nCliente As Long = Inserisci("Clienti", "Cognome", "Pasticceria", "Nome", "Dora")
+        Dim nOrdine As Long = Inserisci("Documenti", "tipoDocumento", "ODL", "Numero", 21, "id_cli", nCliente, "Totale", 7, "TipoFatturazione", 0)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti SET Data='20/05/2026', IvaArticoli=1 WHERE id_sys=" & nOrdine, False, Nothing)
+        Inserisci("Documenti_Item", "id_rif", nOrdine, "id_art", 0, "Articolo", "Vino rosso", "Quantita", 1, "Prezzo", 5, "Importo", 5, "Iva", 22)
+        Inserisci("Documenti_Item", "id_rif", nOrdine, "id_art", 0, "Articolo", "Servizio al tavolo", "Quantita", 1, "Prezzo", 2, "Importo", 2, "Iva", 0)
+        Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(sDir)
+
+        Dim sFile As String = Chiama("mdlPrint", "StampaOrdineProduzionePDF", nOrdine, sDir, False, True, False, True)
+        Assert.Matches("\(SERVIZIO AL TAVOLO\)[^(]*\(10%\)", TestoPdf(sFile).ToUpper)
+    End Sub
+
+    ''' <summary>
     ''' An e-invoice's lines without the optional quantity: the quantity comes from the line total, and
     ''' a descriptive line with no price amounts to zero.
     ''' </summary>
