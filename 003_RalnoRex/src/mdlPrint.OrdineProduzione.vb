@@ -7,9 +7,9 @@ Partial Module mdlPrint
 
     ''' <summary>
     ''' Builds the PDF sheet for order nIdOrdine and returns its full path, or an empty string when
-    ''' the order does not exist. bolODL switches the total label to TOTALE ORDINE. bolPrice False
-    ''' prints zero prices, VAT summary and total. bolOpenPDF and bolPrint hand the finished file to
-    ''' the shell.
+    ''' the order does not exist or its file can't be written. bolODL switches the total label to
+    ''' TOTALE ORDINE. bolPrice False prints zero prices, VAT summary and total. bolOpenPDF and
+    ''' bolPrint hand the finished file to the shell.
     ''' </summary>
     Public Function StampaOrdineProduzionePDF(ByVal nIdOrdine As Long, Optional ByVal sPath As String = "", Optional ByVal bolOpenPDF As Boolean = True, Optional ByVal bolODL As Boolean = False, Optional ByVal bolPrint As Boolean = False, Optional ByVal bolPrice As Boolean = True) As String
         Dim sNomePDF As String = String.Empty
@@ -18,7 +18,7 @@ Partial Module mdlPrint
         Dim bolSplitPayment As Boolean = False
         ' With On Error Resume Next, any statement that raises an error is skipped and execution
         ' carries on. A variable whose assignment fails keeps its previous value, and the function
-        ' still returns the file path.
+        ' still returns the file path once the file is created.
         On Error Resume Next
         ''TestataDoc 
         Dim rsTestataDoc As DataTable = getDataTable("SELECT Documenti.* FROM Documenti WHERE Documenti.id_sys=" & nIdOrdine, "Table", Nothing, True)
@@ -49,6 +49,9 @@ Partial Module mdlPrint
         ' FileMode.Create overwrites an existing file of the same name, so printing the same order
         ' again replaces the earlier PDF.
         Dim fsPdf As New FileStream(sNomePDF, FileMode.Create)
+        ' A file that can't be written, e.g. still open in a viewer, is no sheet to return, open
+        ' or print.
+        If fsPdf Is Nothing Then Return String.Empty
         Dim writer As PdfWriter = PdfWriter.GetInstance(documento, fsPdf)
         Dim pdfParagraph As New Paragraph
         Dim pdfTable As Table

@@ -180,7 +180,7 @@ Public Class StampaTests
 
     ''' <summary>
     ''' A customer order's sheet: a line with no article and no rate, after one at 22%, takes the
-    ''' 10% of such lines.
+    ''' 10% of such lines; printed again while a viewer holds it, no path comes back.
     ''' </summary>
     <Fact>
     Public Sub OrdineProduzionePdf()
@@ -194,6 +194,9 @@ Public Class StampaTests
 
         Dim sFile As String = Chiama("mdlPrint", "StampaOrdineProduzionePDF", nOrdine, sDir, False, True, False, True)
         Assert.Matches("\(SERVIZIO AL TAVOLO\)[^(]*\(10%\)", TestoPdf(sFile).ToUpper)
+        Using New IO.FileStream(sFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+            Assert.Equal("", Chiama("mdlPrint", "StampaOrdineProduzionePDF", nOrdine, sDir, False, True, False, True))
+        End Using
     End Sub
 
     ''' <summary>
