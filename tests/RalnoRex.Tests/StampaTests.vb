@@ -164,6 +164,39 @@ Public Class StampaTests
         For Each s As String In {"VERDI ANNA", "FATTURA DI VENDITA", "20/05/2026", "PRANZO DI LAVORO COMPLETO", "30,00", "ALIQUOTA 10 %", "3,00", "33,00"}
             Assert.Contains(s, sTesto)
         Next
+        ' Printed again while a viewer still holds the PDF, no path comes back.
+        Using New IO.FileStream(sFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+            Assert.Equal("", Chiama("mdlPrint", "StampaFatturaVenditaPDF", nFattura, sDir, False, False))
+        End Using
+
+        ' A line with no article and no rate, after one at 22%, takes the 10% of such lines.
+        Dim nSeconda As Long = Inserisci("Documenti", "tipoDocumento", "FAT", "Numero", 13, "id_cli", nCliente, "Totale", 7, "TipoFatturazione", 0)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti SET Data='20/05/2026', IvaArticoli=1 WHERE id_sys=" & nSeconda, False, Nothing)
+        Inserisci("Documenti_Item", "id_rif", nSeconda, "id_art", 0, "Articolo", "Vino rosso", "Quantita", 1, "Prezzo", 5, "Importo", 5, "Iva", 22)
+        Inserisci("Documenti_Item", "id_rif", nSeconda, "id_art", 0, "Articolo", "Servizio al tavolo", "Quantita", 1, "Prezzo", 2, "Importo", 2, "Iva", 0)
+        sTesto = TestoPdf(Chiama("mdlPrint", "StampaFatturaVenditaPDF", nSeconda, sDir, False, False)).ToUpper
+        Assert.Matches("\(SERVIZIO AL TAVOLO\)[^(]*\(10%\)", sTesto)
+    End Sub
+
+    ''' <summary>
+    ''' A customer order's sheet: a line with no article and no rate, after one at 22%, takes the
+    ''' 10% of such lines; printed again while a viewer holds it, no path comes back.
+    ''' </summary>
+    <Fact>
+    Public Sub OrdineProduzionePdf()
+        Dim nCliente As Long = Inserisci("Clienti", "Cognome", "Pasticceria", "Nome", "Dora")
+        Dim nOrdine As Long = Inserisci("Documenti", "tipoDocumento", "ODL", "Numero", 21, "id_cli", nCliente, "Totale", 7, "TipoFatturazione", 0)
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Documenti SET Data='20/05/2026', IvaArticoli=1 WHERE id_sys=" & nOrdine, False, Nothing)
+        Inserisci("Documenti_Item", "id_rif", nOrdine, "id_art", 0, "Articolo", "Vino rosso", "Quantita", 1, "Prezzo", 5, "Importo", 5, "Iva", 22)
+        Inserisci("Documenti_Item", "id_rif", nOrdine, "id_art", 0, "Articolo", "Servizio al tavolo", "Quantita", 1, "Prezzo", 2, "Importo", 2, "Iva", 0)
+        Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(sDir)
+
+        Dim sFile As String = Chiama("mdlPrint", "StampaOrdineProduzionePDF", nOrdine, sDir, False, True, False, True)
+        Assert.Matches("\(SERVIZIO AL TAVOLO\)[^(]*\(10%\)", TestoPdf(sFile).ToUpper)
+        Using New IO.FileStream(sFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+            Assert.Equal("", Chiama("mdlPrint", "StampaOrdineProduzionePDF", nOrdine, sDir, False, True, False, True))
+        End Using
     End Sub
 
     ''' <summary>
