@@ -376,8 +376,8 @@ Partial Module mdlPrint
                 pPiePagina.AddCell(oCella)
             End If
             ' Totals are summed from the DatiRiepilogo rows, not from the line items. TOTALE
-            ' FATTURA below is read straight from ImportoTotaleDocumento and is not recomputed
-            ' from these two sums.
+            ' FATTURA below is read straight from ImportoTotaleDocumento, and only an invoice
+            ' without that optional element prints these two sums added up.
             lTotaleImponibile = lTotaleImponibile + dr("imponibile")
             lTotaleImposta = lTotaleImposta + dr("iva")
 
@@ -433,7 +433,7 @@ Partial Module mdlPrint
         oCella.HorizontalAlignment = 0
         pPiePagina.AddCell(oCella)
         oCella = New Cell
-        oCella.AddElement(New Paragraph(FormatCurrency(xPathBody.<DatiGenerali>.<DatiGeneraliDocumento>.<ImportoTotaleDocumento>.Value.Replace(".", ","), 2), pdfFontTotale))
+        oCella.AddElement(New Paragraph(FormatCurrency(If(xPathBody.<DatiGenerali>.<DatiGeneraliDocumento>.<ImportoTotaleDocumento>.Value, CStr(lTotaleImponibile + lTotaleImposta)).Replace(".", ","), 2), pdfFontTotale))
         oCella.Border = 1
         oCella.HorizontalAlignment = 2
         pPiePagina.AddCell(oCella)

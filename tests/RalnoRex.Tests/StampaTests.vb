@@ -168,7 +168,9 @@ Public Class StampaTests
 
     ''' <summary>
     ''' An e-invoice's lines without the optional quantity: the quantity comes from the line total, and
-    ''' a descriptive line with no price amounts to zero.
+    ''' a descriptive line with no price amounts to zero. Without the optional document total, the
+    ''' total is the summary's (10,00 + 2,20); a supplier's seat without Provincia and CAP, as a
+    ''' foreign one's, still prints its block.
     ''' </summary>
     <Fact>
     Public Sub FatturaPdfDaXmlConRigheSenzaQuantita()
@@ -192,12 +194,14 @@ Public Class StampaTests
             oRiga.AddBeforeSelf(r)
         Next
         oRiga.Remove()
+        oXml.Descendants("ImportoTotaleDocumento").Remove()
+        oXml.Descendants("CedentePrestatore").Elements("Sede").Elements.Where(Function(e) e.Name = "CAP" OrElse e.Name = "Provincia").Remove()
         Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
         IO.Directory.CreateDirectory(sDir)
 
         Dim sTesto As String = TestoPdf(Chiama("mdlPrint", "StampaPDFDaXml", oXml.ToString, sDir, False, False))
         ' 2 × 0,50 and 3 × 10,00, each printed with its 22% VAT: 1,22 and 36,60.
-        For Each s As String In {"CAFFE", "(2)", FormatNumber(1.22, 2), "VINO", "(3)", FormatNumber(36.6, 2), "SERVIZIO AL TAVOLO"}
+        For Each s As String In {"CAFFE", "(2)", FormatNumber(1.22, 2), "VINO", "(3)", FormatNumber(36.6, 2), "SERVIZIO AL TAVOLO", FormatNumber(12.2, 2), "OSTERIA DEL PONTE"}
             Assert.Contains(s, sTesto)
         Next
     End Sub
