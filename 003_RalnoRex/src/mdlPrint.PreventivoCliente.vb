@@ -208,13 +208,14 @@ Partial Module mdlPrint
 
         For Each dr As DataRow In rsPreventivoItem.Rows
 
+            sngQta = Decimal.Zero : strPrice = String.Empty : strWithDrawal = String.Empty
             strDescrizione = dr.Item("Descrizione").ToString
             strUM = dr.Item("UM").ToString
             ' Val returns 0 for an empty or non-numeric rate, so such a line shows "0%". Assigning
             ' the Double to an Integer rounds a fractional rate, e.g. 4.5 prints as "4%".
             iPercIva = Val(dr.Item("Iva").ToString)
-            ' An empty or zero quantity is shown as 1. This only changes the printed quantity; the
-            ' amount column comes from importo as stored, not from quantity times price.
+            ' An empty, zero or non-numeric quantity is shown as 1. This only changes the printed
+            ' quantity; the amount column comes from importo as stored, not from quantity times price.
             If dr.Item("quantita").ToString <> String.Empty Then
                 sngQta = CDec(dr.Item("quantita").ToString)
             Else
@@ -224,7 +225,8 @@ Partial Module mdlPrint
                 sngQta = 1
             End If
             ' Both values are formatted with two decimals in the current culture. CDbl and
-            ' FormatCurrency below parse them back in that same culture.
+            ' FormatCurrency below parse them back in that same culture. A null or non-numeric one
+            ' stays empty and its cell prints blank; an empty price prints the line in full.
             strPrice = FormatNumber(dr.Item("prezzoV").ToString, 2)
             strWithDrawal = FormatNumber(dr.Item("importo").ToString, 2)
 

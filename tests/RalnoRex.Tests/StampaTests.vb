@@ -110,6 +110,7 @@ Public Class StampaTests
         Assert.True(db.sqlUpdate())
         Inserisci("Preventivi_Item", "id_pre", nPreventivo, "id_art", 0, "Posizione", "1", "Descrizione", "Menu degustazione", "UM", "PZ", "Quantita", 2, "PrezzoV", 25, "Iva", 10, "Importo", 50)
         Inserisci("Preventivi_Item", "id_pre", nPreventivo, "id_art", 0, "Posizione", "2", "Descrizione", "Vino della casa", "UM", "LT", "Quantita", 1, "PrezzoV", 11, "Iva", 22, "Importo", 11)
+        Inserisci("Preventivi_Item", "id_pre", nPreventivo, "id_art", 0, "Posizione", "3", "Descrizione", "Acqua", "UM", "LT", "Iva", 22, "Importo", 2)
         Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
         IO.Directory.CreateDirectory(sDir)
 
@@ -119,6 +120,8 @@ Public Class StampaTests
         For Each s As String In {"BIANCHI LUCA", "7/2026", "OGGETTO: Cena aziendale", "MENU DEGUSTAZIONE", "50,00", "VINO DELLA CASA", "11,00", "Aliquota 22 %", "Aliquota 10 %"}
             Assert.Contains(s.ToUpper, sTesto.ToUpper)
         Next
+        ' The line without a price (Acqua) leaves it blank, not the wine's 11,00 again.
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(sTesto, "11,00").Count)
         ' Printed again under the same name in the same run, the file is whole again.
         Assert.Contains("BIANCHI LUCA", TestoPdf(Chiama("mdlPrint", "StampaPreventivoClientePDF", nPreventivo, sDir, False)).ToUpper)
     End Sub
