@@ -27,7 +27,8 @@ Partial Module mdlPrint
 
 
 		' Any runtime error skips the failing statement and execution goes on, so the path is
-		' returned even when the PDF was not fully written.
+		' returned even when the PDF was not fully written. Only a file that cannot be created,
+		' e.g. still open in a viewer, returns an empty string instead of the path.
 		On Error Resume Next
 
 		nomeattivita = getIntestatarioAttivita()
@@ -56,6 +57,7 @@ Partial Module mdlPrint
 		Dim doc As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 20, 20, 10, 10)
 		' FileMode.Create overwrites an existing file with the same name.
 		Dim fsPdf As New FileStream(strpath, FileMode.Create)
+		If fsPdf Is Nothing Then Return String.Empty
 		Dim writer As PdfWriter = PdfWriter.GetInstance(doc, fsPdf)
 		Dim oParagraph As Paragraph = New Paragraph
 

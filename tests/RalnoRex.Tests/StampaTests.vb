@@ -126,6 +126,26 @@ Public Class StampaTests
         Assert.Contains("BIANCHI LUCA", TestoPdf(Chiama("mdlPrint", "StampaPreventivoClientePDF", nPreventivo, sDir, False)).ToUpper)
     End Sub
 
+    ''' <summary>
+    ''' The till's quote is written and its path given back; printed again while its file is held
+    ''' open, as by a viewer, it gives back no path.
+    ''' </summary>
+    <Fact>
+    Public Sub PreventivoCassaPdf()
+        Dim dt As New DataTable
+        For Each sColonna As String In {"id_art", "Articolo", "quantita", "prezzo", "importo", "iva"}
+            dt.Columns.Add(sColonna)
+        Next
+        dt.Rows.Add(0, "Pizza margherita", 2, 8, 16, 10)
+        Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(sDir)
+        Dim sFile As String = Chiama("mdlPrint", "StampaPreventivoClientePDFByCassa", "0", dt, 16D, sDir, False)
+        Assert.Contains("PIZZA MARGHERITA", TestoPdf(sFile))
+        Using fs As New IO.FileStream(sFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+            Assert.Equal(String.Empty, Chiama("mdlPrint", "StampaPreventivoClientePDFByCassa", "0", dt, 16D, sDir, False))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub FoodCostPiatto()
         Chiama("mdlGenerale", "ExecuteQuery", "DELETE FROM Articoli_Legami_Scarico", False, Nothing)
