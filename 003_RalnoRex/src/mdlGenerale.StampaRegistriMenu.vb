@@ -57,7 +57,8 @@ Partial Module mdlGenerale
 
         ' With this in force, a failing statement is skipped and the next one runs. A missing
         ' column or a value that will not convert does not stop the printout; the affected cell or
-        ' total is simply not written.
+        ' total is simply not written. Only a file that cannot be created, e.g. still open in a
+        ' viewer, ends the print with an empty path.
         On Error Resume Next
 
         'cursore clessidra
@@ -74,6 +75,10 @@ Partial Module mdlGenerale
 
         'settiamo il writer
         Dim fsPdf As New FileStream(filename, FileMode.Create)
+        If fsPdf Is Nothing Then
+            dGrid.Parent.Cursor = Cursors.Default
+            Return String.Empty
+        End If
         PdfWriter.GetInstance(myDoc, fsPdf)
         'settiamo intestazione e pié di pagina
 

@@ -19,7 +19,8 @@ Public Class VatRegisterTests
     ''' exempt (2) 20,00 and 0,00 at 0%, Iva 22 (4) 16,39 and 3,61 at 22%. The period totals add
     ''' up those rows: 40,99 and 9,01 at 22%, 71,90 and 10,10 in all, where the unrounded sums
     ''' would give 40,98, 9,02, 71,89 and 10,11. A register over several pages repeats its
-    ''' heading alone on each page, not its first invoice.
+    ''' heading alone on each page, not its first invoice. Printed again while its file is held
+    ''' open, as by a viewer, the register gives back no path.
     ''' </summary>
     <Fact>
     Public Sub RegistroIvaScorporaLImportoIntero()
@@ -38,6 +39,9 @@ Public Class VatRegisterTests
         sTesto = Stampa(False, 2003)
         Assert.Contains("9360", sTesto)
         Assert.Equal(1, Text.RegularExpressions.Regex.Matches(sTesto, "9301").Count)
+        Using fs As New IO.FileStream(CStr(Leggi("m_Local_Dir_Temp")) & "ralverix_reg_iva.pdf", IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+            Assert.Equal(String.Empty, Chiama("mdlGenerale", "StampaContabRegistriIva", New DataGridView, "REGISTRO IVA", "", Nothing, False, True, False, 0, False, False))
+        End Using
     End Sub
 
     ''' <summary>
