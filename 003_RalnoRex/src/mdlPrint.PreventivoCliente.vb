@@ -19,7 +19,8 @@ Partial Module mdlPrint
         On Error Resume Next
 
         ' With On Error Resume Next active, a failing query, conversion or PDF call does not stop
-        ' the method; execution continues with the next statement.
+        ' the method; execution continues with the next statement. Only a file that cannot be
+        ' created, e.g. still open in a viewer, returns an empty string instead of the path.
         Dim rspreventivo As DataTable = getDataTable("SELECT Preventivi.* FROM Preventivi WHERE Preventivi.id_sys=" & id_preventivo, "Table", Nothing, True)
 
         ' A missing quote warns the user and returns an empty string instead of a path. No file is
@@ -53,6 +54,7 @@ Partial Module mdlPrint
         ' FileMode.Create replaces an existing file of the same name, so printing the same quote
         ' again overwrites it.
         Dim fsPdf As New FileStream(m_pha_Pdf_Stampa, FileMode.Create)
+        If fsPdf Is Nothing Then Return String.Empty
         Dim docWriter = PdfWriter.GetInstance(myDoc, fsPdf)
         Dim myParagraph = New Paragraph
         Dim myCell = New Cell

@@ -124,6 +124,10 @@ Public Class StampaTests
         Assert.Equal(2, Text.RegularExpressions.Regex.Matches(sTesto, "11,00").Count)
         ' Printed again under the same name in the same run, the file is whole again.
         Assert.Contains("BIANCHI LUCA", TestoPdf(Chiama("mdlPrint", "StampaPreventivoClientePDF", nPreventivo, sDir, False)).ToUpper)
+        ' Printed again while the file is held open, as by a viewer, it gives back no path.
+        Using fs As New IO.FileStream(sFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+            Assert.Equal(String.Empty, Chiama("mdlPrint", "StampaPreventivoClientePDF", nPreventivo, sDir, False))
+        End Using
     End Sub
 
     ''' <summary>
