@@ -517,6 +517,9 @@ Partial Module mdlGenerale
         myDoc = New Document(PageSize.A4, 30, 30, 30, 30)
         'settiamo il writer
         Dim fsPdf As New FileStream(filename, FileMode.Create)
+        ' A file that cannot be created, e.g. still open in a viewer, ends the print, so the old
+        ' menu is not opened as if it were this one.
+        If fsPdf Is Nothing Then Exit Sub
         PdfWriter.GetInstance(myDoc, fsPdf)
 
         'recuperiamo le informazioni dell'azienda sul database

@@ -289,6 +289,30 @@ Public Class StampaTests
     End Sub
 
     ''' <summary>
+    ''' The day's menu printed again while its PDF is held open, as by a viewer, does not open the
+    ''' old file as if it were printed.
+    ''' </summary>
+    <Fact>
+    Public Sub MenuGiornoSuFileApertoNonRiapreIlVecchio()
+        Dim sAperti As String = IO.Path.Combine(Fixture.Cartella, "aperti.txt")
+        Dim sPath As String = Environment.GetEnvironmentVariable("PATH")
+        IO.File.WriteAllText(IO.Path.Combine(Fixture.Cartella, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & sAperti & "'" & vbLf)
+        Process.Start(New ProcessStartInfo("chmod", "+x " & IO.Path.Combine(Fixture.Cartella, "xdg-open")) With {.UseShellExecute = False}).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Fixture.Cartella & ":" & sPath)
+        Dim sFile As String = CStr(Leggi("m_Local_Dir_Temp")) & "ralverix-menu-giorno.pdf"
+        IO.File.WriteAllText(sFile, "")
+        IO.File.Delete(sAperti)
+        Try
+            Using fs As New IO.FileStream(sFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+                Chiama("mdlGenerale", "StampaMenuGiornoT2", 0L)
+            End Using
+            Assert.False(Threading.SpinWait.SpinUntil(Function() IO.File.Exists(sAperti), 2000))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", sPath)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A query's table over several pages repeats its heading on each, and no data row with it.
     ''' </summary>
     <Fact>
