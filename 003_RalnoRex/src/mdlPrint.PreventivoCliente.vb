@@ -19,7 +19,8 @@ Partial Module mdlPrint
         On Error Resume Next
 
         ' With On Error Resume Next active, a failing query, conversion or PDF call does not stop
-        ' the method; execution continues with the next statement.
+        ' the method; execution continues with the next statement. Only a file that cannot be
+        ' created, e.g. still open in a viewer, returns an empty string instead of the path.
         Dim rspreventivo As DataTable = getDataTable("SELECT Preventivi.* FROM Preventivi WHERE Preventivi.id_sys=" & id_preventivo, "Table", Nothing, True)
 
         ' A missing quote warns the user and returns an empty string instead of a path. No file is
@@ -53,6 +54,7 @@ Partial Module mdlPrint
         ' FileMode.Create replaces an existing file of the same name, so printing the same quote
         ' again overwrites it.
         Dim fsPdf As New FileStream(m_pha_Pdf_Stampa, FileMode.Create)
+        If fsPdf Is Nothing Then Return String.Empty
         Dim docWriter = PdfWriter.GetInstance(myDoc, fsPdf)
         Dim myParagraph = New Paragraph
         Dim myCell = New Cell
@@ -208,13 +210,14 @@ Partial Module mdlPrint
 
         For Each dr As DataRow In rsPreventivoItem.Rows
 
+            sngQta = Decimal.Zero : strPrice = String.Empty : strWithDrawal = String.Empty
             strDescrizione = dr.Item("Descrizione").ToString
             strUM = dr.Item("UM").ToString
             ' Val returns 0 for an empty or non-numeric rate, so such a line shows "0%". Assigning
             ' the Double to an Integer rounds a fractional rate, e.g. 4.5 prints as "4%".
             iPercIva = Val(dr.Item("Iva").ToString)
-            ' An empty or zero quantity is shown as 1. This only changes the printed quantity; the
-            ' amount column comes from importo as stored, not from quantity times price.
+            ' An empty, zero or non-numeric quantity is shown as 1. This only changes the printed
+            ' quantity; the amount column comes from importo as stored, not from quantity times price.
             If dr.Item("quantita").ToString <> String.Empty Then
                 sngQta = CDec(dr.Item("quantita").ToString)
             Else
@@ -224,7 +227,8 @@ Partial Module mdlPrint
                 sngQta = 1
             End If
             ' Both values are formatted with two decimals in the current culture. CDbl and
-            ' FormatCurrency below parse them back in that same culture.
+            ' FormatCurrency below parse them back in that same culture. A null or non-numeric one
+            ' stays empty and its cell prints blank; an empty price prints the line in full.
             strPrice = FormatNumber(dr.Item("prezzoV").ToString, 2)
             strWithDrawal = FormatNumber(dr.Item("importo").ToString, 2)
 

@@ -110,6 +110,7 @@ Public Class StampaTests
         Assert.True(db.sqlUpdate())
         Inserisci("Preventivi_Item", "id_pre", nPreventivo, "id_art", 0, "Posizione", "1", "Descrizione", "Menu degustazione", "UM", "PZ", "Quantita", 2, "PrezzoV", 25, "Iva", 10, "Importo", 50)
         Inserisci("Preventivi_Item", "id_pre", nPreventivo, "id_art", 0, "Posizione", "2", "Descrizione", "Vino della casa", "UM", "LT", "Quantita", 1, "PrezzoV", 11, "Iva", 22, "Importo", 11)
+        Inserisci("Preventivi_Item", "id_pre", nPreventivo, "id_art", 0, "Posizione", "3", "Descrizione", "Acqua", "UM", "LT", "Iva", 22, "Importo", 2)
         Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
         IO.Directory.CreateDirectory(sDir)
 
@@ -119,8 +120,34 @@ Public Class StampaTests
         For Each s As String In {"BIANCHI LUCA", "7/2026", "OGGETTO: Cena aziendale", "MENU DEGUSTAZIONE", "50,00", "VINO DELLA CASA", "11,00", "Aliquota 22 %", "Aliquota 10 %"}
             Assert.Contains(s.ToUpper, sTesto.ToUpper)
         Next
+        ' The line without a price (Acqua) leaves it blank, not the wine's 11,00 again.
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(sTesto, "11,00").Count)
         ' Printed again under the same name in the same run, the file is whole again.
         Assert.Contains("BIANCHI LUCA", TestoPdf(Chiama("mdlPrint", "StampaPreventivoClientePDF", nPreventivo, sDir, False)).ToUpper)
+        ' Printed again while the file is held open, as by a viewer, it gives back no path.
+        Using fs As New IO.FileStream(sFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+            Assert.Equal(String.Empty, Chiama("mdlPrint", "StampaPreventivoClientePDF", nPreventivo, sDir, False))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The till's quote is written and its path given back; printed again while its file is held
+    ''' open, as by a viewer, it gives back no path.
+    ''' </summary>
+    <Fact>
+    Public Sub PreventivoCassaPdf()
+        Dim dt As New DataTable
+        For Each sColonna As String In {"id_art", "Articolo", "quantita", "prezzo", "importo", "iva"}
+            dt.Columns.Add(sColonna)
+        Next
+        dt.Rows.Add(0, "Pizza margherita", 2, 8, 16, 10)
+        Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(sDir)
+        Dim sFile As String = Chiama("mdlPrint", "StampaPreventivoClientePDFByCassa", "0", dt, 16D, sDir, False)
+        Assert.Contains("PIZZA MARGHERITA", TestoPdf(sFile))
+        Using fs As New IO.FileStream(sFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+            Assert.Equal(String.Empty, Chiama("mdlPrint", "StampaPreventivoClientePDFByCassa", "0", dt, 16D, sDir, False))
+        End Using
     End Sub
 
     <Fact>
@@ -201,7 +228,9 @@ Public Class StampaTests
 
     ''' <summary>
     ''' An e-invoice's lines without the optional quantity: the quantity comes from the line total, and
-    ''' a descriptive line with no price amounts to zero.
+    ''' a descriptive line with no price amounts to zero. Without the optional document total, the
+    ''' total is the summary's (10,00 + 2,20); a supplier's seat without Provincia and CAP, as a
+    ''' foreign one's, still prints its block.
     ''' </summary>
     <Fact>
     Public Sub FatturaPdfDaXmlConRigheSenzaQuantita()
@@ -225,12 +254,14 @@ Public Class StampaTests
             oRiga.AddBeforeSelf(r)
         Next
         oRiga.Remove()
+        oXml.Descendants("ImportoTotaleDocumento").Remove()
+        oXml.Descendants("CedentePrestatore").Elements("Sede").Elements.Where(Function(e) e.Name = "CAP" OrElse e.Name = "Provincia").Remove()
         Dim sDir As String = IO.Path.Combine(Fixture.Cartella, "pdf") & IO.Path.DirectorySeparatorChar
         IO.Directory.CreateDirectory(sDir)
 
         Dim sTesto As String = TestoPdf(Chiama("mdlPrint", "StampaPDFDaXml", oXml.ToString, sDir, False, False))
         ' 2 × 0,50 and 3 × 10,00, each printed with its 22% VAT: 1,22 and 36,60.
-        For Each s As String In {"CAFFE", "(2)", FormatNumber(1.22, 2), "VINO", "(3)", FormatNumber(36.6, 2), "SERVIZIO AL TAVOLO"}
+        For Each s As String In {"CAFFE", "(2)", FormatNumber(1.22, 2), "VINO", "(3)", FormatNumber(36.6, 2), "SERVIZIO AL TAVOLO", FormatNumber(12.2, 2), "OSTERIA DEL PONTE"}
             Assert.Contains(s, sTesto)
         Next
     End Sub
@@ -288,6 +319,30 @@ Public Class StampaTests
         Using fs As New IO.FileStream(Leggi("m_Local_Dir_Temp") & "ric_cli.pdf", IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
         End Using
         Assert.Equal(0, CInt(BackOfficeTests.Valore("SELECT COUNT(*) FROM Clienti WHERE id_sys=987654")))
+    End Sub
+
+    ''' <summary>
+    ''' The day's menu printed again while its PDF is held open, as by a viewer, does not open the
+    ''' old file as if it were printed.
+    ''' </summary>
+    <Fact>
+    Public Sub MenuGiornoSuFileApertoNonRiapreIlVecchio()
+        Dim sAperti As String = IO.Path.Combine(Fixture.Cartella, "aperti.txt")
+        Dim sPath As String = Environment.GetEnvironmentVariable("PATH")
+        IO.File.WriteAllText(IO.Path.Combine(Fixture.Cartella, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & sAperti & "'" & vbLf)
+        Process.Start(New ProcessStartInfo("chmod", "+x " & IO.Path.Combine(Fixture.Cartella, "xdg-open")) With {.UseShellExecute = False}).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Fixture.Cartella & ":" & sPath)
+        Dim sFile As String = CStr(Leggi("m_Local_Dir_Temp")) & "ralverix-menu-giorno.pdf"
+        IO.File.WriteAllText(sFile, "")
+        IO.File.Delete(sAperti)
+        Try
+            Using fs As New IO.FileStream(sFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+                Chiama("mdlGenerale", "StampaMenuGiornoT2", 0L)
+            End Using
+            Assert.False(Threading.SpinWait.SpinUntil(Function() IO.File.Exists(sAperti), 2000))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", sPath)
+        End Try
     End Sub
 
     ''' <summary>
