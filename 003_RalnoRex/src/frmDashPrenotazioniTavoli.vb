@@ -66,7 +66,8 @@ Public Class frmDashPrenotazioniTavoli
 
     End Sub
     ''' <summary>
-    ''' Rebuilds the stock grid from scratch, with at most 50 articles whose id_sys is above 0.
+    ''' Rebuilds the stock grid from scratch, with at most 50 articles whose id_sys is above 0 and,
+    ''' when a code is typed in the filter, whose code begins with it.
     ''' Values are passed in column order: ID, Prodotto, Stock.
     ''' </summary>
     Private Sub Compila()
@@ -79,7 +80,11 @@ Public Class frmDashPrenotazioniTavoli
         ' -------------------------------------------------
         strSQL = "SELECT TOP 50 * FROM Articoli  WHERE Articoli.id_sys>0"
         If strSQL Is Nothing Then strSQL = ""
-        vRead = getDataTable(strSQL, "Table", Nothing, True)
+        If txtCodice.Text = String.Empty Then
+            vRead = getDataTable(strSQL, "Table", Nothing, True)
+        Else
+            vRead = getDataTableParametri(strSQL & " AND Articoli.Codice LIKE @p0", txtCodice.Text & "%")
+        End If
         For Each myRow As DataRow In vRead.Rows
             c += 1
             ' Val turns a non-numeric or empty value into 0, so it is not painted red. For

@@ -159,4 +159,18 @@ Public Class BackofficeListeTests
         ' The taxable amount is the line's, as the total: 6 × 5,00.
         Assert.Equal(30D, CDec(Valore("SELECT Imponibile FROM Magazzino_Documenti WHERE id_sys=(SELECT Id_rif FROM Magazzino_Articoli WHERE id_art=" & nArt & ")")))
     End Sub
+
+    <Fact>
+    Public Sub StockDellaDashboardFiltratoPerCodice()
+        Dim nBianca As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "PIZZA BIANCA", "Codice", "PZB01")
+        BackOfficeTests.Inserisci("Articoli", "Articolo", "PIZZA ROSSA", "Codice", "PZR01")
+        Dim frm As New frmDashPrenotazioniTavoli
+        frm.Show()
+        ' The code typed in the filter keeps only the articles whose code begins with it.
+        frm.txtCodice.Focus()
+        frm.txtCodice.Text = "PZB"
+        Assert.Equal({nBianca.ToString}, frm.dgStock.Rows.Cast(Of DataGridViewRow).Select(Function(o) o.Cells("id_art").Value.ToString))
+        frm.Close()
+        frm.Dispose()
+    End Sub
 End Class
