@@ -351,12 +351,13 @@ Partial Public Class frmDashLogin
     End Function
 
     ''' <summary>
-    ''' Reads the articles (sheet "Articoli": Codice, CodicePM3, Descrizione, UM) and the
-    ''' stock-deduction links (sheet "Distinta_base": CodicePadre, CodiceFiglio, Descrizione, UM,
-    ''' Quantita) from row 2 on, like IxreRagetCategorieFromFileExcel.
+    ''' Reads the articles (sheet "Articoli": Codice, CodicePM3, Descrizione, UM, CL1, CL2, CL3,
+    ''' Listino1, Listino2, Listino3, Listino4) and the stock-deduction links (sheet "Distinta_base":
+    ''' CodicePadre, CodiceFiglio, Descrizione, UM, Quantita) from row 2 on, like
+    ''' IxreRagetCategorieFromFileExcel.
     ''' </summary>
     Function IxreRagetArticoliFromFileExcel(sFile As String) As DataTable
-        Return IxreRagetFoglioExcel(sFile, "Articoli", {"Codice", "CodicePM3", "Descrizione", "UM"})
+        Return IxreRagetFoglioExcel(sFile, "Articoli", {"Codice", "CodicePM3", "Descrizione", "UM", "CL1", "CL2", "CL3", "Listino1", "Listino2", "Listino3", "Listino4"})
     End Function
 
     Function IxreRagetDistintaFromFileExcel(sFile As String) As DataTable

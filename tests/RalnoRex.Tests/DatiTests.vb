@@ -1,5 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Drawing
+Imports System.IO.Compression
 Imports RalnoRex
 
 <Collection("SqlServer")>
@@ -123,5 +124,85 @@ Public Class DatiTests
         ' The documents imported next are the support account's.
         Assert.Equal(CLng(Tabella("SELECT id_sys FROM Utenti WHERE utente='ADMIN'").Rows(0)(0)), nProprietario)
         Assert.Equal(0, Tabella("SELECT * FROM Utenti WHERE password='0000' OR CodicePalmare='0000'").Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' The catalogue import of the login screen: a workbook without its articles sheet clears
+    ''' nothing; a full one replaces categories, articles and links, an empty price counting as zero.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportCatalogoExcelSostituisceCategorieArticoliELegami()
+        BackOfficeTests.Inserisci("Articoli", "Articolo", "VECCHIO", "Codice", "V1")
+        Dim sFile As String = IO.Path.Combine(Fixture.Cartella, "catalogo.xlsx")
+        Dim aCategorie()() As String = {({"CL1", "DESCRIZIONE1", "CL2", "DESCRIZIONE2", "CL3", "DESCRIZIONE3"}), ({"1", "Cucina", "2", "Primi", "3", "Pasta"})}
+        ScriviCartella(sFile, New Dictionary(Of String, String()()) From {{"Classificazione_categorie", aCategorie}})
+        Assert.Equal(Cursors.Default, ImportaCatalogo(sFile))
+        Assert.Equal(1, Tabella("SELECT * FROM Articoli WHERE Codice='V1'").Rows.Count)
+
+        ScriviCartella(sFile, New Dictionary(Of String, String()()) From {{"Classificazione_categorie", aCategorie},
+            {"Articoli", {({"Codice", "CodicePM3", "Descrizione", "UM", "CL1", "CL2", "CL3", "Listino1", "Listino2", "Listino3", "Listino4"}),
+                          ({"A1", "P1", "Carbonara", "PZ", "1", "2", "3", "10", "11", "12", ""}),
+                          ({"B1", "P2", "Guanciale", "KG", "1", "2", "3", "0", "0", "0", "0"})}},
+            {"Distinta_base", {({"CodicePadre", "CodiceFiglio", "Descrizione", "UM", "Quantita"}), ({"A1", "B1", "Guanciale", "KG", "0,05"})}}})
+        Assert.Equal(Cursors.Default, ImportaCatalogo(sFile))
+        Assert.Equal(0, Tabella("SELECT * FROM Articoli WHERE Codice='V1'").Rows.Count)
+        ' In the subcategory of its CL1_CL2_CL3; the sheet's Listino2 is prices 1 and 2, its empty
+        ' Listino4 takes Listino2, its Listino1 is price 5.
+        Dim oArt As DataRow = Tabella("SELECT a.*, c.GuidCloud AS Chiave FROM Articoli a JOIN Categorie c ON c.id_sys=a.id_sca WHERE a.Codice='A1'").Rows(0)
+        Assert.Equal("1_2_3", oArt("Chiave"))
+        Assert.Equal({11D, 11D, 11D, 11D, 10D, 0D}, From c In {"Listino1", "Listino2", "Listino3", "Listino4", "Listino5", "richiedi_quantita"} Select CDec(oArt(c)))
+        Assert.Equal(1D, CDec(Tabella("SELECT richiedi_quantita FROM Articoli WHERE Codice='B1'").Rows(0)(0)))
+        Assert.Equal(0.05D, CDec(Tabella("SELECT l.Quantita FROM Articoli_Legami_Scarico l JOIN Articoli p ON p.id_sys=l.id_rif JOIN Articoli f ON f.id_sys=l.id_art WHERE p.Codice='A1' AND f.Codice='B1'").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Runs the import on sFile, picked in its file dialog, closing its notices; the cursor it leaves.</summary>
+    Private Shared Function ImportaCatalogo(sFile As String) As Cursor
+        Using frm As New frmDashLogin
+            Dim t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal).ToList
+                                       Dim cmbNome As ComboBox = f.Controls.Cast(Of Control).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                       If cmbNome IsNot Nothing AndAlso f.AcceptButton IsNot Nothing Then
+                                           cmbNome.Text = sFile
+                                           f.AcceptButton.PerformClick()
+                                       Else
+                                           f.DialogResult = DialogResult.OK
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            GetType(frmDashLogin).GetMethod("IxreRaImportExcel", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing)
+            t.Dispose()
+            Return frm.Cursor
+        End Using
+    End Function
+
+    ''' <summary>An .xlsx workbook with a sheet for each name, its cells as text (an empty one left out).</summary>
+    Private Shared Sub ScriviCartella(sFile As String, aFogli As Dictionary(Of String, String()()))
+        Const sMain As String = "http://schemas.openxmlformats.org/spreadsheetml/2006/main"
+        Const sRel As String = "http://schemas.openxmlformats.org/officeDocument/2006/relationships"
+        Const sPkg As String = "http://schemas.openxmlformats.org/package/2006/relationships"
+        Dim sTipi As String = "", sFogli As String = "", sLegami As String = ""
+        IO.File.Delete(sFile)
+        Using oZip As ZipArchive = ZipFile.Open(sFile, ZipArchiveMode.Create)
+            Dim Parte = Sub(sNome As String, sTesto As String)
+                            Using w As New IO.StreamWriter(oZip.CreateEntry(sNome).Open())
+                                w.Write(sTesto)
+                            End Using
+                        End Sub
+            For n As Integer = 1 To aFogli.Count
+                Dim aRighe()() As String = aFogli.Values(n - 1)
+                Dim sRighe As String = String.Concat(From r In Enumerable.Range(0, aRighe.Length) Select "<row r=""" & r + 1 & """>" &
+                    String.Concat(From c In Enumerable.Range(0, aRighe(r).Length) Where aRighe(r)(c) <> "" Select "<c r=""" & Chr(65 + c) & r + 1 & """ t=""inlineStr""><is><t>" & aRighe(r)(c) & "</t></is></c>") & "</row>")
+                Parte("xl/worksheets/sheet" & n & ".xml", "<worksheet xmlns=""" & sMain & """><sheetData>" & sRighe & "</sheetData></worksheet>")
+                sTipi &= "<Override PartName=""/xl/worksheets/sheet" & n & ".xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.worksheet+xml""/>"
+                sFogli &= "<sheet name=""" & aFogli.Keys(n - 1) & """ sheetId=""" & n & """ r:id=""rId" & n & """/>"
+                sLegami &= "<Relationship Id=""rId" & n & """ Type=""" & sRel & "/worksheet"" Target=""worksheets/sheet" & n & ".xml""/>"
+            Next
+            Parte("[Content_Types].xml", "<Types xmlns=""http://schemas.openxmlformats.org/package/2006/content-types""><Default Extension=""rels"" ContentType=""application/vnd.openxmlformats-package.relationships+xml""/><Override PartName=""/xl/workbook.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.sheet.main+xml""/>" & sTipi & "</Types>")
+            Parte("_rels/.rels", "<Relationships xmlns=""" & sPkg & """><Relationship Id=""rId1"" Type=""" & sRel & "/officeDocument"" Target=""xl/workbook.xml""/></Relationships>")
+            Parte("xl/workbook.xml", "<workbook xmlns=""" & sMain & """ xmlns:r=""" & sRel & """><sheets>" & sFogli & "</sheets></workbook>")
+            Parte("xl/_rels/workbook.xml.rels", "<Relationships xmlns=""" & sPkg & """>" & sLegami & "</Relationships>")
+        End Using
     End Sub
 End Class
