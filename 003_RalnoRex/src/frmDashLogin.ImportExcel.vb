@@ -134,12 +134,12 @@ Partial Public Class frmDashLogin
             xSQL.sqlConnection = connDB
             xSQL.sqlTable = "articoli"
 
-            xSQL.sqlSetField("codice", row("Codice"), clsSqlDB.sqlTipoDati.Testo)
+            xSQL.sqlSetField("codice", row("Codice").ToString, clsSqlDB.sqlTipoDati.Testo)
             xSQL.sqlSetField("barcode", "", clsSqlDB.sqlTipoDati.Testo)
             xSQL.sqlSetField("CodiceFornitore", row.Item("CodicePM3").ToString, clsSqlDB.sqlTipoDati.Testo)
             ' Every imported article gets position 999 and VAT 10.
             xSQL.sqlSetField("posizione", "999", clsSqlDB.sqlTipoDati.Numerico)
-            xSQL.sqlSetField("articolo", row("Descrizione"), clsSqlDB.sqlTipoDati.Testo)
+            xSQL.sqlSetField("articolo", row("Descrizione").ToString, clsSqlDB.sqlTipoDati.Testo)
             xSQL.sqlSetField("descrizione", String.Empty, clsSqlDB.sqlTipoDati.Testo)
             xSQL.sqlSetField("Um", row.Item("UM").ToString, clsSqlDB.sqlTipoDati.Testo)
 
