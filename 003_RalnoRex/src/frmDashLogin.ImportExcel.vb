@@ -134,12 +134,12 @@ Partial Public Class frmDashLogin
             xSQL.sqlConnection = connDB
             xSQL.sqlTable = "articoli"
 
-            xSQL.sqlSetField("codice", row("Codice"), clsSqlDB.sqlTipoDati.Testo)
+            xSQL.sqlSetField("codice", row("Codice").ToString, clsSqlDB.sqlTipoDati.Testo)
             xSQL.sqlSetField("barcode", "", clsSqlDB.sqlTipoDati.Testo)
             xSQL.sqlSetField("CodiceFornitore", row.Item("CodicePM3").ToString, clsSqlDB.sqlTipoDati.Testo)
             ' Every imported article gets position 999 and VAT 10.
             xSQL.sqlSetField("posizione", "999", clsSqlDB.sqlTipoDati.Numerico)
-            xSQL.sqlSetField("articolo", row("Descrizione"), clsSqlDB.sqlTipoDati.Testo)
+            xSQL.sqlSetField("articolo", row("Descrizione").ToString, clsSqlDB.sqlTipoDati.Testo)
             xSQL.sqlSetField("descrizione", String.Empty, clsSqlDB.sqlTipoDati.Testo)
             xSQL.sqlSetField("Um", row.Item("UM").ToString, clsSqlDB.sqlTipoDati.Testo)
 
@@ -351,12 +351,13 @@ Partial Public Class frmDashLogin
     End Function
 
     ''' <summary>
-    ''' Reads the articles (sheet "Articoli": Codice, CodicePM3, Descrizione, UM) and the
-    ''' stock-deduction links (sheet "Distinta_base": CodicePadre, CodiceFiglio, Descrizione, UM,
-    ''' Quantita) from row 2 on, like IxreRagetCategorieFromFileExcel.
+    ''' Reads the articles (sheet "Articoli": Codice, CodicePM3, Descrizione, UM, CL1, CL2, CL3,
+    ''' Listino1, Listino2, Listino3, Listino4) and the stock-deduction links (sheet "Distinta_base":
+    ''' CodicePadre, CodiceFiglio, Descrizione, UM, Quantita) from row 2 on, like
+    ''' IxreRagetCategorieFromFileExcel.
     ''' </summary>
     Function IxreRagetArticoliFromFileExcel(sFile As String) As DataTable
-        Return IxreRagetFoglioExcel(sFile, "Articoli", {"Codice", "CodicePM3", "Descrizione", "UM"})
+        Return IxreRagetFoglioExcel(sFile, "Articoli", {"Codice", "CodicePM3", "Descrizione", "UM", "CL1", "CL2", "CL3", "Listino1", "Listino2", "Listino3", "Listino4"})
     End Function
 
     Function IxreRagetDistintaFromFileExcel(sFile As String) As DataTable
