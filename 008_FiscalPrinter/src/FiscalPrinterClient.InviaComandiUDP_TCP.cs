@@ -19,8 +19,9 @@ namespace FiscalPrinter
         {
             string ComandoCorrente = string.Empty;
             bool Retry = false;
-            // True only while the command in flight is the "?/" status check, not a Ticket line.
-            // Reply handling uses it to decide whether to step i back.
+            // True only while the command in flight is the "?/" status check, or the "+/" cancel
+            // that follows it, not a Ticket line. Reply handling uses it to decide whether to step
+            // i back.
             bool fAnnulloScon = false;
             bool TimerOutBloccante = false;
             bool SendOk = true;
@@ -347,8 +348,10 @@ namespace FiscalPrinter
                                     TimeOutBlockingSend = false;
                                     TimerOutBloccante = false;
                                     // Timeouts 1 and 2 resend. With TimeoutAction_Repeat, i--
-                                    // resends the same line; otherwise the loop moves to the next
-                                    // line without a reply. The third timeout ends the run.
+                                    // resends the same line, and a check or cancel, which already
+                                    // stepped i back, is set to go again; otherwise the loop moves
+                                    // to the next line without a reply. The third timeout ends the
+                                    // run.
                                     if (RetryFirstSend > 1)
                                     {
                                         ScriviLog(2, "Timeout Risposta a comando! Ripeto il Comando", 0, 0);
@@ -359,7 +362,14 @@ namespace FiscalPrinter
 
                                         // ripeto istruzione se TimeoutAction = Repeat
                                         if (TimeoutAction == TimeoutActionType.RepeatCommand)
-                                            i--;
+                                        {
+                                            if (!fAnnulloScon)
+                                                i--;
+                                            else if (StepScontrino == 3)
+                                                StepScontrino = 2;
+                                            else
+                                                ctrlStatusPrinter = true;
+                                        }
 
                                         System.Threading.Thread.Sleep(50);
 
@@ -809,7 +819,14 @@ namespace FiscalPrinter
 
                                             // ripeto istruzione se TimeoutAction = Repeat
                                             if (TimeoutAction == TimeoutActionType.RepeatCommand)
-                                                i--;
+                                            {
+                                                if (!fAnnulloScon)
+                                                    i--;
+                                                else if (StepScontrino == 3)
+                                                    StepScontrino = 2;
+                                                else
+                                                    ctrlStatusPrinter = true;
+                                            }
 
                                             System.Threading.Thread.Sleep(50);
 

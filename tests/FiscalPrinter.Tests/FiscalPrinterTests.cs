@@ -144,18 +144,61 @@ namespace FiscalPrinter.Tests
         [Fact]
         public void PaperEndInAnOpenReceiptCancelsItAndPrintsItAgain()
         {
-            int port = StandIn.FreePort();
-            using (var printer = new StandIn("--tcp " + port + " --paper 2"))
+            // Over TCP, then over TCP and UDP through a relay that loses the first check ("?/")
+            // and the first cancel ("+/") after the start: with TimeoutAction Repeat each is sent
+            // again, and the printer gets the same commands.
+            foreach (string way in new[] { "tcp", "tcp lossy", "udp lossy" })
             {
-                var fp = TcpClient(port);
-                fp.CancelOnPaperEnd = FiscalPrinterClient.CancelOnPaperEndType.CancelOnPaperEnd_On;
-                Assert.True(fp.InitCommunication(out string reply), reply);
-                Assert.True(fp.PrintAllCMD("3/S/ACQUA/ACQUA/1/1.50/2/0/\r\n3/S/PIZZA/MARGHERITA/1/7.00/1/0/\r\n5/1/8.50/CONTANTI//0/\r\n", false));
-                var rx = printer.Output.Where(l => l.StartsWith("RX ") || l.StartsWith("DOC ") || l == "PAPER END").SkipWhile(l => !l.StartsWith("RX 3/")).ToArray();
-                Assert.Equal(new[] {
-                    "RX 3/S/ACQUA/ACQUA/1/1.50/2/0/", "RX 3/S/PIZZA/MARGHERITA/1/7.00/1/0/", "PAPER END", "RX ?/", "RX +/", "DOC R 0 ANNULLATO 1.50",
-                    "RX 3/S/ACQUA/ACQUA/1/1.50/2/0/", "RX 3/S/PIZZA/MARGHERITA/1/7.00/1/0/", "RX 5/1/8.50/CONTANTI//0/", "DOC R 1 CHIUSO 8.50" }, rx);
-                fp.CloseCommunication();
+                int port = StandIn.FreePort();
+                var lose = new List<string>();
+                using (var printer = new StandIn((way.StartsWith("tcp") ? "--tcp " : "--udp 127.0.0.2 ") + port + " --paper 2"))
+                using (var udpRelay = way == "udp lossy" ? new UdpClient() : null)
+                using (var toPrinter = way == "udp lossy" ? new UdpClient(new IPEndPoint(IPAddress.Parse("127.0.0.3"), 0)) : null)
+                {
+                    Func<byte[], int, bool> lost = (d, n) =>
+                    {
+                        string cmd = System.Text.Encoding.ASCII.GetString(d, 0, n).TrimStart('\x02');
+                        lock (lose) return lose.RemoveAll(c => cmd.StartsWith(c)) > 0;
+                    };
+                    var fp = TcpClient(port);
+                    var relay = way == "tcp lossy" ? new TcpListener(IPAddress.Loopback, 0) : null;
+                    if (relay != null)
+                    {
+                        relay.Start();
+                        fp.TCPPort = ((IPEndPoint)relay.LocalEndpoint).Port;
+                        fp.TimeoutReply = 1000;
+                        new Thread(() =>
+                        {
+                            var client = relay.AcceptTcpClient().GetStream();
+                            var server = new TcpClient("127.0.0.1", port).GetStream();
+                            var b1 = new byte[8192];
+                            var b2 = new byte[8192];
+                            Relay(() => { int n = client.Read(b1, 0, b1.Length); if (n == 0) throw new ObjectDisposedException("relay"); if (!lost(b1, n)) server.Write(b1, 0, n); });
+                            Relay(() => { int n = server.Read(b2, 0, b2.Length); if (n == 0) throw new ObjectDisposedException("relay"); client.Write(b2, 0, n); });
+                        }) { IsBackground = true }.Start();
+                    }
+                    if (udpRelay != null)
+                    {
+                        IPEndPoint client = null;
+                        udpRelay.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, true);
+                        udpRelay.Client.Bind(new IPEndPoint(IPAddress.Parse("127.0.0.3"), port));
+                        Relay(() => { var from = new IPEndPoint(IPAddress.Any, 0); var d = udpRelay.Receive(ref from); client = from; if (!lost(d, d.Length)) toPrinter.Send(d, d.Length, "127.0.0.2", port); });
+                        Relay(() => { var from = new IPEndPoint(IPAddress.Any, 0); var d = toPrinter.Receive(ref from); udpRelay.Send(d, d.Length, client); });
+                        fp = new FiscalPrinterClient { Dest = FiscalPrinterClient.PortTypeEnum.UDP, TCPAddress = "127.0.0.3", TCPPort = port, TimeoutReply = 1000 };
+                    }
+                    fp.CancelOnPaperEnd = FiscalPrinterClient.CancelOnPaperEndType.CancelOnPaperEnd_On;
+                    Assert.True(fp.InitCommunication(out string reply), reply);
+                    if (way != "tcp")
+                        lose.AddRange(new[] { "?/", "+/" });
+                    Assert.True(fp.PrintAllCMD("3/S/ACQUA/ACQUA/1/1.50/2/0/\r\n3/S/PIZZA/MARGHERITA/1/7.00/1/0/\r\n5/1/8.50/CONTANTI//0/\r\n", false), way);
+                    var rx = printer.Output.Where(l => l.StartsWith("RX ") || l.StartsWith("DOC ") || l == "PAPER END").SkipWhile(l => !l.StartsWith("RX 3/")).ToArray();
+                    Assert.Equal(new[] {
+                        "RX 3/S/ACQUA/ACQUA/1/1.50/2/0/", "RX 3/S/PIZZA/MARGHERITA/1/7.00/1/0/", "PAPER END", "RX ?/", "RX +/", "DOC R 0 ANNULLATO 1.50",
+                        "RX 3/S/ACQUA/ACQUA/1/1.50/2/0/", "RX 3/S/PIZZA/MARGHERITA/1/7.00/1/0/", "RX 5/1/8.50/CONTANTI//0/", "DOC R 1 CHIUSO 8.50" }, rx);
+                    Assert.Empty(lose);
+                    fp.CloseCommunication();
+                    relay?.Stop();
+                }
             }
         }
 
@@ -186,7 +229,7 @@ namespace FiscalPrinter.Tests
         }
 
         static void Relay(Action pass) =>
-            new Thread(() => { try { while (true) pass(); } catch (SocketException) { } catch (ObjectDisposedException) { } }) { IsBackground = true }.Start();
+            new Thread(() => { try { while (true) pass(); } catch (SocketException) { } catch (ObjectDisposedException) { } catch (IOException) { } }) { IsBackground = true }.Start();
 
         [Fact]
         public void ReprintByDateFindsTheReceiptOfThatDayOnly()
