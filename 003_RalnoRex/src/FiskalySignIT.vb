@@ -834,7 +834,6 @@ Public Class FiskalySignIT
 
             ' Ciclo degli articoli
             ' Aggiungo gli articoli dal datatable
-            Dim nIvaPerRiga As Decimal = -1
             Dim oIta As DataRow
 
             For Each oIta In oTableItem.Rows
@@ -854,10 +853,10 @@ Public Class FiskalySignIT
 
                     If oIta("id_art") > 0 Then
                         nAliquota = getArticoloIva(CLng(oIta("id_art")))
-                        nIvaPerRiga = nAliquota
                     Else
-                        ' Utilizzato l'articolo generico, l'aliquota è specificata sulla riga
-                        nAliquota = nIvaPerRiga
+                        ' Utilizzato l'articolo generico, l'aliquota è specificata sulla riga: the
+                        ' item's own rate (10%), not the rate of the row before it.
+                        nAliquota = item.VatRate
 
                     End If
 

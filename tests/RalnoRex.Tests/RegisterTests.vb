@@ -186,4 +186,58 @@ Public Class RegisterTests
         Assert.True(Chiama("mdlRegCassa", "EPSON_ETHScontrino", dt, 1L, 0D, "", 0L, Nothing, "", oDoc, 0L, "", 1, 0L, "", ""))
         Assert.Contains("MORTADELLA  1 X 5.00  REP.1  5.00", Carta())
     End Sub
+
+    ''' <summary>Sends the requests for the Fiskaly sandbox to a listener on this machine.</summary>
+    Private Class FiskalyLocale
+        Implements IWebRequestCreate
+        Public Shared Porta As Integer
+        Public Function Create(uri As Uri) As WebRequest Implements IWebRequestCreate.Create
+            Return WebRequest.CreateHttp("http://127.0.0.1:" & Porta & uri.PathAndQuery)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' A receipt sent to Fiskaly: a row of the generic article (id 0), first and after a 22% article,
+    ''' takes its own 10%, not -1 nor the rate of the row before it.
+    ''' </summary>
+    <Fact>
+    Public Sub ScontrinoFiskalyRigaGenericaConLaSuaAliquota()
+        Sql("INSERT INTO Articoli (Articolo, iva) VALUES ('VINO', 22)")
+        Dim sVino As String = Valore("SELECT MAX(id_sys) FROM Articoli")
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start() : FiskalyLocale.Porta = CType(l.LocalEndpoint, IPEndPoint).Port : l.Stop()
+        WebRequest.RegisterPrefix("https://test.api.fiskaly.com/", New FiskalyLocale)
+        Dim sRicevuta As String = ""
+        Using oServizio As New HttpListener
+            oServizio.Prefixes.Add("http://127.0.0.1:" & FiskalyLocale.Porta & "/")
+            oServizio.Start()
+            Dim t As New Threading.Thread(Sub()
+                                              Try
+                                                  Do
+                                                      Dim c As HttpListenerContext = oServizio.GetContext()
+                                                      Dim sCorpo As String = New IO.StreamReader(c.Request.InputStream).ReadToEnd()
+                                                      If sCorpo.Contains("""RECEIPT""") Then sRicevuta = sCorpo
+                                                      Dim b As Byte() = Text.Encoding.UTF8.GetBytes(If(c.Request.Url.AbsolutePath = "/tokens", "{""content"":{""authentication"":{""bearer"":""t""}}}", "{""content"":{""id"":""r1""}}"))
+                                                      c.Response.OutputStream.Write(b, 0, b.Length)
+                                                      c.Response.Close()
+                                                  Loop
+                                              Catch ex As Exception
+                                              End Try
+                                          End Sub) With {.IsBackground = True}
+            t.Start()
+            Dim dt As New DataTable
+            For Each sColonna As String In {"id_art", "Articolo", "Quantita", "Prezzo"}
+                dt.Columns.Add(sColonna)
+            Next
+            dt.Rows.Add(0, "COPERTO", 2, "2")
+            dt.Rows.Add(sVino, "VINO", 1, "12")
+            dt.Rows.Add(0, "SERVIZIO", 1, "3")
+            Try
+                Assert.NotNull(New FiskalySignIT("k", "s", True).fs_scontrino(1, "CONTANTI", dt, "s1"))
+            Finally
+                Sql("DELETE FROM Articoli")
+            End Try
+        End Using
+        Assert.Equal({"10", "22", "10"}, Text.RegularExpressions.Regex.Matches(sRicevuta, """percentage"":""([^""]*)""").Cast(Of Text.RegularExpressions.Match).Select(Function(m) m.Groups(1).Value).ToArray)
+    End Sub
 End Class
