@@ -164,13 +164,7 @@ Public Class DatiTests
             Dim t As New Timer With {.Interval = 200}
             AddHandler t.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal).ToList
-                                       Dim cmbNome As ComboBox = f.Controls.Cast(Of Control).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                                       If cmbNome IsNot Nothing AndAlso f.AcceptButton IsNot Nothing Then
-                                           cmbNome.Text = sFile
-                                           f.AcceptButton.PerformClick()
-                                       Else
-                                           f.DialogResult = DialogResult.OK
-                                       End If
+                                       If Not OptionsTests.ScegliFile(f, sFile) Then f.DialogResult = DialogResult.OK
                                    Next
                                End Sub
             t.Start()
@@ -181,7 +175,7 @@ Public Class DatiTests
     End Function
 
     ''' <summary>An .xlsx workbook with a sheet for each name, its cells as text (an empty one left out).</summary>
-    Private Shared Sub ScriviCartella(sFile As String, aFogli As Dictionary(Of String, String()()))
+    Friend Shared Sub ScriviCartella(sFile As String, aFogli As Dictionary(Of String, String()()))
         Const sMain As String = "http://schemas.openxmlformats.org/spreadsheetml/2006/main"
         Const sRel As String = "http://schemas.openxmlformats.org/officeDocument/2006/relationships"
         Const sPkg As String = "http://schemas.openxmlformats.org/package/2006/relationships"

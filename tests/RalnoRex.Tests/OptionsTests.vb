@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.IO.Compression
 Imports RalnoRex
 
 ''' <summary>
@@ -64,34 +63,11 @@ Public Class OptionsTests
     ''' Writes an .xlsx with one sheet of that name: a header row, then each row's text cells.
     ''' </summary>
     Private Shared Sub ScriviCartella(sFile As String, sFoglio As String, ParamArray aRighe()() As String)
-        Dim sRighe As New Text.StringBuilder
-        For r As Integer = 0 To aRighe.Length - 1
-            sRighe.Append("<row r=""" & r + 1 & """>")
-            For c As Integer = 0 To aRighe(r).Length - 1
-                sRighe.Append("<c r=""" & Chr(65 + c) & r + 1 & """ t=""inlineStr""><is><t>" & aRighe(r)(c) & "</t></is></c>")
-            Next
-            sRighe.Append("</row>")
-        Next
-        Const sMain As String = "http://schemas.openxmlformats.org/spreadsheetml/2006/main"
-        Const sRel As String = "http://schemas.openxmlformats.org/officeDocument/2006/relationships"
-        Const sPkg As String = "http://schemas.openxmlformats.org/package/2006/relationships"
-        Dim aParti As New Dictionary(Of String, String) From {
-            {"[Content_Types].xml", "<Types xmlns=""http://schemas.openxmlformats.org/package/2006/content-types""><Default Extension=""rels"" ContentType=""application/vnd.openxmlformats-package.relationships+xml""/><Override PartName=""/xl/workbook.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.sheet.main+xml""/><Override PartName=""/xl/worksheets/sheet1.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.worksheet+xml""/></Types>"},
-            {"_rels/.rels", "<Relationships xmlns=""" & sPkg & """><Relationship Id=""rId1"" Type=""" & sRel & "/officeDocument"" Target=""xl/workbook.xml""/></Relationships>"},
-            {"xl/workbook.xml", "<workbook xmlns=""" & sMain & """ xmlns:r=""" & sRel & """><sheets><sheet name=""" & sFoglio & """ sheetId=""1"" r:id=""rId1""/></sheets></workbook>"},
-            {"xl/_rels/workbook.xml.rels", "<Relationships xmlns=""" & sPkg & """><Relationship Id=""rId1"" Type=""" & sRel & "/worksheet"" Target=""worksheets/sheet1.xml""/></Relationships>"},
-            {"xl/worksheets/sheet1.xml", "<worksheet xmlns=""" & sMain & """><sheetData>" & sRighe.ToString & "</sheetData></worksheet>"}}
-        Using oZip As ZipArchive = ZipFile.Open(sFile, ZipArchiveMode.Create)
-            For Each p In aParti
-                Using w As New IO.StreamWriter(oZip.CreateEntry(p.Key).Open())
-                    w.Write(p.Value)
-                End Using
-            Next
-        End Using
+        DatiTests.ScriviCartella(sFile, New Dictionary(Of String, String()()) From {{sFoglio, aRighe}})
     End Sub
 
     ''' <summary>Picks the file in the program's open-file dialog, as the user types its name and confirms.</summary>
-    Private Shared Function ScegliFile(f As Form, sFile As String) As Boolean
+    Friend Shared Function ScegliFile(f As Form, sFile As String) As Boolean
         Dim cmbNome As ComboBox = f.Controls.Cast(Of Control).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
         If cmbNome Is Nothing OrElse f.AcceptButton Is Nothing Then Return False
         cmbNome.Text = sFile
