@@ -23,7 +23,7 @@ namespace FiscalPrinter
             string[] tkStar = new string[] { '\"'.ToString().Trim(), "as+90?mvXiefO=g(WU|*}nt" };
             // Element 1 lists commands that take exactly two fields, the command and one value.
             // The exception is "-", whose counts are checked in its own branch.
-            string[] tk9_1Arr = new string[] { 'p'.ToString().Trim(), "pdcyM-26qoVhBQ^:;{~1\',", "-" };
+            string[] tk9_1Arr = new string[] { 'p'.ToString().Trim(), "pdcyM-26qoVhBQ^:;{~1\',\\", "-" };
             // Each list below gathers commands that expect the same number of fields, counting the
             // command itself. The counts are: 3 here, 4 for tk7Arr, 5 for tk1Arr, 6 for tk5Arr, 7
             // for tk4Arr, 8 for tk3Arr, 9 or 10 for tkAArr, 10 for tkYArr, 11 for tkYaArr, 12 for
