@@ -27,8 +27,8 @@ Partial Module mdlRegCassa
         Dim nImportoSconto As Decimal = 0
 
 
-        ' Under On Error Resume Next a failing statement (port busy, missing column, bad number)
-        ' is skipped and execution goes on, so a document can reach the register partly written.
+        ' Only the probe session runs under On Error Resume Next. After it, a failing statement
+        ' (port busy, missing column, bad number) stops the document and the error is shown.
         On Error Resume Next
 
         With cSerialPort
@@ -47,6 +47,7 @@ Partial Module mdlRegCassa
 
             'svuoto gli errori
             Err.Clear()
+            On Error GoTo ErrFattura
 
 
             .Open()
@@ -157,8 +158,11 @@ Partial Module mdlRegCassa
             .Close()
 
         End With
+        Exit Sub
 
-
+ErrFattura:
+        cSerialPort.Close()
+        Call MsgBoxExt("Funzione Error: " & Err.Description, False, False, False, Nothing, "")
     End Sub
 
     ''' <summary>
@@ -209,6 +213,7 @@ Partial Module mdlRegCassa
 
             'svuoto gli errori
             Err.Clear()
+            On Error GoTo ErrFattura
 
 
             .Open()
@@ -298,8 +303,11 @@ Partial Module mdlRegCassa
             .Close()
 
         End With
+        Exit Sub
 
-
+ErrFattura:
+        cSerialPort.Close()
+        Call MsgBoxExt("Funzione Error: " & Err.Description, False, False, False, Nothing, "")
     End Sub
 
     Public Sub CUSTOMChiusuraGiornaliera(ByRef cSerialPort As System.IO.Ports.SerialPort)
@@ -867,8 +875,12 @@ Partial Module mdlRegCassa
                 End If
 
                 ' The confirmation is shown while the port is still open, and the port is closed
-                ' only after the box is dismissed. It appears even if the write failed.
-                Call MsgBoxExt("Comando Lettura DGFE invato con successo!" & vbNewLine & vbNewLine & sCmd, True, True, False, Nothing, "")
+                ' only after the box is dismissed. A failed open or write shows the error instead.
+                If (Err.Number = 0) Then
+                    Call MsgBoxExt("Comando Lettura DGFE invato con successo!" & vbNewLine & vbNewLine & sCmd, True, True, False, Nothing, "")
+                Else
+                    Call MsgBoxExt("Funzione Error: " & Err.Description, False, False, False, Nothing, "")
+                End If
 
             Else
 

@@ -115,8 +115,8 @@ Partial Module mdlRegCassa
         Dim nReparto As Integer = 0
         Dim nSconto As Decimal = 0
 
-        ' With Resume Next, a failing statement is skipped and the rest still runs. This Sub
-        ' reports nothing back, so the caller cannot tell whether the invoice went out.
+        ' Only the probe session runs under Resume Next. After it, a failing statement stops the
+        ' invoice and the error is shown.
         On Error Resume Next
 
         cSerialPort.BaudRate = m_RegBaundRate
@@ -128,11 +128,12 @@ Partial Module mdlRegCassa
         cSerialPort.Close()
 
         Err.Clear()
+        On Error GoTo ErrFattura
         cSerialPort.Open()
 
         cSerialPort.Write("190F")
-        ' sNumeroFattura must be integer text: "37" is sent as "0037". If CInt fails, the whole
-        ' write is skipped.
+        ' sNumeroFattura must be integer text: "37" is sent as "0037". If CInt fails, the invoice
+        ' stops here.
         cSerialPort.Write(Chr(34) & Format(CInt(sNumeroFattura), "0000") & Chr(34) & "19F")
         ' Each customer field is sent only when non-empty, uppercased and followed by its own
         ' field code.
@@ -198,7 +199,11 @@ Partial Module mdlRegCassa
 
         cSerialPort.Write("191F")
         cSerialPort.Close()
+        Exit Sub
 
+ErrFattura:
+        cSerialPort.Close()
+        Call MsgBoxExt("Funzione Error: " & Err.Description, False, False, False, Nothing, "")
     End Sub
 
 

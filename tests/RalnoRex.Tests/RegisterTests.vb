@@ -114,6 +114,31 @@ Public Class RegisterTests
     End Sub
 
     ''' <summary>
+    ''' With the serial register's port missing (unplugged), the serial invoices and the DGFE reading
+    ''' show the port's error, not nothing or a success.
+    ''' </summary>
+    <Fact>
+    Public Sub SerialeSenzaPortaMostraLErrore()
+        Imposta("m_RegCassaCom", "COM99")
+        Dim sMessaggi As New List(Of String)
+        For n As Integer = 1 To 4
+            m_Utente.Quando("frmMsgBox", Sub(f)
+                                             sMessaggi.Add(Risponditore.Ctl(Of Label)(f, "lblText").Text)
+                                             Risponditore.Ctl(Of Button)(f, "btnOK").PerformClick()
+                                         End Sub)
+        Next
+        Dim oDoc As ValueType = Nothing
+        Dim dt As DataTable = Scontrino(oDoc)
+        For Each sDriver As String In {"XONXOF_RCHFattura", "CUSTOMFatturaNew"}
+            Chiama("mdlRegCassa", sDriver, New IO.Ports.SerialPort, dt, "7", "01/03/2025", "ROSSI SRL", "VIA ROMA 1", "00100 ROMA", "01234567890", "", 22L, 10.66D, 2.34D, 13D, 1, "")
+        Next
+        Chiama("mdlRegCassa", "CUSTOMFattura", New IO.Ports.SerialPort, dt, "7", "01/03/2025", "ROSSI SRL", "VIA ROMA 1", "00100 ROMA", "01234567890", "", 22L, 10.66D, 2.34D, 13D, "")
+        Chiama("mdlRegCassa", "CUSTOMLeggiDGFE", New IO.Ports.SerialPort, "01/03/2025", "01/03/2025", 0, 0)
+        Assert.Equal(4, sMessaggi.Count)
+        Assert.All(sMessaggi, Sub(m) Assert.StartsWith("Funzione Error: ", m))
+    End Sub
+
+    ''' <summary>
     ''' The takings screen's fiscal closing prints the Z report on the register and gives the open
     ''' documents the closing's number and date, as the management reports read them.
     ''' </summary>
