@@ -171,10 +171,17 @@ Partial Public Class frmDashLogin
             xSQL.sqlSetField("ivaA", "10", clsSqlDB.sqlTipoDati.Numerico)
 
             ' When all four sheet prices are zero, the item asks for a quantity at sale. An empty
-            ' price cell counts as zero; a non-numeric one makes CDec raise an exception here.
+            ' price cell counts as zero; an article with a non-numeric one is not written and
+            ' counts as an error.
+            Dim bolPrezzoErrato As Boolean = False
             For Each col As String In New String() {"Listino1", "Listino2", "Listino3", "Listino4"}
                 If row.Item(col).ToString.Trim = String.Empty Then row.Item(col) = "0"
+                If Not IsNumeric(row.Item(col).ToString) Then bolPrezzoErrato = True
             Next
+            If bolPrezzoErrato Then
+                xErrori = xErrori + 1
+                Continue For
+            End If
             If CDec(row.Item("Listino1").ToString) = 0 And CDec(row.Item("Listino2").ToString) = 0 And CDec(row.Item("Listino3").ToString) = 0 And CDec(row.Item("Listino4").ToString) = 0 Then
                 ' Richiedi la quantita
                 xSQL.sqlSetField("richiedi_quantita", "1", clsSqlDB.sqlTipoDati.Numerico)
@@ -244,6 +251,12 @@ Partial Public Class frmDashLogin
             ' Id_art figlio
             Dim id_rif As Long = getArticoloByCodice(row.Item("CodicePadre").ToString)
             Dim id_art As Long = getArticoloByCodice(row.Item("CodiceFiglio").ToString)
+            ' A link whose parent or child code matches no article is not written and counts as
+            ' an error.
+            If id_rif = 0 OrElse id_art = 0 Then
+                xErrori = xErrori + 1
+                Continue For
+            End If
             xSQL.sqlSetField("id_rif", id_rif, clsSqlDB.sqlTipoDati.Testo)
             xSQL.sqlSetField("id_art", id_art, clsSqlDB.sqlTipoDati.Testo)
 

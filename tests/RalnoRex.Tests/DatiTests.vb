@@ -143,12 +143,16 @@ Public Class DatiTests
             {"Articoli", {({"Codice", "CodicePM3", "Descrizione", "UM", "CL1", "CL2", "CL3", "Listino1", "Listino2", "Listino3", "Listino4"}),
                           ({"A1", "P1", "Carbonara", "PZ", "1", "2", "3", "10", "11", "12", ""}),
                           ({"B1", "P2", "Guanciale", "KG", "1", "2", "3", "0", "0", "0", "0"}),
-                          ({"", "P3", "Acqua", "PZ", "1", "2", "3", "1", "1", "1", "1"})}},
-            {"Distinta_base", {({"CodicePadre", "CodiceFiglio", "Descrizione", "UM", "Quantita"}), ({"A1", "B1", "Guanciale", "KG", "0,05"})}}})
+                          ({"", "P3", "Acqua", "PZ", "1", "2", "3", "1", "1", "1", "1"}),
+                          ({"C1", "P4", "Vino", "PZ", "1", "2", "3", "n.d.", "5", "5", "5"})}},
+            {"Distinta_base", {({"CodicePadre", "CodiceFiglio", "Descrizione", "UM", "Quantita"}), ({"A1", "B1", "Guanciale", "KG", "0,05"}), ({"A1", "ZZ", "Pepe", "KG", "0,01"})}}})
         Assert.Equal(Cursors.Default, ImportaCatalogo(sFile))
         Assert.Equal(0, Tabella("SELECT * FROM Articoli WHERE Codice='V1'").Rows.Count)
-        ' An article without a code is imported too.
+        ' An article without a code is imported too; one with a price that is no number, and a
+        ' link to a code that no article has, are not (they count as errors).
         Assert.Equal(1, Tabella("SELECT * FROM Articoli WHERE Articolo='Acqua'").Rows.Count)
+        Assert.Equal(0, Tabella("SELECT * FROM Articoli WHERE Codice='C1'").Rows.Count)
+        Assert.Equal(1, Tabella("SELECT * FROM Articoli_Legami_Scarico").Rows.Count)
         ' In the subcategory of its CL1_CL2_CL3; the sheet's Listino2 is prices 1 and 2, its empty
         ' Listino4 takes Listino2, its Listino1 is price 5.
         Dim oArt As DataRow = Tabella("SELECT a.*, c.GuidCloud AS Chiave FROM Articoli a JOIN Categorie c ON c.id_sys=a.id_sca WHERE a.Codice='A1'").Rows(0)
