@@ -107,7 +107,9 @@ ErroreImport:
         rsCategoria = getDataTable("SELECT * FROM CATEGORIE", "Table", Nothing, True)
         rsUscite = getDataTable("SELECT * FROM STAMPANTI", "Table", Nothing, True)
 
-        If m_delete_db = True Then
+        ' The table is emptied only when its source was read: nothing here loads rsSubGruppi, so the
+        ' import stops below with the articles left as they are.
+        If m_delete_db = True AndAlso rsSubGruppi IsNot Nothing Then
             Call ExecuteQuery("DELETE FROM " & sTable, True, Nothing)
         End If
 
@@ -287,7 +289,9 @@ ErroreImport:
 
         Dim rsGruppi, rsReparti, rsIng As DataTable
 
-        If m_delete_db = True Then
+        ' The table is emptied only when its source was read: nothing here loads rsGruppi, so the
+        ' import stops below with the categories left as they are.
+        If m_delete_db = True AndAlso rsGruppi IsNot Nothing Then
             Call ExecuteQuery("DELETE FROM " & sTable, True, Nothing)
         End If
 

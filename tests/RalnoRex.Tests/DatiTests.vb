@@ -127,6 +127,24 @@ Public Class DatiTests
     End Sub
 
     ''' <summary>
+    ''' The legacy folder's article import (its button) and category import, whose source tables
+    ''' nothing loads: each stops with an error and leaves its table as it was.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportCeiSenzaSorgenteLasciaArticoliECategorie()
+        Dim nArticolo As Long = BackOfficeTests.Inserisci("Articoli", "Articolo", "RESTA")
+        Dim nCategoria As Long = BackOfficeTests.Inserisci("Categorie", "Descrizione", "RESTA")
+        Using frm As New frmImportCeiSystems
+            frm.txtAppFolder.Text = Fixture.Cartella
+            BackOfficeTests.Premi(frm, "btnConferma_Click", DialogResult.OK)
+            Assert.True(frm.btnImporta.Enabled)
+            Assert.Throws(Of Reflection.TargetInvocationException)(Sub() GetType(frmImportCeiSystems).GetMethod("ImportCeiCategorie", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing))
+        End Using
+        Assert.Equal(1, Tabella("SELECT * FROM Articoli WHERE id_sys=" & nArticolo).Rows.Count)
+        Assert.Equal(1, Tabella("SELECT * FROM Categorie WHERE id_sys=" & nCategoria).Rows.Count)
+    End Sub
+
+    ''' <summary>
     ''' The catalogue import of the login screen: a workbook without its articles sheet clears
     ''' nothing; a full one replaces categories, articles and links, an empty price counting as zero.
     ''' </summary>
