@@ -266,8 +266,20 @@ Partial Public Class frmReportControlloGestione
                 ' another folder is skipped as well.
                 If Not getExistUuid(fileName) Then
                     ' WebClient accepts a local path here and returns the whole file as one
-                    ' string, which becomes the sdi_xml column.
-                    strData = wClient.DownloadString(strFile)
+                    ' string, which becomes the sdi_xml column. A signed .p7m file is a binary
+                    ' envelope: its content is the XML, and a broken envelope gives no XML, so
+                    ' the save below reports the file.
+                    If fileName.ToLower.EndsWith(".p7m") Then
+                        strData = String.Empty
+                        Try
+                            Dim oFirmata As New System.Security.Cryptography.Pkcs.SignedCms
+                            oFirmata.Decode(System.IO.File.ReadAllBytes(strFile))
+                            strData = New System.IO.StreamReader(New System.IO.MemoryStream(oFirmata.ContentInfo.Content), System.Text.Encoding.UTF8, True).ReadToEnd
+                        Catch ex As System.Security.Cryptography.CryptographicException
+                        End Try
+                    Else
+                        strData = wClient.DownloadString(strFile)
+                    End If
 
                     ' The table is reused for every file and cleared first, so Rows(0) is always
                     ' the current file. The columns are sdi_xml, sdi_guid, partita_iva_fornitore

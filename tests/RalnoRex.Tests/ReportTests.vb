@@ -189,6 +189,26 @@ Public Class ReportTests
             Assert.Equal(1, CInt(BackOfficeTests.Valore("SELECT COUNT(*) FROM Documenti_Item WHERE id_rif=" & nDoc)))
             Assert.Equal(CStr(r(0)), CStr(BackOfficeTests.Valore("SELECT Articolo FROM Documenti_Item WHERE id_rif=" & nDoc)))
         Next
+
+        ' The same invoice signed, as a .p7m file picked in the import's dialog: the XML inside its
+        ' envelope (CMS signed data, here with no signer) is imported.
+        Dim Tlv = Function(nTag As Byte, a As Byte()) New Byte() {nTag}.Concat(If(a.Length < 128, New Byte() {CByte(a.Length)}, New Byte() {&H82, CByte(a.Length >> 8), CByte(a.Length And 255)})).Concat(a).ToArray
+        Dim Oid = Function(n As Byte) New Byte() {6, 9, &H2A, &H86, &H48, &H86, &HF7, &HD, 1, 7, n}
+        Dim aDati As Byte() = Tlv(&H30, Oid(1).Concat(Tlv(&HA0, Tlv(4, Text.Encoding.UTF8.GetBytes(CStr(dt.Rows(0)("sdi_xml")))))).ToArray)
+        Dim sFirmata As String = IO.Path.Combine(Fixture.Cartella, "lotto.xml.p7m")
+        IO.File.WriteAllBytes(sFirmata, Tlv(&H30, Oid(2).Concat(Tlv(&HA0, Tlv(&H30, New Byte() {2, 1, 1, &H31, 0}.Concat(aDati).Concat(New Byte() {&H31, 0}).ToArray))).ToArray))
+        Using frm As New frmReportControlloGestione
+            Dim t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal).ToList
+                                       If Not OptionsTests.ScegliFile(f, sFirmata) Then f.DialogResult = DialogResult.OK
+                                   Next
+                               End Sub
+            t.Start()
+            frm.GetType.GetMethod("XmlImportFattureAcquisto", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, Nothing)
+            t.Dispose()
+        End Using
+        Assert.Equal(100D, CDec(BackOfficeTests.Valore("SELECT Imponibile FROM Documenti WHERE sdi_uuid='lotto.xml.p7m' AND Note='LOTTO1'")))
     End Sub
 
     <Fact>
