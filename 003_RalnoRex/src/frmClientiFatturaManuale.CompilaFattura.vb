@@ -361,6 +361,9 @@ Partial Public Class frmClientiFatturaManuale
             End If
         Next
 
+        ' bolEscludiTotali keeps the totals the document was stored with.
+        If bolEscludiTotali Then Exit Sub
+
         If m_Attivita_Piva = "01234567890" Then 'ATTIVO SCORPORATO
             ' gImponibileDovuto grows only with index 0, so zero here selects the VAT-inclusive
             ' totals. If every line is zero, both branches give zeros.

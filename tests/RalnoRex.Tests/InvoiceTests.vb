@@ -55,6 +55,13 @@ Public Class InvoiceTests
         Assert.Equal(22D, CDec(BackOfficeTests.Valore("SELECT Iva FROM Documenti_Item WHERE id_rif=" & nId & " AND id_art=" & nVino)))
         Assert.Equal(2D, CDec(BackOfficeTests.Valore("SELECT Quantita FROM Documenti_Item WHERE id_rif=" & nId & " AND id_art=" & nArt)))
         Assert.Equal("VERDI SRL", BackOfficeTests.Valore("SELECT c.Cognome FROM Clienti c JOIN Documenti d ON d.id_cli=c.id_sys WHERE d.id_sys=" & nId).ToString)
+        ' Opened in the manual invoice screen, it shows the stored totals, not each row's VAT
+        ' rounded on its own (16,84 and 3,16).
+        Dim frm As New frmClientiFatturaManuale With {.m_Tipo = "F", .m_Id_DOC = nId}
+        frm.Show()
+        Assert.Equal("16,85 3,15 20,00", frm.txtImponibile.Text & " " & frm.txtIva.Text & " " & frm.txtTotale.Text)
+        frm.Close()
+        frm.Dispose()
 
         ' The type chosen recalculates the totals, every row and the discount at the rate it forces,
         ' as the printed invoice: Imponibile, Iva, Totale, Corrispettivo. Esente Art. 10 at 0%.
