@@ -489,7 +489,11 @@ Partial Public Class frmFornitoriFatturaManuale
         ' The supplier is saved before the invoice, and only after all validation and the accounts
         ' confirmation.
         Call SalvaFornitore()
-        Call SalvaFattura()
+        ' A document header that is not saved has been reported, and none of its rows was written.
+        If Not SalvaFattura() Then
+            Me.Cursor = Cursors.Default
+            Exit Sub
+        End If
 
         Me.Cursor = Cursors.Default
 

@@ -1,7 +1,7 @@
 Partial Public Class frmFornitoriFatturaManuale
     Inherits System.Windows.Forms.Form
 
-    Private Sub SalvaFattura()
+    Private Function SalvaFattura() As Boolean
         Dim oDB As New clsSqlDB()
         Dim sGUID As String = Guid.NewGuid.ToString
         Dim bEdit As Boolean = False
@@ -97,7 +97,7 @@ Partial Public Class frmFornitoriFatturaManuale
 
         If oDB.sqlErrorNumber <> 0 Then
             MsgBox(oDB.sqlErrorDescription, MsgBoxStyle.Critical)
-            Exit Sub
+            Exit Function
         Else
             txtID.Text = CStr(oDB.sqlID)
         End If
@@ -174,8 +174,9 @@ Partial Public Class frmFornitoriFatturaManuale
 
 
         oDB = Nothing
+        Return True
 
-    End Sub
+    End Function
 
     Private m_bErroreMC As Boolean = False
     Private Sub SalvaMovimentiContabili()
