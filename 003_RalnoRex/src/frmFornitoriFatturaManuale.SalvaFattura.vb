@@ -29,8 +29,9 @@ Partial Public Class frmFornitoriFatturaManuale
             oDB.sqlSetField("Numero", CInt(txtNumero.Text), clsSqlDB.sqlTipoDati.Numerico)
         End If
         If cmbAutofattura.SelectedIndex > 0 Then
-            ' Val reads only the leading number of the text, so "12/A" gives 12.
-            oDB.sqlSetField("Numero", Val(txtNumero.Text), clsSqlDB.sqlTipoDati.Numerico)
+            ' Val reads only the leading number of the text, so "12/A" gives 12. A number set just
+            ' above is not set twice, which the database refuses.
+            If Not IsNumeric(txtNumero.Text) OrElse txtNumero.Text.ToUpper().Contains("E") Then oDB.sqlSetField("Numero", Val(txtNumero.Text), clsSqlDB.sqlTipoDati.Numerico)
             oDB.sqlSetField("Registro", "/AUT", clsSqlDB.sqlTipoDati.Testo)
             ' For self-invoices, DataPagamento and Note take the self-invoice date and number.
             ' Otherwise Note keeps the supplier's document number as typed.
