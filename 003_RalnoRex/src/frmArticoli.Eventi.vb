@@ -432,7 +432,7 @@ Partial Public Class frmArticoli
         e.Cancel = ValidateControl(ValidateTipoDati.Valuta, sender, nListinoDecimal)
         If e.Cancel Then Exit Sub
         For Each txt As TextBox In {txtListino2, txtListino3, txtListino4, txtListino5}
-            If Val(txt.Text) = 0 Then txt.Text = txtListino1.Text
+            If DecimaleDB(txt.Text) = 0 Then txt.Text = txtListino1.Text
         Next
     End Sub
 

@@ -249,7 +249,7 @@ Partial Public Class frmArticoli
         c.sqlSetField("Listino3", txtListino3.Text, clsSqlDB.sqlTipoDati.Numerico)
         c.sqlSetField("Listino4", txtListino4.Text, clsSqlDB.sqlTipoDati.Numerico)
         c.sqlSetField("Listino5", txtListino5.Text, clsSqlDB.sqlTipoDati.Numerico)
-        c.sqlSetField("disponibilitaGiornaliera", Val(txtDisponibilitàGiornaliera.Text), clsSqlDB.sqlTipoDati.Numerico)
+        c.sqlSetField("disponibilitaGiornaliera", DecimaleDB(txtDisponibilitàGiornaliera.Text), clsSqlDB.sqlTipoDati.Numerico)
         c.sqlSetField("note", txtNote.Text, clsSqlDB.sqlTipoDati.Testo)
         c.sqlSetField("Cantina", txtCantina.Text, clsSqlDB.sqlTipoDati.Testo)
         c.sqlSetField("Regione", txtRegione.Text, clsSqlDB.sqlTipoDati.Testo)

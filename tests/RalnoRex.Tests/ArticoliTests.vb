@@ -23,7 +23,11 @@ Public Class ArticoliTests
         frm.txtBarcode.Text = "8001234567895"
         frm.cmbUM.Text = "PZ"
         frm.cmbIvaV.Text = "10"
+        frm.txtListino2.Text = "0,50"
+        frm.txtDisponibilitàGiornaliera.Text = "1.000"
         frm.txtListino1.Text = "5,50"
+        ' A second price list of 0,50 is no empty one that takes the first list's price.
+        BackOfficeTests.Premi(frm, "txtListino1_Validating", aArgomenti:={frm.txtListino1, New ComponentModel.CancelEventArgs})
         frm.txtNote.Text = "della casa"
         BackOfficeTests.Premi(frm, "btnSalvaEsci_Click")
         Dim nId As Long = frm.m_save_last_id
@@ -31,6 +35,10 @@ Public Class ArticoliTests
         Assert.True(nId > 0)
         Assert.Equal("TIRAMISU", BackOfficeTests.Valore("SELECT Articolo FROM Articoli WHERE id_sys=" & nId))
         Assert.Equal(5.5D, CDec(BackOfficeTests.Valore("SELECT Listino1 FROM Articoli WHERE id_sys=" & nId)))
+        Assert.Equal(0.5D, CDec(BackOfficeTests.Valore("SELECT Listino2 FROM Articoli WHERE id_sys=" & nId)))
+        Assert.Equal(1000D, CDec(BackOfficeTests.Valore("SELECT disponibilitaGiornaliera FROM Articoli WHERE id_sys=" & nId)))
+        ' A stock of 1.000,00 is above a minimum of 5, so the minimum shows green.
+        Chiama("mdlGenerale", "ExecuteQuery", "UPDATE Articoli SET Disponibilita=1000, QntScortaMinima=5 WHERE id_sys=" & nId, False, Nothing)
 
         ' The card opened on the saved id, as its callers open it, shows what was saved.
         Dim frm2 As New frmArticoli
@@ -41,6 +49,7 @@ Public Class ArticoliTests
         Assert.Equal("5,50", frm2.txtListino1.Text)
         Assert.Equal("della casa", frm2.txtNote.Text)
         Assert.Equal("DOLCI DELLA CASA", frm2.cmbSottocategoria.Text)
+        Assert.Equal(Drawing.Color.Green, frm2.txtQntScortaMin.ForeColor)
         frm2.Close()
         frm2.Dispose()
     End Sub
