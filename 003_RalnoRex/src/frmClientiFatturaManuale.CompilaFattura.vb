@@ -100,8 +100,8 @@ Partial Public Class frmClientiFatturaManuale
             txtCIG.Text = rsDoc("CIG").ToString
             txtCUP.Text = rsDoc("CUP").ToString
 
-            ' A NULL in Pagato cannot be compared to True and would raise an error here, outside
-            ' any Try.
+            ' A NULL in Pagato cannot be compared to True and would raise an error here, which the
+            ' Try passes on to the caller after closing the reader.
             If rsDoc("Pagato") = True Then
                 cmbPagato.SelectedIndex = 1
             Else
