@@ -183,18 +183,23 @@ Public Class DatiTests
     ''' <summary>Runs the import on sFile, picked in its file dialog, closing its notices; the cursor it leaves.</summary>
     Private Shared Function ImportaCatalogo(sFile As String) As Cursor
         Using frm As New frmDashLogin
-            Dim t As New Timer With {.Interval = 200}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal).ToList
-                                       If Not OptionsTests.ScegliFile(f, sFile) Then f.DialogResult = DialogResult.OK
-                                   Next
-                               End Sub
-            t.Start()
-            GetType(frmDashLogin).GetMethod("IxreRaImportExcel", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing)
-            t.Dispose()
+            ImportaDaFile(frm, "IxreRaImportExcel", sFile)
             Return frm.Cursor
         End Using
     End Function
+
+    ''' <summary>Runs frm's import method sMetodo on sFile, picked in its file dialog, closing its notices.</summary>
+    Friend Shared Sub ImportaDaFile(frm As Form, sMetodo As String, sFile As String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal).ToList
+                                   If Not OptionsTests.ScegliFile(f, sFile) Then f.DialogResult = DialogResult.OK
+                               Next
+                           End Sub
+        t.Start()
+        frm.GetType.GetMethod(sMetodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, Nothing)
+        t.Dispose()
+    End Sub
 
     ''' <summary>An .xlsx workbook with a sheet for each name, its cells as text (an empty one left out).</summary>
     Friend Shared Sub ScriviCartella(sFile As String, aFogli As Dictionary(Of String, String()()))

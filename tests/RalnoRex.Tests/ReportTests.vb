@@ -198,15 +198,7 @@ Public Class ReportTests
         Dim sFirmata As String = IO.Path.Combine(Fixture.Cartella, "lotto.xml.p7m")
         IO.File.WriteAllBytes(sFirmata, Tlv(&H30, Oid(2).Concat(Tlv(&HA0, Tlv(&H30, New Byte() {2, 1, 1, &H31, 0}.Concat(aDati).Concat(New Byte() {&H31, 0}).ToArray))).ToArray))
         Using frm As New frmReportControlloGestione
-            Dim t As New Timer With {.Interval = 200}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.Modal).ToList
-                                       If Not OptionsTests.ScegliFile(f, sFirmata) Then f.DialogResult = DialogResult.OK
-                                   Next
-                               End Sub
-            t.Start()
-            frm.GetType.GetMethod("XmlImportFattureAcquisto", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, Nothing)
-            t.Dispose()
+            DatiTests.ImportaDaFile(frm, "XmlImportFattureAcquisto", sFirmata)
         End Using
         Assert.Equal(100D, CDec(BackOfficeTests.Valore("SELECT Imponibile FROM Documenti WHERE sdi_uuid='lotto.xml.p7m' AND Note='LOTTO1'")))
     End Sub
